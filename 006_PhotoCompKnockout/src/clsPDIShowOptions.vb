@@ -1,0 +1,18 @@
+''' <summary>
+''' Plain field holder with no checks; a new instance starts with all flags False and all
+''' numbers 0.
+''' </summary>
+Friend Class clsPDIShowOptions
+    Friend showRank As Boolean
+    Friend showScore As Boolean
+    Friend showTitle As Boolean
+    Friend showEntrant As Boolean
+    Friend showClub As Boolean
+    Friend showFileName As Boolean
+    Friend showID As Boolean
+    Friend sequence As Integer
+    Friend superimpose As Boolean
+    Friend fadeInOut As Integer
+    Friend fadeTime As Integer
+    Friend hideTime As Integer
+End Class

@@ -1,0 +1,17 @@
+''' <summary>
+''' Plain holder of show settings; every field starts False or 0 until assigned.
+''' </summary>
+Class clsPDIShowOptions
+    Friend showRank As Boolean
+    Friend showScore As Boolean
+    Friend showTitle As Boolean
+    Friend showEntrant As Boolean
+    Friend showClub As Boolean
+    Friend showFileName As Boolean
+    Friend showID As Boolean
+    Friend sequence As Integer
+    Friend superimpose As Boolean
+    Friend fadeInOut As Integer
+    Friend fadeTime As Integer
+    Friend hideTime As Integer
+End Class

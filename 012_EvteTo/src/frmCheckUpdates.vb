@@ -1,0 +1,54 @@
+Option Compare Text
+
+Public Class frmCheckUpdates
+    Const website As String = "www.vendor.example/downloads/"
+    Dim notesID As String = ""
+
+    Private Sub frmCheckUpdates_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.Text = IIf(optDebug, Me.Name, appTitle + " - Available updates")
+        lblFamilyName.Text = appFamily
+    End Sub
+
+    Public Function check() As Boolean
+        Dim vw() As String
+        Dim lw() As String
+
+        chkCheckOption.Checked = optCheckForUpdates
+
+        vw = downloadAsHTML(website + "Release_Notes/" + "Versions.htm").Split(vbCrLf)
+
+        For Each line In vw
+            line = line.Replace(vbLf, "")
+            If line <> "" Then
+                lw = line.Split(";")
+                If lw(0) = appFamily And CInt(lw(1)) > My.Application.Info.Version.Major * 10000 + My.Application.Info.Version.Minor * 100 + My.Application.Info.Version.Build Then
+                    notesID = lw(2)
+                    Return True
+                End If
+            End If
+        Next
+        Return False
+    End Function
+
+    Private Sub cmdApply_Click(sender As Object, e As EventArgs) Handles cmdApply.Click
+
+        If chkCheckOption.Checked = False Then
+            optCheckForUpdates = False
+        End If
+
+        If btnDownload.Checked Then
+            Try
+                Process.Start("http://" + website + appFamily + "_Install" + ".exe")
+                End
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, appTitle)
+            End Try
+
+        End If
+        Me.Close()
+    End Sub
+
+    Private Sub releaseNotes_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles releaseNotes.LinkClicked
+        Process.Start("http://" + website + "/Release_Notes/" + notesID)
+    End Sub
+End Class

@@ -1,0 +1,191 @@
+Option Compare Text
+''' <summary>
+''' Helpers for bringing an entrant's image into the competition and for finding image files that no
+''' entry uses.
+''' </summary>
+Module SFNsupport
+    ''' <summary>
+    ''' Rebuilt from scratch on every call to unassociatedText.
+    ''' </summary>
+    Friend unassociatedImageList As New List(Of String)
+
+    ''' <summary>
+    ''' Needs ent to hold at least one medium, class and entry, because item 0 of each is read. Sets
+    ''' the globals currEntrant, currClass and currEntry. Returns True when the user declines an
+    ''' entry over the class limit, with nothing added. Returns False only when copyImageFile
+    ''' returns False.
+    ''' </summary>
+    Friend Function addSFNentrant(ByVal ent As clsEntrant, ByVal fPath As String) As Boolean
+        currEntrant = currEntrantList.Find(Function(m) m.ShortName = ent.ShortName)
+        If currEntrant Is Nothing Then
+            Dim newEntrant = findMember(ent.FirstName, ent.LastName)
+            If newEntrant IsNot Nothing Then
+                ' The clone is flagged isNew so the block below gives it an ID and adds it to
+                ' currEntrantList.
+                currEntrant = newEntrant.clone(True)
+                With currEntrant
+                    .memberListEntry = newEntrant
+                    .isNew = True
+                End With
+            End If
+        End If
+
+        Dim isNewEntry = False
+        If currEntrant Is Nothing Then  'Data for a new entrant
+            currEntrant = ent
+            currClass = ent.MediumList(0).ClassList(0)
+            currEntry = ent.MediumList(0).ClassList(0).EntryList(0)
+        Else ' Entrant exists but maybe not in this Class
+            currClass = currEntrant.getMedium(ent.MediumList(0).Name, Nothing).getClass(ent.MediumList(0).ClassList(0).Name)
+            ' Asks only when the count equals MaxEntries. Answering No returns True without adding
+            ' the entry.
+            If currClass.EntryList.Count = currClass.compClass.MaxEntries Then
+                If MsgBox("The " & currClass.Name & " class already contains " & setPlural(currClass.MaxEntries, "entry", "entries") &
+                          " for " & currEntrant.ShortName &
+                           " - include this entry?", MsgBoxStyle.YesNo, appTitle) = MsgBoxResult.No Then
+                    Return True
+                End If
+            End If
+            ' Cloned against currClass so the entry belongs to the existing entrant's class.
+            currEntry = ent.MediumList(0).ClassList(0).EntryList(0).clone(currClass)
+            currClass.EntryList.Add(currEntry)
+        End If
+
+        If currEntrant.ClubName = "" Or currEntrant.ClubName = "None" Then
+            If currComp.IsInterclub Then
+                showForm(New frmSelectClub, False)
+            ElseIf currComp.IsMembersOnly Then
+                currEntrant.ClubName = optHomeClubName
+            End If
+        End If
+
+        ' The ID is given once and isNew is cleared, so the entrant is not added to the list
+        ' twice.
+        If currEntrant.isNew Then
+            currEntrant.ID = currComp.NextEntrantID     'add to current competition and list of entrants
+            currEntrantList.Add(currEntrant)
+            currEntrant.isNew = False
+        End If
+
+        ' update entry record
+        With currEntry
+            .ID = currEntry.compClass.getNextEntryID.ToString
+            .EntrantID = currEntrant.ID
+            .isNew = False
+        End With
+
+        ' The entrant and entry are already recorded here, and a False result does not remove
+        ' them.
+        Return copyImageFile(currEntry, fPath)
+    End Function
+
+    Friend Function copyImageFile(ByVal er As clsEntry, ByVal fPath As String) As Boolean
+        ' set file names Entry
+        Dim fName = IO.Path.GetFileName(fPath)
+        er.ImageFileName = fName
+        er.ImageHomePath = fPath
+        ' Option Compare Text makes this match case-insensitive. A file already in the image
+        ' folder gets no copy and no thumbnail.
+        If IO.Path.GetDirectoryName(fPath) = currComp.ImageFolder Then
+            Return True ' if "selected" entryimage is in the image folder then simply accept its path & name
+        End If
+        ' Yes keeps the name and overwrites the file. No gives the copy a unique name.
+        If FileIO.FileSystem.FileExists(IO.Path.Combine(currComp.ImageFolder, fName)) Then
+            Dim response = MsgBox(fName & " already exists in the image folder. Is this a replacement image?" & vbCr &
+                                    "Click Yes to replace the exisiting file, click No to add your selected file (with a modified name), or Cancel",
+                                    MsgBoxStyle.YesNoCancel, My.Application.Info.Title)
+            If response = MsgBoxResult.Cancel Then Return False
+            If response = MsgBoxResult.No Then
+                er.ImageFileName = IO.Path.GetFileName(getUniqueName(IO.Path.Combine(currComp.ImageFolder, fName)))
+            End If
+        End If
+        ' 260 characters is the classic Windows path limit. The check runs before any copy.
+        If getImagePath(er).Length > 260 Then
+            MsgBox("The file name is too long", , appTitle)
+            Return False
+        End If
+        FileIO.FileSystem.CopyFile(fPath, getImagePath(er), True)
+        Dim imgFile = New IO.FileInfo(getImagePath(er))
+        ' Overwriting a read-only file fails, so clearing the flag keeps a later Yes replacement
+        ' possible.
+        If (imgFile.Attributes And IO.FileAttributes.ReadOnly) <> 0 Then ' make sure the file is not read-only
+            imgFile.Attributes = imgFile.Attributes And Not IO.FileAttributes.ReadOnly
+        End If
+        ' An existing thumbnail is left as it is, even after the image has been replaced.
+        If Not FileIO.FileSystem.FileExists(pathToThumbnail(er)) Then
+            makeThumbnail(er.imageFilePath, getThumbPath())  'make thumbnail in default thumbnail folder
+        End If
+        Return True
+    End Function
+
+    Friend Function getImagePath(ByVal er As clsEntry) As String
+        If er Is Nothing Then Return ""
+        Return IO.Path.Combine(currComp.ImageFolder, er.ImageFileName)
+    End Function
+
+    Friend Function unassociatedText() As String
+        unassociatedImageList = New List(Of String)
+        Dim filesUsed As New List(Of String)
+
+        ' In all Entries
+        For Each currEntrant As clsEntrant In currEntrantList
+            For Each currMedium As clsMedium In currEntrant.MediumList
+                If currMedium.compMedium.hasImages Then
+                    For Each currClass As clsClass In currMedium.ClassList
+                        For Each currEntry As clsEntry In currClass.EntryList
+                            If currEntry.ImageFileName <> "" Then
+                                ' Names are lower-cased so the Contains test below ignores case.
+                                filesUsed.Add(currEntry.ImageFileName.ToLower)
+                            End If
+                        Next
+                    Next
+                End If
+            Next
+        Next
+
+        'in Entrant's list
+        If currEntrant IsNot Nothing Then
+            For Each ent In currEntrant.entries
+                If ent.ImageFileName <> "" AndAlso Not filesUsed.Contains(ent.ImageFileName.ToLower) Then
+                    filesUsed.Add(ent.ImageFileName.ToLower)
+                End If
+            Next
+        End If
+
+        filesUsed.Sort()
+
+        ' Only the top level of the image folder is scanned. The show logo is never listed.
+        For Each file In New IO.DirectoryInfo(currComp.ImageFolder).GetFiles
+            If isValidFileType(file.Name, ".jpg.tif.bmp.png") _
+                    And file.Name <> currComp.ShowLogo _
+                    AndAlso Not filesUsed.Contains(file.Name.ToLower) Then
+                unassociatedImageList.Add(file.Name)
+            End If
+        Next
+
+        Select Case unassociatedImageList.Count
+            Case 0
+                Return "There are no unassociated PDI images"
+            Case 1
+                Return "There is one unassociated PDI image"
+            Case Else
+                Return "There are " & unassociatedImageList.Count & " unassociated PDI images"
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' validTypes must be a run of 4-character extensions, each with its dot. For example,
+    ''' ".jpg.tif.bmp.png" is read at 0, 4, 8 and 12. isJpeg and isTiff map other spellings onto
+    ''' .jpg and .tif.
+    ''' </summary>
+    Friend Function isValidFileType(ByVal fName As String, ByVal validTypes As String)    'validTypes = ".jpg.tif.png.bmp"...
+        Dim ext = IO.Path.GetExtension(fName)
+        If isJpeg(fName) Then ext = ".jpg"
+        If isTiff(fName) Then ext = ".tif"
+        For i = 0 To validTypes.Length - 1 Step 4
+            If ext = validTypes.Substring(i, 4) Then Return True
+        Next
+        Return False
+    End Function
+
+End Module
