@@ -305,7 +305,7 @@ Public Class CMimage
     Friend Function resizeBmap(ByVal oldBmap As Bitmap, ByVal targetSize As SizeF) As Bitmap
         Dim newBMsize As Size = setImageSize(oldBmap, targetSize)
         Dim newBMap As New Bitmap(newBMsize.Width, newBMsize.Height)
-        newBMap.SetResolution(oldBmap.HorizontalResolution, oldBmap.VerticalResolution)
+        If oldBmap.HorizontalResolution > 0 Then newBMap.SetResolution(oldBmap.HorizontalResolution, oldBmap.VerticalResolution)
         Dim graph As Graphics = Graphics.FromImage(newBMap)
 
         graph.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
@@ -439,7 +439,7 @@ Public Class CMimage
         Dim cropRectImg As New Rectangle(0, 0, srcWidth, srcHeight)
         Dim bmapLoad As New Bitmap(cropRectImg.Width, cropRectImg.Height)
 
-        bmapLoad.SetResolution(Image.HorizontalResolution, Image.VerticalResolution)
+        If Image.HorizontalResolution > 0 Then bmapLoad.SetResolution(Image.HorizontalResolution, Image.VerticalResolution)
         Dim graph As Graphics = Graphics.FromImage(bmapLoad)
         graph.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
         graph.DrawImage(Image, cropRectImg, cropRectNew, GraphicsUnit.Pixel)

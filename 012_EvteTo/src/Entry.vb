@@ -239,7 +239,7 @@ Public Class clsFeeGroup : Inherits clsFeeGroupBase : Implements IComparable(Of 
     ''' Clears the collection only when every value converts to zero.
     ''' </summary>
     Private Sub removeEmpty(ByVal grp As Collection)
-        For Each val In grp
+        For Each val As Object In grp
             If CSng(val) <> 0 Then Return
         Next
         grp.Clear()
@@ -248,7 +248,7 @@ Public Class clsFeeGroup : Inherits clsFeeGroupBase : Implements IComparable(Of 
     ''' Appends, keeping any items already in toCol.
     ''' </summary>
     Private Sub cloneCollection(ByVal toCol As Collection, ByVal fromCol As Collection)
-        For Each val In fromCol
+        For Each val As Object In fromCol
             toCol.Add(val)
         Next
     End Sub

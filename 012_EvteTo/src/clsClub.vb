@@ -85,7 +85,7 @@ Public Class clsClub
     ''' With no class given, an entrant counts if it has any entry; a given class is matched by
     ''' reference, not by name. Entrants with no entries are never included.
     ''' </summary>
-    Default Public ReadOnly Property enteredEntrants(Optional cls As clsClass = Nothing) As Collection
+    Public ReadOnly Property enteredEntrants(Optional cls As clsClass = Nothing) As Collection
         Get
             Dim entered As Boolean
             enteredEntrants = New Collection

@@ -9,6 +9,14 @@ Public Class clsCompetition
     Inherits clsCompetitionBase
     Implements IComparable(Of clsCompetition)
     ''' <summary>
+    ''' How entry IDs are numbered (IDSequence): across the competition, per medium or per class.
+    ''' </summary>
+    Public Enum idSequenceEnum
+        BasedOnCompetition = 0
+        BasedOnMedium = 1
+        BasedOnClass = 2
+    End Enum
+    ''' <summary>
     ''' Returns the effective name of the image folder. If text has been entered in the imageFolder field of the competition's dialog then that is used.
     ''' Otherwise, if there is a directory called "Images" in the entry directory, that is used.
     ''' In all other cases the entry directory is used.

@@ -202,6 +202,34 @@ Partial Public Class clsEntry : Inherits clsEntryBase : Implements IComparable(O
         End Get
     End Property
     ''' <summary>
+    ''' Default property: the score of a score pass, -1 the current one, so en(-1) reads and
+    ''' compEntry(-1) = 8 sets the current score.
+    ''' </summary>
+    Default Public Property passScore(pass As Integer) As Single
+        Get
+            Return score(pass)
+        End Get
+        Set(value As Single)
+            score(pass) = value
+        End Set
+    End Property
+    ''' <summary>
+    ''' The judges' score of the current pass, as added up in club totals.
+    ''' </summary>
+    Public ReadOnly Property JAscore As Single
+        Get
+            Return score()
+        End Get
+    End Property
+    ''' <summary>
+    ''' The entry's score in the current pass; above 0 once it has been scored.
+    ''' </summary>
+    Public ReadOnly Property scoreEntry As Single
+        Get
+            Return score()
+        End Get
+    End Property
+    ''' <summary>
     ''' Judge scores 7, 8 and 9 give "7,8,9"; no scores give "".
     ''' </summary>
     Public ReadOnly Property jScoreStr As String

@@ -15,7 +15,7 @@ Public Class frmAddSelSpec
         Text = appTitle & "- Add a selection field"
         For Each fld In currUPEselType.dict.Values
             If toShow(fld, "A") Then
-                lstFields.Items.Add(fld("N"))
+                lstFields.Items.Add(fld("N", Nothing))
             End If
         Next fld
     End Sub

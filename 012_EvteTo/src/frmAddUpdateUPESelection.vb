@@ -38,7 +38,7 @@ Public Class frmAddUpdateUPESelection
                 ' below.
                 setCombos()
 
-                currtype = currUPEselType.dict.Item(cmdField.Text).Invoke("F")
+                currtype = currUPEselType.dict.Item(cmdField.Text).Invoke("F", Nothing)
 
                 ' Rebuilds the list index that setComp decodes: LT counts 2, GT 4, EQ 1 and Negate
                 ' 5, minus 1. For example, "is not greater than or equal to" (GT, EQ, Negate)
@@ -93,7 +93,7 @@ Public Class frmAddUpdateUPESelection
         cboComparison.Items.Clear()
         txtValue.Visible = False
 
-        currtype = currUPEselType.dict.Item(cmdField.Text).Invoke("F")
+        currtype = currUPEselType.dict.Item(cmdField.Text).Invoke("F", Nothing)
 
         With cboComparison.Items
             Select Case cmdField.Text

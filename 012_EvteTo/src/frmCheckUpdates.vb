@@ -1,7 +1,7 @@
 Option Compare Text
 
 Public Class frmCheckUpdates
-    Const website As String = "www.vendor.example/downloads/"
+    ReadOnly website As String = optUpdateSite
     Dim notesID As String = ""
 
     Private Sub frmCheckUpdates_Load(sender As Object, e As EventArgs) Handles MyBase.Load

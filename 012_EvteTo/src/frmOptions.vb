@@ -63,7 +63,7 @@ Public Class frmOptions
         For Each fld In fields.Values
             ' Only fields passing the same "A" filter as the selection-field picker are listed.
             If toShow(fld, "A") Then
-                ee.setCellRC(0, 2, fld("N"), fld("X"))
+                ee.setCellRC(0, 2, fld("N", Nothing), fld("X", Nothing))
             End If
         Next fld
     End Sub

@@ -198,7 +198,7 @@ Module modCommon
         ' The dialog reopens until the chosen path exists. An empty selection also ends the loop,
         ' and "" is returned.
         Do
-            If sf.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+            If sf.ShowDialog = System.Windows.Forms.DialogResult.Cancel Then
                 Return ""
             End If
         Loop Until sf.SelectedPath = "" OrElse Directory.Exists(sf.SelectedPath)
@@ -355,9 +355,9 @@ Module modCommon
         Dim sc As New SmtpClient
         Try
             With sc
-                .Host = "smtp.postmarkapp.com"
-                .Port = 587
-                .EnableSsl = True
+                .Host = EmailHost
+                .Port = EmailPort
+                .EnableSsl = EmailSSL
                 .UseDefaultCredentials = False
                 .Credentials = New NetworkCredential("POSTMARK_USERNAME", "POSTMARK_PASSWORD")
             End With

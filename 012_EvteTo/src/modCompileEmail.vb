@@ -725,7 +725,7 @@ Module modCompileEmail
     Private Function getSection(cls As clsClass) As String
         cls = cls.compClass
         Return "<p />" & cls.nameLit(Not optEmailUseEnglish) & " " &
-                    cls.medium(Not optEmailUseEnglish) & "<p />"
+                    cls.medium.NameLit(Not optEmailUseEnglish) & "<p />"
     End Function
 
     ''' <summary>

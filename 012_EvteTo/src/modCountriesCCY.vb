@@ -418,7 +418,7 @@ Module modCountriesCCY
         ' competition does not support the country's currency, its first listed currency is
         ' returned instead.
         If cData IsNot Nothing AndAlso
-           currComp.supportsCCY(cData.ccy) Then Return cData.ccy
+           currComp.hasCCY(cData.ccy) Then Return cData.ccy
         Return defCCY
     End Function
 

@@ -188,7 +188,7 @@ Module modExportSelected
         ' Header text comes from the "H" entry of each element's dictionary.
         If Not hasSpec(uet) OrElse Not uet.ShowHeader Then Return
         For Each elem In uet.UEelementList
-            ee.setCellRC(-1, elem.Column, uet.dict(elem.Name)("H"))
+            ee.setCellRC(-1, elem.Column, uet.dict(elem.Name)("H", Nothing))
         Next
         ee.selectCell(0, 1)
     End Sub
@@ -201,7 +201,7 @@ Module modExportSelected
             ' For "BO" fields, only the exact text "True" (compared case-insensitively under
             ' Option Compare Text) gets the true wording. Anything else, including an empty value,
             ' gets the false wording.
-            If uet.dict(elem.Name)("F") = "BO" Then
+            If uet.dict(elem.Name)("F", Nothing) = "BO" Then
                 If s = "True" Then
                     ' UseTFDefaults makes the element take the spec-wide wording instead of its
                     ' own.
@@ -216,7 +216,7 @@ Module modExportSelected
             If elem.Columns > 1 Then
                 Dim sa As String() = s.Split("|")
                 Dim c = elem.Column
-                For Each val In sa
+                For Each val As String In sa
                     ee.setCellRC(-1, c, val)
                     c += 1
                 Next

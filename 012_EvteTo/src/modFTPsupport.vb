@@ -94,7 +94,7 @@ Module modFTPsupport
         Using client As FtpClient = ftp()
             Dim list As String = ""
             ' The names are joined with no separator, and an empty folder yields "".
-            For Each dir In client.GetNameListing(reformFTPaddress(path))
+            For Each dir As String In client.GetNameListing(reformFTPaddress(path))
                 list &= dir
             Next
             Return list

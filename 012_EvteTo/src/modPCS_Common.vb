@@ -1049,7 +1049,7 @@ Module modPCS_Common
 		Dim newH As Integer = imsize.Height
 
 		Dim newBMap As New Bitmap(newW, newH)
-		newBMap.SetResolution(oldBmap.HorizontalResolution, oldBmap.VerticalResolution)
+		If oldBmap.HorizontalResolution > 0 Then newBMap.SetResolution(oldBmap.HorizontalResolution, oldBmap.VerticalResolution)
 		Dim g As Graphics = Graphics.FromImage(newBMap)
 		g.InterpolationMode = InterpolationMode.HighQualityBicubic
 		g.DrawImage(oldBmap, 0, 0, newW, newH)
@@ -1387,7 +1387,7 @@ Module modPCS_Common
                     For n As Integer = 0 To ppMed.ClassList(1).EntryList.Count - 1
                         Dim pfEr As New clsEntry(pfCls)
 						With pfEr
-							.ID = ppMed.ClassList(1).EntryList(n).compClass(False)
+							.ID = ppMed.ClassList(1).EntryList(n).compClass.nextEntryID(False)
 							.EntrantID = ent.ID
 							.Round = ppMed.ClassList(1).EntryList(n).Round
 

@@ -51,7 +51,7 @@ Module modReadWriteProperties
     ''' Same as importProperties, but the XML comes from a string instead of a file.
     ''' </summary>
     Friend Function importFromXMLstring(ByVal str As String) As Boolean
-        Return importPropertiesFromString(str, AddressOf setPropertyTags, AddressOf setPropertyEndTags, optDebug, False)
+        Return importPropertiesFromString(str, AddressOf setPropertyTags, AddressOf setPropertyEndTags, "", optDebug)
     End Function
     ''' <summary>
     ''' Start-tag handler. A known element name creates its object, with the object on top of

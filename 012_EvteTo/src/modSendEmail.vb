@@ -99,7 +99,7 @@ Module modSendEmail
         With currComp
             ' Header fields are pipe-separated, so none may contain "|". The layout is user ID,
             ' CompFilePath, type, subject, four Y/N flags, accept, reject.
-            emailText = .IXRORIOEntryFTPUserID & "|" & .CompFilePath & "|" & msgtype & "|" & subject & setFlags() & vbNewLine
+            emailText = .PCSEntryFTPUserID & "|" & .CompFilePath & "|" & msgtype & "|" & subject & setFlags() & vbNewLine
         End With
         ' CR is dropped and LF becomes "|" so the template fits on the single T line; "Hi" CR LF
         ' "Jo" becomes "THi|Jo".

@@ -135,7 +135,7 @@ Public Class outputWriter
     End Function
 
     Public Sub close()
-        Me.Finalize()
+        _textWriter?.Close()
     End Sub
 
 End Class

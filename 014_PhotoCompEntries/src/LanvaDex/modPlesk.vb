@@ -1,11 +1,10 @@
 Option Compare Text
-Imports PhotoCompEntries
 Imports System.Net
 Imports System.Windows.Forms
 Imports FluentFTP
 Imports Ookii.Dialogs
 
-Namespace Global.LanvaDex
+Namespace LanvaDex
 Module modPlesk
     Dim siteID As Integer = -1
 

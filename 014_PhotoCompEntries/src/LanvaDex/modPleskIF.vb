@@ -1,5 +1,4 @@
 Option Compare Text
-Imports PhotoCompEntries
 Imports System.Xml.Schema
 Imports System.Xml
 Imports System.IO
@@ -8,7 +7,7 @@ Imports System.Net
 Imports System.Text
 Imports System.Net.Security
 
-Namespace Global.LanvaDex
+Namespace LanvaDex
 ''' <summary>
 ''' XML-RPC client for the panel agent. The connection settings below are read each time a request
 ''' is built.

@@ -80,7 +80,7 @@ Namespace WSEntrant
             ' The endpoint is read from the application settings each time an instance is built.
             ' Assigning through Me.Url runs the shadowing setter, so a malformed or relative URL
             ' in settings makes the constructor throw.
-            Me.Url = Global.PhotoCompEntries.My.MySettings.Default.PhotoCompEntries_wsEntrant_WSEntrant
+            Me.Url = My.MySettings.Default.BelneNia_wsEntrant_WSEntrant
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 ' This must come after the assignment above, because the shadowing

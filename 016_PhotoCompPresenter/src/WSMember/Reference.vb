@@ -37,7 +37,7 @@ Namespace WSMember
             MyBase.New
             ' This assignment goes through the shadowing Url setter below, so its credential check
             ' runs here too. The address comes from the application settings file.
-            Me.Url = Global.PhotoCompPresenter.My.MySettings.Default.PhotoCompPresenter_WSMember_WSMember
+            Me.Url = My.MySettings.Default.BelneNia_WSMember_WSMember
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 ' Must stay after the line above. Assigning UseDefaultCredentials through the
@@ -347,4 +347,20 @@ Namespace WSMember
             End Get
         End Property
     End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.4084.0")>  _
+    Public Delegate Sub byEmailIDCompletedEventHandler(ByVal sender As Object, ByVal e As byEmailIDCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.4084.0")>  _
+    Public Delegate Sub memberDataByEmailCompletedEventHandler(ByVal sender As Object, ByVal e As memberDataByEmailCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.4084.0")>  _
+    Public Delegate Sub memberDataByEmailIDCompletedEventHandler(ByVal sender As Object, ByVal e As memberDataByEmailIDCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.4084.0")>  _
+    Public Delegate Sub getMembersAsEntrantsCompletedEventHandler(ByVal sender As Object, ByVal e As getMembersAsEntrantsCompletedEventArgs)
 End Namespace
