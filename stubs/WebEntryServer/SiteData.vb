@@ -36,21 +36,21 @@ Friend Class SiteData
             Select Case service.ToLowerInvariant() & "." & op
                 Case "wsentrant.download" : Return download(comp(arg("orgID"), arg("compDir")))
                 Case "wsentrant.downloadImage" : Return downloadImage(comp(arg("orgID"), arg("compDir")), arg("imageFileName"))
-                Case "wsentrant.confirmDownload" : Return confirmDownload(comp(arg("orgID"), arg("compDir")), XmlConvert(arg("deleteImages")))
+                Case "wsentrant.confirmDownload" : Return confirmDownload(comp(arg("orgID"), arg("compDir")), toBool(arg("deleteImages")))
                 Case "wsentrant.deletedEntrantsList" : Return deletedEntrantsList(comp(arg("orgID"), arg("compDir")))
                 Case "wsentrant.checkCompName" : Return checkCompName(org(arg("orgID")), arg("name"))
                 Case "wsentrant.deleteComp" : Return deleteComp(comp(arg("orgID"), arg("compDir")))
                 Case "wsentrant.refreshCompetition" : Return refreshCompetition(comp(arg("orgID"), arg("compDir")))
                 Case "wsentrant.reloadEntrants" : Return reloadEntrants(comp(arg("orgID"), arg("compDir")))
                 Case "wsentrant.clearEntrants" : Return clearEntrants(comp(arg("orgID"), arg("compDir")))
-                Case "wsentrant.setTestMode" : Return setTestMode(comp(arg("orgID"), arg("compDir")), XmlConvert(arg("tf")))
+                Case "wsentrant.setTestMode" : Return setTestMode(comp(arg("orgID"), arg("compDir")), toBool(arg("tf")))
                 Case "wsentrant.getEntrants" : Return getEntrants(comp(arg("orgID"), arg("compDir")))
                 Case "wsentrant.removeImageFiles" : Return removeImageFiles(comp(arg("orgID"), arg("compDir")))
                 Case "wsentrant.resetReview" : Return resetReview(comp(arg("orgID"), arg("compDir")))
                 Case "wsentrant.addUpdateTheme" : Return addUpdateTheme(org(arg("orgID")), arg("themeName"), arg("themeData"))
                 Case "wsmember.getMembersAsEntrants" : Return entrantsXml(members())
-                Case "wsmember.memberDataByEmail" : Return entrantsXml(members().Where(Function(m) String.Equals(field(m, "Email"), arg("email"), StringComparison.OrdinalIgnoreCase)).Take(1))
-                Case "wsmember.memberDataByEmailID" : Return entrantsXml(members().Where(Function(m) emailID(m) = arg("emailID")).Take(1))
+                Case "wsmember.memberDataByEmail" : Return member(Function(m) String.Equals(field(m, "Email"), arg("email"), StringComparison.OrdinalIgnoreCase))
+                Case "wsmember.memberDataByEmailID" : Return member(Function(m) emailID(m) = arg("emailID"))
                 Case "wsmember.byEmailID" : Return members().Any(Function(m) emailID(m) = arg("emailID"))
             End Select
         Catch ex As SiteError When op <> "downloadImage" AndAlso op <> "byEmailID"
@@ -59,7 +59,7 @@ Friend Class SiteData
         Throw New ArgumentException("Unknown operation " & service & "." & op)
     End Function
 
-    Private Shared Function XmlConvert(value As String) As Boolean
+    Private Shared Function toBool(value As String) As Boolean
         Return Xml.XmlConvert.ToBoolean(value.Trim())
     End Function
 
@@ -82,7 +82,7 @@ Friend Class SiteData
         Return folder
     End Function
 
-    Private Shared Function sub_(folder As String, ParamArray names() As String) As String
+    Private Shared Function inside(folder As String, ParamArray names() As String) As String
         Return Path.Combine({folder}.Concat(names).ToArray())
     End Function
 
@@ -145,21 +145,21 @@ Friend Class SiteData
     ''' so that the program fetches it. The files sent are noted for confirmDownload.
     ''' </summary>
     Private Function download(folder As String) As String
-        Dim files As List(Of String) = entrantFiles(sub_(folder, "Entries"))
+        Dim files As List(Of String) = entrantFiles(inside(folder, "Entries"))
         Dim entrants As List(Of XElement) = entrantsIn(files)
         For Each entry In entrants.SelectMany(Function(e) e.Descendants("Entry"))
             Dim image As String = field(entry, "ImageFileName")
-            If image <> "" AndAlso entry.Element("NewImage") Is Nothing AndAlso IO.File.Exists(sub_(folder, "Images", Path.GetFileName(image))) Then
+            If image <> "" AndAlso entry.Element("NewImage") Is Nothing AndAlso IO.File.Exists(inside(folder, "Images", Path.GetFileName(image))) Then
                 entry.Add(New XElement("NewImage", "True"))
             End If
         Next
-        Directory.CreateDirectory(sub_(folder, "Site"))
-        IO.File.WriteAllLines(sub_(folder, "Site", "LastDownload.txt"), files.Select(Function(f) Path.GetFileName(f)))
+        Directory.CreateDirectory(inside(folder, "Site"))
+        IO.File.WriteAllLines(inside(folder, "Site", "LastDownload.txt"), files.Select(Function(f) Path.GetFileName(f)))
         Return entrantsXml(entrants)
     End Function
 
     Private Function downloadImage(folder As String, imageFileName As String) As Byte()
-        Dim file As String = sub_(folder, "Images", plainName(imageFileName, "image file name"))
+        Dim file As String = inside(folder, "Images", plainName(imageFileName, "image file name"))
         ' A missing image answers Nothing, which the program lists as not downloaded.
         If Not IO.File.Exists(file) Then Return Nothing
         Return IO.File.ReadAllBytes(file)
@@ -170,20 +170,20 @@ Friend Class SiteData
     ''' images from the web.
     ''' </summary>
     Private Function confirmDownload(folder As String, deleteImages As Boolean) As String
-        Dim list As String = sub_(folder, "Site", "LastDownload.txt")
+        Dim list As String = inside(folder, "Site", "LastDownload.txt")
         If Not IO.File.Exists(list) Then Return ""
-        Dim done As String = sub_(folder, "Entries", "Downloaded")
+        Dim done As String = inside(folder, "Entries", "Downloaded")
         Directory.CreateDirectory(done)
         For Each name In IO.File.ReadAllLines(list).Where(Function(n) n <> "")
-            Dim file As String = sub_(folder, "Entries", name)
+            Dim file As String = inside(folder, "Entries", name)
             If IO.File.Exists(file) Then
                 If deleteImages Then
                     For Each image In entrantsIn({file}).SelectMany(AddressOf imageNames)
-                        IO.File.Delete(sub_(folder, "Images", Path.GetFileName(image)))
+                        IO.File.Delete(inside(folder, "Images", Path.GetFileName(image)))
                     Next
                 End If
-                IO.File.Delete(sub_(done, name))
-                IO.File.Move(file, sub_(done, name))
+                IO.File.Delete(inside(done, name))
+                IO.File.Move(file, inside(done, name))
             End If
         Next
         IO.File.Delete(list)
@@ -192,7 +192,7 @@ Friend Class SiteData
 
     ''' <summary>The emailIDs of the entrants withdrawn on the web, separated by '|'.</summary>
     Private Function deletedEntrantsList(folder As String) As String
-        Return String.Join("|", entrantsIn(entrantFiles(sub_(folder, "Entries", "Deleted"))).Select(AddressOf emailID))
+        Return String.Join("|", entrantsIn(entrantFiles(inside(folder, "Entries", "Deleted"))).Select(AddressOf emailID))
     End Function
 
     ' ---------------- competitions (uploadPCSStoWeb, frmChkDupComp, Options) ----------------
@@ -203,13 +203,13 @@ Friend Class SiteData
     ''' </summary>
     Private Function checkCompName(orgFolder As String, name As String) As String
         For Each folder In Directory.GetDirectories(orgFolder).OrderBy(Function(f) f, StringComparer.Ordinal)
-            Dim spec As String = sub_(folder, "Site", "Competition.pcss")
+            Dim spec As String = inside(folder, "Site", "Competition.pcss")
             If IO.File.Exists(spec) Then
                 Dim competition As XElement = readElements(spec).First()
                 If String.Equals(CStr(competition.Attribute("Name")), name, StringComparison.OrdinalIgnoreCase) Then
                     Dim judged As String = field(competition, "CompDate")
                     If judged <> "" Then judged = Date.ParseExact(judged, "d-MM-yyyy HH:mm:ss", CultureInfo.InvariantCulture).ToString("d-MMM-yyyy", CultureInfo.InvariantCulture)
-                    Dim entries As Integer = entrantsIn(entrantFiles(sub_(folder, "Entries")).Concat(entrantFiles(sub_(folder, "Entries", "Downloaded")))) _
+                    Dim entries As Integer = entrantsIn(entrantFiles(inside(folder, "Entries")).Concat(entrantFiles(inside(folder, "Entries", "Downloaded")))) _
                                              .Sum(Function(e) e.Descendants("Entry").Count())
                     Return If(judged = "", "not set", judged) & "|" & entries & "|" & Path.GetFileName(folder)
                 End If
@@ -229,50 +229,50 @@ Friend Class SiteData
         If spec Is Nothing Then Return "No competition specification (.pcss) in " & Path.GetFileName(folder)
         Dim elements As List(Of XElement) = readElements(spec)
         If elements.Count <> 1 OrElse elements(0).Name.LocalName <> "Competition" Then Return Path.GetFileName(spec) & " is not a competition specification"
-        Directory.CreateDirectory(sub_(folder, "Site"))
-        IO.File.Copy(spec, sub_(folder, "Site", "Competition.pcss"), True)
+        Directory.CreateDirectory(inside(folder, "Site"))
+        IO.File.Copy(spec, inside(folder, "Site", "Competition.pcss"), True)
         Return ""
     End Function
 
     ''' <summary>Loads the entrant data sent by FTP (Entrants.xml) into the site, when there is one.</summary>
     Private Function reloadEntrants(folder As String) As String
-        Dim file As String = sub_(folder, "Entrants.xml")
-        If IO.File.Exists(file) Then writeEntrants(sub_(folder, "Site", "Entrants.xml"), entrantsIn({file}))
+        Dim file As String = inside(folder, "Entrants.xml")
+        If IO.File.Exists(file) Then writeEntrants(inside(folder, "Site", "Entrants.xml"), entrantsIn({file}))
         Return ""
     End Function
 
     ''' <summary>Deletes the web entries, the site's entrant data and the images.</summary>
     Private Function clearEntrants(folder As String) As String
-        For Each d In {sub_(folder, "Entries"), sub_(folder, "Images")}
+        For Each d In {inside(folder, "Entries"), inside(folder, "Images")}
             If Directory.Exists(d) Then Directory.Delete(d, True)
         Next
-        IO.File.Delete(sub_(folder, "Site", "Entrants.xml"))
-        IO.File.Delete(sub_(folder, "Site", "LastDownload.txt"))
+        IO.File.Delete(inside(folder, "Site", "Entrants.xml"))
+        IO.File.Delete(inside(folder, "Site", "LastDownload.txt"))
         Return ""
     End Function
 
     Private Function setTestMode(folder As String, tf As Boolean) As String
-        Directory.CreateDirectory(sub_(folder, "Site"))
-        IO.File.WriteAllText(sub_(folder, "Site", "TestMode.txt"), tf.ToString())
+        Directory.CreateDirectory(inside(folder, "Site"))
+        IO.File.WriteAllText(inside(folder, "Site", "TestMode.txt"), tf.ToString())
         Return ""
     End Function
 
     Private Function addUpdateTheme(orgFolder As String, themeName As String, themeData As String) As String
-        Directory.CreateDirectory(sub_(orgFolder, "Themes"))
-        IO.File.WriteAllText(sub_(orgFolder, "Themes", plainName(themeName, "theme name") & ".css"), themeData)
+        Directory.CreateDirectory(inside(orgFolder, "Themes"))
+        IO.File.WriteAllText(inside(orgFolder, "Themes", plainName(themeName, "theme name") & ".css"), themeData)
         Return ""
     End Function
 
     ' ---------------- web review (modReviewSupport, frmResetReload) ----------------
 
     Private Function getEntrants(folder As String) As String
-        Dim file As String = sub_(folder, "Site", "Entrants.xml")
+        Dim file As String = inside(folder, "Site", "Entrants.xml")
         If Not IO.File.Exists(file) Then Return "No entrant data has been uploaded for " & Path.GetFileName(folder)
         Return entrantsXml(entrantsIn({file}))
     End Function
 
     Private Function removeImageFiles(folder As String) As String
-        Dim images As String = sub_(folder, "Images")
+        Dim images As String = inside(folder, "Images")
         If Directory.Exists(images) Then
             For Each f In Directory.GetFiles(images)
                 IO.File.Delete(f)
@@ -283,7 +283,7 @@ Friend Class SiteData
 
     ''' <summary>Drops the reviewers' ratings and comments from the site's entrant data.</summary>
     Private Function resetReview(folder As String) As String
-        Dim file As String = sub_(folder, "Site", "Entrants.xml")
+        Dim file As String = inside(folder, "Site", "Entrants.xml")
         If Not IO.File.Exists(file) Then Return ""
         Dim entrants As List(Of XElement) = entrantsIn({file})
         entrants.SelectMany(Function(e) e.Descendants("Review")).ToList().ForEach(Sub(r) r.Remove())
@@ -294,7 +294,13 @@ Friend Class SiteData
     ' ---------------- member service ----------------
 
     Private Function members() As List(Of XElement)
-        Return entrantsIn(entrantFiles(sub_(Root, "Members")))
+        Return entrantsIn(entrantFiles(inside(Root, "Members")))
+    End Function
+
+    ''' <summary>The first member that fits, as entrant XML; empty when none does.</summary>
+    Private Function member(fits As Func(Of XElement, Boolean)) As String
+        Dim found As XElement = members().FirstOrDefault(fits)
+        Return If(found Is Nothing, "", entrantsXml({found}))
     End Function
 
 End Class
