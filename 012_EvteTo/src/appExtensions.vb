@@ -88,7 +88,7 @@ Module appExtensions
     ''' Searches all nested controls and returns the first match. A missing name is reported in a
     ''' message box, and the function returns Nothing.
     ''' </summary>
-    Friend Function findControl(aCtl As System.Windows.Forms.Control, name As String) As System.Windows.Forms.Control
+    Friend Function findControl(aCtl As Windows.Forms.Control, name As String) As Windows.Forms.Control
         Dim ctls = aCtl.Controls.Find(name, True)
 
         If ctls.Length > 0 Then
@@ -99,7 +99,7 @@ Module appExtensions
         End If
 
     End Function
-    Friend Sub setText(aCtl As System.Windows.Forms.Control, name As String, value As String)
+    Friend Sub setText(aCtl As Windows.Forms.Control, name As String, value As String)
         Dim ctls = aCtl.Controls.Find(name, True)
 
         If ctls.Length > 0 Then
@@ -110,7 +110,7 @@ Module appExtensions
 
     End Sub
 
-    Friend Function getText(aCtl As System.Windows.Forms.Control, name As String) As String
+    Friend Function getText(aCtl As Windows.Forms.Control, name As String) As String
         Dim ctls = aCtl.Controls.Find(name, True)
 
         If ctls.Length > 0 Then

@@ -198,7 +198,7 @@ Module modCommon
         ' The dialog reopens until the chosen path exists. An empty selection also ends the loop,
         ' and "" is returned.
         Do
-            If sf.ShowDialog = System.Windows.Forms.DialogResult.Cancel Then
+            If sf.ShowDialog = Windows.Forms.DialogResult.Cancel Then
                 Return ""
             End If
         Loop Until sf.SelectedPath = "" OrElse Directory.Exists(sf.SelectedPath)

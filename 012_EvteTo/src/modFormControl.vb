@@ -413,7 +413,7 @@ Module modFormControl
 
                 'raise all the other controls, and anchor them temporarily for this excercise
                 'Ignore list controls used for information (will be disabled)
-                Dim ctlPrev As System.Windows.Forms.Control = lst.parent
+                Dim ctlPrev As Windows.Forms.Control = lst.parent
                 ' Anchors are queued in the walk order and restored by the same walk below. The
                 ' loop stops only at a Form, so the list must sit inside one.
                 Do Until TypeOf (ctlPrev) Is Form

@@ -23,7 +23,7 @@ Module modHelp
         If helpDirectoryName = "" Then
             helpDirectoryName = My.Application.Info.AssemblyName
         End If
-        file = IO.Path.Combine(System.Windows.Forms.Application.StartupPath, IO.Path.Combine(helpDirectoryName + "_Help", helpFile.Trim))
+        file = IO.Path.Combine(Windows.Forms.Application.StartupPath, IO.Path.Combine(helpDirectoryName + "_Help", helpFile.Trim))
 
         ' If we come back with an empty file name, we haven't been able to find the user guide file.
         If IO.Path.GetExtension(file) = "" Then
