@@ -1,0 +1,98 @@
+Imports System.IO
+Imports System.Reflection
+Imports Microsoft.VisualBasic.ApplicationServices
+
+''' <summary>
+''' Test data made through the suite's own classes, shared by the test projects (linked into each).
+''' </summary>
+Friend Module TestData
+
+    ''' <summary>
+    ''' Points the program's option folders at a new temporary folder (HOME and XDG_DATA_HOME), with
+    ''' the update check off and mail to 127.0.0.1:smtpPort. Returns the temporary folder.
+    ''' </summary>
+    Friend Function newSandbox(Optional smtpPort As Integer = 2525) As String
+        actAsProgram()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "pcs-test-" & Guid.NewGuid.ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(root)
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(root, "data"))
+        settingsPath = ""
+        setApplication("PCS", "PhotoComp", "9237", Nothing, False)
+        File.WriteAllText(appFamilyFolder("Machine-Specific_options.xml"),
+            "<MachineSpecific_Options><optCheckForUpdates>False</optCheckForUpdates><optDownloadBackupFolder>" &
+            Path.Combine(root, "backup") & "</optDownloadBackupFolder></MachineSpecific_Options>")
+        Directory.CreateDirectory(Path.Combine(root, "backup"))
+        File.WriteAllText(appCommonFolder("EmailSettings.xml"),
+            "<EmailSettings><EmailLogFile>" & Path.Combine(root, "email.log") & "</EmailLogFile><EmailHost>127.0.0.1</EmailHost><EmailPort>" &
+            smtpPort & "</EmailPort><EmailSSL>False</EmailSSL></EmailSettings>")
+        importPCSoptions()
+        Return root
+    End Function
+
+    ''' <summary>
+    ''' Under a test host My.Application.Info describes the host, but exportProperties tells the
+    ''' program's own objects by the program's title, so Info is pointed at the program.
+    ''' </summary>
+    Friend Sub actAsProgram()
+        Dim asm As Assembly = GetType(clsCompetition).Assembly
+        Dim app = asm.GetTypes().First(Function(t) t.Name = "MyProject").GetProperty("Application", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
+        GetType(ApplicationBase).GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).First(Function(f) f.FieldType Is GetType(AssemblyInfo)).SetValue(app, New AssemblyInfo(asm))
+    End Sub
+
+    ''' <summary>
+    ''' A competition "Test Salon"" in folder\Test Salon.pcss with a PDI medium (classes Open and
+    ''' Nature) and a print medium (class Mono), three entrants with an entry in each class (Cy has no print) and a JPEG per
+    ''' entry in folder\Images. It becomes currComp/currEntrantList and is saved.
+    ''' </summary>
+    Friend Function makeCompetition(folder As String) As clsCompetition
+        Directory.CreateDirectory(Path.Combine(folder, "Images"))
+        currComp = New clsCompetition(Nothing)
+        With currComp
+            .Name = "Test Salon"
+            .CompFilePath = Path.Combine(folder, "Test Salon.pcss")
+            .CompDate = Today.AddDays(30)
+        End With
+        Dim pdi As clsMedium = currComp.getMedium("PDI")
+        Dim prt As clsMedium = currComp.getMedium("Prints", True)
+        For Each spec In {New Object() {pdi, "Open"}, New Object() {pdi, "Nature"}, New Object() {prt, "Mono"}}
+            Dim cls As New clsClass(spec(0))
+            cls.Name = spec(1)
+            cls.MaxScore = 20
+            spec(0).ClassList.Add(cls)
+        Next
+        currEntrantList = New List(Of clsEntrant)
+        Dim names = {"Ann|Able|Alpha CC", "Bob|Baker|Beta PS", "Cy|Cole|Alpha CC"}
+        Dim id As Integer = 0
+        For e As Integer = 0 To names.Length - 1
+            Dim n = names(e).Split("|"c)
+            Dim ent As New clsEntrant(Nothing)
+            ent.ID = e + 1
+            ent.FirstName = n(0)
+            ent.LastName = n(1)
+            ent.ClubName = n(2)
+            ent.Email = n(0).ToLower & "@example.org"
+            ent.Country = "England"
+            For Each cls In {pdi.ClassList(0), pdi.ClassList(1), prt.ClassList(0)}
+                If cls Is prt.ClassList(0) AndAlso e = 2 Then Continue For
+                id += 1
+                Dim er As New clsEntry(Nothing)
+                er.ID = id
+                er.Text = "Picture " & id
+                er.ImageFileName = "img" & id & ".jpg"
+                Using bmp As New Bitmap(320, 240)
+                    Using g = Graphics.FromImage(bmp)
+                        g.Clear(Color.FromArgb(40 * e, 80, 200 - 30 * e))
+                    End Using
+                    bmp.Save(Path.Combine(folder, "Images", er.ImageFileName), Imaging.ImageFormat.Jpeg)
+                End Using
+                addEntryToEntrant(ent, cls, er)
+            Next
+            currEntrantList.Add(ent)
+        Next
+        currComp.ImageFolder = Path.Combine(folder, "Images")
+        currComp.save()
+        exportProperties(currEntrantList, currComp.entrantsFilePath, False, False, False)
+        Return currComp
+    End Function
+
+End Module
