@@ -88,6 +88,7 @@ Module appExtensions
     ''' Searches all nested controls and returns the first match. A missing name is reported in a
     ''' message box, and the function returns Nothing.
     ''' </summary>
+    <Runtime.CompilerServices.Extension()>
     Friend Function findControl(aCtl As Windows.Forms.Control, name As String) As Windows.Forms.Control
         Dim ctls = aCtl.Controls.Find(name, True)
 

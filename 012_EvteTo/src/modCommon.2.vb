@@ -115,9 +115,9 @@ Module modCommon
         If IO.Path.GetExtension(allow) = "" Then allow &= ".exe"
         For Each proc As Process In Process.GetProcesses
             ' Processes are skipped by name, so other running copies of this same program are
-            ' never reported.
-            If proc.ProcessName <> Process.GetCurrentProcess.ProcessName Then
-                Try
+            ' never reported. A process that ends while the list is read throws, and is skipped too.
+            Try
+                If proc.ProcessName <> Process.GetCurrentProcess.ProcessName Then
                     If proc.ProcessName.StartsWith(prefix, StringComparison.OrdinalIgnoreCase) Then
                         Dim fName As String = Path.GetFileName(proc.MainModule.FileName)
                         If fName <> allow AndAlso fName.StartsWith(prefix, StringComparison.OrdinalIgnoreCase) AndAlso
@@ -132,10 +132,10 @@ Module modCommon
                             End If
                         End If
                     End If
-                Catch ex As Exception
-                    'do nothing - probably an "access denied" warning
-                End Try
-            End If
+                End If
+            Catch ex As Exception
+                'do nothing - probably an "access denied" warning
+            End Try
         Next
 
     End Sub
@@ -328,7 +328,7 @@ Module modCommon
             Dim myMail As New MailMessage("support@entries-host.example", "support@entries-host.example")
 
             With myMail
-                .Subject = IIf(subject = "", currComp.Name & " error", subject)
+                .Subject = If(subject = "", currComp.Name & " error", subject)
                 .Body = optHomeClubName & "<p>" & txt
                 .IsBodyHtml = True
 

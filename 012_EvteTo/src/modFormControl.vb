@@ -21,7 +21,7 @@ Module modFormControl
     Private mainformCentrePoint As Point = New Point
     Private closeIterationAction As Boolean = False
     Private closeIteration As Boolean = False
-    Private inProcess As Boolean = False
+    Friend inProcess As Boolean = False
 
     Public closeAllowClose As Boolean = False
 

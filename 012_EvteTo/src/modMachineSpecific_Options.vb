@@ -2,7 +2,8 @@ Option Compare Text
 
 ''' <summary>
 ''' The options that belong to this machine rather than to the organisation: folders, logos, the
-''' keyboard layout, web and debug settings. Kept in appFamilyFolder("Machine-Specific_options.xml")
+''' keyboard layout, web and debug settings (the servers optPCSServer, optFTPServer and optUseHTTPS
+''' of modPCS_Common are read and written here too). Kept in appFamilyFolder("Machine-Specific_options.xml")
 ''' and written, like the other option files, only where a value differs from its default.
 ''' </summary>
 Public Module modMachineSpecific_Options
@@ -32,6 +33,11 @@ Public Module modMachineSpecific_Options
     Friend optSlideShowMusic As String = ""
     Friend optSlideShowPlayMusic As Boolean = False
     Friend optSlideShowLoopMusic As Boolean = False
+    ''' <summary>
+    ''' The folder that holds the suite's installed utilities (IXRORIO_Utility\VelraRia.exe): Program
+    ''' Files (x86) by default, which is empty where the system has none.
+    ''' </summary>
+    Friend optProgramFilesFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86)
 
     Friend Sub setDefaults()
         optDebug = False
@@ -54,6 +60,7 @@ Public Module modMachineSpecific_Options
         optSlideShowMusic = ""
         optSlideShowPlayMusic = False
         optSlideShowLoopMusic = False
+        optProgramFilesFolder = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86)
     End Sub
 
     Public Sub importMachineSpecific_Options(ByVal fPath As String)
@@ -66,6 +73,9 @@ Public Module modMachineSpecific_Options
             Case "optDebug" : optDebug = parseTF(value)
             Case "optCheckForUpdates" : optCheckForUpdates = parseTF(value)
             Case "optUpdateSite" : optUpdateSite = value
+            Case "optPCSServer" : optPCSServer = value
+            Case "optFTPServer" : optFTPServer = value
+            Case "optUseHTTPS" : optUseHTTPS = parseTF(value)
             Case "optWebTimeout" : optWebTimeout = CInt(value)
             Case "optUseOffice" : optUseOffice = parseTF(value)
             Case "optDeleteDiscarded" : optDeleteDiscarded = parseTF(value)
@@ -83,6 +93,7 @@ Public Module modMachineSpecific_Options
             Case "optSlideShowMusic" : optSlideShowMusic = value
             Case "optSlideShowPlayMusic" : optSlideShowPlayMusic = parseTF(value)
             Case "optSlideShowLoopMusic" : optSlideShowLoopMusic = parseTF(value)
+            Case "optProgramFilesFolder" : optProgramFilesFolder = value
         End Select
         Return True
 bad_tag:
@@ -95,6 +106,9 @@ bad_tag:
         If optDebug Then xw.WriteElementString("optDebug", "True")
         If Not optCheckForUpdates Then xw.WriteElementString("optCheckForUpdates", "False")
         If optUpdateSite <> "www.vendor.example/downloads/" Then xw.WriteElementString("optUpdateSite", optUpdateSite)
+        If optPCSServer <> "server.example" Then xw.WriteElementString("optPCSServer", optPCSServer)
+        If optFTPServer <> "ftp.example" Then xw.WriteElementString("optFTPServer", optFTPServer)
+        If Not optUseHTTPS Then xw.WriteElementString("optUseHTTPS", "False")
         If optWebTimeout <> 100 Then xw.WriteElementString("optWebTimeout", CStr(optWebTimeout))
         If Not optUseOffice Then xw.WriteElementString("optUseOffice", "False")
         If optDeleteDiscarded Then xw.WriteElementString("optDeleteDiscarded", "True")
@@ -112,6 +126,7 @@ bad_tag:
         If optSlideShowMusic <> "" Then xw.WriteElementString("optSlideShowMusic", optSlideShowMusic)
         If optSlideShowPlayMusic Then xw.WriteElementString("optSlideShowPlayMusic", "True")
         If optSlideShowLoopMusic Then xw.WriteElementString("optSlideShowLoopMusic", "True")
+        If optProgramFilesFolder <> Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86) Then xw.WriteElementString("optProgramFilesFolder", optProgramFilesFolder)
         xw.WriteEndElement()
         xw.WriteEndDocument()
     End Sub

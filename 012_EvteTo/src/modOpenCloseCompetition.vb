@@ -309,6 +309,9 @@ AddHandlers:
         ' are written only when the list has items, so an empty list never overwrites the packages
         ' file. Options are always written.
         If Not (currComp Is Nothing Or currEntrantList Is Nothing) Then
+            ' Once scores logged for recovery are saved, the competition records when, so that a
+            ' recovery replays only the changes made after this save.
+            If currRecoveryScored Then currComp.LastPresenterSave = Now : currRecoveryScored = False : currComp.save()
             exportProperties(currEntrantList, currComp.entrantsFilePath, False, False, False)
             If currPackageList IsNot Nothing AndAlso currPackageList.Count > 0 Then exportProperties(currPackageList, currComp.packagesFilePath, False, False, False)
         End If

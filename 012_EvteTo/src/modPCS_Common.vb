@@ -305,6 +305,7 @@ Module modPCS_Common
 		importApplicationSpecific_Options(appFamilyFolder("Application-Specific_options.xml"))
 		modPresentation_Options.setDefaults()
 		importPresentation_Options(appFamilyFolder("Presentation_options.xml"))
+		importEmailSettings(appCommonFolder("EmailSettings.xml"))
 
 		modClubMembers.importClubs()
 		modClubMembers.importMembers()
@@ -835,7 +836,7 @@ Module modPCS_Common
 	Friend Function setNetCredentials() As Boolean
 		With currComp
 			If .PCSEntryFTPUserID = "" Then Return False
-			NetCredentials = New NetworkCredential(.PCSEntryFTPUserID, .PCSEntryFTPPassword)
+			NetCredentials = New NetworkCredential(.PCSEntryFTPUserID, Decrypt(.PCSEntryFTPPassword, .PCSEntryFTPUserID))
 		End With
 		Return True
 	End Function
@@ -1473,6 +1474,9 @@ Module modPCS_Common
 	Friend Sub writeRecoveryLog(er As clsEntry, logType As Char, value As String, Optional passNo As Integer = 0)
 		'can be suspended programatically  to prevent changes to SCs which don't apply to the current round (reverse scores, judge change)
 		If optRecovery And Not suspendLog And currRecoveryLog IsNot Nothing Then
+			' Nothing is logged while an entry or score pass is being made (its defaults are set
+			' before it has a parent, so it names no class yet).
+			If er Is Nothing OrElse er.parent Is Nothing Then Exit Sub
 			With er
 				Dim medClass As String = .entryClass.medium.Name & "|" & .entryClass.Name
                 If lastMedClass <> medClass Then

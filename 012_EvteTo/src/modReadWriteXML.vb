@@ -53,8 +53,8 @@ Module modReadWriteXML
 
         ' A single root lets files with several top-level elements parse. The root itself also
         ' reaches actionTag.
-        If Not XML.Contains("<ixrorio_root>") Then
-            XML = "<ixrorio_root>" & XML & "</ixrorio_root>"
+        If Not XML.Contains("<pcs_root>") Then
+            XML = "<pcs_root>" & XML & "</pcs_root>"
         End If
 
         XML = "<?xml version=""1.0"" encoding=""UTF-8""?>" & XML

@@ -114,7 +114,7 @@ Module modSendEmail
         ' Outside debug mode the emailer always starts. Only the file name is passed, not the
         ' Batch_Email path.
         If optDebug = False OrElse MsgBox("Start VelraRia to send emails automatically?", vbYesNo, appTitle) = vbYes Then
-            Dim exePath As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86), "IXRORIO_Utility\VelraRia.exe")
+            Dim exePath As String = IO.Path.Combine(optProgramFilesFolder, "IXRORIO_Utility\VelraRia.exe")
             Dim info As New ProcessStartInfo(exePath)
             info.Arguments = fileName
             info.WorkingDirectory = IO.Path.GetDirectoryName(exePath)

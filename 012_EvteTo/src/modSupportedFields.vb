@@ -16,6 +16,7 @@ Partial Module modSupportedFields
     Friend mediumFields As New Dictionary(Of String, locateField)(StringComparer.OrdinalIgnoreCase)
     Friend classFields As New Dictionary(Of String, locateField)(StringComparer.OrdinalIgnoreCase)
     Friend entryFields As New Dictionary(Of String, locateField)(StringComparer.OrdinalIgnoreCase)
+    Friend awardedFields As New Dictionary(Of String, locateField)(StringComparer.OrdinalIgnoreCase)
 
     Private _forPrint As Boolean = False
     Private _addressSep As String = ","
@@ -55,6 +56,8 @@ Partial Module modSupportedFields
                 Return classFields
             Case "Entry", "Y"
                 Return entryFields
+            Case "Awarded", "A"
+                Return awardedFields
             Case Else
                 Return Nothing
         End Select
@@ -95,6 +98,7 @@ Partial Module modSupportedFields
         mediumFields.Clear()
         classFields.Clear()
         entryFields.Clear()
+        awardedFields.Clear()
 
         setFields()
 
@@ -524,6 +528,19 @@ Partial Module modSupportedFields
     entryFields.Add("IsLocalMember", AddressOf getIsLocalMember)
     entryFields.Add("MembershipNumber", AddressOf getMembershipNumber)
     entryFields.Add("IsPaidUp", AddressOf getIsPaidUp)
+
+    ' Awarded table: one row per award (clsAwarded), with the winner's names and, for an entry's
+    ' award, its medium, class and title.
+    awardedFields.Add("Awards", AddressOf getAwards)
+    awardedFields.Add("LastName", AddressOf getLastName)
+    awardedFields.Add("FirstName", AddressOf getFirstName)
+    awardedFields.Add("ShortName", AddressOf getShortName)
+    awardedFields.Add("FullName", AddressOf getFullName)
+    awardedFields.Add("SortName", AddressOf getSortName)
+    awardedFields.Add("Honours", AddressOf getHonours)
+    awardedFields.Add("MediumName", AddressOf getMediumName)
+    awardedFields.Add("ClassName", AddressOf getClassName)
+    awardedFields.Add("ImageTitle", AddressOf getImageTitle)
 
   End Sub
 

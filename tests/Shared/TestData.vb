@@ -95,4 +95,25 @@ Friend Module TestData
         Return currComp
     End Function
 
+    ''' <summary>
+    ''' Shows frm as the program does: opened from the first form inside the program's main (MDI)
+    ''' window. Disposing the result closes the program's window as the program's Finish does.
+    ''' </summary>
+    Friend Function showInProgram(frm As Form) As IDisposable
+        Dim main As New Form
+        main.Show()
+        showFirstForm(main, New Form)
+        showForm(frm)
+        Application.DoEvents()
+        Return New ProgramWindow
+    End Function
+
+    Private Class ProgramWindow
+        Implements IDisposable
+        Public Sub Dispose() Implements IDisposable.Dispose
+            CloseMainForm(True)
+            Application.DoEvents()
+        End Sub
+    End Class
+
 End Module

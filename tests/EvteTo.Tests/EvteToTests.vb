@@ -1,0 +1,176 @@
+Imports System.IO
+Imports Xunit
+
+''' <summary>
+''' One test a job of the Universal Export program (EvteTo), through its own code. The tests share
+''' the program's module state, so they run one at a time.
+''' </summary>
+<Collection("EvteTo")>
+Public Class EvteToTests
+
+    Private Function openTestCompetition() As String
+        Dim root As String = newSandbox()
+        Dim pcss As String = makeCompetition(Path.Combine(root, "comp")).CompFilePath
+        currComp = Nothing
+        currEntrantList = Nothing
+        SetFieldDictionary(False)
+        Return pcss
+    End Function
+
+    Private Function entrantSpec(ParamArray fields() As String) As clsUEspec
+        Dim spec As New clsUEspec(Nothing) With {.Name = "Members", .DataType = "E", .OutputType = "C"c}
+        Dim uet As New clsUEElemType(spec) With {.Name = "Entrant", .dict = getElemDictionary("Entrant")}
+        For i As Integer = 0 To fields.Length - 1
+            uet.UEelementList.Add(New clsUEelement(uet) With {.Name = fields(i), .Column = i + 1})
+        Next
+        spec.UEElemTypeList.Add(uet)
+        Return spec
+    End Function
+
+    <Fact>
+    Public Sub OpeningACompetitionLoadsItAndListsItAmongTheRecentOnes()
+        Dim pcss As String = openTestCompetition()
+        Dim frm As New Form, cbo As New ComboBox
+        frm.Controls.Add(cbo)
+        Using showInProgram(frm)
+            setRecentCompetitonsCombo(cbo, Nothing, New ToolTip, False, Nothing)
+            Assert.True(importCompetition(pcss))
+            Assert.Equal("Test Salon", currComp.Name)
+            Assert.Equal(3, currEntrantList.Count)
+            Assert.Equal(pcss, CType(cbo.Items(1), clsRecentComp).Path)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SpecificationsAreSavedCopiedAndDeleted()
+        openTestCompetition()
+        UEspecList.Clear()
+        currSpec = entrantSpec("LastName")
+        UEspecList.Add(currSpec)
+        Dim copy As clsUEspec = currSpec.clone(Nothing, True)
+        Assert.True(getSpecName(copy, "Members copy"))
+        UEspecList.Add(copy)
+        saveChanges()
+
+        UEspecList.Clear()
+        importProperties(specPath)
+        Assert.Equal({"Members", "Members copy"}, UEspecList.Select(Function(s) s.Name).ToArray())
+        Assert.Equal("E", UEspecList(1).DataType)
+        Assert.Equal("LastName", UEspecList(1).UEElemTypeList(0).UEelementList(0).Name)
+
+        UEspecList.RemoveAt(0)
+        saveChanges()
+        UEspecList.Clear()
+        importProperties(specPath)
+        Assert.Equal("Members copy", UEspecList.Single().Name)
+    End Sub
+
+    <Fact>
+    Public Sub ResequenceNumbersTheFieldsFromTheFirstColumn()
+        importCompetition(openTestCompetition())
+        currSpec = entrantSpec("LastName", "FirstName")
+        currSpec.UEElemTypeList(0).UEelementList(0).Column = 7
+        Dim frm As New frmSpec
+        Using showInProgram(frm)
+            frm.cmdResequence.PerformClick()
+            frm.cmdApply.PerformClick()
+        End Using
+        Dim cols = currSpec.UEElemTypeList.Find(Function(u) u.Name = "Entrant").UEelementList
+        Assert.Equal(1, cols.Find(Function(e) e.Name = "FirstName").Column)
+        Assert.Equal(2, cols.Find(Function(e) e.Name = "LastName").Column)
+    End Sub
+
+    <Fact>
+    Public Sub ExportWritesTheChosenColumnsOfTheSelectedRows()
+        Dim root As String = Path.GetDirectoryName(Path.GetDirectoryName(openTestCompetition()))
+        importCompetition(Path.Combine(root, "comp", "Test Salon.pcss"))
+        currSpec = entrantSpec("LastName", "FirstName")
+        Dim ues As New clsUPESelType(currSpec) With {.Name = "Entrant", .Type = "Entrant", .dict = getElemDictionary("Entrant")}
+        ues.UPESelectionList.Add(New clsUPESelection(ues) With {.Name = "ClubName", .Value = "Alpha CC"})
+        currSpec.UPESelTypeList.Add(ues)
+        uetEntrant = currSpec.UEElemTypeList(0)
+        uesEntrant = ues
+
+        Dim csv As String = Path.Combine(root, "out.csv")
+        ee = New clsExcelExport("", "Exported", True, ","c, False)
+        exportHeaders()
+        exportLines()
+        ee.close(csv, False, False, False)
+
+        Assert.Equal({"sep=,", "Last Name,First Name", "Able,Ann", "Cole,Cy"}, File.ReadAllLines(csv))
+    End Sub
+
+    <Fact>
+    Public Sub OptionsImportASpecificationUnderANewNameAndExportTheFieldNames()
+        Dim pcss As String = openTestCompetition()
+        importCompetition(pcss)
+        Dim root As String = Path.GetDirectoryName(Path.GetDirectoryName(pcss))
+        Dim other As String = Path.Combine(root, "other.xml")
+        exportProperties(New List(Of clsUEspec) From {entrantSpec("Email")}, other, False, False, False)
+        UEspecList.Clear()
+        currSpec = entrantSpec("LastName")
+        UEspecList.Add(currSpec)
+
+        Dim names As String = Path.Combine(root, "fields.txt")
+        Dim frm As New frmOptions
+        Using w = showInProgram(frm), d As New DialogAnswers(other & "|Open", "Members 2|OK")
+            frm.cmdImportSpec.PerformClick()
+        End Using
+        frm = New frmOptions
+        Using w = showInProgram(frm), d As New DialogAnswers(names & "|Save")
+            frm.cmdExportFieldNames.PerformClick()
+        End Using
+
+        UEspecList.Clear()
+        importProperties(specPath)
+        Assert.Equal({"Members", "Members 2"}, UEspecList.Select(Function(s) s.Name).ToArray())
+        Assert.Contains("LastName", File.ReadAllText(names))
+    End Sub
+
+    <Fact>
+    Public Sub CheckNowFindsANewerVersionOnTheUpdateSite()
+        Dim root As String = newSandbox()
+        Dim notes As String = Path.Combine(root, "site", "downloads", "Release_Notes")
+        Directory.CreateDirectory(notes)
+        File.WriteAllText(Path.Combine(notes, "Versions.htm"), "<html><!--PCM" & vbCrLf & appFamily & ";999999;v99.htm" & vbCrLf & "--></html>")
+        Using site = TestServer.webFolder(Path.Combine(root, "site"))
+            optUpdateSite = "127.0.0.1:" & site.Port & "/downloads/"
+            Assert.True(New frmCheckUpdates().check())
+            File.WriteAllText(Path.Combine(notes, "Versions.htm"), "<html><!--PCM" & vbCrLf & appFamily & ";1;v0.htm" & vbCrLf & "--></html>")
+            Assert.False(New frmCheckUpdates().check())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnErrorReportReachesTheMailHost()
+        Dim root As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N"))
+        Using sink = TestServer.smtpSink(Path.Combine(root, "mail"))
+            newSandbox(sink.Port)
+            Using d As New DialogAnswers("while testing|OK")
+                createErrorEmail(New InvalidOperationException("boom at step 3"))
+            End Using
+            Dim mail As String = sink.mails().Single()
+            Assert.Contains("boom at step 3", mail)
+            Assert.Contains("while testing", mail)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheLicenceScreenRefusesAWrongCodeAndContinuesInEvaluationMode()
+        newSandbox()
+        Assert.False(validlicence())
+        Dim frm As New frmNoLicence
+        frm.Show()
+        frm.txtLicence.Text = "123456789012"
+        Using d As New DialogAnswers("OK")
+            frm.cmdContinue.PerformClick()
+            Assert.Single(d.Seen)
+        End Using
+        Assert.True(frm.Visible)
+        Assert.Equal("", frm.txtLicence.Text)
+        frm.cmdContinue.PerformClick()
+        Assert.False(frm.Visible)
+        Assert.False(validlicence())
+    End Sub
+
+End Class

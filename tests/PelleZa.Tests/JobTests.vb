@@ -1,0 +1,127 @@
+Imports System.Drawing.Printing
+Imports System.IO
+Imports PelleZa
+Imports Xunit
+
+' The program keeps its state in modules, so the jobs run one after the other.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>One test a job of universal printing, each through the program's own forms and modules.</summary>
+Public Class JobTests
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "pz-" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
+        SetFieldDictionary(True)
+        currSpec = New clsUPspec(Nothing) With {.Name = "Certificates", .DataType = "E"}
+        currCellSpec = New clsUPCellSpec(Nothing) With {.Name = "A5", .CanvasWidth = 210, .CanvasHeight = 148}
+        currOutputSpec = New clsUPOutputSpec(Nothing) With {.Name = "Two up", .PageWidth = 210, .PageHeight = 297, .CellsDown = 2}
+        currUPEselType = Nothing
+    End Sub
+
+    ''' <summary>Loads the competition as frmUpdateSpec does when the layout names one.</summary>
+    Private Sub loadCompetition()
+        currSpec.CompetitionPath = makeCompetition(dir)
+        Dim f As New frmUpdateSpec
+        f.Show()
+        f.Close()
+        Assert.Equal("Spring Salon", currComp.Name)
+    End Sub
+
+    <Fact>
+    Public Sub Job1_NewLayoutDataLevelIsSavedAndListedAgain()
+        Dim dt As New frmDataType
+        dt.Show()
+        dt.btnAwards.Checked = True
+        dt.cmdReturn.PerformClick()
+        Assert.Equal("A", currSpec.DataType)
+
+        currSpec.CellSpecName = currCellSpec.Name
+        currCellSpec.UPElementSpecList.Add(New clsUPElementSpec(currCellSpec) With {.Type = "T", .ID = "1", .Content = "FullName"})
+        UPSpecList.Clear() : UPCellSpecList.Clear() : UPOutputSpecList.Clear()
+        UPSpecList.Add(currSpec) : UPCellSpecList.Add(currCellSpec) : UPOutputSpecList.Add(currOutputSpec)
+        Directory.CreateDirectory(dir)
+        Dim specFile As String = Path.Combine(dir, "UP_Specifications.xml")
+        ' As frmAction saves them on Next.
+        exportProperties(UPSpecList, specFile, False, False, False)
+        exportProperties(UPCellSpecList, specFile, False, True, False)
+        exportProperties(UPOutputSpecList, specFile, False, True, False)
+
+        UPSpecList.Clear() : UPCellSpecList.Clear() : UPOutputSpecList.Clear()
+        Assert.True(importProperties(specFile))
+        Assert.Equal("A", UPSpecList.Single.DataType)
+        Assert.Equal("A5", UPSpecList.Single.CellSpecName)
+        Assert.Equal("FullName", UPCellSpecList.Single.UPElementSpecList.Single.Content)
+        Assert.Equal(2, UPOutputSpecList.Single.CellsDown)
+    End Sub
+
+    <Fact>
+    Public Sub Job2_BoxesFromTheMenuAreDistributedOnTheCanvas()
+        createCanvas()
+        canvasForm.Size = New Size(800, 600)
+        canvasForm.Show()
+        For Each y In {50, 300, 100}
+            showMenuForm(New Point(100, y))
+            menuForm.cmdNewBox.PerformClick()
+        Next
+        Assert.Equal({"B", "B", "B"}, currCellSpec.UPElementSpecList.Select(Function(e) e.Type))
+        showMenuForm(New Point(400, 400))
+        menuForm.cmdSelectAll.PerformClick()
+        canvasForm.DistributeElements()
+        Dim middle = currCellSpec.UPElementSpecList(2).formElem
+        Assert.Equal(175, middle.Top + middle.Height \ 2)
+        canvasForm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Job3_LabelSheetTurnedToLandscape()
+        Dim f As New frmOutputSpec
+        f.Show()
+        f.cboPaper.SelectedIndex = paperSizeList.FindIndex(Function(p) p.shortName = "A4L14")
+        f.chkLandscape.Checked = True
+        f.cmdOK.PerformClick()
+        With currOutputSpec
+            Assert.Equal("A4L14", .Paper)
+            Assert.True(.IsLandscape)
+            Assert.Equal({297, 210, 7, 2}, {.PageWidth, .PageHeight, .CellsAcross, .CellsDown})
+            ' The list gives top;left;bottom;right;gaps 15;5;15;5;0;3, turned and stored top;bottom;left;right;gaps.
+            Assert.Equal("5;5;15;15;3;0", .PageMargins)
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub Job4_ClubSelectionKeepsOnlyTheChosenClub()
+        currSpec.DataType = "S"
+        Dim f As New frmSelection
+        f.Show()
+        f.Close()
+        Dim clubs As clsUPESelType = currSpec.UPESelTypeList.Find(Function(u) u.Type = "Club/School")
+        clubs.UPESelectionList.Add(New clsUPESelection(clubs) With {.Name = "ClubName", .Value = "Lakeside CC"})
+        loadCompetition()
+
+        selectData()
+        Dim club As clsUEClub = selectedData.Cast(Of clsUEClub).Single
+        Assert.Equal("Lakeside CC", club.Name)
+        Assert.Equal(2, club.EntrantCount)
+    End Sub
+
+    <Fact>
+    Public Sub Job5_AwardedEntrantsArePublishedTwoToASheet()
+        Dim name As New clsUPElementSpec(currCellSpec) With {.Type = "T", .ID = "1", .Content = "FullName"}
+        currCellSpec.UPElementSpecList.Add(name)
+        currUPEselType = New clsUPESelType(currSpec) With {.Name = "Awarded", .SelAward = "Y"}
+        loadCompetition()
+
+        Dim f As New frmPublish
+        f.Show()
+        Application.DoEvents()
+        Assert.Equal("2 Entrants", f.lblToPrint.Text)
+        Assert.Equal("1 sheet of paper needed", f.lblPagesNeeded.Text)
+        Assert.Equal("Ann Adams", getEntryValue(name, selectedData(0)))
+
+        Dim preview As New PreviewPrintController
+        dlgPrint.Document.PrintController = preview
+        dlgPrint.Document.Print()
+        Assert.Single(preview.GetPreviewPageInfo)
+        f.Close()
+    End Sub
+End Class

@@ -1,0 +1,208 @@
+Imports System.IO
+Imports System.Reflection
+Imports Xunit
+Imports PhotoCompEntries
+
+''' <summary>
+''' The jobs of PhotoCompEntries' start and web-entry screens, each run through the program's own
+''' code on a competition made in a temporary folder (TestData). They share the program's module
+''' state, so they run one at a time.
+''' </summary>
+<Collection("PhotoCompEntries")>
+Public Class EntriesJobs
+
+    ''' <summary>
+    ''' Start: the menu opens the most recent competition with its past entrants and enables its
+    ''' buttons.
+    ''' </summary>
+    <Fact>
+    Public Sub MenuOpensTheRecentCompetition()
+        Dim root As String = newSandbox()
+        Dim comp As clsCompetition = makeCompetition(Path.Combine(root, "comp"))
+        exportProperties(New List(Of clsEntrant) From {New clsEntrant(Nothing) With {.FirstName = "Pat", .LastName = "Past", .Email = "pat@example.org"}},
+                         comp.pastEntrantsFilePath)
+        RecentCompList.Clear()
+        RecentCompList.Add(New clsRecentComp(Nothing) With {.Path = comp.CompFilePath, .Name = comp.Name, .LastUsedDate = Now})
+        exportProperties(RecentCompList, recentCompsFile)
+        RecentCompList.Clear()
+        currComp = Nothing
+
+        Dim menu As frmAction = startMenu()
+
+        Assert.Equal("Test Salon", currComp.Name)
+        Assert.Equal(3, currEntrantList.Count)
+        Assert.Equal("Pat", pastEntrantList.Single.FirstName)
+        Assert.True(menu.grpEntries.Enabled)
+        Assert.Equal(4, menu.cboClass.Items.Count)
+    End Sub
+
+    ''' <summary>
+    ''' Download from the web-entry stand-in: a new entrant and their image come in, an entrant
+    ''' withdrawn on the web goes, the site marks the entries downloaded, the raw download is kept
+    ''' in the backup folder and the new entrant is queued for an acknowledgement mail.
+    ''' </summary>
+    <Fact>
+    Public Sub DownloadTakesWebEntriesFromTheSite()
+        Dim root As String = newSandbox()
+        openCompetition(root)
+        Dim web As String = Path.Combine(root, "web")
+        Dim site As String = Directory.CreateDirectory(Path.Combine(web, "club", "TestSalon", "Images")).Parent.FullName
+        Directory.CreateDirectory(Path.Combine(site, "Entries", "Deleted"))
+        Dim dee As New clsEntrant(Nothing) With {.FirstName = "Dee", .LastName = "Dunn", .Email = "dee@example.org"}
+        addEntryToEntrant(dee, currComp.MediumList(0).ClassList(0), New clsEntry(Nothing) With {.Text = "Dee 1", .ImageFileName = "dee1.jpg"})
+        dee.writeData(Path.Combine(site, "Entries", "dee.xml"))
+        File.Copy(Path.Combine(currComp.ImageFolder, "img1.jpg"), Path.Combine(site, "Images", "dee1.jpg"))
+        currEntrantList.Find(Function(e) e.FirstName = "Bob").writeData(Path.Combine(site, "Entries", "Deleted", "bob.xml"))
+        currComp.PCSEntryFTPUserID = "club"
+        currComp.PCSEntryDirectory = "TestSalon"
+        ' The mailer is a program that only starts, so the acknowledgement batch stays for the test.
+        optProgramFilesFolder = Directory.CreateDirectory(Path.Combine(root, "programs", "IXRORIO_Utility")).Parent.FullName
+        File.Copy("/bin/true", Path.Combine(optProgramFilesFolder, "IXRORIO_Utility", "VelraRia.exe"))
+        Dim port As Integer = TestServer.freePort()
+        optPCSServer = "localhost:" & port
+        optUseHTTPS = False
+        Using server As Process = startWebEntryServer(web, port)
+            downloadEntrants(New Label, New Label, New ProgressBar, True)
+        End Using
+
+        Dim newDee As clsEntrant = currEntrantList.Single(Function(e) e.FirstName = "Dee")
+        Assert.InRange(newDee.ID, 4, 99)
+        Assert.True(File.Exists(Path.Combine(currComp.ImageFolder, "dee1.jpg")))
+        Assert.Null(currEntrantList.Find(Function(e) e.FirstName = "Bob"))
+        Assert.True(File.Exists(Path.Combine(site, "Entries", "Downloaded", "dee.xml")))
+        Assert.True(File.Exists(Path.Combine(downloadBackupDirectory(newDee.emailID).FullName, "Entrant.pcse")))
+        Dim batch As String = Directory.GetFiles(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "IXRORIO", "Batch_Email")).Single
+        Assert.Contains("R" & newDee.emailID, File.ReadAllText(batch))
+    End Sub
+
+    ''' <summary>
+    ''' Check unprocessed downloads: a package with a new entrant, a removal from a package and a
+    ''' single-entry update (a new image for an entry) are each processed from their backup folder.
+    ''' </summary>
+    <Fact>
+    Public Sub CheckUnprocessedProcessesPackagesRemovalsAndSingleEntries()
+        Dim root As String = newSandbox()
+        openCompetition(root)
+        Dim backup As String = downloadBackupDirectory("", True).FullName
+        Dim cy As clsEntrant = currEntrantList.Find(Function(e) e.FirstName = "Cy")
+        Dim pkg As New clsPackage(Nothing) With {.ID = currComp.NextPackageID, .LastName = "Cole"}
+        pkg.addEntrant(cy)
+        cy.PackageID = pkg.ID
+        currPackageList.Add(pkg)
+        Dim removal As String = Directory.CreateDirectory(Path.Combine(backup, "cy-removal@example[org")).FullName
+        File.WriteAllText(Path.Combine(removal, "RemoveFromPackage.txt"), cy.ID.ToString)
+        cy.writeData(Path.Combine(removal, "Entrant.pcse"), False)
+
+        Dim fay As New clsEntrant(Nothing) With {.FirstName = "Fay", .LastName = "Ford", .Email = "fay@example.org"}
+        addEntryToEntrant(fay, currComp.MediumList(0).ClassList(0), New clsEntry(Nothing) With {.Text = "Fay 1", .ImageFileName = "fay1.jpg"})
+        Dim fayDir As String = Directory.CreateDirectory(Path.Combine(backup, "fay@example[org")).FullName
+        exportProperties(New List(Of Object) From {New clsPackage(Nothing) With {.LastName = "Ford"}, fay}, Path.Combine(fayDir, "Entrant.pcse"))
+        File.Copy(Path.Combine(currComp.ImageFolder, "img1.jpg"), Path.Combine(fayDir, "fay1.jpg"))
+
+        Dim ann As clsEntrant = currEntrantList.Find(Function(e) e.FirstName = "Ann")
+        Dim annEntry As clsEntry = ann.MediumList(0).ClassList(0).EntryList(0)
+        Dim oneEntry As String = Directory.CreateDirectory(Path.Combine(backup, "ann-single@example[org")).FullName
+        exportProperties(New List(Of Object) From {ann, New clsPTXTSingleEntry(Nothing) With {.eEntrant = ann.ID, .eMedium = "PDI", .eClass = "Open", .eEntry = annEntry.ID}},
+                         Path.Combine(oneEntry, "Entrant.pcse"))
+        File.WriteAllBytes(Path.Combine(oneEntry, annEntry.ImageFileName), {1, 2, 3})
+
+        Assert.False(checkUnprocessed(New Label, False, True))
+
+        Dim newFay As clsEntrant = currEntrantList.Find(Function(e) e.LastName = "Ford")
+        Assert.InRange(newFay.ID, 4, 99)
+        Assert.Contains(newFay.ID, currPackageList.Find(Function(p) p.LastName = "Ford").EntrantIDs)
+        Assert.True(File.Exists(Path.Combine(currComp.ImageFolder, "fay1.jpg")))
+        Assert.DoesNotContain(cy.ID, pkg.EntrantIDs)
+        Assert.Equal(3L, New FileInfo(annEntry.imageFilePath).Length)
+    End Sub
+
+    ''' <summary>
+    ''' Check duplicates: two entrants of one name are listed on the duplicates screen; a
+    ''' PayPal-only copy of an entrant (same e-mail, no name) is merged away.
+    ''' </summary>
+    <Fact>
+    Public Sub CheckDuplicatesListsEntrantsOfTheSameName()
+        Dim root As String = newSandbox()
+        openCompetition(root)
+        currEntrantList.Add(New clsEntrant(Nothing) With {.ID = 8, .FirstName = "Ann", .LastName = "Able", .Email = "ann.able@example.net"})
+        Dim payOnly As New clsEntrant(Nothing) With {.ID = 9, .Email = "bob@example.org", .FeePaid = 5}
+        payOnly.PayPalRequestList.Add(New clsPayPalRequest(payOnly) With {.TXID = "T1"})
+        currEntrantList.Add(payOnly)
+        startMenu()
+
+        Assert.True(checkDuplicates(currEntrantList, New Label, True))
+
+        Dim shown As frmDuplicateEntrants = Application.OpenForms.OfType(Of frmDuplicateEntrants).Single
+        Assert.Equal({"1", "8"}, shown.dgvResults.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("colID").Value)))
+        Assert.DoesNotContain(payOnly, currEntrantList)
+        Assert.Equal(5, currEntrantList.Find(Function(e) e.FirstName = "Bob").FeePaid)
+    End Sub
+
+    ''' <summary>
+    ''' Validate: the background check finds an unreadable image, the competition check lists a
+    ''' missing image file, and clicking that row opens the entry editor at that entry.
+    ''' </summary>
+    <Fact>
+    Public Sub ValidateListsProblemsAndOpensTheirFix()
+        Dim root As String = newSandbox()
+        openCompetition(root)
+        Dim broken As clsEntry = currEntrantList(0).MediumList(0).ClassList(0).EntryList(0)
+        File.WriteAllText(broken.imageFilePath, "not an image")
+        Dim missing As clsEntry = currEntrantList(1).MediumList(0).ClassList(0).EntryList(0)
+        File.Delete(missing.imageFilePath)
+
+        validateImages()
+        While bgwValidateImages IsNot Nothing
+            Application.DoEvents()
+        End While
+        Assert.False(broken.hasValidImage)
+
+        startMenu()
+        Dim validate As New frmValidate
+        showForm(validate)
+        Application.DoEvents()
+        Dim row As DataGridViewRow = validate.dgvIssues.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colIssue").Value).Contains("does not exist"))
+        Dim opened As frmEntry = Nothing
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub()
+                                    opened = Application.OpenForms.OfType(Of frmEntry).FirstOrDefault
+                                    If opened IsNot Nothing Then
+                                        closer.Stop()
+                                        opened.Close()
+                                    End If
+                                End Sub
+        closer.Start()
+        GetType(frmValidate).GetMethod("dgvIssues_CellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).
+            Invoke(validate, {validate.dgvIssues, New DataGridViewCellEventArgs(0, row.Index)})
+
+        Assert.Same(missing, opened.entryRecord)
+    End Sub
+
+    ''' <summary>
+    ''' Makes the competition and opens it from its file, as the menu does.
+    ''' </summary>
+    Private Sub openCompetition(root As String)
+        Dim compPath As String = makeCompetition(Path.Combine(root, "comp")).CompFilePath
+        currComp = Nothing
+        Assert.True(importCompetition(compPath))
+        importPastEntrants()
+    End Sub
+
+    ''' <summary>The launcher's work behind the licence screen: the menu shown in the main window.</summary>
+    Private Function startMenu() As frmAction
+        Dim main As New Form
+        main.Show()
+        Dim menu As New frmAction
+        showFirstForm(main, menu)
+        Application.DoEvents()
+        Return menu
+    End Function
+
+    Private Function startWebEntryServer(dataFolder As String, port As Integer) As Process
+        Dim exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "WebEntryServer", "bin", "Debug", "net48", "WebEntryServer.exe"))
+        Dim server As Process = Process.Start(New ProcessStartInfo("mono", """" & exe & """ """ & dataFolder & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        ' The server writes its first line once it listens.
+        server.StandardOutput.ReadLine()
+        Return server
+    End Function
+End Class

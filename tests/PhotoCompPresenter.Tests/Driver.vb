@@ -1,0 +1,54 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' Answers the program's modal screens during a test. Each step waits on a Windows Forms timer
+''' (which ticks inside the modal loop of ShowDialog or MsgBox) until its screen is open, then acts
+''' on it; the next step then waits in turn.
+''' </summary>
+Friend Class Driver
+    Implements IDisposable
+
+    Private ReadOnly steps As New Queue(Of KeyValuePair(Of Func(Of Form), Action(Of Form)))
+    Private WithEvents tim As New Timer With {.Interval = 50}
+
+    Friend ReadOnly Property Done As Boolean
+        Get
+            Return steps.Count = 0
+        End Get
+    End Property
+
+    ''' <summary>Acts on the first visible open form of type T once it shows.</summary>
+    Friend Function whenOpen(Of T As Form)(act As Action(Of T)) As Driver
+        steps.Enqueue(New KeyValuePair(Of Func(Of Form), Action(Of Form))(
+            Function() Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible),
+            Sub(f) act(CType(f, T))))
+        tim.Start()
+        Return Me
+    End Function
+
+    ''' <summary>Presses the button with this text on the message box that shows next.</summary>
+    Friend Function answer(buttonText As String) As Driver
+        steps.Enqueue(New KeyValuePair(Of Func(Of Form), Action(Of Form))(
+            Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType.Name = "MessageBoxForm"),
+            Sub(f) allControls(f).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = buttonText).PerformClick()))
+        tim.Start()
+        Return Me
+    End Function
+
+    Private Shared Function allControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(allControls(x)))
+    End Function
+
+    ' The step is taken off the queue before it acts, so a screen that it opens modally is
+    ' answered by the next step while this one still waits.
+    Private Sub tick(sender As Object, e As EventArgs) Handles tim.Tick
+        If steps.Count = 0 Then tim.Stop() : Exit Sub
+        Dim f As Form = steps.Peek().Key.Invoke()
+        If f Is Nothing Then Exit Sub
+        steps.Dequeue().Value.Invoke(f)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        tim.Dispose()
+    End Sub
+End Class

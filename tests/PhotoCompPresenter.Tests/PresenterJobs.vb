@@ -1,0 +1,204 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' One test for each job of the Presenter, run through its own screens on the competition that
+''' TestData makes (PDI: Open, Nature; Prints: Mono), with two awards in Open.
+''' </summary>
+Public Class PresenterJobs
+
+    Private compPath As String
+
+    ''' <summary>
+    ''' Makes the competition in a new sandbox, lists it as the most recent one and reads it back
+    ''' through the program's own open, with keypad scoring off (no pads here).
+    ''' </summary>
+    Private Function openCompetition() As String
+        Dim root = newSandbox()
+        Dim comp = makeCompetition(Path.Combine(root, "comp"))
+        Dim open = comp.MediumList(0).ClassList(0)
+        For Each a In {New Object() {"First", 1, 1, 5}, New Object() {"Commended", 99, 2, 1}}
+            open.AwardList.Add(New clsAward(open) With {.Name = a(0), .MaxAwards = a(1), .Available = a(1), .ReportSeq = a(2), .ScoreValue = a(3)})
+        Next
+        comp.ProjectorResolutionX = 1280
+        comp.ProjectorResolutionY = 1024
+        comp.save()
+        compPath = comp.CompFilePath
+        RecentCompList.Clear()
+        RecentCompList.Add(New clsRecentComp(Nothing) With {.Path = compPath, .Name = comp.Name, .CompDate = comp.CompDate, .LastUsedDate = Now})
+        exportProperties(RecentCompList, recentCompsFile, False, False, False)
+        currRecoveryLog = Nothing
+        currRecoveryScored = False
+        reopen()
+        optKeypadKeyPadScoring = False
+        Return root
+    End Function
+
+    ''' <summary>Reads the competition and its entrants from disk again.</summary>
+    Private Sub reopen()
+        currComp = Nothing
+        bypassSaveCurrent = True
+        Assert.True(importCompetition(compPath))
+    End Sub
+
+    Private Function entry(id As Integer, medium As String, cls As String) As clsEntry
+        Return currComp.findMedium(medium).findClass(cls).compEntries.Find(Function(e) e.ID = id)
+    End Function
+
+    Private Shared Sub pump()
+        For i = 1 To 5
+            Application.DoEvents()
+        Next
+    End Sub
+
+    Private Shared Sub raise(target As Object, method As String, args As EventArgs)
+        target.GetType.GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {args})
+    End Sub
+
+    <Fact>
+    Public Sub Job1_StartOpensTheCompetitionAndSetsItsDisplaySequence()
+        openCompetition()
+        currComp = Nothing
+        Dim launcher As New frmPhotoCompPresenter
+        Using d = New Driver().whenOpen(Of frmNoLicence)(Sub(f) f.cmdContinue.PerformClick()).
+                               whenOpen(Of frmDisplaySequenceUnset)(Sub(f) f.cmdApply.PerformClick())
+            launcher.Show()
+            Assert.True(d.Done)
+        End Using
+        Assert.Equal(compPath, currComp.CompFilePath)
+        reopen()
+        Assert.True(currComp.MediumList.All(Function(m) m.ClassList.All(Function(c) c.DisplaySequenceSet)))
+        launcher.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Job2_ShowScoresAndHoldsFromTheKeyboardAndSaves()
+        openCompetition()
+        Dim first, second As Integer
+        Dim show As New frmShowControl
+        show.Show()
+        Using d = New Driver().whenOpen(Of frmDisplayImage)(
+                Sub(f)
+                    first = imageSet(0).ID
+                    second = imageSet(1).ID
+                    For Each k In {Keys.D1, Keys.D5, Keys.Return, Keys.Up, Keys.F1, Keys.Escape}
+                        f.keyboard_KeyUp(f, New KeyEventArgs(k))
+                    Next
+                End Sub)
+            show.cmdShow.PerformClick()
+            Assert.True(d.Done)
+        End Using
+        show.Dispose()
+        reopen()
+        Assert.Equal(15.0!, entry(first, "PDI", "Open")(-1))
+        Assert.True(entry(second, "PDI", "Open").held(-1))
+    End Sub
+
+    <Fact>
+    Public Sub Job3_PrintJudgingAddsALatePrintAndScoresIt()
+        openCompetition()
+        currMedium = currComp.findMedium("Prints")
+        currClass = currMedium.findClass("Mono")
+        showControl = New strucShowData With {.score = True, .maxScore = 20}
+        imageSet = New List(Of clsEntry)(currClass.compEntries)
+        initialiseRecovery()
+        Dim scoring As New frmPrintScoring
+        scoring.Show()
+        pump()
+        Using d = New Driver().whenOpen(Of frmNewPrintEntry)(
+                Sub(f)
+                    f.cboEntrant.SelectedIndex = f.cboEntrant.Items.IndexOf("Cole Cy")
+                    f.txtTitle.Text = "Late print"
+                    f.cmdOK.PerformClick()
+                End Sub).whenOpen(Of frmPrintEntry)(
+                Sub(f)
+                    f.txtScore.Text = "14"
+                    f.cmdApply.PerformClick()
+                End Sub)
+            ' The grid's last row (ID -1) is the one for a new print.
+            raise(scoring.dgvPrints, "OnCellContentClick", New DataGridViewCellEventArgs(0, scoring.dgvPrints.Rows.Count - 1))
+            Assert.True(d.Done)
+        End Using
+        scoring.Dispose()
+        saveEntrantData(Nothing, Nothing)
+        reopen()
+        Dim late = currComp.findMedium("Prints").findClass("Mono").compEntries.Single(Function(e) e.Text = "Late print")
+        Assert.Equal("Cy", late.entrant.FirstName)
+        Assert.Equal(14.0!, late(-1))
+    End Sub
+
+    <Fact>
+    Public Sub Job4_LightboxAssignsTheAwardDroppedOnTheSelectedImage()
+        openCompetition()
+        currMedium = currComp.findMedium("PDI")
+        currClass = currMedium.findClass("Open")
+        imageSet = New List(Of clsEntry)(currClass.compEntries)
+        currPDIShowOptions = New clsPDIShowOptions
+        optLBNoControl = True
+        optLBAssign = LBASSIGNMENT.AWARD
+        Dim lightbox As New frmLightbox
+        lightbox.Show()
+        pump()
+        Dim target = lbElements(1)
+        lbElementMouseDown(target, False, False)
+        Dim first = lightbox.pnlButtons.Controls.OfType(Of Button).First(Function(b) TypeOf b.Tag Is clsAward AndAlso b.Tag.Name = "First")
+        ' The award is clicked, not dragged: the pointer stays put, away from the thumbnails.
+        Cursor.Position = New Point(0, Screen.PrimaryScreen.Bounds.Height - 1)
+        raise(first, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        raise(first, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        lightbox.endup()
+        saveEntrantData(Nothing, Nothing)
+        reopen()
+        Dim awarded = currComp.findMedium("PDI").findClass("Open").compEntries.Where(Function(e) e.hasAward).ToList
+        Assert.Equal({target.entry.ID}, awarded.Select(Function(e) e.ID))
+        Assert.Equal("First", awarded(0).award.Name)
+    End Sub
+
+    <Fact>
+    Public Sub Job5_RecoveryReplaysTheChangesMadeAfterTheLastSave()
+        openCompetition()
+        initialiseRecovery()
+        Dim saved = currComp.MediumList(0).ClassList(0).compEntries(0)
+        Dim lost = currComp.MediumList(0).ClassList(0).compEntries(1)
+        saved(-1) = 12
+        saveEntrantData(Nothing, Nothing)
+        ' The log and the last save are stamped to the second.
+        Threading.Thread.Sleep(1100)
+        lost(-1) = 17
+        lost.hasStar(-1) = True
+        ' A crash: nothing more is saved; the program starts again on the same competition.
+        currRecoveryLog = Nothing
+        reopen()
+        Assert.Equal(0.0!, entry(lost.ID, "PDI", "Open")(-1))
+        Using d = New Driver().whenOpen(Of frmRecovery)(Sub(f) f.cmdRecover.PerformClick()).answer("OK")
+            initialiseRecovery()
+            Assert.True(d.Done)
+        End Using
+        reopen()
+        Assert.Equal(12.0!, entry(saved.ID, "PDI", "Open")(-1))
+        Assert.Equal(17.0!, entry(lost.ID, "PDI", "Open")(-1))
+        Assert.True(entry(lost.ID, "PDI", "Open").hasStar(-1))
+    End Sub
+
+    <Fact>
+    Public Sub Job6_ExcludeTakesTheTickedRoundOutOfTheShow()
+        openCompetition()
+        For Each er In currComp.findMedium("PDI").findClass("Open").compEntries
+            er.Round = 2
+        Next
+        Dim exclude As New frmExcludeEntries
+        exclude.Show()
+        pump()
+        exclude.cboMedium.SelectedItem = "PDI"
+        exclude.cboClass.SelectedItem = "Open"
+        exclude.dgvExclude.Rows(1).Cells(1).Value = True
+        exclude.cmdApply.PerformClick()
+        saveEntrantData(Nothing, Nothing)
+        reopen()
+        Assert.True(currComp.findMedium("PDI").findClass("Open").compEntries.All(Function(e) Not e.PreSelected))
+        Assert.True(currComp.findMedium("PDI").findClass("Nature").compEntries.All(Function(e) e.PreSelected))
+    End Sub
+
+End Class

@@ -1,0 +1,128 @@
+Imports System.IO
+Imports System.Threading
+Imports Xunit
+
+''' <summary>
+''' One test a job of the batch e-mailer (VelraRia), on batches made by the core's sendBatchEmails.
+''' The tests share the program's module state, so they run one at a time.
+''' </summary>
+<Collection("VelraRia")>
+Public Class VelraRiaTests
+
+    ''' <summary>
+    ''' A sandbox (settings of the calling program and of VelraRia pointing at the sink) with the
+    ''' saved test competition and its acknowledgement template.
+    ''' </summary>
+    Private Function setUp(sink As TestServer) As String
+        Dim root As String = newSandbox(sink.Port)
+        ' VelraRia's own settings (group IXRORIO); with a log that exists and a retirement age no log
+        ' location is asked for.
+        Dim velraRiaFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "IXRORIO")
+        Directory.CreateDirectory(velraRiaFolder)
+        File.WriteAllText(Path.Combine(root, "email.log"), "")
+        File.WriteAllText(Path.Combine(velraRiaFolder, "EmailSettings.xml"),
+                          File.ReadAllText(appCommonFolder("EmailSettings.xml")).Replace("<EmailHost>", "<EmailLogRetireAt>30</EmailLogRetireAt><EmailHost>"))
+        makeCompetition(Path.Combine(root, "comp"))
+        currComp.PCSEntryFTPUserID = "club"
+        currComp.save()
+        Directory.CreateDirectory(Path.Combine(currComp.directory, "Email_Text"))
+        File.WriteAllText(Path.Combine(currComp.directory, "Email_Text", "Acknowledgement.txt"),
+                          "Sub:%Competition entries" & vbLf & "<p>Dear %FirstName,</p><p>we have your entries: %Entries</p>")
+        Return root
+    End Function
+
+    Private Function newSink() As TestServer
+        ' The mailbox handler makes its maildir only where no folder is yet.
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "vr-mail-" & Guid.NewGuid.ToString("N"))
+        For Each d As String In {"tmp", "new", "cur"}
+            Directory.CreateDirectory(Path.Combine(folder, d))
+        Next
+        Return TestServer.smtpSink(folder)
+    End Function
+
+    Private Function waitFor(done As Func(Of Boolean)) As Boolean
+        For i As Integer = 1 To 600
+            Application.DoEvents()
+            If done() Then Return True
+            Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
+    Private Function batchFolder() As DirectoryInfo
+        Return New DirectoryInfo(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "IXRORIO", "Batch_Email"))
+    End Function
+
+    <Fact>
+    Public Sub SendBatchEmailsStartsVelraRiaWhichMailsEachEntrantTheCompiledText()
+        Using sink As TestServer = newSink()
+            Dim root As String = setUp(sink)
+            ' The install layout: IXRORIO_Utility in the programs folder is VelraRia's build folder.
+            optProgramFilesFolder = Path.Combine(root, "programs")
+            Directory.CreateDirectory(optProgramFilesFolder)
+            Process.Start("ln", "-s """ & AppDomain.CurrentDomain.BaseDirectory & """ """ & Path.Combine(optProgramFilesFolder, "IXRORIO_Utility") & """").WaitForExit()
+
+            sendBatchEmails("Acknowledgement")
+
+            Assert.True(waitFor(Function() sink.mails().Count = 3 AndAlso batchFolder().GetFiles().Length = 0))
+            For Each ent As clsEntrant In currEntrantList
+                Dim mail As String = sink.mails().Single(Function(m) m.Contains("To: " & ent.Email))
+                Assert.Contains("Subject: Test Salon entries", mail)
+                Assert.Contains("Dear " & ent.FirstName & ",", mail)
+                Assert.Contains(ent.MediumList(0).ClassList(0).EntryList(0).Text, mail)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WaitingBatchesAreListedAndOneIsSentAndOneDeleted()
+        Using sink As TestServer = newSink()
+            Dim root As String = setUp(sink)
+            ' VelraRia is not installed where the core looks for it, so the batches wait.
+            optProgramFilesFolder = Path.Combine(root, "none")
+            For Each ent As clsEntrant In {Nothing, currEntrantList(1)}
+                Try
+                    sendBatchEmails("Acknowledgement", entrant:=ent)
+                Catch ex As ComponentModel.Win32Exception
+                End Try
+                Thread.Sleep(200)
+            Next
+            diBatchFolder = batchFolder()
+            batchList.Clear()
+            batchList.AddRange(diBatchFolder.GetFiles())
+
+            Using frm As New frmAction
+                frm.Show()
+                Application.DoEvents()
+                Dim rows As DataGridViewRowCollection = frm.dgvBatches.Rows
+                Assert.Equal(2, rows.Count)
+                Assert.Equal("Test Salon", rows(0).Cells("colComp").Value)
+                Assert.Equal("Acknowledgement", rows(0).Cells("colType").Value)
+                Dim counts As List(Of Integer) = rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("colCount").Value)).ToList()
+                Dim toDelete As String = rows(counts.IndexOf(3)).Tag
+
+                clickCell(frm, "colSend", counts.IndexOf(1))
+                Assert.True(waitFor(Function() sink.mails().Count = 1 AndAlso batchFolder().GetFiles().Length = 1))
+                Assert.Contains("To: bob@example.org", sink.mails()(0))
+                Assert.Equal(toDelete, rows.Cast(Of DataGridViewRow).Single().Tag)
+
+                ' The confirmation box is answered Yes as soon as it opens.
+                Using answer As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+                    AddHandler answer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.DialogResult = DialogResult.Yes)
+                    clickCell(frm, "colDelete", 0)
+                End Using
+                Assert.False(File.Exists(toDelete))
+                Assert.Equal(1, sink.mails().Count)
+                ' With no batch left the list closes.
+                Assert.True(frm.IsDisposed OrElse Not frm.Visible)
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>Clicks the button in the column of the row, as a user does.</summary>
+    Private Sub clickCell(frm As frmAction, column As String, row As Integer)
+        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+            Invoke(frm.dgvBatches, {New DataGridViewCellEventArgs(frm.dgvBatches.Columns(column).Index, row)})
+    End Sub
+
+End Class
