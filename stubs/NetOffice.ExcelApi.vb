@@ -85,6 +85,11 @@ Namespace NetOffice.ExcelApi
     Public Class Worksheet
         Public Property Name As String = ""
         Public ReadOnly Property Cells As New Range
+        Public ReadOnly Property Range(Cell1 As Object, Optional Cell2 As Object = Nothing) As Range
+            Get
+                Return New Range
+            End Get
+        End Property
         Public ReadOnly Property UsedRange As Range
             Get
                 Return Cells
@@ -102,6 +107,7 @@ Namespace NetOffice.ExcelApi
     Public Class Range
         Public Property Value As Object
         Public Property Locked As Boolean
+        Public Property WrapText As Boolean
         Public ReadOnly Property Count As Integer = 1
         Public ReadOnly Property Rows As Range
             Get

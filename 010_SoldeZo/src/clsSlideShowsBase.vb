@@ -42,8 +42,9 @@ Public Class clsSlideShowsBase
     End Sub
 
     Public Overridable Sub endXMLsection(cls As Object, parent As Object)
-        ' Each finished section is appended, so shows keep document order.
-        SlideShowList.Add(cls)
+        ' The finished collection goes into the program's SlideShowsList, as Awards go into
+        ' AwardsList.
+        SlideShowsList.Add(cls)
     End Sub
 
     Public Overridable Function xmlPropertyValue(ByVal tag As String, ByRef value As String)

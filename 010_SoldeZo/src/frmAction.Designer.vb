@@ -74,6 +74,7 @@ Partial Class frmAction
         Me.chkMusicLoop = New System.Windows.Forms.CheckBox()
         Me.chkAccOnly = New System.Windows.Forms.CheckBox()
         Me.cmdNew = New System.Windows.Forms.Button()
+        Me.cmdOptions = New System.Windows.Forms.Button()
         CType(Me.dgvSlideShowClass, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.pnlScreens.SuspendLayout()
         Me.SuspendLayout()
@@ -538,10 +539,21 @@ Partial Class frmAction
         Me.cmdNew.Text = "New show"
         Me.cmdNew.UseVisualStyleBackColor = True
         '
+        'cmdOptions
+        '
+        Me.cmdOptions.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.cmdOptions.Location = New System.Drawing.Point(506, 324)
+        Me.cmdOptions.Name = "cmdOptions"
+        Me.cmdOptions.Size = New System.Drawing.Size(75, 23)
+        Me.cmdOptions.TabIndex = 37
+        Me.cmdOptions.Text = "Options"
+        Me.cmdOptions.UseVisualStyleBackColor = True
+        '
         'frmAction
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.ClientSize = New System.Drawing.Size(855, 360)
+        Me.Controls.Add(Me.cmdOptions)
         Me.Controls.Add(Me.cmdNew)
         Me.Controls.Add(Me.chkAccOnly)
         Me.Controls.Add(Me.chkMusicLoop)
@@ -639,4 +651,5 @@ Partial Class frmAction
     Friend WithEvents chkMusicLoop As CheckBox
     Friend WithEvents chkAccOnly As CheckBox
     Friend WithEvents cmdNew As Button
+    Friend WithEvents cmdOptions As Button
 End Class

@@ -22,6 +22,9 @@ Partial Public Class frmAction
 
     Private Sub frmAction_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
 
+        ' Runs for the first showing only: Mono raises Shown again when an auto-run show on two
+        ' screens ends and showForm shows this screen while this handler is still running.
+        RemoveHandler Me.Shown, AddressOf frmAction_Shown
         pnlScreens.Visible = Screen.AllScreens.Length > 1
         ' The item order matches optPDIimageScreen: 0 is Screen 1 and 1 is Screen 2.
         cboImageScreen.Items.Add("Screen 1")
@@ -278,6 +281,10 @@ Partial Public Class frmAction
 
         showShow()
 
+    End Sub
+
+    Private Sub cmdOptions_Click(sender As Object, e As EventArgs) Handles cmdOptions.Click
+        showForm(New frmUpdateOptions, False)
     End Sub
 
     Private Sub cmdBrowseMusic_Click(sender As Object, e As EventArgs) Handles cmdBrowseMusic.Click
@@ -772,7 +779,7 @@ SaveNewFile:
         yPos += 10
         ' The three lines use the show font size, 4 points less and 12 points less. For example,
         ' 36 pt gives 36, 32 and 24.
-        setLine(currMedium() & " - " & currClass.nameLit, currSlideShow.font.SizeInPoints, bmp, bmp.Width - offset * 2 - 20)
+        setLine(currMedium.Name & " - " & currClass.nameLit, currSlideShow.font.SizeInPoints, bmp, bmp.Width - offset * 2 - 20)
         yPos += 10
         setLine(currClass.Description, currSlideShow.font.SizeInPoints - 4, bmp, bmp.Width - offset * 2 - 20)
         yPos += 10
@@ -922,6 +929,7 @@ SaveNewFile:
             .SlideShowFooter = cboFooter.Text
             .Sequence = cboSeq.SelectedIndex
             .ShowAccOnly = chkAccOnly.Checked
+            .PDIonly = chkPDIonly.Checked
 
             ' The class list is rebuilt from the row tags in grid order, so the grid order is the
             ' order saved.

@@ -18,7 +18,9 @@ Public Class frmTitleLine
     End Sub
 
     Private Sub frmTitleLine_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        setScreenPosition(Me, 1)
+        ' Only moved to the image screen: showTitleLine and adjustTitleLine size it. frmImage places
+        ' the image below the designer height, which it reads after Show (Mono runs Shown inside it).
+        Location = imageScreen.Bounds.Location
     End Sub
 
     Private Sub frmTitleLine_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing

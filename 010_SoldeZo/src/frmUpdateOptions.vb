@@ -45,9 +45,8 @@ Public Class frmUpdateOptions
 		'selectFont allows user to set font name and size
 
 		Dim localFont As Font = New Font(optPrintFontFamily, optPrintFontSize, FontStyle.Regular, GraphicsUnit.Pixel)
-		Dim selFont As Font = Nothing
 
-		If selectFont(selFont) Then
+		If selectFont(localFont) Then
 			optPrintFontFamily = localFont.FontFamily.Name
 			optPrintFontSize = CInt(localFont.Size)
 			lblFontSample.Font = localFont

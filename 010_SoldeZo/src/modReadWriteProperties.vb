@@ -32,6 +32,9 @@ Module modReadWriteProperties
     Private newSlideShow As clsSlideShow = Nothing
     Private newSlideShowClass As clsSlideShowClass = Nothing
     Private newSlideShows As clsSlideShows = Nothing
+    Private newPayPalRequest As clsPayPalRequest = Nothing
+    Private newReviewer As clsReviewer = Nothing
+    Private newReview As clsReview = Nothing
 
     ''' <summary>
     ''' Reads the file through the shared reader and returns its success flag; start and end tags go
@@ -46,7 +49,7 @@ Module modReadWriteProperties
     ''' Same handlers as importProperties, but the XML comes from a string rather than a file.
     ''' </summary>
     Friend Function importFromXMLstring(ByVal str As String) As Boolean
-        Return importPropertiesFromString(str, AddressOf setPropertyTags, AddressOf setPropertyEndTags, optDebug, False)
+        Return importPropertiesFromString(str, AddressOf setPropertyTags, AddressOf setPropertyEndTags, "", optDebug)
     End Function
     ''' <summary>
     ''' Called once per start tag. Container tags create an object, read its attributes and open a
@@ -208,6 +211,29 @@ Module modReadWriteProperties
                 newSlideShows.newXMLsection(newSlideShows, xmlParent.Peek)
                 xmlSection.Push("SlideShows")
                 xmlParent.Push(newSlideShows)
+            Case "paypalrequest"
+                newPayPalRequest = New clsPayPalRequest(xmlParent.Peek)
+                newPayPalRequest.At = parseDateEx(getXMLparm(parms, "At"), False)
+                newPayPalRequest.Amount = parseSng(getXMLparm(parms, "Amount"))
+                newPayPalRequest.TXID = getXMLparm(parms, "TXID")
+                newPayPalRequest.Pending = parseTF(getXMLparm(parms, "Pending"))
+                newPayPalRequest.Accepted = parseTF(getXMLparm(parms, "Accepted"))
+                newPayPalRequest.newXMLsection(newPayPalRequest, xmlParent.Peek)
+                xmlSection.Push("PayPalRequest")
+                xmlParent.Push(newPayPalRequest)
+            Case "reviewer"
+                newReviewer = New clsReviewer(xmlParent.Peek)
+                newReviewer.FirstName = getXMLparm(parms, "FirstName")
+                newReviewer.LastName = getXMLparm(parms, "LastName")
+                newReviewer.Email = getXMLparm(parms, "Email")
+                newReviewer.newXMLsection(newReviewer, xmlParent.Peek)
+                xmlSection.Push("Reviewer")
+                xmlParent.Push(newReviewer)
+            Case "review"
+                newReview = New clsReview(xmlParent.Peek)
+                newReview.newXMLsection(newReview, xmlParent.Peek)
+                xmlSection.Push("Review")
+                xmlParent.Push(newReview)
             Case Else
                 ' A non-container tag with no section open has no object to receive it.
                 If xmlSection.Count = 0 Then Return misplacedXMLTagMessage(tag)
@@ -254,6 +280,12 @@ Module modReadWriteProperties
                         newSlideShowClass.setXMLTag(tag, value, parms, debug)
                     Case "SlideShows"
                         newSlideShows.setXMLTag(tag, value, parms, debug)
+                    Case "PayPalRequest"
+                        newPayPalRequest.setXMLTag(tag, value, parms, debug)
+                    Case "Reviewer"
+                        newReviewer.setXMLTag(tag, value, parms, debug)
+                    Case "Review"
+                        newReview.setXMLTag(tag, value, parms, debug)
                     Case Else
                         Return misplacedXMLTagMessage(tag)
                 End Select
@@ -356,6 +388,18 @@ badTag:
                 xmlSection.Pop()
                 xmlParent.Pop()
                 newSlideShows.endXMLsection(newSlideShows, xmlParent.Peek)
+            Case "PayPalRequest"
+                xmlSection.Pop()
+                xmlParent.Pop()
+                newPayPalRequest.endXMLsection(newPayPalRequest, xmlParent.Peek)
+            Case "Reviewer"
+                xmlSection.Pop()
+                xmlParent.Pop()
+                newReviewer.endXMLsection(newReviewer, xmlParent.Peek)
+            Case "Review"
+                xmlSection.Pop()
+                xmlParent.Pop()
+                newReview.endXMLsection(newReview, xmlParent.Peek)
         End Select
     End Sub
 

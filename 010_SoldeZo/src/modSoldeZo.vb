@@ -85,18 +85,18 @@ Module modSoldeZo
 
     Private Sub setLogo(bmp As Bitmap)
         Dim gr As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bmp)
-        If currComp(True) <> "" Then
-            If Not FileIO.FileSystem.FileExists(currComp(True)) Then
+        If currComp.showLogoPath(True) <> "" Then
+            If Not FileIO.FileSystem.FileExists(currComp.showLogoPath(True)) Then
                 ' A missing logo file is reported only once per run. After that, headers are made
                 ' without a logo.
                 If Not logoMsgShown Then
-                    MsgBox("The Show logo specified in the .pcss file does not exist:" & vbCr & currComp(True), , appTitle)
+                    MsgBox("The Show logo specified in the .pcss file does not exist:" & vbCr & currComp.showLogoPath(True), , appTitle)
                     logoMsgShown = True
                 End If
                 Exit Sub
             End If
 
-            Dim image = getImage(currComp(True))
+            Dim image = getImage(currComp.showLogoPath(True))
             Dim w = image.Width
             Dim h = image.Height
             Dim ratio = CDbl(w) / CDbl(h)
@@ -166,6 +166,17 @@ Module modSoldeZo
     End Function
 
 End Module
+
+''' <summary>
+''' How the title line appears and goes, in the order of the presenter's fade list.
+''' </summary>
+Friend Enum FadeTypes
+    Babble = 0  ' fade in and fade out
+    Snap = 1
+    FadeIn = 2
+    FadeOut = 3
+    Spacebar = 4
+End Enum
 
 Friend Class clsImageSpec
 

@@ -61,8 +61,9 @@ Module modClubMembers
             End If
         Else
             ' An empty community keeps CommunityList(0) valid for exportClubs and exportSchools
-            ' after a failed load.
+            ' after a failed load, and holds the clubs added from now on.
             CommunityList.Add(New clsCommunity())
+            clubList = CommunityList(0).ClubList
         End If
     End Sub
 

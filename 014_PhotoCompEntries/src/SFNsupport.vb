@@ -10,6 +10,143 @@ Module SFNsupport
     Friend unassociatedImageList As New List(Of String)
 
     ''' <summary>
+    ''' The entrant that decodeFileName read from the last structured file name it decoded, with one
+    ''' medium, class and entry (MediumList(0).ClassList(0).EntryList(0)).
+    ''' </summary>
+    Friend sfnEntrant As clsEntrant = Nothing
+
+    ''' <summary>
+    ''' Decodes a structured file name by currMedium.SFNspec into sfnEntrant. The spec is Y or N
+    ''' (keywords), the title's space character, then element letters with the delimiter that
+    ''' follows each: "N_O-N_C.T" reads "Alpha CC-Ann Able_Open.Misty_Morning.jpg" as club, name,
+    ''' class and title "Misty Morning". N name, O club, C class (its name, or with keywords the
+    ''' start of it), T title, I entry ID, S sequence number, E score. Shows why and returns False
+    ''' when the name does not fit.
+    ''' </summary>
+    Friend Function decodeFileName(fileName As String) As Boolean
+        sfnEntrant = Nothing
+        Dim spec As String = If(currMedium Is Nothing, "", currMedium.SFNspec)
+        If spec.Length < 3 Then Return sfnFailed(fileName, "there is no delimited file name specification for this medium")
+        Dim rest As String = IO.Path.GetFileNameWithoutExtension(fileName)
+        Dim values As New Dictionary(Of String, String)
+        For i As Integer = 2 To spec.Length - 1 Step 2
+            Dim value As String = rest
+            If i + 1 < spec.Length Then
+                Dim p As Integer = rest.IndexOf(spec(i + 1))
+                If p < 0 Then Return sfnFailed(fileName, "the delimiter " & spec(i + 1) & " is missing")
+                value = rest.Substring(0, p)
+                rest = rest.Substring(p + 1)
+            Else
+                rest = ""
+            End If
+            values(spec(i).ToString.ToUpper) = value.Trim
+        Next
+
+        Dim compClass As clsClass = Nothing
+        If values.ContainsKey("C") Then
+            compClass = currMedium.findClass(values("C"))
+            If compClass Is Nothing AndAlso spec.StartsWith("Y") AndAlso values("C") <> "" Then
+                compClass = currMedium.ClassList.Find(Function(c) c.Name.StartsWith(values("C"), StringComparison.OrdinalIgnoreCase))
+            End If
+        ElseIf currMedium.ClassList.Count = 1 Then
+            compClass = currMedium.ClassList(0)
+        End If
+        If compClass Is Nothing Then Return sfnFailed(fileName, "it gives no class of the " & currMedium.Name & " medium")
+
+        Dim ent As New clsEntrant(Nothing)
+        If values.ContainsKey("N") Then
+            Dim n As String = values("N")
+            Dim sp As Integer = n.LastIndexOf(" "c)
+            ent.FirstName = formatName(If(sp < 0, "", n.Substring(0, sp)))
+            ent.LastName = formatName(n.Substring(sp + 1))
+        End If
+        If values.ContainsKey("O") Then ent.ClubName = values("O")
+        Dim er As New clsEntry(Nothing)
+        er.ImageFileName = fileName
+        If values.ContainsKey("T") Then er.Text = values("T").Replace(spec(1), " "c).Trim
+        If values.ContainsKey("I") Then er.ID = parseInt(values("I"))
+        If values.ContainsKey("S") Then er.SeqNo = parseInt(values("S"))
+        If values.ContainsKey("E") Then er.score = parseSng(values("E"))
+        addEntryToEntrant(ent, compClass, er)
+        sfnEntrant = ent
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Adds entries from image files with structured names: the user picks the medium (when more
+    ''' than one has a specification) and the files. For an entrant already in the competition the
+    ''' user chooses once per import to merge, replace their entries in that class, rename or stop.
+    ''' Names that cannot be decoded are listed at the end.
+    ''' </summary>
+    Friend Sub importSFNimages()
+        Dim media As List(Of clsMedium) = currComp.MediumList.FindAll(Function(m) m.SFNspec <> "")
+        If media.Count = 0 Then
+            MsgBox("No medium has a structured file name specification", MsgBoxStyle.Exclamation, appTitle)
+            Exit Sub
+        End If
+        currMedium = media(0)
+        If media.Count > 1 Then
+            Dim selectMedium As New frmSFNSelectMedium
+            selectMedium.lstMedia.Items.AddRange(media.ToArray)
+            If selectMedium.ShowDialog() <> DialogResult.OK Then Exit Sub
+            currMedium = selectMedium.medium
+        End If
+        Dim dlg As New OpenFileDialog With {.Multiselect = True, .CheckFileExists = True,
+            .Title = appTitle & " - select the image files", .Filter = "Images|*.jpg;*.jpeg;*.tif;*.tiff;*.png;*.bmp"}
+        If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
+
+        Dim undecoded As New List(Of String)
+        Dim answered As New Dictionary(Of String, String)
+        For Each fPath As String In dlg.FileNames
+            If Not decodeFileName(IO.Path.GetFileName(fPath)) Then
+                undecoded.Add(IO.Path.GetFileName(fPath))
+                Continue For
+            End If
+            Dim decodedName As String = sfnEntrant.ShortName
+            If Not answered.ContainsKey(decodedName) AndAlso currEntrantList.Exists(Function(en) en.ShortName = decodedName) Then
+                Dim exists As New frmSFNEntrantExists With {.entrant = sfnEntrant}
+                Select Case exists.ShowDialog()
+                    Case DialogResult.Cancel
+                        Exit For
+                    Case DialogResult.Yes
+                        ' Replace: the entrant's entries in this class go before the new ones come.
+                        Dim cls As clsClass = sfnEntrant.MediumList(0).ClassList(0)
+                        Dim old As clsEntrant = currEntrantList.Find(Function(en) en.ShortName = decodedName)
+                        Dim med As clsMedium = old.findMedium(cls.medium.Name)
+                        Dim oldCls As clsClass = If(med Is Nothing, Nothing, med.findClass(cls.Name))
+                        If oldCls IsNot Nothing Then
+                            For Each er In oldCls.EntryList.ToList
+                                er.delete(False)
+                            Next
+                        End If
+                End Select
+                ' A rename to an entrant already there hands that entrant back.
+                answered(decodedName) = exists.entrant.ShortName
+            End If
+            If answered.ContainsKey(decodedName) AndAlso answered(decodedName) <> decodedName Then
+                Dim n As String = answered(decodedName)
+                Dim sp As Integer = n.LastIndexOf(" "c)
+                sfnEntrant.FirstName = If(sp < 0, "", n.Substring(0, sp))
+                sfnEntrant.LastName = n.Substring(sp + 1)
+            End If
+            addSFNentrant(sfnEntrant, fPath)
+        Next
+        saveEntrantData(Nothing, Nothing)
+        If undecoded.Count > 0 Then
+            Dim list As New frmUndecodedEntries
+            For Each f In undecoded
+                list.addFile = f
+            Next
+            showForm(list, True)
+        End If
+    End Sub
+
+    Private Function sfnFailed(fileName As String, why As String) As Boolean
+        MsgBox("The file name " & fileName & " cannot be decoded: " & why, MsgBoxStyle.Exclamation, appTitle)
+        Return False
+    End Function
+
+    ''' <summary>
     ''' Needs ent to hold at least one medium, class and entry, because item 0 of each is read. Sets
     ''' the globals currEntrant, currClass and currEntry. Returns True when the user declines an
     ''' entry over the class limit, with nothing added. Returns False only when copyImageFile
@@ -69,7 +206,7 @@ Module SFNsupport
 
         ' update entry record
         With currEntry
-            .ID = currEntry.compClass.getNextEntryID.ToString
+            .ID = currEntry.compClass.nextEntryID.ToString
             .EntrantID = currEntrant.ID
             .isNew = False
         End With
@@ -113,7 +250,7 @@ Module SFNsupport
         End If
         ' An existing thumbnail is left as it is, even after the image has been replaced.
         If Not FileIO.FileSystem.FileExists(pathToThumbnail(er)) Then
-            makeThumbnail(er.imageFilePath, getThumbPath())  'make thumbnail in default thumbnail folder
+            makeThumbnail(er.imageFilePath, getThumbPath(), 100)  'make thumbnail in default thumbnail folder
         End If
         Return True
     End Function

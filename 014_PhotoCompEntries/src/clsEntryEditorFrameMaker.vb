@@ -2,7 +2,6 @@ Option Compare Text
 
 Imports System.Collections.Generic
 Imports System.IO
-Imports PhotoCompEntries.clsEntry
 Imports System.Windows.Forms
 Imports cmImage
 
@@ -217,7 +216,7 @@ Public Class clsEntryEditorFrameMaker
 		Dim pnlCommands As Panel = makePanelCommands(pnlData, cls)
 		Dim pnlImageFile As Panel = makePanelImageFile(pnlData, cls)
 
-		Dim fImage As New CMimage
+		Dim fImage As New cmImage.CMimage
 		With fImage
 			.Name = "cmImage"
 			.Size = New System.Drawing.Size(imagesize, imagesize)
@@ -863,7 +862,7 @@ nextMedium:
 				End If
 				.Controls("pnlImageFile").Controls("txtImageFile").Text = ""
 				.Controls("pnlImageFile").Controls("txtImageFile").Enabled = _allowNewImages
-				CType(frame.Controls("cmImage"), CMimage).Show("")
+				CType(frame.Controls("cmImage"), cmImage.CMimage).Show("")
 				.Controls("pnlCommands").Controls("cmdResize").Visible = False
 				.Controls("pnlImageFile").Controls("cmdSelect").Visible = _allowNewImages
 				CType(.Controls("pnlHavePrint").Controls("chkHavePrint"), CheckBox).Checked = False
@@ -888,7 +887,7 @@ nextMedium:
 		End If
 
 		With frame.Controls("pnlData")
-			.Controls("pnlEntrant").Controls("lblTitle").Text = er.entryClass.nameLit & " " & er.entryClass.medium(False) & " by " & er.entryClass.medium.parent.shortname
+			.Controls("pnlEntrant").Controls("lblTitle").Text = er.entryClass.nameLit & " " & er.entryClass.medium.nameLit(False) & " by " & er.entryClass.medium.parent.shortname
 			.Controls("pnlTitleDescription").Controls("txtTitleDescription").Text = er.Text
 			If .Controls("pnlTitleDescription").Controls("chkTitle") IsNot Nothing Then
 				CType(.Controls("pnlTitleDescription").Controls("chkTitle"), CheckBox).Checked = er.TextIsTitle
@@ -896,7 +895,7 @@ nextMedium:
 			If er.compClass.medium.hasImages Then
 				.Controls("pnlImageFile").Controls("txtImageFile").Text = er.ImageFileName
 				Dim s As String = getThumbnail(er)
-				CType(frame.Controls("cmImage"), CMimage).Show(s)
+				CType(frame.Controls("cmImage"), cmImage.CMimage).Show(s)
 				.Controls("pnlCommands").Controls("cmdResize").Visible = False
 				checkResize(frame)
 			End If
@@ -1178,7 +1177,7 @@ quit:
 
 			Call showTabsHaveEntries()
 		End If
-		Dim img As CMimage = frame.Controls("CMImage")
+		Dim img As cmImage.CMimage = frame.Controls("CMImage")
 		' Clearing the name detaches the image from the entry: its thumbnail is deleted and the
 		' file name and home path are emptied. The entry itself stays in the frame.
 		If sender.text.trim = "" Then
@@ -1272,7 +1271,7 @@ quit:
 			RemoveHandler .Controls("pnlData").Controls("pnlImageFile").Controls("txtImageFile").TextChanged, AddressOf txtImageFile_TextChanged
 			.Controls("pnlData").Controls("pnlImageFile").Controls("txtImageFile").Text = er.ImageFileName
 			AddHandler .Controls("pnlData").Controls("pnlImageFile").Controls("txtImageFile").TextChanged, AddressOf txtImageFile_TextChanged
-			CType(.Controls("cmImage"), CMimage).Show(getThumbnail(er))
+			CType(.Controls("cmImage"), cmImage.CMimage).Show(getThumbnail(er))
 			If er.Text = "" Then
 				er.Text = setTitle(er.imageFilePath, er)
 			End If
@@ -1413,7 +1412,7 @@ quit:
 
 				' The dialog gives a 1-based round, and changeClass takes a list index.
 				Call changeClass(er, classForm.newClass, classForm.round - 1)
-				CType(frame.Controls("cmImage"), CMimage).Show("")
+				CType(frame.Controls("cmImage"), cmImage.CMimage).Show("")
 			End If
 			classForm = Nothing
 

@@ -280,13 +280,16 @@ Friend Class clsProcessEntry
     ''' The entrant, medium and class must already exist.
     ''' </summary>
     Private Sub processSingleEntry(ByVal se As clsPTXTSingleEntry, ByVal entrantDirectory As IO.DirectoryInfo)
-        Dim med = findEntrantByID(se.eEntrant).findMedium(se.eMedium)
+        ' se.entry is looked up through se.entrant, so it is read once, before the removal below.
+        se.entrant = findEntrantByID(se.eEntrant)
+        Dim med = se.entrant.findMedium(se.eMedium)
         Dim cls = med.findClass(se.eClass)
+        Dim entry As clsEntry = se.entry
         If cls.EntryList.Find(Function(e) e.ID = se.eEntry) IsNot Nothing Then
-            cls.EntryList.Remove(se.entry)
+            cls.EntryList.Remove(entry)
         End If
-        cls.EntryList.Add(se.entry)
-        If med.hasImages Then copyImageFile(se.entry, entrantDirectory)
+        cls.EntryList.Add(entry)
+        If med.hasImages Then copyImageFile(entry, entrantDirectory)
     End Sub
 
     Private Sub copyImageFile(ByVal er As clsEntry, ByVal entryFolder As IO.DirectoryInfo)

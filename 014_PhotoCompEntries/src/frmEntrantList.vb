@@ -82,7 +82,7 @@ Public Class frmEntrantList
         totclass = 0
         For Each med As clsMedium In currComp.MediumList
             For Each cls As clsClass In med.ClassList
-                Call ee.setCellRC(-1, -1, cls.nameLit(False) & " " & cls.medium(False))
+                Call ee.setCellRC(-1, -1, cls.nameLit(False) & " " & cls.medium.nameLit(False))
                 totclass += 1
             Next
         Next

@@ -32,11 +32,11 @@ Public Class frmJudgeScores
                         Dim thisClass As clsClass = m.ClassList.Find(Function(c) c.Name = cls.Name)
                         If thisClass Is Nothing Then Continue For 'no entries for this class
                         For Each entry In thisClass.EntryList
-                            ' Ratings are added onto judgeScore, so it must be zeroed first or a
+                            ' Ratings are added onto the score, so it must be zeroed first or a
                             ' second export would add to the old total.
-                            entry.judgeScore = 0
+                            entry.score = 0
                             For r As Integer = 0 To reviewerIDList.Length - 1
-                                entry.judgeScore += entry.ReviewList(CInt(reviewerIDList(r) - 1)).Rating
+                                entry.score += entry.ReviewList(CInt(reviewerIDList(r) - 1)).Rating
                             Next
 
                             entryColl.Add(entry)
@@ -65,11 +65,11 @@ Public Class frmJudgeScores
                         Application.DoEvents()
                         If abort Then Return
 
-                        exporter.setCellRC(, "A", CObj(entry.ID))
+                        exporter.setCellRC(0, "A", CObj(entry.ID))
                         For r As Integer = 0 To reviewerIDList.Length - 1
                             exporter.setCell(entry.ReviewList(CInt(reviewerIDList(r) - 1)).Rating, , 0)
                         Next
-                        exporter.setCell(entry.judgeScore, , 0)
+                        exporter.setCell(entry.score, , 0)
 
 
                         progress(pgrBar)

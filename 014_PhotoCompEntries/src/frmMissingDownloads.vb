@@ -5,6 +5,10 @@ Public Class frmMissingDownloads
         Close()
     End Sub
 
+    Private Sub lnkShowAbout_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkShowAbout.LinkClicked
+        showAbout("")
+    End Sub
+
     Private Sub cmdExport_Click(sender As Object, e As EventArgs) Handles cmdExport.Click
         Dim writer As New outputWriter("Missing downloads", ".txt", "", "", False, "", False)
         ' The title heads the exported file, above the list.

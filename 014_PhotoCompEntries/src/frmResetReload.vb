@@ -1,6 +1,5 @@
 Option Explicit On
 
-Imports PhotoCompEntries.clsEntry
 
 ''' <summary>
 ''' Resets review data online and locally, clears reviewer setup and deletes online images, or in
@@ -86,7 +85,7 @@ Public Class frmResetReload
                         ' Clears ratings, scores, awards and hold-back so every entry looks
                         ' unreviewed.
                         entry.ReviewList.Clear()
-                        entry.judgeScore = 0
+                        entry.score = 0
                         entry.judgeScores.Clear()
                         entry.isHeldBack = False
                         entry.AwardList.Clear()

@@ -43,7 +43,7 @@ Public Class frmUpdateEntrant
             Me.Enabled = False
             ' The list box order must match currEntrantList order, because selection indexes
             ' straight into currEntrantList.
-            setSortKey({cskEntrantName})
+            clsEntrant.setSortKey({cskEntrantName})
             currEntrantList.Sort()
             lstEntrants.Items.Clear()
             Dim entrantIndex As Integer = -1

@@ -373,17 +373,17 @@ Public Class frmValidate
                         If club.entries(cls) < cls.MinClubEntries Then
                             setError(AddressOf showClubEntrants, CE,
                                  club.name & " has " & setPlural(club.entries(cls), "entry", "entries", True, False) & " in " & clsID() &
-                     " but the class minimum is " & cls.MaxClubEntries, "Choose entries to delete")
+                     " but the class minimum is " & cls.MinClubEntries, "Choose entries to delete")
                         End If
                         If club.entrants(cls) > cls.MaxClubEntrants Then
                             setError(AddressOf showClubEntrants, CE,
                                      club.name & " has entries from " & setPlural(club.entrants(cls), "entrant", "", True, False) & " in " & clsID() &
                          " but the class maximum is " & cls.MaxClubEntrants, "Choose entries to delete")
                         End If
-                        If club.entrants(cls) < cls.MaxClubEntrants Then
+                        If club.entrants(cls) < cls.MinClubEntrants Then
                             setError(AddressOf showClubEntrants, CE,
                                  club.name & " has entries from " & setPlural(club.entrants(cls), "entrant", "", True, False) & " in " & clsID() &
-                         " but the class minimum is " & cls.MaxClubEntrants, "Choose entries to delete")
+                         " but the class minimum is " & cls.MinClubEntrants, "Choose entries to delete")
                         End If
                     End If
                 Next
@@ -425,7 +425,7 @@ Public Class frmValidate
         ''' When the flag is True each entrant with entries counts once; when False their entries
         ''' are summed.
         ''' </summary>
-        Private Function count(cls As clsClass, entries As Boolean) As Boolean
+        Private Function count(cls As clsClass, entries As Boolean) As Integer
             Dim cnt As Integer = 0
             For Each entrant In Me.entrantList
                 Dim currMedium = entrant.findMedium(cls.medium.Name)
@@ -507,7 +507,7 @@ Public Class frmValidate
             Dim clubEntrant As New frmEditClubEntrants
             clubEntrant.clubname = .entOrClub.name
             currClass = .entClass
-            showForm(New frmEditClubEntrants, True)
+            showForm(clubEntrant, True)
         End With
     End Sub
     Private Sub showClassMismatch(target As Object)

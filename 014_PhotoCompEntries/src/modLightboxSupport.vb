@@ -7,6 +7,16 @@ Imports System.Windows.Forms
 ''' position, and lbSelectedElements should never hold an element twice.
 ''' </summary>
 Module modLightboxSupport
+    ''' <summary>
+    ''' What a lightbox click assigns (optLBAssign); the caption shows the matching mark.
+    ''' </summary>
+    Friend Enum LBASSIGNMENT
+        AWARD = 0
+        SCORE = 1
+        HELD = 2
+        RANK = 3
+        ACCEPT = 4
+    End Enum
     Public Delegate Sub lbSelectionClearedDelegate()
     Public Delegate Sub lbElemsSelectedDelegate(elem As clsLightBoxElement)
     Public Delegate Sub lbElemsDeSelectedDelegate(elem As clsLightBoxElement)

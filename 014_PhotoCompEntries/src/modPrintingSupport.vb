@@ -34,7 +34,6 @@ Module modPrintingSupport
     Private doc As PrintDocument
     Private userMargins As Margins
     Private printArea As Rectangle
-    Private ppea As PrintPageEventArgs
     Private changeToLandscape As Boolean = False
     Private currentPrintAction As PrintAction = PrintAction.PrintToFile
     Private suppressPrint As Boolean = False
@@ -266,6 +265,9 @@ Module modPrintingSupport
                                 If(ppea.PageSettings.Landscape, paBnd.X, paBnd.Y),
                                 If(ppea.PageSettings.Landscape, paBnd.Height, paBnd.Width),
                                 If(ppea.PageSettings.Landscape, paBnd.Width, paBnd.Height))
+        ' Where the printer reports no printable area (Mono), the whole page, already turned for
+        ' landscape, is taken instead; an empty area would leave no room for a single line.
+        If paBnd.IsEmpty Then pa = ppea.PageBounds
         ' Moves the origin back by the margin offset, and only preview adds the printable-area
         ' offset.
         gfx.TranslateTransform(If(currentPrintAction = PrintAction.PrintToPreview, pa.X, 0) - ppea.MarginBounds.X,
@@ -349,7 +351,7 @@ Module modPrintingSupport
                 End If
             End If
             Dim rect As Rectangle = printRect(x, yPos + 3, length, lineHeight * 2)
-            gfx.DrawString(txt, pFont, Brushes.Black, rect, sfmt)
+            gfx.DrawString(txt, pFont, Brushes.Black, rect, unclipped(sfmt))
             '   Find out how many lines the text required
             Dim chf As Integer = 0
             ' The line count found here sets how far yPos advances.
@@ -370,7 +372,7 @@ Module modPrintingSupport
 
         If pFont Is Nothing Then pFont = baseFont
         If rect.IsEmpty Then rect = printArea
-        gfx.DrawString(txt, pFont, Brushes.Black, printRect(printArea), sfmt)
+        gfx.DrawString(txt, pFont, Brushes.Black, printRect(printArea), unclipped(sfmt))
     End Sub
     Friend Sub printElement(pos As Single,
                         txt As String,
@@ -388,7 +390,7 @@ Module modPrintingSupport
         End If
         ' Text is inset 3 units inside the cell, while the box is drawn on the full cell.
         Dim rect As Rectangle = printRect(pos + 3, yPos + 3, length - 6, lineHeight - 6)
-        gfx.DrawString(txt, pFont, Brushes.Black, rect, sfmt)
+        gfx.DrawString(txt, pFont, Brushes.Black, rect, unclipped(sfmt))
         If box Then gfx.DrawRectangle(cellPen, printRect(pos, yPos, length, lineHeight))
     End Sub
     Friend Sub printBox(rect As Rectangle,
@@ -451,7 +453,7 @@ Module modPrintingSupport
         ' The page number adds one because endPage has not yet run for this page.
         Dim footer As String = Format(Now, "dddd d MMM yyyy 'at' H:mm") & " - Page " & (pagesPrinted + 1)
         Dim rect As Rectangle = printRect(3, footerY() + 3, printAreaWidth - 6, footerFont.GetHeight(gfx) + 6)
-        gfx.DrawString(footer, footerFont, Brushes.Black, rect, sfmt)
+        gfx.DrawString(footer, footerFont, Brushes.Black, rect, unclipped(sfmt))
     End Sub
     '   Returns y coord of a footer line counted up from the bottom. 0 = last
     Friend Function footerY(Optional ByVal lines As Integer = 0) As Integer
@@ -459,6 +461,15 @@ Module modPrintingSupport
         Dim lineHeight As Single = footerFont.GetHeight(gfx) + 6
         ' With a print-area height of 1000 and a line of 16, 0 gives 984 and 1 gives 968.
         Return printAreaHeight - (lineHeight * (lines + 1))
+    End Function
+    ''' <summary>
+    ''' Text is drawn unclipped: Mono's printer graphics drop every line of text drawn into a
+    ''' layout rectangle that is clipped.
+    ''' </summary>
+    Private Function unclipped(sfmt As StringFormat) As StringFormat
+        If sfmt Is Nothing Then sfmt = New StringFormat
+        sfmt.FormatFlags = sfmt.FormatFlags Or StringFormatFlags.NoClip
+        Return sfmt
     End Function
     Private Function printRect(rect As Rectangle) As Rectangle
         Return printRect(rect.X, rect.Y, rect.Width, rect.Height)

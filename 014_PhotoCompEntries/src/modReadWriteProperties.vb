@@ -59,7 +59,7 @@ Module modReadWriteProperties
     ''' </summary>
     Friend Function importFromXMLstring(ByVal str As String, Optional ByVal ignoreMissingSections As Boolean = False) As Boolean
         _ignoreMissingSections = ignoreMissingSections
-        Return importPropertiesFromString(str, AddressOf setPropertyTags, AddressOf setPropertyEndTags, optDebug, False)
+        Return importPropertiesFromString(str, AddressOf setPropertyTags, AddressOf setPropertyEndTags, "", optDebug)
     End Function
     ''' <summary>
     ''' Called for each opening tag. A section tag creates its record, takes the listed attributes

@@ -218,10 +218,10 @@ Public Class frmViewEntries
                                 ' shows as " 12*", and one without shows as "  12".
                                 .Rows(rr).Cells(cc).Value = IIf(e.rank > 0 And e.rank < 999, String.Format("{0,3}", e.formattedRank), "") : cc += 1
                             End If
-                            .Rows(rr).Cells(cc).Value = IIf(parseInt(e(cscScore)) > 0, String.Format("{0,4}", e.formattedScore & IIf(e.hasStar, "*", "")), "") : cc += 1
+                            .Rows(rr).Cells(cc).Value = IIf(parseInt(e(-1)) > 0, String.Format("{0,4}", e.formattedScore & IIf(e.hasStar, "*", "")), "") : cc += 1
                         End If
                         If Not imgCol Is Nothing Then
-                            cmImage.Show(e.getThumbnail.FullName, True)
+                            cmImage.Show(getThumbnail(e), True)
                             .Rows(rr).Cells(cc).Value = cmImage.Image : cc += 1
                         End If
                         setCell(rr, cc, e.entrant.LastName & " " & e.entrant.FirstName)

@@ -61,9 +61,12 @@ Public Class EntriesJobs
         Dim port As Integer = TestServer.freePort()
         optPCSServer = "localhost:" & port
         optUseHTTPS = False
-        Using server As Process = startWebEntryServer(web, port)
+        Dim server As Process = startWebEntryServer(web, port)
+        Try
             downloadEntrants(New Label, New Label, New ProgressBar, True)
-        End Using
+        Finally
+            server.Kill()
+        End Try
 
         Dim newDee As clsEntrant = currEntrantList.Single(Function(e) e.FirstName = "Dee")
         Assert.InRange(newDee.ID, 4, 99)
@@ -71,7 +74,8 @@ Public Class EntriesJobs
         Assert.Null(currEntrantList.Find(Function(e) e.FirstName = "Bob"))
         Assert.True(File.Exists(Path.Combine(site, "Entries", "Downloaded", "dee.xml")))
         Assert.True(File.Exists(Path.Combine(downloadBackupDirectory(newDee.emailID).FullName, "Entrant.pcse")))
-        Dim batch As String = Directory.GetFiles(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "IXRORIO", "Batch_Email")).Single
+        ' The batch folder is named with a backslash (IXRORIO\Batch_Email), which only MONO_IOMAP maps.
+        Dim batch As String = Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "B*", SearchOption.AllDirectories).Single
         Assert.Contains("R" & newDee.emailID, File.ReadAllText(batch))
     End Sub
 
@@ -129,11 +133,12 @@ Public Class EntriesJobs
         payOnly.PayPalRequestList.Add(New clsPayPalRequest(payOnly) With {.TXID = "T1"})
         currEntrantList.Add(payOnly)
         startMenu()
+        Dim listed As String() = Nothing
+        closeWhenShown(Of frmDuplicateEntrants)(Sub(f) listed = f.dgvResults.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("colID").Value)).ToArray)
 
         Assert.True(checkDuplicates(currEntrantList, New Label, True))
 
-        Dim shown As frmDuplicateEntrants = Application.OpenForms.OfType(Of frmDuplicateEntrants).Single
-        Assert.Equal({"1", "8"}, shown.dgvResults.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("colID").Value)))
+        Assert.Equal({"1", "8"}, listed)
         Assert.DoesNotContain(payOnly, currEntrantList)
         Assert.Equal(5, currEntrantList.Find(Function(e) e.FirstName = "Bob").FeePaid)
     End Sub
@@ -163,15 +168,7 @@ Public Class EntriesJobs
         Application.DoEvents()
         Dim row As DataGridViewRow = validate.dgvIssues.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colIssue").Value).Contains("does not exist"))
         Dim opened As frmEntry = Nothing
-        Dim closer As New Timer With {.Interval = 100}
-        AddHandler closer.Tick, Sub()
-                                    opened = Application.OpenForms.OfType(Of frmEntry).FirstOrDefault
-                                    If opened IsNot Nothing Then
-                                        closer.Stop()
-                                        opened.Close()
-                                    End If
-                                End Sub
-        closer.Start()
+        closeWhenShown(Of frmEntry)(Sub(f) opened = f)
         GetType(frmValidate).GetMethod("dgvIssues_CellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).
             Invoke(validate, {validate.dgvIssues, New DataGridViewCellEventArgs(0, row.Index)})
 
@@ -188,8 +185,15 @@ Public Class EntriesJobs
         importPastEntrants()
     End Sub
 
-    ''' <summary>The launcher's work behind the licence screen: the menu shown in the main window.</summary>
+    ''' <summary>
+    ''' The launcher's work behind the licence screen: the menu shown in the main window. An open
+    ''' competition is made the most recent one, so the menu opens it again.
+    ''' </summary>
     Private Function startMenu() As frmAction
+        If currComp IsNot Nothing Then
+            RecentCompList.Clear()
+            RecentCompList.Add(New clsRecentComp(Nothing) With {.Path = currComp.CompFilePath, .Name = currComp.Name})
+        End If
         Dim main As New Form
         main.Show()
         Dim menu As New frmAction
@@ -197,6 +201,22 @@ Public Class EntriesJobs
         Application.DoEvents()
         Return menu
     End Function
+
+    ''' <summary>
+    ''' A screen that waits until it is closed is closed as soon as it shows, after found has read it.
+    ''' </summary>
+    Private Sub closeWhenShown(Of T As Form)(found As Action(Of T))
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub()
+                                    Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault
+                                    If f IsNot Nothing Then
+                                        closer.Stop()
+                                        found(f)
+                                        f.Close()
+                                    End If
+                                End Sub
+        closer.Start()
+    End Sub
 
     Private Function startWebEntryServer(dataFolder As String, port As Integer) As Process
         Dim exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "WebEntryServer", "bin", "Debug", "net48", "WebEntryServer.exe"))

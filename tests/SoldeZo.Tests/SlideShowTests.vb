@@ -39,13 +39,7 @@ Public Class SlideShowTests
         RecentCompList.Clear()
         modMachineSpecific_Options.setDefaults()
         inProcess = False
-        ' A message box would wait for ever: it fails the test instead
-        whileModal(Function()
-                       Dim box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "MessageBoxForm")
-                       If box Is Nothing Then Return False
-                       box.Close()
-                       Throw New Xunit.Sdk.XunitException("message box shown")
-                   End Function)
+        failOnMessageBox()
         Dim main As New Form
         main.Show()
         Dim frm As New frmAction
@@ -58,6 +52,16 @@ Public Class SlideShowTests
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub() If answer() Then t.Stop()
         t.Start()
+    End Sub
+
+    ''' <summary>A message box would wait for ever: it fails the test instead.</summary>
+    Private Sub failOnMessageBox()
+        whileModal(Function()
+                       Dim box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "MessageBoxForm")
+                       If box Is Nothing Then Return False
+                       box.Close()
+                       Throw New Xunit.Sdk.XunitException("message box shown")
+                   End Function)
     End Sub
 
     ''' <summary>Answers the next file dialog with fPath.</summary>
@@ -96,7 +100,7 @@ Public Class SlideShowTests
         Assert.Equal(1, frm.cboSeq.SelectedIndex)
         frm.cboSlideShow.SelectedIndex = 1
         Assert.True(frm.chkPDIonly.Checked)
-        ' A new show from the PDI-only switch: the print class is left out
+        ' Ticking PDI only rebuilds the classes with the print class left out
         frm.chkPDIonly.Checked = False
         frm.chkPDIonly.Checked = True
         Assert.Equal({True, True, False}, ticks(frm, frm.colShowOthers))
@@ -224,6 +228,7 @@ Public Class SlideShowTests
         er.ReviewList.Add(New clsReview(er) With {.Rating = 4})
         exportProperties(currEntrantList, comp.entrantsFilePath, False, False, False)
 
+        failOnMessageBox()
         CompetitionList.Clear() : EntrantList.Clear()
         Assert.True(importProperties(comp.CompFilePath))
         Assert.True(importProperties(comp.entrantsFilePath))

@@ -1,0 +1,5 @@
+''' <summary>
+''' Modeless notice shown while checkUpdateEmail changes the organisation's mail forwarding.
+''' </summary>
+Public Class frmWarnEmailUpdate
+End Class
