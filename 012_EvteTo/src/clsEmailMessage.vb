@@ -315,7 +315,7 @@ Public Class clsEmailMessage
     
     private shared sub checkLog
         'clear out old log entries
-        If EmailLogFile <> "" andAlso FileIO.FileSystem.FileExists(EmailLogFile)  AndAlso EmailLogRetireAt <> 0 then
+        If EmailLogFile <> "" andAlso FileIO.FileSystem.FileExists(EmailLogFile) then
             Dim Lines As String()
             ' SyncLock on a Mutex object only excludes threads of this process. Cross-process
             ' exclusion comes from WaitOne in writelogMessage.

@@ -20,8 +20,8 @@ Public Class VelraRiaTests
         Dim velraRiaFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "IXRORIO")
         Directory.CreateDirectory(velraRiaFolder)
         File.WriteAllText(Path.Combine(root, "email.log"), "")
-        File.WriteAllText(Path.Combine(velraRiaFolder, "EmailSettings.xml"),
-                          File.ReadAllText(appCommonFolder("EmailSettings.xml")).Replace("<EmailHost>", "<EmailLogRetireAt>30</EmailLogRetireAt><EmailHost>"))
+        File.WriteAllText(appCommonFolder("EmailSettings.xml"), File.ReadAllText(appCommonFolder("EmailSettings.xml")).Replace("<EmailHost>", "<EmailLogRetireAt>30</EmailLogRetireAt><EmailHost>"))
+        File.Copy(appCommonFolder("EmailSettings.xml"), Path.Combine(velraRiaFolder, "EmailSettings.xml"))
         makeCompetition(Path.Combine(root, "comp"))
         currComp.PCSEntryFTPUserID = "club"
         currComp.save()
@@ -32,12 +32,7 @@ Public Class VelraRiaTests
     End Function
 
     Private Function newSink() As TestServer
-        ' The mailbox handler makes its maildir only where no folder is yet.
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "vr-mail-" & Guid.NewGuid.ToString("N"))
-        For Each d As String In {"tmp", "new", "cur"}
-            Directory.CreateDirectory(Path.Combine(folder, d))
-        Next
-        Return TestServer.smtpSink(folder)
+        Return TestServer.smtpSink(Path.Combine(Path.GetTempPath(), "vr-mail-" & Guid.NewGuid.ToString("N")))
     End Function
 
     Private Function waitFor(done As Func(Of Boolean)) As Boolean
@@ -87,6 +82,9 @@ Public Class VelraRiaTests
                 End Try
                 Thread.Sleep(200)
             Next
+            ' From here on as VelraRia, started with no argument (frmStart)
+            appGroup = "IXRORIO"
+            settingsPath = ""
             diBatchFolder = batchFolder()
             batchList.Clear()
             batchList.AddRange(diBatchFolder.GetFiles())
@@ -106,9 +104,7 @@ Public Class VelraRiaTests
                 Assert.Contains("To: bob@example.org", sink.mails()(0))
                 Assert.Equal(toDelete, rows.Cast(Of DataGridViewRow).Single().Tag)
 
-                ' The confirmation box is answered Yes as soon as it opens.
-                Using answer As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
-                    AddHandler answer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.DialogResult = DialogResult.Yes)
+                Using New DialogAnswers("Yes")
                     clickCell(frm, "colDelete", 0)
                 End Using
                 Assert.False(File.Exists(toDelete))
@@ -116,6 +112,34 @@ Public Class VelraRiaTests
                 ' With no batch left the list closes.
                 Assert.True(frm.IsDisposed OrElse Not frm.Visible)
             End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ABatchWithItsOwnTextSendsItLineByLineWithTheAttachment()
+        Using sink As TestServer = newSink()
+            Dim root As String = setUp(sink)
+            optProgramFilesFolder = Path.Combine(root, "none")
+            Dim attachment As String = Path.Combine(root, "Rules.txt")
+            File.WriteAllText(attachment, "rules")
+            Try
+                sendBatchEmails("general", New List(Of String) From {currEntrantList(2).emailID}, "Hello %FirstName" & vbCrLf & "Results soon",
+                                "News from %Competition", New List(Of String) From {attachment})
+            Catch ex As ComponentModel.Win32Exception
+            End Try
+            appGroup = "IXRORIO"
+            settingsPath = ""
+            diBatchFolder = batchFolder()
+
+            Using frm As New frmProgress With {.fiBatch = diBatchFolder.GetFiles().Single()}
+                frm.Show()
+                Assert.True(waitFor(Function() sink.mails().Count = 1 AndAlso diBatchFolder.GetFiles().Length = 0))
+            End Using
+            Dim mail As String = sink.mails().Single()
+            Assert.Contains("To: cy@example.org", mail)
+            Assert.Contains("Subject: News from Test Salon", mail)
+            Assert.Contains("Hello Cy<br>Results soon", mail)
+            Assert.Contains("Rules.txt", mail)
         End Using
     End Sub
 
