@@ -63,8 +63,9 @@ Public Class frmAction
     Private Sub cmdFinish_Click(sender As Object, e As EventArgs) Handles cmdFinish.Click
 
         saveCompetitionData()
-        ' The awards library is exported through the first award, so nothing is exported when the
-        ' list is empty.
+        ' The awards library is exported through its holder, which is made when the first awards are
+        ' defined on a machine that has no library yet. Nothing is exported when there are none.
+        If AwardsList.Count = 0 AndAlso allAwardsList.Count > 0 Then AwardsList.Add(New clsAwards)
         If AwardsList.Count > 0 Then
             AwardsList(0).exportAwardsLibrary()
         End If
@@ -97,21 +98,23 @@ Public Class frmAction
         End If
     End Sub
     Private Function createNewComp() As Boolean
+        Dim oldComp As clsCompetition = currComp
+        Dim oldEntrants As List(Of clsEntrant) = currEntrantList
         If Not makeNewComp("") Then
             Return False
         End If
         enableForm(True)
-        ' Add to recent list
+        ' Add to recent list: it goes to the top of the combo and is selected there.
         addToRecentCompList(currComp)
-        With cboComps
-            .Items.Add(RecentCompList(0))
-            .SelectedIndex = 0
-        End With
+        ' An exhibition made from the previous one offers its entrants as past entrants.
+        If appIsExhibition AndAlso Not oldComp.isTemplate AndAlso oldEntrants IsNot Nothing AndAlso oldEntrants.Count > 0 Then
+            updatePastEntrants(oldComp, oldEntrants)
+        End If
         Return True
     End Function
     Private Sub cmdOptions_Click(sender As Object, e As EventArgs) Handles cmdOptions.Click
         Dim frmOptionsBase As New frmUpdateOptionsBase
-        frmUpdateOptionsBase.optionsForm = New frmBelneNiaOptions
+        frmOptionsBase.optionsForm = New frmBelneNiaOptions
         showForm(frmOptionsBase, True)
         lblDebug.Visible = optDebug
         buildRecentCompsCombo()

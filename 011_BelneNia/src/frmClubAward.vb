@@ -14,7 +14,7 @@ Public Class frmClubAward
     End Property
     Private Sub frmClubAward_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If Not optDebug Then _
-            Me.Text = "Add or update an award  for " & currClass.nameLit(False) & " " & currMedium(False)
+            Me.Text = "Add or update an award  for " & currClass.nameLit(False) & " " & currMedium.NameLit(False)
 
         Me.txtName.Text = _awd.Name
         ' 99 and 0 both mean no limit and show as blank.

@@ -50,7 +50,7 @@ Public Class frmRemoveOldComp
                     errMsg = "No currcomp"
                 Else
                     With currComp
-                        errMsg = .Name & " " & .IXRORIOEntryFTPUserID
+                        errMsg = .Name & " " & .PCSEntryFTPUserID
                     End With
                 End If
 

@@ -5,7 +5,7 @@ Public Class frmUpdateCompAwards
     Private tempAwardList As New List(Of clsAward)
     Private Sub frmUpdateCompAwards_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If Not optDebug Then
-            Me.Text = "Update the awards for " & currClass.nameLit & " " & currMedium(False)
+            Me.Text = "Update the awards for " & currClass.nameLit & " " & currMedium.NameLit(False)
         End If
         ' Set before cloneAwards sorts the working list.
         clsAward.setSortKey(cskAwardSeq)

@@ -46,7 +46,7 @@ Public Class frmUpdateJudge
         Call isInvalid(txtJudgeEmail.Text, "Email address", True, False, False, Nothing, Nothing, Nothing, Nothing, True, False, False, False, False, False)
         ' The judge is written only when hasError is False. Otherwise the dialog stays open and
         ' the judge is unchanged.
-        If Not hasError() Then
+        If Not hasError Then
             With _judge
             ' Only a new judge with an empty ID takes the next ID, so an edited judge keeps
             ' theirs.

@@ -352,7 +352,7 @@ Partial Class frmUpdateOrgDataPhotoComp
         '
         Me.lblPhotographerPattern.AutoSize = True
         Me.lblPhotographerPattern.Location = New System.Drawing.Point(209, 56)
-        Me.lblPhotographerPattern.Name = "lblPhotographerPattern"
+        Me.lblPhotographerPattern.Name = "lblEntrantPattern"
         Me.lblPhotographerPattern.Size = New System.Drawing.Size(41, 13)
         Me.lblPhotographerPattern.TabIndex = 6
         Me.lblPhotographerPattern.Text = "Pattern"
@@ -370,7 +370,7 @@ Partial Class frmUpdateOrgDataPhotoComp
         '
         Me.lblPhotographerOption.AutoSize = True
         Me.lblPhotographerOption.Location = New System.Drawing.Point(7, 56)
-        Me.lblPhotographerOption.Name = "lblPhotographerOption"
+        Me.lblPhotographerOption.Name = "lblEntrantOption"
         Me.lblPhotographerOption.Size = New System.Drawing.Size(41, 13)
         Me.lblPhotographerOption.TabIndex = 4
         Me.lblPhotographerOption.Text = "Entrant"
@@ -398,7 +398,7 @@ Partial Class frmUpdateOrgDataPhotoComp
         Me.cboPhotographerPattern.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboPhotographerPattern.FormattingEnabled = True
         Me.cboPhotographerPattern.Location = New System.Drawing.Point(256, 53)
-        Me.cboPhotographerPattern.Name = "cboPhotographerPattern"
+        Me.cboPhotographerPattern.Name = "cboEntrantPattern"
         Me.cboPhotographerPattern.Size = New System.Drawing.Size(119, 21)
         Me.cboPhotographerPattern.TabIndex = 7
         '
@@ -407,7 +407,7 @@ Partial Class frmUpdateOrgDataPhotoComp
         Me.cboPhotographerOption.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboPhotographerOption.FormattingEnabled = True
         Me.cboPhotographerOption.Location = New System.Drawing.Point(84, 53)
-        Me.cboPhotographerOption.Name = "cboPhotographerOption"
+        Me.cboPhotographerOption.Name = "cboEntrantOption"
         Me.cboPhotographerOption.Size = New System.Drawing.Size(119, 21)
         Me.cboPhotographerOption.TabIndex = 5
         '

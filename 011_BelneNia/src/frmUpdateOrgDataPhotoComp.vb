@@ -122,7 +122,9 @@ Public Class frmUpdateOrgDataPhotoComp
                 optClubAddress = s
             End If
             optClubHomeCountry = cboCountry.Text
-            getClub(cboClubs.Text, txtClubCode.Text, cboCountry.Text).Code = txtClubCode.Text
+            ' The club becomes currClub, so the code check on leaving the form accepts its own code.
+            currClub = getClub(cboClubs.Text, txtClubCode.Text, cboCountry.Text)
+            currClub.Code = txtClubCode.Text
             ' Stores "" when the local zone is chosen, matching the empty-means-local rule on
             ' Load.
             optClubTimeZone = IIf(cboTimeZone.Text = TimeZoneInfo.Local.Id, "", cboTimeZone.SelectedItem.id)
@@ -230,7 +232,7 @@ Public Class frmUpdateOrgDataPhotoComp
     End Sub
 
     Private Sub cboPhotographerOption_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboPhotographerOption.SelectedIndexChanged
-        setSequencePhotographerOption(grpDefaultSeq.Controls)
+        setSequenceEntrantOption(grpDefaultSeq.Controls)
     End Sub
 
     Private Sub cboEntryOption_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboEntryOption.SelectedIndexChanged

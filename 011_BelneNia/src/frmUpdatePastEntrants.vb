@@ -99,7 +99,7 @@ Public Class frmUpdatePastEntrants
                 currEntrant = pastEntrantList.Item(rx)              'set the entrant whose row cell was clicked
                 If currEntrant IsNot Nothing Then
                     Dim frm As New frmUpdatePastEntrant
-                    showForm(frm)
+                    showForm(frm, True)
                     ' The entrant form answers No to mean "remove this entrant". Any other result
                     ' keeps the entrant and shows its edits.
                     If frm.DialogResult = System.Windows.Forms.DialogResult.No Then
@@ -114,7 +114,7 @@ Public Class frmUpdatePastEntrants
     Private Sub cmdAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         currEntrant = New clsEntrant(Nothing)                                   'create a new entrant
         Dim frm As New frmUpdatePastEntrant
-        showForm(frm)
+        showForm(frm, True)
         If frm.DialogResult = System.Windows.Forms.DialogResult.OK Then
             pastEntrantList.Add(currEntrant)                                    'add the new entrant to the list
             setPastEntrants()
@@ -170,7 +170,7 @@ Public Class frmUpdatePastEntrants
                     ' The form gets the same list object and may replace it, so the result is read
                     ' back once the form closes.
                     frm.pastEntrantList = Me.pastEntrantList                                                'copy this list so the defaults are not recreated
-                    showForm(frm)
+                    showForm(frm, True)
                     Me.pastEntrantList = frm.pastEntrantList                                                'copy the new list
                 End If
                 setPastEntrants()
@@ -185,7 +185,7 @@ Public Class frmUpdatePastEntrants
         ' this form's list.
         frm.pastEntrantList = Me.pastEntrantList
 
-        showForm(frm)
+        showForm(frm, True)
         setPastEntrants()
     End Sub
 
@@ -294,7 +294,7 @@ Public Class frmUpdatePastEntrants
 
                 .write(ent.Email & sep)
                 For i As Integer = 1 To 5
-                    .write(ent(i).Replace(sep, " ") & sep)
+                    .write(ent(i, 5, False).Replace(sep, " ") & sep)
                 Next
                 .write(ent.Country & sep)
                 .write(ent.Phone & sep)
