@@ -750,8 +750,8 @@ Public Class clsEntrant : Inherits clsEntrantBase : Implements IComparable(Of cl
                 '... apply discount, if any
                 If .MemberDiscount > 0 AndAlso isMember Then baseFee = Math.Round(baseFee * (1 - .MemberDiscount / 100), 2)
 
-                '... apply age-related discount, if any
-                If .AgeDiscount > 0 Then baseFee = baseFee * (1 - .AgeDiscount / 100)
+                '... apply age-related discount, if any: to entrants under the age limit
+                If .AgeDiscount > 0 AndAlso Not OverAgeLimit Then baseFee = baseFee * (1 - .AgeDiscount / 100)
 
                 '... round baseFee down if less than 10-pence 'cos of conversion
                 If baseFee < 0.1 Then baseFee = 0

@@ -21,7 +21,7 @@ Public Class clsEntrantBase
     Public Overridable Property ResultsEmail As String = ""
     Public Overridable Property ResultsEmailSfx As String = ""
     Public Overridable Property MemberAlias As String = ""
-    Public Overridable Property ClubName As String = "cLitClubUnknown"
+    Public Overridable Property ClubName As String = cLitClubUnknown
     Public Overridable Property IsLocalMember As Boolean = False
     Public Overridable Property MembershipNumber As String = ""
     Public Overridable Property IsPaidUp As Boolean = False
@@ -412,7 +412,7 @@ Public Class clsEntrantBase
             If _Honours <> "" Then .WriteElementString("Honours", xmlExportObject("Honours", _Honours))
             ' Defaults are never written, and a missing element leaves the property at its
             ' declared default on reading. Each skip value here (1/1/1900, "EN", "PP", "M", "D",
-            ' "cLitClubUnknown", 0, False) must stay equal to its property's initial value, or the
+            ' cLitClubUnknown, 0, False) must stay equal to its property's initial value, or the
             ' value read back will change. Under Option Compare Text these tests ignore case, so
             ' "en" is not written and reads back as "EN".
             If _DateOfBirth <> #1/1/1900# Then .WriteElementString("DateOfBirth", xmlExportObject("DateOfBirth", _DateOfBirth.ToString("d-MM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)))
@@ -426,7 +426,7 @@ Public Class clsEntrantBase
             If _ResultsEmail <> "" Then .WriteElementString("ResultsEmail", xmlExportObject("ResultsEmail", _ResultsEmail))
             If _ResultsEmailSfx <> "" Then .WriteElementString("ResultsEmailSfx", xmlExportObject("ResultsEmailSfx", _ResultsEmailSfx))
             If _MemberAlias <> "" Then .WriteElementString("MemberAlias", xmlExportObject("MemberAlias", _MemberAlias))
-            If _ClubName <> "cLitClubUnknown" Then .WriteElementString("ClubName", xmlExportObject("ClubName", _ClubName))
+            If _ClubName <> cLitClubUnknown Then .WriteElementString("ClubName", xmlExportObject("ClubName", _ClubName))
             ' Boolean flags are written as the literal "True" without passing through
             ' xmlExportObject, and only when set. An overridden xmlExportObject never sees them.
             If _IsLocalMember Then .WriteElementString("IsLocalMember", "True")

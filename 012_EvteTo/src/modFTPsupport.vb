@@ -93,9 +93,10 @@ Module modFTPsupport
 
         Using client As FtpClient = ftp()
             Dim list As String = ""
-            ' The names are joined with no separator, and an empty folder yields "".
+            ' The names are separated by "/", as the callers split them, and an empty folder
+            ' yields "".
             For Each dir As String In client.GetNameListing(reformFTPaddress(path))
-                list &= dir
+                list &= IIf(list = "", "", "/") & dir
             Next
             Return list
         End Using

@@ -332,8 +332,10 @@ Module modFormControl
                 Dim minWidth As Integer = IIf(.MinimumSize.Width > 0, .MinimumSize.Width, .Width)
                 Dim minHeight As Integer = IIf(.MinimumSize.Height > 0, .MinimumSize.Height, .Height)
 
-                mainForm.MinimumSize = New Size(minWidth + mainformBorder.Width, minHeight + mainformBorder.Height)
+                ' The maximum is cleared first: Mono also clears the minimum when the maximum is set to
+                ' (0, 0) after it.
                 mainForm.MaximumSize = New Size(0, 0)  'allow mainform to be resized
+                mainForm.MinimumSize = New Size(minWidth + mainformBorder.Width, minHeight + mainformBorder.Height)
                 mainForm.SizeGripStyle = SizeGripStyle.Show
             End If
 

@@ -4,6 +4,78 @@ Option Explicit On
 
 Imports System.Collections.Generic
 
+Public Class clsLeague
+    Inherits clsLeagueBase
+    Implements IComparable(Of clsLeague)
+
+    Public Sub New(Optional ByVal parent As Object = Nothing)
+        MyBase.New(parent)
+    End Sub
+
+    ''' <summary>
+    ''' Loads each league competition that has a file (a missing one asks whether to go on, see
+    ''' useStoredComp) and adds a class spec named "Medium:Class" for every class not yet listed.
+    ''' Returns False when the user stops. Runs on currLeague, which the league classes read.
+    ''' The league entrants, aliases, class moves and member exclusions are not built here yet.
+    ''' </summary>
+    Friend Function buildLeague() As Boolean
+        For Each lComp As clsLeagueComp In LeagueCompList
+            If lComp.Path <> "" AndAlso FileIO.FileSystem.FileExists(lComp.Path) AndAlso importLeagueCompetition(lComp.Path) Then
+                For Each med As clsMedium In currComp.MediumList
+                    For Each cls As clsClass In med.ClassList
+                        If LeagueClassSpecList.Find(Function(s) s.Name = cls.leagueClassName) Is Nothing Then
+                            LeagueClassSpecList.Add(New clsLeagueClassSpec(Me) With {.Name = cls.leagueClassName})
+                        End If
+                        lComp.getLeagueClass(cls)
+                    Next
+                Next
+            ElseIf Not lComp.useStoredComp() Then
+                Return False
+            End If
+        Next
+        LeagueClassSpecList.Sort()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Builds the league and gives each competition its list of classes for the report. The
+    ''' per-class scores, points and entries of the entrants are not worked out here yet.
+    ''' </summary>
+    Friend Function buildResults() As Boolean
+        If Not buildLeague() Then Return False
+        For Each lComp As clsLeagueComp In LeagueCompList
+            lComp.lClsList = New List(Of clsLeagueClass)
+            For Each lCls As clsLeagueClass In lComp.LeagueClassList
+                If lCls.Spec IsNot Nothing AndAlso Not lCls.Spec.Ignore Then lComp.getlcls(lCls.Name)
+            Next
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The league entrant known by this name, or by it as an alias (Aname); Nothing if none.
+    ''' </summary>
+    Friend Function findAliasEntrant(ByVal aName As String) As clsLeagueEntrant
+        Return LeagueEntrantList.Find(Function(e) e.FirstName & " " & e.LastName = aName OrElse (e.Aname <> "" AndAlso e.Aname = aName))
+    End Function
+#Region "sort"
+    Public Function SortKey()
+        Return Name
+    End Function
+    Public Overrides Function ToString() As String
+        Return SortKey()
+    End Function
+    Function CompareTo(ByVal other As clsLeague) As Integer _
+        Implements IComparable(Of clsLeague).CompareTo
+        If SortKey() = other.SortKey() Then
+            Return 0 ' equal 
+        Else
+            Return IIf(other.SortKey() > SortKey(), -1, 1) ' ascending
+        End If
+    End Function
+#End Region
+End Class
+
 Public Class clsLeagueAward
     Inherits clsLeagueAwardBase
     Implements IComparable(Of clsLeagueAward)

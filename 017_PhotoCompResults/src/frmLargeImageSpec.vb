@@ -273,7 +273,8 @@ Public Class frmLargeImageSpec
                 gr.DrawString(seqString, fs, Brushes.White, r2, sf2) '   place the seq number
             End If
             gr.Dispose()
-            Dim destPath As String = HTMLImageFolder & "\" & er.largeHTMLImage & ""
+            ' Path.Combine, as Bitmap.Save under Mono takes a backslash as part of the file name.
+            Dim destPath As String = Path.Combine(HTMLImageFolder, er.largeHTMLImage)
             Dim encoderParams As System.Drawing.Imaging.EncoderParameters = Nothing
             ' The quality parameter is built only for JPEG output. Other formats save with no
             ' encoder parameters.

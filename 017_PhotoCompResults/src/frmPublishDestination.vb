@@ -85,8 +85,9 @@ Public Class frmPublishDestination
         If Not nodeList Is Nothing Then
             For index As Integer = 0 To nodeList.Length - 1
                 ' An entry with no extension is taken as a folder and listed recursively; files
-                ' are skipped. A failed sub-listing aborts the whole tree.
-                If System.IO.Path.GetExtension(nodeList(index)) = "" Then
+                ' are skipped, and so is the one empty entry of an empty folder. A failed
+                ' sub-listing aborts the whole tree.
+                If nodeList(index) <> "" AndAlso System.IO.Path.GetExtension(nodeList(index)) = "" Then
                     Dim nextNode As TreeNode
                     nextNode = currNode.Nodes.Add(nodeList(index))
                     If Not buildFolderTree(nextNode, elemPath & "/" & nodeList(index)) Then

@@ -77,7 +77,7 @@ Public Class frmPublishResults
         Me.Cursor = Cursors.WaitCursor
         If buildOutput() Then
 
-            If compToPrint.Count = 0 Then
+            If outputCount() = 0 Then
                 MsgBox("No matching entries found", vbOKOnly, appTitle)
             Else
                 Call initExport()
@@ -210,13 +210,19 @@ Public Class frmPublishResults
 
 
         End If
-        If compToPrint.Count = 0 Then
+        If outputCount() = 0 Then
             MsgBox("No matching entries found", vbOKOnly, appTitle)
             Return False
         Else
             Return True
         End If
 
+    End Function
+    ''' <summary>
+    ''' The lines of the report: the entrants in totals mode, otherwise the entries.
+    ''' </summary>
+    Private Function outputCount() As Integer
+        Return If(entrantsToOutput Is Nothing, compToPrint.Count, entrantsToOutput.Count)
     End Function
     Private Sub chkTotScore_CheckedChanged(sender As Object, e As EventArgs) Handles chkTotScore.CheckedChanged
         ' Totals mode disables the per-entry elements but keeps their checked state, which is

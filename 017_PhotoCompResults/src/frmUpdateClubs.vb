@@ -16,11 +16,13 @@ Public Class frmUpdateClubs
     End Sub
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
+        ' frmUpdateClub works on currClub: Nothing adds a club, which it leaves in currClub.
+        currClub = Nothing
         Dim frm As New frmUpdateClub
         ' A row is added only when the dialog was not cancelled.
         If showForm(frm, True) <> DialogResult.Cancel Then
             Dim nrw = dgvClubs.Rows.Add
-            dgvClubs.Rows(nrw).Tag = frm.club
+            dgvClubs.Rows(nrw).Tag = currClub
             setRow(dgvClubs.Rows(nrw), dgvClubs.Rows(nrw).Tag)
             resizeToList(Me, 0)
         End If
@@ -29,7 +31,8 @@ Public Class frmUpdateClubs
     Private Sub cmdUpdate_Click(sender As Object, e As EventArgs) Handles cmdUpdate.Click
         ' This needs a selected row. The Update button is enabled only after a cell click on a
         ' data row, because row index -1 is the header.
-        Dim frm As New frmUpdateClub With {.club = dgvClubs.SelectedRows(0).Tag}
+        currClub = dgvClubs.SelectedRows(0).Tag
+        Dim frm As New frmUpdateClub
         showForm(frm, True)
         ' The row is redrawn from its Tag whatever the dialog result was.
         setRow(dgvClubs.SelectedRows(0), dgvClubs.SelectedRows(0).Tag)

@@ -5,6 +5,27 @@ Module modLeague
     Friend leagueComp As clsCompetition
 
     ''' <summary>
+    ''' The leagues file in the family folder: one Leagues section holding every league and the
+    ''' name of the one used last.
+    ''' </summary>
+    Friend Function leaguesFilePath() As String
+        Return appFamilyFolder("Leagues.xml")
+    End Function
+
+    ''' <summary>
+    ''' Reads the leagues file into LeaguesList, which always ends with one clsLeagues to add to.
+    ''' </summary>
+    Friend Sub importLeagues()
+        LeaguesList.Clear()
+        If FileIO.FileSystem.FileExists(leaguesFilePath()) Then importProperties(leaguesFilePath(), False)
+        If LeaguesList.Count = 0 Then LeaguesList.Add(New clsLeagues(Nothing))
+    End Sub
+
+    Friend Sub exportLeagues()
+        exportProperties(LeaguesList, leaguesFilePath(), False, False, False)
+    End Sub
+
+    ''' <summary>
     ''' Set up by publishLeague and used by the write helpers below; they only hold valid objects
     ''' during a publish.
     ''' </summary>
@@ -243,6 +264,49 @@ Module modLeague
             Return score
         End If
 
+    End Function
+
+    ''' <summary>
+    ''' The report rows that frmPublishLeague sends to the printer, class by class.
+    ''' </summary>
+    Friend leagueToPrint As New List(Of clsLeagueReportEntrant)
+    Private leaguePrintIndex As Integer = 0
+    Private printedReport As clsLeagueReport = Nothing
+
+    ''' <summary>
+    ''' Lays out one page of leagueToPrint: a heading for each class (report), then rank, result,
+    ''' entries and name for each entrant with entries.
+    ''' </summary>
+    Friend Function leaguePrintPage(ByVal gfx As Graphics) As Boolean
+        If firstPage Then
+            leaguePrintIndex = 0
+            printedReport = Nothing
+            printLine(currLeague.Name, -1, headerFont, 0, StringAlignment.Center)
+        End If
+        Dim lastLine As Single = footerY() - lineHeight * 2
+        While leaguePrintIndex < leagueToPrint.Count
+            Dim res As clsLeagueReportEntrant = leagueToPrint(leaguePrintIndex)
+            Dim rep As clsLeagueReport = res.parent
+            If printedReport IsNot rep Then
+                printedReport = rep
+                printLine()
+                printLine(rep.spec.extName, -1, boldFont)
+                printElement(0, "Rank", 60, boldFont)
+                printElement(60, "Result", 80, boldFont)
+                printElement(140, "Entries", 80, boldFont)
+                printLine("Entrant", -1, boldFont, 220)
+            End If
+            If res.Entries > 0 Then
+                printElement(0, CStr(res.Rank), 60)
+                printElement(60, formatScore(res.Result, rep.spec), 80)
+                printElement(140, CStr(res.Entries), 80)
+                printLine(res.fullname, -1, Nothing, 220)
+            End If
+            leaguePrintIndex += 1
+            If yPos > lastLine Then Exit While
+        End While
+        printFooterDateLine()
+        Return endPage(leaguePrintIndex < leagueToPrint.Count)
     End Function
 
 End Module

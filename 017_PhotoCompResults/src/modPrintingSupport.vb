@@ -320,6 +320,8 @@ Module modPrintingSupport
                                    If(ppea.PageSettings.Landscape, ppea.PageSettings.PrintableArea.X, ppea.PageSettings.PrintableArea.Y),
                                    If(ppea.PageSettings.Landscape, ppea.PageSettings.PrintableArea.Height, ppea.PageSettings.PrintableArea.Width),
                                    If(ppea.PageSettings.Landscape, ppea.PageSettings.PrintableArea.Width, ppea.PageSettings.PrintableArea.Height))
+        ' A printer that reports no printable area (Mono gives an empty one) can print the whole page.
+        If rect.IsEmpty Then rect = New RectangleF(0, 0, ppea.PageBounds.Width, ppea.PageBounds.Height)
 
         ' This undoes the margin offset, back to the printable-area corner in preview or the page
         ' corner on a printer.
@@ -383,7 +385,9 @@ Module modPrintingSupport
         If txt.Trim = "" Then GoTo done
         Dim x = xOffset + offs
         If sfmt Is Nothing Then
-            sfmt = New StringFormat
+            ' NoClip here and below: Mono clips text to a layout rectangle at the wrong place on a
+            ' printer page, and the rectangles are sized to hold the text anyway.
+            sfmt = New StringFormat(StringFormatFlags.NoClip)
             sfmt.Alignment = alignment
         End If
 
@@ -403,6 +407,8 @@ Module modPrintingSupport
         Dim charsFitted As Integer = 0
         ' Wrapped lines are counted against the full print width.
         measureString(txt, pFont, printAreaWidth, StringFormat.GenericDefault, charsFitted, lines)
+        ' Mono counts no lines filled for a layout of no height; a line was printed all the same.
+        lines = Math.Max(lines, 1)
 
 done:
         If pFont Is baseFont Then
@@ -429,7 +435,7 @@ done:
         If pFont Is Nothing Then pFont = baseFont
         If length = -1 Then length = CSng(gfx.MeasureString(txt, pFont).Width + 7.5)
         If sfmt Is Nothing Then
-            sfmt = New StringFormat
+            sfmt = New StringFormat(StringFormatFlags.NoClip)
             sfmt.Alignment = alignment
         End If
         Dim rect = printRect(pos + 3, yPos + 3, CInt(length - 6), CInt(lineHeight - 6))
@@ -496,7 +502,7 @@ done:
 
     Friend Sub printFooterDateLine()       'need final y value
         Dim sfmt As StringFormat
-        sfmt = New StringFormat
+        sfmt = New StringFormat(StringFormatFlags.NoClip)
         sfmt.LineAlignment = StringAlignment.Center
         sfmt.Alignment = StringAlignment.Center
 

@@ -42,6 +42,13 @@ Private newLeagueClass As clsLeagueClass = Nothing
 Private newLeagueComp As clsLeagueComp = Nothing
 Private newLeagueCompEntrant As clsLeagueCompEntrant = Nothing
 Private newLeagueEntrantMoveClass As clsLeagueEntrantMoveClass = Nothing
+Private newPayPalRequest As clsPayPalRequest = Nothing
+Private newReviewer As clsReviewer = Nothing
+Private newReview As clsReview = Nothing
+Private newJudge As clsJudge = Nothing
+Private newCCY As clsCCY = Nothing
+Private newOffer As clsOffer = Nothing
+Private newGroupFee As clsGroupFee = Nothing
 
 ''' <summary>
 ''' Reads a file through the shared tag handlers and returns the reader's result. When
@@ -271,6 +278,63 @@ Friend Function setPropertyTags(tag As String, value As String, parms As Diction
             xmlSection.Push("LeagueEntrantMoveClass")
             xmlParent.Push(newLeagueEntrantMoveClass)
 
+        ' The sections below are those that a competition or its entrants write.
+        Case "PayPalRequest"
+            newPayPalRequest = New clsPayPalRequest(xmlParent.Peek)
+            newPayPalRequest.At = parseDateEx(getXMLparm(parms, "At"), False)
+            newPayPalRequest.Amount = parseSng(getXMLparm(parms, "Amount"))
+            newPayPalRequest.TXID = getXMLparm(parms, "TXID")
+            newPayPalRequest.Pending = parseTF(getXMLparm(parms, "Pending"))
+            newPayPalRequest.Accepted = parseTF(getXMLparm(parms, "Accepted"))
+            newPayPalRequest.newXMLsection(newPayPalRequest, xmlParent.Peek)
+            xmlSection.Push("PayPalRequest")
+            xmlParent.Push(newPayPalRequest)
+
+        Case "Reviewer"
+            newReviewer = New clsReviewer(xmlParent.Peek)
+            newReviewer.FirstName = getXMLparm(parms, "FirstName")
+            newReviewer.LastName = getXMLparm(parms, "LastName")
+            newReviewer.Email = getXMLparm(parms, "Email")
+            newReviewer.newXMLsection(newReviewer, xmlParent.Peek)
+            xmlSection.Push("Reviewer")
+            xmlParent.Push(newReviewer)
+
+        Case "Review"
+            newReview = New clsReview(xmlParent.Peek)
+            newReview.newXMLsection(newReview, xmlParent.Peek)
+            xmlSection.Push("Review")
+            xmlParent.Push(newReview)
+
+        Case "Judge"
+            newJudge = New clsJudge(xmlParent.Peek)
+            newJudge.ID = getXMLparm(parms, "ID")
+            newJudge.FirstName = getXMLparm(parms, "FirstName")
+            newJudge.LastName = getXMLparm(parms, "LastName")
+            newJudge.newXMLsection(newJudge, xmlParent.Peek)
+            xmlSection.Push("Judge")
+            xmlParent.Push(newJudge)
+
+        Case "CCY"
+            newCCY = New clsCCY(xmlParent.Peek)
+            newCCY.Symbol = getXMLparm(parms, "Symbol")
+            newCCY.Code = getXMLparm(parms, "Code")
+            newCCY.newXMLsection(newCCY, xmlParent.Peek)
+            xmlSection.Push("CCY")
+            xmlParent.Push(newCCY)
+
+        Case "Offer"
+            newOffer = New clsOffer(xmlParent.Peek)
+            newOffer.newXMLsection(newOffer, xmlParent.Peek)
+            xmlSection.Push("Offer")
+            xmlParent.Push(newOffer)
+
+        Case "GroupFee"
+            newGroupFee = New clsGroupFee(xmlParent.Peek)
+            newGroupFee.Level = parseInt(getXMLparm(parms, "Level"))
+            newGroupFee.newXMLsection(newGroupFee, xmlParent.Peek)
+            xmlSection.Push("GroupFee")
+            xmlParent.Push(newGroupFee)
+
         Case Else
             ' A plain tag outside any section is reported as misplaced. With
             ' _ignoreMissingSections set it is skipped, and the function still returns True.
@@ -330,6 +394,20 @@ Friend Function setPropertyTags(tag As String, value As String, parms As Diction
                         newLeagueCompEntrant.setXMLTag(tag, value, parms, debug)
                     Case "LeagueEntrantMoveClass"
                         newLeagueEntrantMoveClass.setXMLTag(tag, value, parms, debug)
+                    Case "PayPalRequest"
+                        newPayPalRequest.setXMLTag(tag, value, parms, debug)
+                    Case "Reviewer"
+                        newReviewer.setXMLTag(tag, value, parms, debug)
+                    Case "Review"
+                        newReview.setXMLTag(tag, value, parms, debug)
+                    Case "Judge"
+                        newJudge.setXMLTag(tag, value, parms, debug)
+                    Case "CCY"
+                        newCCY.setXMLTag(tag, value, parms, debug)
+                    Case "Offer"
+                        newOffer.setXMLTag(tag, value, parms, debug)
+                    Case "GroupFee"
+                        newGroupFee.setXMLTag(tag, value, parms, debug)
                     ' xmlSection can hold a name that this list does not handle. Its child tags
                     ' then follow the same rule as tags outside any section: an error, unless
                     ' missing sections are ignored.
@@ -449,6 +527,34 @@ Friend Sub setPropertyEndTags(tag As String)
             xmlSection.Pop()
             xmlParent.Pop()
             newLeagueEntrantMoveClass.endXMLsection(newLeagueEntrantMoveClass, xmlParent.Peek)
+        Case "PayPalRequest"
+            xmlSection.Pop()
+            xmlParent.Pop()
+            newPayPalRequest.endXMLsection(newPayPalRequest, xmlParent.Peek)
+        Case "Reviewer"
+            xmlSection.Pop()
+            xmlParent.Pop()
+            newReviewer.endXMLsection(newReviewer, xmlParent.Peek)
+        Case "Review"
+            xmlSection.Pop()
+            xmlParent.Pop()
+            newReview.endXMLsection(newReview, xmlParent.Peek)
+        Case "Judge"
+            xmlSection.Pop()
+            xmlParent.Pop()
+            newJudge.endXMLsection(newJudge, xmlParent.Peek)
+        Case "CCY"
+            xmlSection.Pop()
+            xmlParent.Pop()
+            newCCY.endXMLsection(newCCY, xmlParent.Peek)
+        Case "Offer"
+            xmlSection.Pop()
+            xmlParent.Pop()
+            newOffer.endXMLsection(newOffer, xmlParent.Peek)
+        Case "GroupFee"
+            xmlSection.Pop()
+            xmlParent.Pop()
+            newGroupFee.endXMLsection(newGroupFee, xmlParent.Peek)
     End Select
 
 End Sub

@@ -14,6 +14,12 @@ Friend Module JudgedCompetition
         currComp.IsInterclub = True
         currComp.ProjectorResolutionX = 1024
         currComp.ProjectorResolutionY = 768
+        ' Mono writes JPEGs without a resolution (JFIF units 0); a camera's say 72 dpi, as here.
+        For Each jpg As String In Directory.GetFiles(currComp.ImageFolder, "*.jpg")
+            Dim bytes As Byte() = File.ReadAllBytes(jpg)
+            bytes(13) = 1 : bytes(15) = 72 : bytes(17) = 72
+            File.WriteAllBytes(jpg, bytes)
+        Next
         For Each med As clsMedium In currComp.MediumList
             For Each cls As clsClass In med.ClassList
                 Dim gold As New clsAward(cls) With {.Name = "Gold medal", .ReportSeq = 1, .ScoreValue = 3}

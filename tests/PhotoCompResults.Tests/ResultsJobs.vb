@@ -1,0 +1,296 @@
+Imports System.IO
+Imports Xunit
+
+''' <summary>
+''' The jobs of PhotoCompResults (issue 12), each run through the program's own screens and
+''' modules on a judged competition made in a temporary folder. They share the program's module
+''' state, so they run one at a time.
+''' </summary>
+<Collection("PhotoCompResults")>
+Public Class ResultsJobs
+    Private Const host As String = "127.0.0.17"
+
+    ''' <summary>
+    ''' Start: the menu opens the most recent competition, ranks its classes and enables its screens.
+    ''' </summary>
+    <Fact>
+    Public Sub MenuOpensTheJudgedCompetition()
+        Dim root As String = judged()
+        currComp = Nothing
+        Dim menu As frmAction = startMenu(Path.Combine(root, "comp", "Test Salon.pcss"))
+
+        Assert.Equal("Test Salon", currComp.Name)
+        Assert.Equal(1.0!, currEntrantList.Find(Function(e) e.FirstName = "Cy").MediumList(0).ClassList(0).EntryList(0).rank)
+        Assert.True(menu.grpResults.Enabled)
+        Assert.True(menu.cmdInterClubEmail.Enabled)
+    End Sub
+
+    ''' <summary>
+    ''' Results report: the winners of each class (by rank, down to 1) are exported with their rank,
+    ''' title, entrant, score and award.
+    ''' </summary>
+    <Fact>
+    Public Sub PublishResultsExportsTheChosenEntries()
+        Dim root As String = judged()
+        Dim frm As New frmPublishResults
+        showForm(frm)
+        frm.btnEntriesRank.Checked = True
+        frm.cboEntriesMinimum.SelectedIndex = 0
+        Dim csv As String = Path.Combine(root, "results.csv")
+        Using New DialogAnswers(csv & "|Save")
+            frm.cmdExport.PerformClick()
+        End Using
+
+        Dim lines As String() = File.ReadAllLines(csv)
+        Assert.Contains("PDI,Open,1,Picture 7,Cy Cole,17,Gold medal", lines)
+        Assert.Contains("Prints,Mono,1,Picture 6,Bob Baker,16,Gold medal", lines)
+        Assert.Equal(3, lines.Count(Function(l) l.Contains("Gold medal")))
+        Assert.DoesNotContain(lines, Function(l) l.Contains("Commended"))
+    End Sub
+
+    ''' <summary>
+    ''' Export to a workbook: without Office each class becomes a .csv file of its ranked entries.
+    ''' </summary>
+    <Fact>
+    Public Sub ExportResultsWritesAFilePerClass()
+        Dim root As String = judged()
+        Dim frm As New frmExportResults
+        showForm(frm)
+        Using New DialogAnswers(Path.Combine(root, "Open.csv") & "|Save")
+            frm.exportComp("All", "All", True)
+        End Using
+
+        Dim mono As String = File.ReadAllText(Path.Combine(root, "_for_Prints Mono.csv"))
+        Assert.Contains("1,Bob Baker,Beta PS,Gold medal,3,16,Picture 6", mono)
+        Assert.Contains("2,Ann Able,Alpha CC,Commended,1,13,Picture 3", mono)
+    End Sub
+
+    ''' <summary>
+    ''' Interclub e-mail: each club's representative is sent the club's place and its entries'
+    ''' scores, through the local SMTP sink.
+    ''' </summary>
+    <Fact>
+    Public Sub InterclubEmailReachesEachClub()
+        Dim root As String = judged()
+        Using sink As TestServer = TestServer.smtpSink(Path.Combine(root, "mail"))
+            mailTo(root, sink.Port)
+            clubList.Clear()
+            CommunityList.Clear()
+            Dim comm As New clsCommunity(Nothing) With {.Name = "Intercomp"}
+            comm.ClubList.Add(New clsClub(comm) With {.Name = "Alpha CC", .RepFirstName = "Al", .RepLastName = "Rep", .RepEmail = "al@example.org"})
+            comm.ClubList.Add(New clsClub(comm) With {.Name = "Beta PS", .RepFirstName = "Bea", .RepLastName = "Rep", .RepEmail = "bea@example.org"})
+            CommunityList.Add(comm)
+            exportProperties(CommunityList, Path.Combine(currComp.directory, "Clubs.xml"))
+            Dim frm As New frmInterClub With {.action = frmInterClub.actions.email}
+            showForm(frm)
+            Using New DialogAnswers("OK", "club@example.org|OK", "OK", "OK")
+                frm.cmdAction.PerformClick()
+            End Using
+
+            Dim mails As List(Of String) = sink.mails()
+            Assert.Equal(2, mails.Count)
+            Assert.Contains(mails, Function(m) m.Contains("To: al@example.org") AndAlso m.Contains("Alpha CC was placed 1st"))
+            Assert.Contains(mails, Function(m) m.Contains("To: bea@example.org") AndAlso m.Contains("Beta PS was placed 2nd"))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Certificates: the entrants ticked in frmCertSelect get their JPEG certificates by e-mail;
+    ''' the one unticked gets none.
+    ''' </summary>
+    <Fact>
+    Public Sub CertificatesGoToTheSelectedEntrants()
+        Dim root As String = judged()
+        Using sink As TestServer = TestServer.smtpSink(Path.Combine(root, "mail"))
+            mailTo(root, sink.Port)
+            Dim frm As New frmCertificates
+            showForm(frm)
+            frm.btnSendSelected.Checked = True
+            whenShown(Of frmCertSelect)(Sub(sel)
+                                            sel.clbEntrants.SetItemChecked(0, False)
+                                            sel.cmdSend.PerformClick()
+                                        End Sub)
+            frm.cmdSend.PerformClick()
+
+            Dim mails As List(Of String) = sink.mails()
+            Assert.Equal(2, mails.Count)
+            Assert.DoesNotContain(mails, Function(m) m.Contains("To: ann@example.org"))
+            Assert.Contains(mails, Function(m) m.Contains("To: cy@example.org") AndAlso m.Contains("image/jpeg"))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Large web images: the top entry of each class becomes a captioned image and its page in the
+    ''' folder chosen on the menu.
+    ''' </summary>
+    <Fact>
+    Public Sub LargeImagesMakesImagesAndPages()
+        Dim root As String = judged()
+        Dim folder As String = Path.Combine(root, "large")
+        Assert.True(setHTMLImageFolder(folder))
+        createHTMLPages = True
+        HTMLImageIndex = 1
+        currMedium = Nothing
+        currClass = Nothing
+        publishMaxMin()
+        Dim entries As New List(Of clsEntry)
+        For Each cls As clsClass In currComp.MediumList(0).ClassList
+            entries.AddRange(cls.compEntries)
+        Next
+        Dim frm As New frmLargeImageSpec With {.entryCollection = entries}
+        showForm(frm)
+        frm.btnSelectRank.Checked = True
+        frm.cboSelectMinimum.SelectedIndex = 0
+        frm.cmdCreate.PerformClick()
+
+        Assert.Equal({"IMG001.html", "IMG001.jpg", "IMG002.html", "IMG002.jpg"}, Directory.GetFiles(folder).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray)
+        Assert.Equal(New Size(1024, 1024), Image.FromFile(Path.Combine(folder, "IMG001.jpg")).Size)
+    End Sub
+
+    ''' <summary>
+    ''' Archive: the images are copied under structured names (title#entrant), and a deleted class
+    ''' goes from the competition and its entrants.
+    ''' </summary>
+    <Fact>
+    Public Sub ArchiveRenamesAndDeleteClassRemoves()
+        Dim root As String = judged()
+        Dim archive As String = Directory.CreateDirectory(Path.Combine(root, "archive")).FullName
+        Dim frm As New frmArchive
+        showForm(frm)
+        frm.btnActionBoth.Checked = True
+        frm.txtCopyTo.Text = archive
+        frm.cmdApply.PerformClick()
+        Assert.True(File.Exists(Path.Combine(archive, "Picture 7#Cy Cole.jpg")))
+
+        Dim del As New frmDeleteClass
+        showForm(del)
+        Using New DialogAnswers("OK")
+            del.cmdDelete.PerformClick()
+        End Using
+        saveEntrantData()
+        openCompetition(currComp.CompFilePath)
+        Assert.Null(currComp.MediumList(0).findClass("Open"))
+        Assert.DoesNotContain(currEntrantList, Function(e) e.MediumList(0).findClass("Open") IsNot Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' FTP: the settings' test finds the web site folder, and the menu uploads a folder of web
+    ''' pages to the folder chosen by browsing the site.
+    ''' </summary>
+    <Fact>
+    Public Sub WebPagesGoToTheChosenSiteFolder()
+        Dim root As String = judged()
+        Dim site As String = Path.Combine(root, "ftp")
+        Directory.CreateDirectory(Path.Combine(site, "club.example", "results"))
+        Directory.CreateDirectory(Path.Combine(site, "club.example", "old"))
+        Dim pages As String = Directory.CreateDirectory(Path.Combine(root, "gallery")).FullName
+        File.WriteAllText(Path.Combine(pages, "index.htm"), "<html></html>")
+        optFTPServer = host
+        Using ftp As TestServer = TestServer.ftp(site, "club", "secret", host)
+            Dim settings As New frmUpdateFTPsettings
+            showForm(settings)
+            settings.txtClubFTPaddress.Text = "club.example"
+            settings.txtClubUID.Text = "club"
+            settings.txtClubPassword.Text = "secret"
+            settings.cmdTest.PerformClick()
+            Assert.Contains("club FTP OK", settings.lblStatus.Text)
+            settings.cmdApply.PerformClick()
+
+            Dim menu As frmAction = startMenu(currComp.CompFilePath)
+            whenShown(Of frmPublishDestination)(Sub(dest)
+                                                     dest.txtFolderPath.Text = Path.Combine(pages, "index.htm")
+                                                     dest.chkWeb.Checked = True
+                                                     dest.txtWebAddress.Text = "club.example/results"
+                                                     Using New DialogAnswers("Select")
+                                                         dest.cmdBrowseWeb.PerformClick()
+                                                     End Using
+                                                     dest.cmdPublish.PerformClick()
+                                                 End Sub)
+            menu.cmdWebPublish.PerformClick()
+
+            Assert.True(File.Exists(Path.Combine(site, "club.example", "results", "gallery", "index.htm")))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The selection rules behind the reports and images: by rank, by score (awards always in),
+    ''' top n, and the sequence.
+    ''' </summary>
+    <Fact>
+    Public Sub SelectEntriesByRankScoreAndTop()
+        judged()
+        Dim entries As New List(Of clsEntry)
+        For Each cls As clsClass In currComp.MediumList(0).ClassList
+            entries.AddRange(cls.compEntries)
+            entries.AddRange(cls.compEntries)
+        Next
+        Dim ids = Function(l As List(Of clsEntry)) String.Join(",", l.Select(Function(e) e.ID))
+
+        Assert.Equal("7,4,8,5", ids(selectEntries(True, False, False, 2, True, False, entries)))
+        Assert.Equal("4,7,5,8", ids(selectEntries(True, False, False, 2, False, True, entries)))
+        ' Ann's 12 is not 13 or more; Bob's commended 14 and 15 are in by their award.
+        Assert.Equal("7,4,8,5", ids(selectEntries(False, True, False, 13, True, False, entries)))
+        Assert.Equal("7,4", ids(selectEntries(False, False, True, 2, True, False, currComp.MediumList(0).ClassList(0).compEntries)))
+    End Sub
+
+    ''' <summary>
+    ''' The interclub ranking of the web gallery: each club's entries' scores are added up, best first.
+    ''' </summary>
+    <Fact>
+    Public Sub GroupsRankByTheirTotal()
+        judged()
+        Dim groups As List(Of clsGroup) = GroupManagement.groupList
+        Assert.Equal({"Alpha CC", "Beta PS"}, groups.Select(Function(g) g.Name).ToArray)
+        Assert.Equal({1, 2}, groups.Select(Function(g) g.rank).ToArray)
+        Assert.Equal(11 + 12 + 13 + 17 + 18, CInt(groups(0).score))
+    End Sub
+
+    ''' <summary>
+    ''' A sandbox with the judged competition open, as the menu leaves it.
+    ''' </summary>
+    Private Function judged() As String
+        Dim root As String = newSandbox()
+        makeJudgedCompetition(Path.Combine(root, "comp"))
+        Return root
+    End Function
+
+    ''' <summary>
+    ''' Mail goes to the sink, logged in the sandbox, from the organisation testclub.
+    ''' </summary>
+    Private Sub mailTo(root As String, port As Integer)
+        File.WriteAllText(Path.Combine(root, "email.log"), "")
+        File.WriteAllText(appCommonFolder("EmailSettings.xml"),
+            "<EmailSettings><EmailLogFile>" & Path.Combine(root, "email.log") & "</EmailLogFile><EmailLogRetireAt>30</EmailLogRetireAt><EmailHost>127.0.0.1</EmailHost><EmailPort>" &
+            port & "</EmailPort><EmailSSL>False</EmailSSL></EmailSettings>")
+        importEmailSettings(appCommonFolder("EmailSettings.xml"))
+        optOrgID = "testclub"
+    End Sub
+
+    Private Function startMenu(compPath As String) As frmAction
+        RecentCompList.Clear()
+        RecentCompList.Add(New clsRecentComp(Nothing) With {.Path = compPath, .Name = "Test Salon", .LastUsedDate = Now})
+        exportProperties(RecentCompList, recentCompsFile)
+        RecentCompList.Clear()
+        Dim main As New Form
+        main.Show()
+        Dim menu As New frmAction
+        showFirstForm(main, menu)
+        Application.DoEvents()
+        Return menu
+    End Function
+
+    ''' <summary>
+    ''' Acts on a screen as soon as the program shows it (the program then waits for it to close).
+    ''' </summary>
+    Private Sub whenShown(Of T As Form)(act As Action(Of T))
+        Dim watch As New Timer With {.Interval = 100}
+        AddHandler watch.Tick, Sub()
+                                   Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault
+                                   If f IsNot Nothing AndAlso f.Visible Then
+                                       watch.Stop()
+                                       act(f)
+                                   End If
+                               End Sub
+        watch.Start()
+    End Sub
+End Class
