@@ -57,6 +57,12 @@ End Class
 Public Class clsUEClub
     Inherits clsUEBase
     Implements IComparable(Of clsUEClub)
+    ''' <summary>The club's name under the name that the club fields read.</summary>
+    Public ReadOnly Property ClubName As String
+        Get
+            Return Name
+        End Get
+    End Property
 
     Public Function CompareTo(other As clsUEClub) As Integer Implements IComparable(Of clsUEClub).CompareTo
         ' Under Option Compare Text the compare ignores case, so club names that differ only in

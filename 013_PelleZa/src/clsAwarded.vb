@@ -25,6 +25,13 @@ Public Class clsAwarded
 		End Get
 	End Property
 
+	''' <summary>The award names, joined by spaces (the awards field reads this).</summary>
+	Public ReadOnly Property awardString As String
+		Get
+			Return String.Join(" ", AwardList.Select(Function(a) a.Name)).Trim
+		End Get
+	End Property
+
 	Public ReadOnly Property SortName As String
 		Get
 			Return _LastName & " " & _FirstName

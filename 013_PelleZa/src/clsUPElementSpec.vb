@@ -144,10 +144,14 @@ Public Class clsUPElementSpec
 		End Get
 		Set(value As String)
 			MyBase.Picture = value
-			' Cleared so showPicture rebuilds picBmap from the new entry value.
-			_imageLoaded = False
-			showPicture()
-			MyBase.SizeMM = convertUnit(picBmap.Size, "px", "mm")
+			' As with the other overrides, only a shown element is redrawn (the base constructor
+			' sets the initial value before there is a panel).
+			If _formElem IsNot Nothing Then
+				' Cleared so showPicture rebuilds picBmap from the new entry value.
+				_imageLoaded = False
+				showPicture()
+				MyBase.SizeMM = convertUnit(picBmap.Size, "px", "mm")
+			End If
 		End Set
 	End Property
 	Public Sub setDisplayFont(font As Font)
@@ -259,7 +263,7 @@ Public Class clsUPElementSpec
 					newTextBox(usedefaults)
 				Case "P"
 					newPicture(usedefaults)
-				Case "B"
+				Case "B", "R"
 					newBox(usedefaults)
 				Case "H", "V"
 					newLine(usedefaults)
@@ -318,7 +322,7 @@ Public Class clsUPElementSpec
 				End If
 			End If
 			If picBmap Is Nothing Then
-				picBmap = New Bitmap(convertUnit(MyBase.SizeMM.Width, "mm", "px", "X"), convertUnit(MyBase.SizeMM.Height, "mm", "px", "X"))
+				picBmap = New Bitmap(CInt(convertUnit(MyBase.SizeMM.Width, "mm", "px", "X")), CInt(convertUnit(MyBase.SizeMM.Height, "mm", "px", "X")))
 				picImage.Size = convertUnit(MyBase.SizeMM, "mm", "px")
 				Dim grBox As Graphics = Graphics.FromImage(picBmap)
 				Dim captionFont As Font

@@ -7,7 +7,7 @@ Public Class clsUPOutputSpecBase
     Public Overridable Property PageWidth As Integer = 5
     Public Overridable Property PageHeight As Integer = 4
     Public Overridable Property PageUnits As String = "mm"
-    Public Overridable Property PageMargins As String = "0,0,0,0,0,0"
+    Public Overridable Property PageMargins As String = "0;0;0;0;0;0"
     Public Overridable Property CellsDown As Integer = 1
     Public Overridable Property CellsAcross As Integer = 1
     Private _Parent As Object
@@ -89,7 +89,7 @@ Public Class clsUPOutputSpecBase
             If _PageWidth <> 5 Then .WriteElementString("PageWidth", xmlExportObject("PageWidth", _PageWidth))
             If _PageHeight <> 4 Then .WriteElementString("PageHeight", xmlExportObject("PageHeight", _PageHeight))
             If _PageUnits <> "mm" Then .WriteElementString("PageUnits", xmlExportObject("PageUnits", _PageUnits))
-            If _PageMargins <> "0,0,0,0,0,0" Then .WriteElementString("PageMargins", xmlExportObject("PageMargins", _PageMargins))
+            If _PageMargins <> "0;0;0;0;0;0" Then .WriteElementString("PageMargins", xmlExportObject("PageMargins", _PageMargins))
             If _CellsDown <> 1 Then .WriteElementString("CellsDown", xmlExportObject("CellsDown", _CellsDown))
             If _CellsAcross <> 1 Then .WriteElementString("CellsAcross", xmlExportObject("CellsAcross", _CellsAcross))
             If writeDataCallback IsNot Nothing Then writeDataCallback.Invoke(xmlwriter)

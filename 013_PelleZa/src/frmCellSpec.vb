@@ -123,8 +123,7 @@ Public Class frmCellSpec
   End Sub
 
   Private Sub cmdSetFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetFont.Click
-    Dim f As Font = Nothing
-    If selectFont(f) Then
+    If selectFont(baseFont) Then
       lblSelectedFont.Font = baseFont
     End If
   End Sub
@@ -173,7 +172,7 @@ Public Class frmCellSpec
     showAbout("")
   End Sub
 
-  Private Sub cpDefaultBackColour_ColorChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cpDefaultBackColour_ColorChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cpDefaultBackColour.ColorChanged
     ' Only black or white backgrounds change the marquee colour.
     If cpDefaultBackColour.Color = Color.Black Then cpMarqueeColour.Color = Color.Yellow
     If cpDefaultBackColour.Color = Color.White Then cpMarqueeColour.Color = Color.Orange

@@ -49,6 +49,9 @@ Public Class frmElementProperties
         For Each ctl As Control In grpProperties.Controls
             If TypeOf ctl Is Panel Then ctl.Visible = False
         Next
+        ' A line hides one of the size boxes; every other element shows both.
+        txtBoxW.Visible = True
+        txtBoxH.Visible = True
         grpProperties.SuspendLayout()
         grpProperties.Text = "Measurements in " & canvasUnits
         With currElem
@@ -117,7 +120,7 @@ Public Class frmElementProperties
                 End If
             End If
 
-            If .Type = "B" Then
+            If .Type = "B" Or .Type = "R" Then
                 boxLit = "Box"
 
                 showProperty(pnlBoxSize)
@@ -126,7 +129,7 @@ Public Class frmElementProperties
                 txtBoxW.Text = .sizeCU.Width
                 txtBoxH.Text = .sizeCU.Height
             End If
-            If .Type = "P" Or .Type = "B" Then
+            If .Type = "P" Or .Type = "B" Or .Type = "R" Then
                 showProperty(Me.pnlBorder)
                 lblBorder.Text = IIf(currElem.Border = True, "Yes", "No")
                 lblAR.Text = IIf(currElem.LockAR = True, "Locked", "Free")

@@ -41,8 +41,8 @@ Public Class frmSelection
         ' Hooked after the initial selection so that setup does not run showTab a second time.
         AddHandler tcSelection.SelectedIndexChanged, AddressOf tcSelection_TabIndexChanged
 
-        clsPackage.setSortKey({modIXRORIO_Literals.cskName})
-        clsEntrant.setSortKey({modIXRORIO_Literals.cskName})
+        clsPackage.setSortKey({modPCS_Literals.cskName})
+        clsEntrant.setSortKey({modPCS_Literals.cskName})
     End Sub
     Private Sub makeTabPage(name As String, Optional type As String = "")
         Dim thisTabPage As New TabPage

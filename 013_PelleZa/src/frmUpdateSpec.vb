@@ -93,10 +93,10 @@ Public Class frmUpdateSpec
                     i += 1
                 End If
             Loop
-            ' This selects the first real competition when there is one. Index 0 is chosen only
-            ' when the list holds nothing but "[Browse]", and no picker opens because the handler
-            ' is still off.
-            .SelectedIndex = IIf(.Items.Count > 1, 1, 0)
+            ' This selects the first real competition when there is one. When the list holds
+            ' nothing but "[Browse]", nothing is selected, so that choosing "[Browse]" opens the
+            ' picker (the handler is still off here).
+            .SelectedIndex = IIf(.Items.Count > 1, 1, -1)
             AddHandler .SelectedIndexChanged, AddressOf cboDataSource_SelectedIndexChanged
             If currSpec.CompetitionPath <> "" Then getCurrComp()
         End With

@@ -64,20 +64,18 @@ Friend Module modPrintPage
         Dim printGrph As Graphics = ppea.Graphics
         Dim pageBoundsMM As RectangleF = e.MarginBounds
         Dim pagePrintableMM As RectangleF = e.PageSettings.PrintableArea
+        ' Mono reports no printable area; the whole sheet (in portrait, like PrintableArea) is used.
+        If pagePrintableMM.IsEmpty Then pagePrintableMM = New RectangleF(0, 0, e.PageSettings.PaperSize.Width, e.PageSettings.PaperSize.Height)
         ' Without OriginAtMargins the printable area is used, with its sides swapped when the page
         ' is landscape.
         Dim width As Integer = Math.Floor(If(sender.OriginAtMargins, pageBoundsMM.Width, If(e.PageSettings.Landscape, pagePrintableMM.Height, pagePrintableMM.Width)))
         Dim height As Integer = Math.Floor(If(sender.OriginAtMargins, pageBoundsMM.Height, If(e.PageSettings.Landscape, pagePrintableMM.Width, pagePrintableMM.Height)))
         Dim tCurrOutputSpec As clsUPOutputSpec = currOutputSpec
         ' Each cell size is (extent - gutter * (n - 1)) / n. For example, 800 units with 3 cells
-        ' and a 10-unit gutter give (800 - 20) / 3 = 260.
-        If currOutputSpec.IsLandscape Then
-            cellSizePU.Height = CType((height - (gutterPU.Height * (tCurrOutputSpec.CellsDown - 1))) / tCurrOutputSpec.CellsDown, Single)
-            cellSizePU.Width = CType((width - (gutterPU.Width * (tCurrOutputSpec.CellsAcross - 1))) / tCurrOutputSpec.CellsAcross, Single)
-        Else
-            cellSizePU.Height = CType((width - (gutterPU.Width * (tCurrOutputSpec.CellsDown - 1))) / tCurrOutputSpec.CellsDown, Single)
-            cellSizePU.Width = CType((height - (gutterPU.Height * (tCurrOutputSpec.CellsAcross - 1))) / tCurrOutputSpec.CellsAcross, Single)
-        End If
+        ' and a 10-unit gutter give (800 - 20) / 3 = 260. width and height already follow the
+        ' orientation, so cells down divide the height and cells across the width.
+        cellSizePU.Height = CType((height - (gutterPU.Height * (tCurrOutputSpec.CellsDown - 1))) / tCurrOutputSpec.CellsDown, Single)
+        cellSizePU.Width = CType((width - (gutterPU.Width * (tCurrOutputSpec.CellsAcross - 1))) / tCurrOutputSpec.CellsAcross, Single)
         ' Fills cells until the page grid is full or elemNdx becomes -1, meaning no records
         ' remain.
         While (cellNdx < tCurrOutputSpec.CellsAcross * tCurrOutputSpec.CellsDown) AndAlso (elemNdx > -1)

@@ -29,7 +29,7 @@ Friend Module modPrintSingleCell
                 If spec.Type = "P" Then Call printPicture(spec)
             Next
             For Each spec As clsUPElementSpec In .UPElementSpecList
-                If spec.Type = "B" Then Call printBox(spec)
+                If spec.Type = "B" Or spec.Type = "R" Then Call printBox(spec)
             Next
             For Each spec As clsUPElementSpec In .UPElementSpecList
                 If spec.Type = "H" Or spec.Type = "V" Then Call printHVLine(spec)

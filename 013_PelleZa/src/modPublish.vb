@@ -7,18 +7,21 @@ Imports Microsoft.Win32
 
 Module modPublish
     Friend currentDictionary As Dictionary(Of String, locateField)
+    ' A list of Object sorts through each record's own (generic) CompareTo, called late-bound.
     Friend selectedData As New List(Of Object)
 
     Friend Const cMedClassLit As String = "Medium/Class"
 
     Friend Sub selectData()
+        selectedData.Clear()
+        setUES()
         Select Case currSpec.DataType
             Case "S" ' clubs and schools
                 makeClublist(currEntrantList)
             Case "P" 'packages
                 selectPackages(currPackageList)
             Case "G" 'report of group members 
-                makeGroupList(currEntrantList)
+                selectedData = makeGroupList(currEntrantList)
             Case "E" ' report of entrants
                 selectEntrants()
             Case "Y"   ' report of entries in To Print Var order
@@ -27,6 +30,15 @@ Module modPublish
                 SelectAwarded()
         End Select
         currentDictionary = getElemDictionary(currSpec.DataType)
+    End Sub
+    ''' <summary>
+    ''' The selection types of the current layout, by type. A layout that has none for a level (no
+    ''' criteria were set) gets a blank one, which selects every record.
+    ''' </summary>
+    Private Sub setUES()
+        uesClubSchool = If(currSpec.UPESelTypeList.Find(Function(u) u.Type = "Club/School"), New clsUPESelType(currSpec))
+        uesPackage = If(currSpec.UPESelTypeList.Find(Function(u) u.Type = "Package"), New clsUPESelType(currSpec))
+        uesGroup = If(currSpec.UPESelTypeList.Find(Function(u) u.Type = "Group"), New clsUPESelType(currSpec))
     End Sub
     Private Sub makeClublist(ByVal eList As List(Of clsEntrant))
         Dim clublist As New List(Of clsUEClub)
@@ -54,7 +66,7 @@ Module modPublish
             ' Totals are recalculated for every club, selected or not.
             club.recalcTotals()
         Next
-        selectedData.Sort()
+        selectedData.Sort(Function(a, b) a.CompareTo(b))
     End Sub
     Private Sub selectPackages(ByVal pkgList As List(Of clsPackage))
         For Each pkg In pkgList
@@ -64,7 +76,7 @@ Module modPublish
         Next
         ' Packages sort by country, then by name.
         clsPackage.setSortKey(cskCountry, cskName)
-        selectedData.Sort()
+        selectedData.Sort(Function(a, b) a.CompareTo(b))
 
     End Sub
     Private Function makeGroupList(ByVal eList As List(Of clsEntrant)) As List(Of Object)
@@ -98,7 +110,7 @@ Module modPublish
             End If
             g.recalcTotals()
         Next
-        makeGroupList.Sort()
+        makeGroupList.Sort(Function(a, b) a.CompareTo(b))
     End Function
     ''' <summary>
     ''' A record is selected unless a criterion fails. Criteria are checked in list order. A failing
@@ -261,7 +273,7 @@ Module modPublish
         Next
         For Each medium In currComp.MediumList
             For Each EClass In medium.ClassList
-                For Each er In EClass.EntryList
+                For Each er In EClass.compEntries
                     For Each a In er.AwardList
                         Dim aw As New clsAwarded
                         aw.FirstName = er.Entrant.Firstname
@@ -278,7 +290,7 @@ Module modPublish
                 Next
             Next
         Next
-        selectedData.Sort()
+        selectedData.Sort(Function(a, b) a.CompareTo(b))
 
     End Sub
 

@@ -78,7 +78,7 @@ Module modSizeLists
       If sizeSpec.shortName = selectType Then cbo.SelectedIndex = list.Count - 1
     Next spec
     ' "Other" is always appended last, after every file entry.
-    Dim otherSpec As New clsSizeSpec(cbo, "Other|Oth|0|0|mm")
+    Dim otherSpec As New clsSizeSpec(cbo, "Other|Other|0|0|mm")
     list.Add(otherSpec)
     If selectType = "Other" Then
       cbo.SelectedIndex = list.Count - 1

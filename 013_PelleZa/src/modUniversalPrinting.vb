@@ -295,7 +295,7 @@ Module modUniversalPrinting
                 Return currEntry.imageFilePath
             Case cLogo
                 If currComp Is Nothing Then Return "Logo"
-                Return currComp(True)
+                Return currComp.showLogoPath(True)
             Case Else
                 Return IIf(elem.Picture = "", "image", elem.Picture)    'User image
         End Select

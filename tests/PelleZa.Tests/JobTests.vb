@@ -11,6 +11,8 @@ Public Class JobTests
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "pz-" & Guid.NewGuid.ToString("N"))
 
     Public Sub New()
+        ' The launcher's window, which the screens size themselves against.
+        If mainForm Is Nothing Then mainForm = New Form
         SetFieldDictionary(True)
         currSpec = New clsUPspec(Nothing) With {.Name = "Certificates", .DataType = "E"}
         currCellSpec = New clsUPCellSpec(Nothing) With {.Name = "A5", .CanvasWidth = 210, .CanvasHeight = 148}
@@ -74,12 +76,17 @@ Public Class JobTests
 
     <Fact>
     Public Sub Job3_LabelSheetTurnedToLandscape()
-        Dim f As New frmOutputSpec
-        f.Show()
-        f.cboPaper.SelectedIndex = paperSizeList.FindIndex(Function(p) p.shortName = "A4L14")
-        f.chkLandscape.Checked = True
-        f.cmdOK.PerformClick()
-        With currOutputSpec
+        ' frmOutputSpec reads CanvasSizes.txt beside the running exe, so it runs in this assembly's own exe.
+        Directory.CreateDirectory(dir)
+        Dim exe As String = New Uri(GetType(JobTests).Assembly.CodeBase).LocalPath
+        Using p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ """ & dir & """") With {.UseShellExecute = False, .RedirectStandardError = True})
+            Dim err As String = p.StandardError.ReadToEnd()
+            p.WaitForExit()
+            Assert.True(p.ExitCode = 0, err)
+        End Using
+        UPOutputSpecList.Clear()
+        Assert.True(importProperties(Path.Combine(dir, "output.xml")))
+        With UPOutputSpecList.Single
             Assert.Equal("A4L14", .Paper)
             Assert.True(.IsLandscape)
             Assert.Equal({297, 210, 7, 2}, {.PageWidth, .PageHeight, .CellsAcross, .CellsDown})
@@ -101,12 +108,12 @@ Public Class JobTests
         selectData()
         Dim club As clsUEClub = selectedData.Cast(Of clsUEClub).Single
         Assert.Equal("Lakeside CC", club.Name)
-        Assert.Equal(2, club.EntrantCount)
+        Assert.Equal({"Adams", "Clark"}, club.Elist.Select(Function(e) e.LastName))
     End Sub
 
     <Fact>
     Public Sub Job5_AwardedEntrantsArePublishedTwoToASheet()
-        Dim name As New clsUPElementSpec(currCellSpec) With {.Type = "T", .ID = "1", .Content = "FullName"}
+        Dim name As New clsUPElementSpec(currCellSpec) With {.Type = "T", .ID = "1", .Content = "FullName", .CentreH = True}
         currCellSpec.UPElementSpecList.Add(name)
         currUPEselType = New clsUPESelType(currSpec) With {.Name = "Awarded", .SelAward = "Y"}
         loadCompetition()
@@ -116,12 +123,30 @@ Public Class JobTests
         Application.DoEvents()
         Assert.Equal("2 Entrants", f.lblToPrint.Text)
         Assert.Equal("1 sheet of paper needed", f.lblPagesNeeded.Text)
-        Assert.Equal("Ann Adams", getEntryValue(name, selectedData(0)))
-
-        Dim preview As New PreviewPrintController
-        dlgPrint.Document.PrintController = preview
-        dlgPrint.Document.Print()
-        Assert.Single(preview.GetPreviewPageInfo)
         f.Close()
+
+        ' One cell as the print page draws it (Mono needs an installed printer for the page itself).
+        Using bmp As New Bitmap(827, 584), g As Graphics = Graphics.FromImage(bmp)
+            g.Clear(Color.White)
+            ppea = New PrintPageEventArgs(g, New Rectangle(0, 0, 827, 584), New Rectangle(0, 0, 827, 584), Nothing)
+            cellSizePU = New SizeF(827, 584)
+            printSingleCell(New Rectangle(0, 0, 827, 584), selectedData(0))
+            Assert.Equal("Ann Adams", getEntryValue(name, selectedData(0)))
+            Assert.True(Enumerable.Range(0, 827).Any(Function(x) bmp.GetPixel(x, 10).R < 128), "the name is drawn at the top of the cell")
+        End Using
     End Sub
 End Class
+
+''' <summary>Job 3 in the exe: the label sheet picked from the list and turned in frmOutputSpec.</summary>
+Friend Module StationeryRun
+    Sub Main(args() As String)
+        currSpec = New clsUPspec(Nothing)
+        currOutputSpec = New clsUPOutputSpec(Nothing) With {.Name = "Labels"}
+        Dim f As New frmOutputSpec
+        f.Show()
+        f.cboPaper.SelectedIndex = paperSizeList.FindIndex(Function(p) p.shortName = "A4L14")
+        f.chkLandscape.Checked = True
+        f.cmdOK.PerformClick()
+        exportProperties(New List(Of clsUPOutputSpec) From {currOutputSpec}, Path.Combine(args(0), "output.xml"), False, False, False)
+    End Sub
+End Module
