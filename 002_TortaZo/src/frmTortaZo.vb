@@ -9,14 +9,14 @@ Public Class frmTortaZo
     Dim programDir As String
     Dim lastClickRight As Boolean = False
     Private Sub frmPhotoComp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Programs are looked up under this folder; the x86 folder is preferred whenever it
-        ' exists.
-        programDir = IIf(FileIO.FileSystem.DirectoryExists("C:\Program Files (x86)"), "C:\Program Files (x86)", "C:\Program files")
         importProperties(appDataFolder("PCS_Utility\Launcher.xml"))
 
         ' The options file is read from the PhotEx folder when PhotEx is present, otherwise from
         ' the PhotoComp folder.
         importMachineSpecific_Options(appDataFolder(IIf(hasPhotEx(), "PhotEx", "PhotoComp") & "/Machine-Specific_options.xml"))
+        ' Programs are looked up under the machine's program folder: Program Files (x86) where it
+        ' exists, else Program Files, unless the options name another (optProgramFilesFolder).
+        programDir = optProgramFilesFolder
 
         ' With no saved sections, three defaults are made, with Seq 1, 2 and 3.
         If SectionList.Count = 0 Then
@@ -42,6 +42,9 @@ Public Class frmTortaZo
     End Sub
     Private Sub makeTabPages()
         ' This also removes the designer's tab pages, so the tabs come only from SectionList.
+        ' The focus leaves the old pages first: Mono otherwise moves it on to the emptied tab control
+        ' and fails.
+        tcPages.Focus()
         tcPages.TabPages.Clear()
         For Each itm In SectionList
             ' A section gets a tab only if its product is installed, or if it has no directory.
@@ -142,6 +145,7 @@ Public Class frmTortaZo
             exportProperties(SectionList, appDataFolder("PCS_Utility\Launcher.xml"), False, False, False)
             ' Tabs are rebuilt so the saved edits show at once.
             makeTabPages()
+            Me.Height = baseHeight + currSection.height
         End If
 
     End Sub

@@ -409,7 +409,7 @@ Module modTortaZo
 
         'repeat of dispose to avoid IDisposable
         Public Sub close()
-            MyClass.Finalize()
+            _textWriter?.Close()
         End Sub
     End Class
 End Module

@@ -31,9 +31,9 @@ Public Class frmPCS_Relocator
             isExhibition = getElem(pcssText, "isExhibition") = "True"
             ' The competition is taken to sit two folders below the base. For example,
             ' D:\Comps\Spring\Spring.pcss gives "D:\Comps\", and a stored
-            ' C:\Old\Spring\Spring.pcss gives "C:\Old\".
-            Dim oldBase As String = IO.Path.GetDirectoryName(IO.Path.GetDirectoryName(lblPCSS.Text)) & "\"
-            Dim newBase As String = IO.Path.GetDirectoryName(IO.Path.GetDirectoryName(getElem(pcssText, "CompFilePath"))) & "\"
+            ' C:\Old\Spring\Spring.pcss gives "C:\Old\" (with the system's folder separator).
+            Dim oldBase As String = IO.Path.GetDirectoryName(IO.Path.GetDirectoryName(lblPCSS.Text)) & IO.Path.DirectorySeparatorChar
+            Dim newBase As String = IO.Path.GetDirectoryName(IO.Path.GetDirectoryName(getElem(pcssText, "CompFilePath"))) & IO.Path.DirectorySeparatorChar
             ' String.Replace matches case exactly, whatever Option Compare Text says, so a stored
             ' base that differs only in case is left unchanged.
             pcssText = pcssText.Replace(newBase, oldBase)

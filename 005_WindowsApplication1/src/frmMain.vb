@@ -21,8 +21,12 @@ Public Class frmMain
                 Dim kp As clsKeypad = getKeyPadByHandle(dev.Handle)
             End If
         Next
-        ' The Collection is 1-based, so Item(1) is the first device found. If no keyboard was
-        ' enumerated, this call raises an exception.
+        ' Without any keyboard (no raw input devices can be reached) there is nothing to list.
+        If keyPads.Count = 0 Then
+            Label1.Text = "No keyboards or keypads were found"
+            Exit Sub
+        End If
+        ' The Collection is 1-based, so Item(1) is the first device found.
         Dim keyboard As clsKeypad = CType(keyPads.Item(1), clsKeypad)           'first item will do as default keyboard if I find nothing else
         For Each kp As clsKeypad In keyPads
             ' The pad with the lowest absolute handle is taken as the main keyboard.

@@ -40,7 +40,7 @@ Partial Class frmWinnerImage
         Me.lblEntrant.ForeColor = System.Drawing.Color.White
         Me.lblEntrant.Location = New System.Drawing.Point(52, 166)
         Me.lblEntrant.Name = "lblEntrant"
-        Me.lblEntrant.Size = New System.Drawing.Size(1079, 36)
+        Me.lblEntrant.Size = New System.Drawing.Size(1079, 44)
         Me.lblEntrant.TabIndex = 7
         Me.lblEntrant.Text = "Label4"
         Me.lblEntrant.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -53,7 +53,7 @@ Partial Class frmWinnerImage
         Me.Label3.ForeColor = System.Drawing.Color.White
         Me.Label3.Location = New System.Drawing.Point(52, 86)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(1079, 36)
+        Me.Label3.Size = New System.Drawing.Size(1079, 44)
         Me.Label3.TabIndex = 6
         Me.Label3.Text = "by"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -66,7 +66,7 @@ Partial Class frmWinnerImage
         Me.lblTitle.ForeColor = System.Drawing.Color.White
         Me.lblTitle.Location = New System.Drawing.Point(52, 14)
         Me.lblTitle.Name = "lblTitle"
-        Me.lblTitle.Size = New System.Drawing.Size(1079, 36)
+        Me.lblTitle.Size = New System.Drawing.Size(1079, 44)
         Me.lblTitle.TabIndex = 5
         Me.lblTitle.Text = "Label2"
         Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter

@@ -10,6 +10,7 @@ Public Class HTMLEditor
     End Property
 
     Friend tagCompiler As getValue = Nothing
+    Private _getPlaceholderValue As gettagValue = Nothing
     Public WriteOnly Property getPlaceholderValue() As getValue
         Set(ByVal value As getValue)
             tagCompiler = value
@@ -94,13 +95,14 @@ Public Class HTMLEditor
 
 
         wbHTMLEditor.DocumentText = "<html><body></body></html>"
-        wbHTMLEditor.Document.Encoding = "utf-8"
+        ' Without a browser engine (Mono) there is no document: the HTML text mode does the editing.
+        If wbHTMLEditor.Document IsNot Nothing Then wbHTMLEditor.Document.Encoding = "utf-8"
 
-        htmlDoc = wbHTMLEditor.Document.DomDocument
+        htmlDoc = wbHTMLEditor.Document?.DomDocument
 
         ' Design mode makes the body editable. htmlDoc is taken once here and used afterwards for
         ' design mode and selections.
-        htmlDoc.designMode = "On"
+        If htmlDoc IsNot Nothing Then htmlDoc.designMode = "On"
 
         Dim objFonts As System.Drawing.Text.InstalledFontCollection
         objFonts = New Drawing.Text.InstalledFontCollection
@@ -116,16 +118,17 @@ Public Class HTMLEditor
         ' attached.
         wbHTMLEditor.Refresh(WebBrowserRefreshOption.Completely)
 
-        Do While (wbHTMLEditor.IsBusy)
+        Do While wbHTMLEditor.Document IsNot Nothing AndAlso wbHTMLEditor.IsBusy
             Application.DoEvents()
         Loop
 
-        wbHTMLEditor.Document.AttachEventHandler("ondblclick", AddressOf doubleClick)
+        wbHTMLEditor.Document?.AttachEventHandler("ondblclick", AddressOf doubleClick)
 
-        wbHTMLEditor.Document.AttachEventHandler("onkeydown", AddressOf KeyPressed)
+        wbHTMLEditor.Document?.AttachEventHandler("onkeydown", AddressOf KeyPressed)
 
         ' Wired by hand rather than with Handles so enableEditor can detach it.
         AddHandler btnRawHTML.CheckedChanged, AddressOf btnEditor_CheckedChanged
+        If wbHTMLEditor.Document Is Nothing Then enableEditor(False) : hideView()
 
         RaiseEvent loadComplete(Me, Nothing)
 
@@ -168,6 +171,7 @@ Public Class HTMLEditor
     End Sub
 
     Private Sub showInEditor(ByVal html As String)
+        If wbHTMLEditor.Document Is Nothing Then enableEditor(False) : Exit Sub
         ' Pumps messages until the body exists, because InnerHtml cannot be set before then.
         Do While wbHTMLEditor.Document.Body = Nothing
             Application.DoEvents()
@@ -247,6 +251,9 @@ Public Class HTMLEditor
                         .Show()
                     End With
                 End If
+            ElseIf htmlDoc Is Nothing Then
+                ' Without a browser engine the placeholder goes into the HTML text at the caret.
+                txtHTML.SelectedText = ph
             Else
                 Dim rng As mshtml.IHTMLTxtRange = htmlDoc.selection.createRange()
                 rng.pasteHTML(ph)
@@ -542,6 +549,25 @@ Public Class HTMLEditor
         Return tagCompiler(placeholder, sample, obj)
     End Function
 
+    ''' <summary>
+    ''' Replaces each placeholder of the list (the items that start with %) in text with its value
+    ''' from getPlaceholderValue, which gets the name without the %, as the help does. Longer
+    ''' names go first, so "%FullName" is not taken as "%Full" followed by "Name". Without a
+    ''' getPlaceholderValue the text is returned unchanged.
+    ''' </summary>
+    Private Function compileText(ByVal text As String, ByVal sample As Boolean, ByVal obj As Object) As String
+        If _getPlaceholderValue Is Nothing Then Return text
+        Dim tags As New List(Of clsTag)
+        For Each item As String In lstPlaceholders.Items
+            If item.Trim.StartsWith("%") Then tags.Add(New clsTag(item.Trim))
+        Next
+        tags.Sort()
+        For Each tag As clsTag In tags
+            If text.Contains(tag.name) Then text = text.Replace(tag.name, CStr(_getPlaceholderValue(tag.name.Substring(1), sample, obj)))
+        Next
+        Return text
+    End Function
+
     Public Sub hideView()
         cmdViewEdit.Visible = False
     End Sub
@@ -549,5 +575,6 @@ Public Class HTMLEditor
 
     Public Delegate Function getValue(ByVal placeholder As String, ByVal sample As Boolean, ByVal obj As Object) As String
     Public Delegate Function getHelpText(ByVal placeholder As String) As String
+    Public Delegate Function gettagValue(ByVal placeholder As String, ByVal sample As Boolean, ByVal obj As Object) As Object
 
 End Class

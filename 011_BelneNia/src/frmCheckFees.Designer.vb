@@ -23,6 +23,8 @@ Partial Class frmCheckFees
         Me.btnHomeCountry = New System.Windows.Forms.RadioButton()
         Me.btnOtherCountry = New System.Windows.Forms.RadioButton()
         Me.chkMailPrints = New System.Windows.Forms.CheckBox()
+        Me.chkMember = New System.Windows.Forms.CheckBox()
+        Me.chkYoung = New System.Windows.Forms.CheckBox()
         Me.lblCCY = New System.Windows.Forms.Label()
         Me.cboCCY = New System.Windows.Forms.ComboBox()
         Me.lblResult = New System.Windows.Forms.Label()
@@ -79,44 +81,60 @@ Partial Class frmCheckFees
         Me.chkMailPrints.TabIndex = 5
         Me.chkMailPrints.Text = "Prints returned by post"
         '
+        'chkMember
+        '
+        Me.chkMember.Location = New System.Drawing.Point(12, 125)
+        Me.chkMember.Name = "chkMember"
+        Me.chkMember.Size = New System.Drawing.Size(150, 20)
+        Me.chkMember.TabIndex = 6
+        Me.chkMember.Text = "A member"
+        '
+        'chkYoung
+        '
+        Me.chkYoung.Location = New System.Drawing.Point(170, 125)
+        Me.chkYoung.Name = "chkYoung"
+        Me.chkYoung.Size = New System.Drawing.Size(200, 20)
+        Me.chkYoung.TabIndex = 7
+        Me.chkYoung.Text = "Under the age limit"
+        '
         'lblCCY
         '
-        Me.lblCCY.Location = New System.Drawing.Point(12, 128)
+        Me.lblCCY.Location = New System.Drawing.Point(12, 153)
         Me.lblCCY.Name = "lblCCY"
         Me.lblCCY.Size = New System.Drawing.Size(150, 18)
-        Me.lblCCY.TabIndex = 6
+        Me.lblCCY.TabIndex = 8
         Me.lblCCY.Text = "Currency"
         '
         'cboCCY
         '
-        Me.cboCCY.Location = New System.Drawing.Point(170, 125)
+        Me.cboCCY.Location = New System.Drawing.Point(170, 150)
         Me.cboCCY.Name = "cboCCY"
         Me.cboCCY.Size = New System.Drawing.Size(80, 21)
-        Me.cboCCY.TabIndex = 7
+        Me.cboCCY.TabIndex = 9
         Me.cboCCY.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         '
         'lblResult
         '
-        Me.lblResult.Location = New System.Drawing.Point(260, 128)
+        Me.lblResult.Location = New System.Drawing.Point(260, 153)
         Me.lblResult.Name = "lblResult"
         Me.lblResult.Size = New System.Drawing.Size(148, 18)
-        Me.lblResult.TabIndex = 8
+        Me.lblResult.TabIndex = 10
         Me.lblResult.Text = ""
         '
         'cmdClose
         '
-        Me.cmdClose.Location = New System.Drawing.Point(12, 180)
+        Me.cmdClose.Location = New System.Drawing.Point(12, 205)
         Me.cmdClose.Name = "cmdClose"
         Me.cmdClose.Size = New System.Drawing.Size(75, 23)
-        Me.cmdClose.TabIndex = 9
+        Me.cmdClose.TabIndex = 11
         Me.cmdClose.Text = "Close"
         '
         'cmdGroup
         '
-        Me.cmdGroup.Location = New System.Drawing.Point(293, 180)
+        Me.cmdGroup.Location = New System.Drawing.Point(293, 205)
         Me.cmdGroup.Name = "cmdGroup"
         Me.cmdGroup.Size = New System.Drawing.Size(115, 23)
-        Me.cmdGroup.TabIndex = 10
+        Me.cmdGroup.TabIndex = 12
         Me.cmdGroup.Text = "Group fees"
         '
         'frmCheckFees
@@ -124,13 +142,15 @@ Partial Class frmCheckFees
         Me.CancelButton = Me.cmdClose
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(420, 215)
+        Me.ClientSize = New System.Drawing.Size(420, 240)
         Me.Controls.Add(Me.lblTestLit)
         Me.Controls.Add(Me.lblEntries)
         Me.Controls.Add(Me.txtEntries)
         Me.Controls.Add(Me.btnHomeCountry)
         Me.Controls.Add(Me.btnOtherCountry)
         Me.Controls.Add(Me.chkMailPrints)
+        Me.Controls.Add(Me.chkMember)
+        Me.Controls.Add(Me.chkYoung)
         Me.Controls.Add(Me.lblCCY)
         Me.Controls.Add(Me.cboCCY)
         Me.Controls.Add(Me.lblResult)
@@ -143,12 +163,15 @@ Partial Class frmCheckFees
         Me.PerformLayout()
 
     End Sub
+
     Friend WithEvents lblTestLit As System.Windows.Forms.Label
     Friend WithEvents lblEntries As System.Windows.Forms.Label
     Friend WithEvents txtEntries As System.Windows.Forms.TextBox
     Friend WithEvents btnHomeCountry As System.Windows.Forms.RadioButton
     Friend WithEvents btnOtherCountry As System.Windows.Forms.RadioButton
     Friend WithEvents chkMailPrints As System.Windows.Forms.CheckBox
+    Friend WithEvents chkMember As System.Windows.Forms.CheckBox
+    Friend WithEvents chkYoung As System.Windows.Forms.CheckBox
     Friend WithEvents lblCCY As System.Windows.Forms.Label
     Friend WithEvents cboCCY As System.Windows.Forms.ComboBox
     Friend WithEvents lblResult As System.Windows.Forms.Label

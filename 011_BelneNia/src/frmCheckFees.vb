@@ -1,7 +1,8 @@
 Option Compare Text
 ''' <summary>
-''' Shows the fee the competition's fees give a test entrant, who enters every class of every
-''' medium; the group fees are checked with the same entrant in frmCheckGroupFees.
+''' Shows the fee that the competition's fees give a test entrant, who enters every class of every
+''' medium the given number of times; the group fees are checked with the same entrant in
+''' frmCheckGroupFees.
 ''' </summary>
 Public Class frmCheckFees
     Public ReadOnly Property testEntrant As New clsEntrant(Nothing)
@@ -12,10 +13,14 @@ Public Class frmCheckFees
         Next
         If cboCCY.Items.Count > 0 Then cboCCY.SelectedIndex = 0
         cmdGroup.Enabled = currComp.GroupFeeList.Count > 0
+        ' Only a competition that asks entrants' ages knows who is under the age limit.
+        chkYoung.Enabled = currComp.AskAge > 0
         calculate()
         AddHandler txtEntries.TextChanged, AddressOf calculate
         AddHandler btnHomeCountry.CheckedChanged, AddressOf calculate
         AddHandler chkMailPrints.CheckedChanged, AddressOf calculate
+        AddHandler chkMember.CheckedChanged, AddressOf calculate
+        AddHandler chkYoung.CheckedChanged, AddressOf calculate
         AddHandler cboCCY.SelectedIndexChanged, AddressOf calculate
     End Sub
 
@@ -29,14 +34,15 @@ Public Class frmCheckFees
             .Country = IIf(btnHomeCountry.Checked, currComp.HomeCountry, "Other")
             .FeeCcy = cboCCY.Text
             .PrintDisposal = IIf(chkMailPrints.Checked, "M"c, "D"c)
+            .IsLocalMember = chkMember.Checked
+            .MembershipNumber = IIf(chkMember.Checked, "1", "")
+            ' Born a day too late to reach the age limit when entries close.
+            .DateOfBirth = IIf(chkYoung.Checked, currComp.EntriesClose.AddYears(-currComp.AskAge).AddDays(1), #1/1/1900#)
             .MediumList.Clear()
             For Each compMed As clsMedium In currComp.MediumList
-                Dim med As New clsMedium(testEntrant) With {.Name = compMed.Name}
-                .MediumList.Add(med)
                 For Each compCls As clsClass In compMed.ClassList
-                    Dim cls As clsClass = med.getClass(compCls.Name)
                     For n As Integer = 1 To count
-                        cls.EntryList.Add(New clsEntry(cls) With {.ImageFileName = "img.jpg", .Text = "T"})
+                        addEntryToEntrant(testEntrant, compCls, New clsEntry(Nothing) With {.ImageFileName = "img.jpg", .Text = "T"})
                     Next
                 Next
             Next

@@ -76,7 +76,7 @@ Public Class frmCheckGroupFees
             lblResult.Text = cboCCY.Text & Format(result, "0.00")
             lblFeeLit.Text = "Fee = "
         Else
-            lblFeeLit.Text = "Minimum number of " & basis & "=" & currComp.GroupFeeThreshold
+            lblFeeLit.Text = "Minimum number of " & basis & "=" & currComp.GroupFeeList(0).Threshold
         End If
     End Sub
 

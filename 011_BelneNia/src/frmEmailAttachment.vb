@@ -14,7 +14,10 @@ Public Class frmEmailAttachment
     ''' Set this before the form loads, since setList walks it. The caller's list instance is kept,
     ''' so Add and Delete change it directly.
     ''' </summary>
-    Public WriteOnly Property attachments As List(Of String)
+    Public Property attachments As List(Of String)
+        Get
+            Return _attachments
+        End Get
         Set(value As List(Of String))
             _attachments = value
         End Set

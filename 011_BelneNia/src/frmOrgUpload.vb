@@ -15,14 +15,16 @@ Public Class frmOrgUpload
     End Sub
 
     Private Sub cmdOK_Click(sender As Object, e As EventArgs) Handles cmdOK.Click
-        ' With nothing picked, the competition's code stays as it was.
+        ' With nothing picked, the competition's code stays as it was. The common settings hold
+        ' the organisation's own code.
         If cboOrgs.SelectedIndex > -1 Then
             With currComp
-                .PCSEntryFTPUserID = cboOrgs.SelectedItem
+                .PCSEntryFTPUserID = IIf(cboOrgs.SelectedIndex = 0, optPCSentryFTPUserID, cboOrgs.SelectedItem)
                 ' The password always comes from the global option, whichever code is picked.
                 .PCSEntryFTPPassword = optPCSentryFTPPassword
             End With
         End If
+        Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
 End Class

@@ -4,6 +4,7 @@ Public Class frmUpdateDates
 
         With currComp
 
+            lblCompName.Text = .DisplayName
             calOpen.Value = .EntriesOpen.Date.AddYears(1)
             ' Close is set to the last minute of the closing day a year on, e.g. a close on 10
             ' March becomes 23:59 on 10 March next year.

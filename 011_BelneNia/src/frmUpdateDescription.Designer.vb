@@ -21,6 +21,8 @@ Partial Class frmUpdateDescription
         Me.txtDescription = New System.Windows.Forms.TextBox()
         Me.cmdCancel = New System.Windows.Forms.Button()
         Me.cmdApply = New System.Windows.Forms.Button()
+        Me.lblLanguage = New System.Windows.Forms.Label()
+        Me.cboLanguage = New System.Windows.Forms.ComboBox()
         Me.SuspendLayout()
         '
         'lblTypeLit
@@ -59,6 +61,24 @@ Partial Class frmUpdateDescription
         Me.cmdApply.Text = "Apply"
         Me.cmdApply.Anchor = CType(10, System.Windows.Forms.AnchorStyles)
         '
+        'lblLanguage
+        '
+        Me.lblLanguage.Location = New System.Drawing.Point(150, 268)
+        Me.lblLanguage.Name = "lblLanguage"
+        Me.lblLanguage.Size = New System.Drawing.Size(60, 18)
+        Me.lblLanguage.TabIndex = 4
+        Me.lblLanguage.Text = "Language"
+        Me.lblLanguage.Anchor = CType(6, System.Windows.Forms.AnchorStyles)
+        '
+        'cboLanguage
+        '
+        Me.cboLanguage.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboLanguage.Location = New System.Drawing.Point(215, 265)
+        Me.cboLanguage.Name = "cboLanguage"
+        Me.cboLanguage.Size = New System.Drawing.Size(150, 21)
+        Me.cboLanguage.TabIndex = 5
+        Me.cboLanguage.Anchor = CType(6, System.Windows.Forms.AnchorStyles)
+        '
         'frmUpdateDescription
         '
         Me.CancelButton = Me.cmdCancel
@@ -69,6 +89,8 @@ Partial Class frmUpdateDescription
         Me.Controls.Add(Me.txtDescription)
         Me.Controls.Add(Me.cmdCancel)
         Me.Controls.Add(Me.cmdApply)
+        Me.Controls.Add(Me.lblLanguage)
+        Me.Controls.Add(Me.cboLanguage)
         Me.Name = "frmUpdateDescription"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Description"
@@ -80,4 +102,6 @@ Partial Class frmUpdateDescription
     Friend WithEvents txtDescription As System.Windows.Forms.TextBox
     Friend WithEvents cmdCancel As System.Windows.Forms.Button
     Friend WithEvents cmdApply As System.Windows.Forms.Button
+    Friend WithEvents lblLanguage As System.Windows.Forms.Label
+    Friend WithEvents cboLanguage As System.Windows.Forms.ComboBox
 End Class

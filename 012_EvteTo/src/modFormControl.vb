@@ -231,6 +231,9 @@ Module modFormControl
     End Sub
 
     Friend Sub waitForFormComplete(waitForm As Form)
+        ' A form that closed itself while it was being shown (Mono raises Shown inside Show) is
+        ' already complete.
+        If waitForm.IsDisposed Then Exit Sub
         formToComplete.Push(waitForm)
         ' DoEvents keeps the UI running while this call blocks. childFormClosed pops waitForm when
         ' it closes, which ends the loop. A nested wait runs inside DoEvents and pops its own form

@@ -16,44 +16,58 @@ Module SFNsupport
     Friend sfnEntrant As clsEntrant = Nothing
 
     ''' <summary>
-    ''' Decodes a structured file name by currMedium.SFNspec into sfnEntrant. The spec is Y or N
-    ''' (keywords), the title's space character, then element letters with the delimiter that
-    ''' follows each: "N_O-N_C.T" reads "Alpha CC-Ann Able_Open.Misty_Morning.jpg" as club, name,
-    ''' class and title "Misty Morning". N name, O club, C class (its name, or with keywords the
-    ''' start of it), T title, I entry ID, S sequence number, E score. Shows why and returns False
-    ''' when the name does not fit.
+    ''' Decodes a structured file name by currMedium.SFNspec into sfnEntrant. The spec is "P"
+    ''' (positional: "First Last Title"), or Y or N, the title delimiter, then either nothing
+    ''' (keywords: "Title by Name[ of Club][ in Medium-Class]") or element letters, each with the
+    ''' delimiter that follows it (delimited: "N'N_C_T" reads "Ann Able_Open_'Misty Morning'.jpg").
+    ''' Letters: N name, O club, C class, T title or description, I entry ID, S sequence number,
+    ''' E score, A award. A text wrapped in the title delimiter is a title. A class that the medium
+    ''' lacks is chosen in frmDecodeSFN. Shows why and returns False when the name does not fit.
     ''' </summary>
     Friend Function decodeFileName(fileName As String) As Boolean
         sfnEntrant = Nothing
         Dim spec As String = If(currMedium Is Nothing, "", currMedium.SFNspec)
-        If spec.Length < 3 Then Return sfnFailed(fileName, "there is no delimited file name specification for this medium")
+        If spec = "" Then Return sfnFailed(fileName, "there is no file name specification for this medium")
         Dim rest As String = IO.Path.GetFileNameWithoutExtension(fileName)
         Dim values As New Dictionary(Of String, String)
-        For i As Integer = 2 To spec.Length - 1 Step 2
-            Dim value As String = rest
-            If i + 1 < spec.Length Then
-                Dim p As Integer = rest.IndexOf(spec(i + 1))
-                If p < 0 Then Return sfnFailed(fileName, "the delimiter " & spec(i + 1) & " is missing")
-                value = rest.Substring(0, p)
-                rest = rest.Substring(p + 1)
-            Else
-                rest = ""
+        If spec.StartsWith("P") Then
+            Dim words As String() = rest.Split({" "c}, 3, StringSplitOptions.RemoveEmptyEntries)
+            If words.Length < 3 Then Return sfnFailed(fileName, "it needs a first name, a last name and a title, separated by spaces")
+            values("N") = words(0) & " " & words(1)
+            values("T") = words(2)
+        ElseIf spec.Length > 2 Then
+            For i As Integer = 2 To spec.Length - 1 Step 2
+                Dim value As String = rest
+                If i + 1 < spec.Length Then
+                    Dim p As Integer = rest.IndexOf(spec(i + 1))
+                    If p < 0 Then Return sfnFailed(fileName, "the delimiter " & spec(i + 1) & " is missing")
+                    value = rest.Substring(0, p)
+                    rest = rest.Substring(p + 1)
+                Else
+                    rest = ""
+                End If
+                values(spec(i).ToString.ToUpper) = value.Trim
+            Next
+        Else
+            Dim p As Integer = rest.LastIndexOf(" by ")
+            If p < 0 Then Return sfnFailed(fileName, "the keyword ""by"" is missing")
+            values("T") = rest.Substring(0, p)
+            rest = rest.Substring(p + 4)
+            p = rest.IndexOf(" in ")
+            If p >= 0 Then
+                Dim mc As String = rest.Substring(p + 4)
+                values("C") = If(mc.StartsWith(currMedium.Name & "-", StringComparison.OrdinalIgnoreCase), mc.Substring(currMedium.Name.Length + 1), mc)
+                rest = rest.Substring(0, p)
             End If
-            values(spec(i).ToString.ToUpper) = value.Trim
-        Next
-
-        Dim compClass As clsClass = Nothing
-        If values.ContainsKey("C") Then
-            compClass = currMedium.findClass(values("C"))
-            If compClass Is Nothing AndAlso spec.StartsWith("Y") AndAlso values("C") <> "" Then
-                compClass = currMedium.ClassList.Find(Function(c) c.Name.StartsWith(values("C"), StringComparison.OrdinalIgnoreCase))
+            p = rest.IndexOf(" of ")
+            If p >= 0 Then
+                values("O") = rest.Substring(p + 4)
+                rest = rest.Substring(0, p)
             End If
-        ElseIf currMedium.ClassList.Count = 1 Then
-            compClass = currMedium.ClassList(0)
+            values("N") = rest.Trim
         End If
-        If compClass Is Nothing Then Return sfnFailed(fileName, "it gives no class of the " & currMedium.Name & " medium")
 
-        Dim ent As New clsEntrant(Nothing)
+        Dim ent As New clsEntrant(Nothing) With {.isNew = True}
         If values.ContainsKey("N") Then
             Dim n As String = values("N")
             Dim sp As Integer = n.LastIndexOf(" "c)
@@ -63,11 +77,30 @@ Module SFNsupport
         If values.ContainsKey("O") Then ent.ClubName = values("O")
         Dim er As New clsEntry(Nothing)
         er.ImageFileName = fileName
-        If values.ContainsKey("T") Then er.Text = values("T").Replace(spec(1), " "c).Trim
+        If values.ContainsKey("T") Then
+            Dim t As String = values("T").Trim
+            Dim delim As Char = If(spec.Length > 1, spec(1), " "c)
+            er.TextIsTitle = delim <> " "c AndAlso t.Length > 1 AndAlso t.StartsWith(delim) AndAlso t.EndsWith(delim)
+            er.Text = If(er.TextIsTitle, t.Substring(1, t.Length - 2), t)
+        End If
         If values.ContainsKey("I") Then er.ID = parseInt(values("I"))
         If values.ContainsKey("S") Then er.SeqNo = parseInt(values("S"))
         If values.ContainsKey("E") Then er.score = parseSng(values("E"))
-        addEntryToEntrant(ent, compClass, er)
+
+        Dim className As String = If(values.ContainsKey("C"), values("C"), "")
+        Dim compClass As clsClass = If(className <> "", currMedium.findClass(className), If(currMedium.ClassList.Count = 1, currMedium.ClassList(0), Nothing))
+        If compClass IsNot Nothing Then
+            addEntryToEntrant(ent, compClass, er)
+        Else
+            ' The name gives no class of the medium: the user picks one, or the file is left out.
+            Dim med As New clsMedium(ent) With {.Name = currMedium.Name}
+            ent.MediumList.Add(med)
+            Dim cls As New clsClass(med) With {.Name = className}
+            med.ClassList.Add(cls)
+            cls.EntryList.Add(er)
+            er.parent = cls
+            If New frmDecodeSFN With {.er = er}.ShowDialog() <> DialogResult.OK Then Return False
+        End If
         sfnEntrant = ent
         Return True
     End Function
@@ -96,6 +129,7 @@ Module SFNsupport
         If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         Dim undecoded As New List(Of String)
+        Dim processed As Integer = 0
         Dim answered As New Dictionary(Of String, String)
         For Each fPath As String In dlg.FileNames
             If Not decodeFileName(IO.Path.GetFileName(fPath)) Then
@@ -130,10 +164,12 @@ Module SFNsupport
                 sfnEntrant.LastName = n.Substring(sp + 1)
             End If
             addSFNentrant(sfnEntrant, fPath)
+            processed += 1
         Next
         saveEntrantData(Nothing, Nothing)
         If undecoded.Count > 0 Then
             Dim list As New frmUndecodedEntries
+            list.lblProcessed.Text = processed & " of " & setPlural(dlg.FileNames.Length, "file was", "files were", True, False) & " imported"
             For Each f In undecoded
                 list.addFile = f
             Next

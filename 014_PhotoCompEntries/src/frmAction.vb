@@ -90,6 +90,9 @@ Public Class frmAction
 
     Private Sub cmdEntries_Click(sender As Object, e As EventArgs) Handles cmdEntries.Click
         showForm(New frmEntry, True)
+        ' An entry's status (awards, scores) changes without the editor's Save.
+        currComp.save()
+        saveEntrantData(lblStatus, Nothing)
     End Sub
 
     Private Sub cmdImportImages_Click(sender As Object, e As EventArgs) Handles cmdImportImages.Click
@@ -99,6 +102,8 @@ Public Class frmAction
     Private Sub cmdEntrants_Click(sender As Object, e As EventArgs) Handles cmdEntrants.Click
         showForm(New frmUpdateEntrant, True)
         saveEntrantData(lblStatus, Nothing)
+        ' The screen adds, changes and removes club members too.
+        exportMembers()
     End Sub
 
     Private Sub cmdEntrantList_Click(sender As Object, e As EventArgs) Handles cmdEntrantList.Click
@@ -151,6 +156,9 @@ Public Class frmAction
         currMedium = currClass.medium
         showForm(New frmUpdateAwards, True)
         currComp.save()
+        ' Awards added to the master list are kept in the awards library.
+        If AwardsList.Count = 0 AndAlso allAwardsList.Count > 0 Then AwardsList.Add(New clsAwards)
+        If AwardsList.Count > 0 Then AwardsList(0).exportAwardsLibrary()
     End Sub
 
     Private Sub cmdCreateReview_Click(sender As Object, e As EventArgs) Handles cmdCreateReview.Click
@@ -158,15 +166,17 @@ Public Class frmAction
     End Sub
 
     Private Sub cmdApplyReview_Click(sender As Object, e As EventArgs) Handles cmdApplyReview.Click
-        showForm(New frmApplyReview, True)
+        ' The reviewers' holds, scores and awards are read from the web first.
+        If Download() Then showForm(New frmApplyReview, True)
     End Sub
 
     Private Sub cmdResetReview_Click(sender As Object, e As EventArgs) Handles cmdResetReview.Click
+        getSvcRef()
         showForm(New frmResetReload, True)
     End Sub
 
     Private Sub cmdExportComments_Click(sender As Object, e As EventArgs) Handles cmdExportComments.Click
-        exportComments(lblStatus)
+        If Download() Then exportComments(lblStatus)
     End Sub
 
     Private Sub cmdOptions_Click(sender As Object, e As EventArgs) Handles cmdOptions.Click

@@ -223,6 +223,8 @@ Public Class frmApplyReview
                             scoreCount += IIf(webentry.ReviewList(reviewer.index).isHeld, 1, 0)
                         End If
                     Next
+                    ' An entry that any reviewer held back is held.
+                    compEntry.held = scoreCount > 0
 
                 Case "S", "P"
                     'score - determine total, average scores

@@ -62,7 +62,7 @@ Public Class frmBackupRestore
             ' Clubs and email settings are common to all families, so they go in the folder above
             ' the family folder rather than inside it.
             backupFile(di.Parent, appCommonFolder("Clubs.xml"))
-            backupFile(di.Parent, appCommonFolder("Email_settings.xml"))
+            backupFile(di.Parent, appCommonFolder("EmailSettings.xml"))
 
             ' The folder as typed is remembered, not the family subfolder, and selectPanel shows
             ' it again next time.
@@ -100,7 +100,7 @@ Public Class frmBackupRestore
                 restoreFile(chkLabelLeague, di, appFamilyFolder("Leagues.xml"))
             End If
             restoreFile(chkClubs, di.Parent, appCommonFolder("Clubs.xml"))
-            restoreFile(chkEmail, di.Parent, appCommonFolder("Email_settings.xml"))
+            restoreFile(chkEmail, di.Parent, appCommonFolder("EmailSettings.xml"))
             ' The restored file is imported first, then each machine path is checked on this
             ' machine and the file is exported again, so that relocated or cleared paths are
             ' saved. This runs whenever the box is ticked, even if the backup held no such file.

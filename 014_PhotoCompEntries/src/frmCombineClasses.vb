@@ -118,6 +118,8 @@ Public Class frmCombineClasses
             .chkVirtual.Visible = btnRemoveNo.Checked
             showForm(newForm, True)
         End With
+        ' Enabled again so that the screen can be used after Cancel, and closed after combining.
+        Me.Enabled = True
         If Not newForm.DialogResult = Windows.Forms.DialogResult.Cancel Then
             If newClass Then toFile.isVirtual = newForm.chkVirtual.Checked
             With newForm

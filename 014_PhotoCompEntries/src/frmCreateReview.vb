@@ -87,7 +87,7 @@ Public Class frmCreateReview
             ' The grid holds the reviewer list. The stored list is rebuilt from it on every apply.
             .ReviewerList.Clear()
             For Each row As DataGridViewRow In dgvReviewers.Rows
-                Dim newReviewer As New clsReviewer(Nothing)
+                Dim newReviewer As New clsReviewer(currComp)
                 newReviewer.FirstName = row.Cells("colFirstName").Value
                 newReviewer.LastName = row.Cells("colLastName").Value
                 newReviewer.Email = row.Cells("colEmail").Value

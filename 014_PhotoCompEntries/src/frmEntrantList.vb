@@ -78,7 +78,7 @@ Public Class frmEntrantList
     Private totclass As Integer = 0
     Private Sub setHeaderLine(ByVal ee As clsExcelExport)
         Call ee.setCellRC(1, "A", currComp.Name)
-        Call ee.setCellRC(2, "D", False)
+        ee.selectCell(2, "D")
         totclass = 0
         For Each med As clsMedium In currComp.MediumList
             For Each cls As clsClass In med.ClassList
@@ -88,9 +88,10 @@ Public Class frmEntrantList
         Next
         If totclass > 1 Then
             Call ee.setCellRC(-1, -1, "Total")
-            ee.workSheet.Range("2:2").WrapText = True
+            ' Text output (no Excel) has no worksheet to format.
+            If ee.workSheet IsNot Nothing Then ee.workSheet.Range("2:2").WrapText = True
         End If
-        ee.setCellRC(3, "A", False)
+        ee.selectCell(3, "A")
     End Sub
     Private Sub setEntrantLine(ByVal ee As clsExcelExport, ent As clsEntrant)
         Dim total As Integer = 0

@@ -39,6 +39,10 @@ Partial Class frmEntry
         Me.cmdReturn = New System.Windows.Forms.Button()
         Me.lblStatus = New System.Windows.Forms.Label()
         Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.cmdDeleteEntry = New System.Windows.Forms.Button()
+        Me.cmdPFtitles = New System.Windows.Forms.Button()
+        Me.lnkUnassociated = New System.Windows.Forms.LinkLabel()
+        Me.cmdEmail = New System.Windows.Forms.Button()
         Me.pnlEntrant.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -70,6 +74,7 @@ Partial Class frmEntry
         Me.pnlEntrant.Controls.Add(Me.txtEmail)
         Me.pnlEntrant.Controls.Add(Me.lblClub)
         Me.pnlEntrant.Controls.Add(Me.cboClub)
+        Me.pnlEntrant.Controls.Add(Me.cmdEmail)
         Me.pnlEntrant.Location = New System.Drawing.Point(0, 36)
         Me.pnlEntrant.Name = "pnlEntrant"
         Me.pnlEntrant.Size = New System.Drawing.Size(780, 56)
@@ -132,6 +137,43 @@ Partial Class frmEntry
         Me.cboClub.Size = New System.Drawing.Size(260, 21)
         Me.cboClub.TabIndex = 3
         '
+        'cmdEmail
+        '
+        Me.cmdEmail.Location = New System.Drawing.Point(472, 29)
+        Me.cmdEmail.Name = "cmdEmail"
+        Me.cmdEmail.Size = New System.Drawing.Size(75, 23)
+        Me.cmdEmail.TabIndex = 4
+        Me.cmdEmail.Text = "E-mail..."
+        Me.cmdEmail.UseVisualStyleBackColor = True
+        '
+        'cmdDeleteEntry
+        '
+        Me.cmdDeleteEntry.Location = New System.Drawing.Point(400, 8)
+        Me.cmdDeleteEntry.Name = "cmdDeleteEntry"
+        Me.cmdDeleteEntry.Size = New System.Drawing.Size(85, 23)
+        Me.cmdDeleteEntry.TabIndex = 7
+        Me.cmdDeleteEntry.Text = "Delete entry"
+        Me.cmdDeleteEntry.UseVisualStyleBackColor = True
+        '
+        'cmdPFtitles
+        '
+        Me.cmdPFtitles.Location = New System.Drawing.Point(495, 8)
+        Me.cmdPFtitles.Name = "cmdPFtitles"
+        Me.cmdPFtitles.Size = New System.Drawing.Size(100, 23)
+        Me.cmdPFtitles.TabIndex = 8
+        Me.cmdPFtitles.Text = "Portfolio titles"
+        Me.cmdPFtitles.UseVisualStyleBackColor = True
+        Me.cmdPFtitles.Visible = False
+        '
+        'lnkUnassociated
+        '
+        Me.lnkUnassociated.AutoSize = True
+        Me.lnkUnassociated.Location = New System.Drawing.Point(605, 13)
+        Me.lnkUnassociated.Name = "lnkUnassociated"
+        Me.lnkUnassociated.Size = New System.Drawing.Size(170, 13)
+        Me.lnkUnassociated.TabIndex = 9
+        Me.lnkUnassociated.TabStop = True
+        '
         'tcEntries
         '
         Me.tcEntries.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
@@ -185,6 +227,9 @@ Partial Class frmEntry
         Me.Controls.Add(Me.cmdSave)
         Me.Controls.Add(Me.cmdReturn)
         Me.Controls.Add(Me.lblStatus)
+        Me.Controls.Add(Me.cmdDeleteEntry)
+        Me.Controls.Add(Me.cmdPFtitles)
+        Me.Controls.Add(Me.lnkUnassociated)
         Me.Name = "frmEntry"
         Me.Text = "frmEntry"
         Me.pnlEntrant.ResumeLayout(False)
@@ -209,4 +254,8 @@ Partial Class frmEntry
     Friend WithEvents cmdReturn As System.Windows.Forms.Button
     Friend WithEvents lblStatus As System.Windows.Forms.Label
     Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents cmdDeleteEntry As System.Windows.Forms.Button
+    Friend WithEvents cmdPFtitles As System.Windows.Forms.Button
+    Friend WithEvents lnkUnassociated As System.Windows.Forms.LinkLabel
+    Friend WithEvents cmdEmail As System.Windows.Forms.Button
 End Class

@@ -8,6 +8,8 @@ Public Class frmEntry
     Private WithEvents frameMaker As New clsEntryEditorFrameMaker
     Private changed As Boolean = False
     Private filling As Boolean = False
+    ''' <summary>The entry frame that last held the focus: Delete entry acts on its entry.</summary>
+    Private lastFrame As Panel = Nothing
 
     Public Property entryRecord As clsEntry
     Public Property entrant As clsEntrant
@@ -17,13 +19,25 @@ Public Class frmEntry
         For Each c As clsClub In clubList
             cboClub.Items.Add(c.Name)
         Next
+        ' Each entry gets a Status button (frmEntryStatus), and each print a Print label button when
+        ' a label printer has been set up; both are read when the frames are built.
+        clsEntryEditorFrameMaker.showEntryStatus = True
+        If LabelPrinterSpecList.Count = 0 Then importProperties(appFamilyFolder("Labels_Specification.xml"))
         frameMaker.makeEntryEditorTabs(tcEntries, AddressOf entryChanged, True, False)
+        trackFrames(tcEntries)
         If entryRecord IsNot Nothing Then entrant = entryRecord.entrant
         fillEntrants(entrant)
         If entryRecord IsNot Nothing Then frameMaker.showClassTab(entryRecord.compClass)
+        setCurrentClass()
+        AddHandler tcEntries.SelectedIndexChanged, AddressOf setCurrentClass
+        showUnassociated()
         With ToolTip
             .SetToolTip(cboEntrant, "Choose the entrant whose entries you want to change, or [New entrant]")
             .SetToolTip(cmdSave, "Save the entrant and their entries")
+            .SetToolTip(cmdDeleteEntry, "Delete the entry you last clicked in, with or without an e-mail to the entrant")
+            .SetToolTip(cmdPFtitles, "Titles for the entrant's portfolio image sets")
+            .SetToolTip(cmdEmail, "Write an e-mail to the entrant")
+            .SetToolTip(lnkUnassociated, "Lists the image files in the competition folder that no entry uses")
         End With
     End Sub
 
@@ -39,7 +53,7 @@ Public Class frmEntry
         For Each en As clsEntrant In currEntrantList
             cboEntrant.Items.Add(en)
         Next
-        cboEntrant.SelectedIndex = Math.Max(0, cboEntrant.Items.IndexOf(ent))
+        cboEntrant.SelectedIndex = If(ent Is Nothing, 0, Math.Max(0, cboEntrant.Items.IndexOf(ent)))
         filling = False
         showEntrant(ent)
     End Sub
@@ -58,6 +72,29 @@ Public Class frmEntry
         frameMaker.populateTabFrames(ent)
         filling = False
         setChanged(False)
+    End Sub
+
+    ''' <summary>
+    ''' currMedium and currClass follow the tab shown: an image's structured name is decoded by
+    ''' them, and portfolio titles belong to the medium.
+    ''' </summary>
+    Private Sub setCurrentClass()
+        If tcEntries.SelectedTab Is Nothing Then Exit Sub
+        currMedium = tcEntries.SelectedTab.Tag
+        Dim classTabs As TabControl = tcEntries.SelectedTab.Controls("tabClasses")
+        If classTabs.SelectedTab IsNot Nothing Then currClass = classTabs.SelectedTab.Tag
+        cmdPFtitles.Visible = currMedium.IsPortfolio
+    End Sub
+
+    ''' <summary>Remembers the entry frame the user last worked in.</summary>
+    Private Sub trackFrames(c As Control)
+        For Each child As Control In c.Controls
+            If TypeOf child Is Panel AndAlso TypeOf child.Parent.Tag Is clsClass Then
+                AddHandler child.Enter, Sub(s, ev) lastFrame = CType(s, Panel)
+            Else
+                trackFrames(child)
+            End If
+        Next
     End Sub
 
     Private Sub setChanged(tf As Boolean)
@@ -91,7 +128,8 @@ Public Class frmEntry
 
     ''' <summary>
     ''' Takes the entrant's details and the entries from the frames, gives a new entrant and new
-    ''' entries their IDs and saves the entrants.
+    ''' entries their IDs (and a new entry its place in the class as its round) and saves the
+    ''' entrants.
     ''' </summary>
     Private Function saveEntrant() As Boolean
         If isInvalid(txtLastName.Text, "Last name", True, False, False, Nothing, Nothing, Nothing, Nothing, False, False, False, False, False, True) Then Return False
@@ -112,6 +150,7 @@ Public Class frmEntry
             For Each er As clsEntry In .entries
                 er.EntrantID = .ID
                 If er.ID = 0 Then er.ID = er.compClass.nextEntryID(currComp.IsExhibition)
+                If er.Round = 0 Then er.Round = er.entryClass.EntryList.IndexOf(er) + 1
             Next
         End With
         saveEntrantData(lblStatus, Nothing)
@@ -141,6 +180,53 @@ Public Class frmEntry
 
     Private Sub cmdReturn_Click(sender As Object, e As EventArgs) Handles cmdReturn.Click
         If checkSaved() Then Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the entry of the frame last worked in, with or without an e-mail to the entrant
+    ''' (frmDeleteEntry).
+    ''' </summary>
+    Private Sub cmdDeleteEntry_Click(sender As Object, e As EventArgs) Handles cmdDeleteEntry.Click
+        Dim er As clsEntry = If(lastFrame Is Nothing, Nothing, TryCast(lastFrame.Tag, clsEntry))
+        If er Is Nothing OrElse er.ID = 0 Then
+            lblStatus.Text = "Click in a saved entry, then Delete entry"
+            Exit Sub
+        End If
+        If Not checkSaved() Then Exit Sub
+        showForm(New frmDeleteEntry With {.entry = er}, True)
+        If Not er.entryClass.EntryList.Contains(er) Then
+            saveEntrantData(lblStatus, Nothing)
+            showEntrant(currEntrant)
+            showUnassociated()
+            lblStatus.Text = "Entry " & er.ID & " deleted"
+        End If
+    End Sub
+
+    Private Sub cmdPFtitles_Click(sender As Object, e As EventArgs) Handles cmdPFtitles.Click
+        If currEntrant.findMedium(currMedium.Name) Is Nothing Then
+            lblStatus.Text = currEntrant.ShortName & " has no " & currMedium.Name & " entries"
+            Exit Sub
+        End If
+        If Not checkSaved() Then Exit Sub
+        If showForm(New frmPFtitles, True) <> DialogResult.Cancel Then
+            saveEntrantData(lblStatus, Nothing)
+            showEntrant(currEntrant)
+        End If
+    End Sub
+
+    Private Sub cmdEmail_Click(sender As Object, e As EventArgs) Handles cmdEmail.Click
+        Dim editor As New EmailTextEditor With {.ToAddress = txtEmail.Text.Trim, .Subject = currComp.DisplayName}
+        If showForm(editor, True) = DialogResult.OK Then lblStatus.Text = "E-mail sent to " & editor.ToAddress
+    End Sub
+
+    Private Sub showUnassociated() Handles frameMaker.associationChanged
+        lnkUnassociated.Text = unassociatedText()
+        lnkUnassociated.Enabled = unassociatedImageList.Count > 0
+    End Sub
+
+    Private Sub lnkUnassociated_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkUnassociated.LinkClicked
+        unassociatedText()
+        Call New frmUnassociated().Show()
     End Sub
 
     ''' <summary>

@@ -21,6 +21,8 @@ Public Class frmLightboxSorter
 
     Private Sub frmLightbox_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Size = My.Computer.Screen.WorkingArea.Size
+        ' Deletions marked in an earlier lightbox that was cancelled are not carried into this one.
+        entriesForDeletion.Clear()
         ' Centres the progress panel under pnlBase, e.g. (806 - 288) / 2 = 259, so Left = -1 + 259
         ' = 258.
         pnlProgress.Left = pnlBase.Left + ((pnlBase.Width - pnlProgress.Width) / 2)
@@ -210,6 +212,7 @@ Public Class frmLightboxSorter
                 entriesForDeletion.Add(selectedElement2Delete.entry)
             End If
             lbElements.Remove(selectedElement2Delete)
+            selectedElement2Delete.remove()
         Next
         resetDeleteButton()
         setPanel(True, True)

@@ -22,6 +22,7 @@ Public Class frmSFNEntrantExists
 
     Private Sub frmSFNEntrantExists_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         If Not optDebug Then Me.Text = appTitle & " - Entrant exists"
+        Label1.Text = Label1.Text.Replace("xx", _entrant.ShortName)
 
         With ToolTip
             .SetToolTip(Me.lblMerge, "Combine the new and existing entries. Any existing image files will be replaced by the new versions.")

@@ -162,6 +162,10 @@ Public Class frmUpdateAwards
         allAwards.Sort()
         setAwardListBox(allAwards, lstAllAwards)
     End Sub
+
+    Private Sub lnkAboutThisPage_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkAboutThisPage.LinkClicked
+        showAbout("")
+    End Sub
     Private Sub addToTempList(awd As clsAward, ByRef tAwards As List(Of clsAward))
 
         ' Option Compare Text makes these name matches case-insensitive. Each name is taken once,

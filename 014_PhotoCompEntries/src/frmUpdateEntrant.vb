@@ -23,6 +23,7 @@ Public Class frmUpdateEntrant
             ' when several first names share a last name.
             cboFirstName.Location = txtFirstName.Location
         End If
+        setNameEntryTT(ToolTip)
         ' Set up clubs combo
         cboClub.Items.Add("")
         ' The blank first item lets SelectedIndex 0 mean "no club".
@@ -110,7 +111,7 @@ Public Class frmUpdateEntrant
         currEntrant = Nothing
         cmdUpdate.Enabled = False
     End Sub
-    Private Sub txtLastName_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtLastName_TextChanged(sender As Object, e As EventArgs) Handles txtLastName.TextChanged
         nameEntryLastNameChanged(sender)
     End Sub
 
@@ -255,7 +256,10 @@ Public Class frmUpdateEntrant
             RemoveHandler txtLastName.TextChanged, AddressOf txtLastName_TextChanged
             ' The handler is detached while the text is replaced, so the assignment does not
             ' re-run this search.
+            Dim typed As Integer = txtLastName.Text.Length
             txtLastName.Text = possibleEntries(0).LastName
+            ' The suggested rest of the name is selected, so typing on replaces it.
+            txtLastName.Select(typed, txtLastName.Text.Length - typed)
             AddHandler txtLastName.TextChanged, AddressOf txtLastName_TextChanged
             If allPeople.Count > 0 Then
                 ' Combine all the first names with this last name
@@ -311,6 +315,10 @@ Public Class frmUpdateEntrant
     ''' </summary>
     Private Sub cboClub_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboClub.SelectedIndexChanged, cboFirstName.SelectedIndexChanged
         cmdUpdate.Enabled = True
+    End Sub
+
+    Private Sub lnkAboutThisPage_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkAboutThisPage.LinkClicked
+        showAbout("")
     End Sub
 
     Private Sub chkPaidUp_CheckedChanged(sender As Object, e As EventArgs) Handles chkPaidUp.CheckedChanged

@@ -519,6 +519,27 @@ Public Class frmUpdateOptionsBase
 
     End Sub
 
+    ''' <summary>
+    ''' Logs in to the FTP server with the user ID and password in the boxes and looks for the club's
+    ''' folder.
+    ''' </summary>
+    Private Sub cmdClubFTPTest_Click(sender As Object, e As EventArgs) Handles cmdClubFTPTest.Click
+        If txtClubFTPaddress.Text = "" Then Return
+        Cursor = Cursors.WaitCursor
+        NetCredentials = New Net.NetworkCredential(txtClubFTPuser.Text.Trim, txtClubFTPpassword.Text.Trim)
+        Try
+            If FTPFolderExists(reformFTPaddress(txtClubFTPaddress.Text)) Then
+                lblStatus.Text = "Club FTP OK"
+            Else
+                MsgBox("The club FTP folder was not found. Please check the address", vbCritical, appTitle)
+            End If
+        Catch ex As Exception
+            ' A refused login or an unreachable server
+            MsgBox(ex.Message, vbCritical, appTitle)
+        End Try
+        Cursor = Cursors.Default
+    End Sub
+
     Private Function gatherClubFTP() As Boolean
 
         If pnlClubSettings.Enabled Then

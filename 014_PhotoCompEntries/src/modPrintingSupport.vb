@@ -237,6 +237,16 @@ Module modPrintingSupport
 
         ppea = e
         gfx = ppea.Graphics
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            ' Mono's printer graphics (not its preview pages) place and size text in points, while
+            ' lines, boxes and images follow the page unit (hundredths of an inch): drawn in points
+            ' scaled to hundredths of an inch, both agree. Mono also ignores OriginAtMargins.
+            If Not doc.PrintController.IsPreview Then
+                gfx.PageUnit = GraphicsUnit.Point
+                gfx.ScaleTransform(0.72F, 0.72F)
+            End If
+            gfx.TranslateTransform(ppea.MarginBounds.X, ppea.MarginBounds.Y)
+        End If
         setPrintableArea()
         ' Pages before the start page are laid out on an offscreen bitmap, so the text and
         ' counters still advance but nothing reaches the paper. With a start page of 3, the pages
@@ -316,7 +326,9 @@ Module modPrintingSupport
                                   ByRef LinesFilled As Integer) As SizeF
 
         If pFont Is Nothing Then pFont = baseFont
-        Return gfx.MeasureString(txt, pFont, New SizeF(layoutWidth, 0), sfmt, CharactersFitted, LinesFilled)
+        ' The page's height bounds the layout: Mono fits no characters into a height of 0, which
+        ' Windows reads as no limit.
+        Return gfx.MeasureString(txt, pFont, New SizeF(layoutWidth, printAreaHeight), sfmt, CharactersFitted, LinesFilled)
     End Function
     Friend Sub printLine(Optional ByVal txt As String = "",
                          Optional length As Single = -1,

@@ -104,7 +104,9 @@ Module modReviewSupport
                     Dim remPath As String = currCompetition.webCompetitionFolder & "/" & "Images" & "/" & imFile
                     Dim locPath As String = IO.Path.Combine(currCompetition.ImageFolder, imFile)
                     Try
-                        wc.UploadFile(remPath, locPath)
+                        ' Sent by FTP to the web server, as the competition files are: remPath names
+                        ' no server.
+                        uploadFile(locPath, currCompetition.webCompetitionFolder & "/Images")
                     Catch ex As Exception
                         uploadError = ex.Message & " for " & remPath
                         reportWebException(ex.Message, remPath, True)

@@ -9,6 +9,7 @@ Public Class frmAction
         lblVersion.Text = getApplicationVersion()
         bypassSaveCurrent = True
         makeAllComps = True
+        lblDebug.Visible = optDebug
     End Sub
 
     Private Sub cmdNext_Click(sender As Object, e As EventArgs) Handles cmdNext.Click
@@ -160,7 +161,9 @@ Public Class frmAction
     End Sub
 
     Private Sub cmdReview_Click(sender As Object, e As EventArgs) Handles cmdReview.Click
+        makeAllComps = False
         Call showForm(New frmReview, True)
+        makeAllComps = True
     End Sub
 
     Private Sub cmdFinish_Click(sender As Object, e As EventArgs) Handles cmdFinish.Click

@@ -19,11 +19,13 @@ Public Class frmMakeComp
 
     Private Sub cmdNext_Click(sender As Object, e As EventArgs) Handles cmdNext.Click
         ' If makeNewComp returns False the form stays open and the edits are not stored.
-        If Not makeNewComp(newCompsFolder.FullName) Then Exit Sub
+        ' The summary (makeAllComps False) edits a competition already made.
+        If makeAllComps AndAlso Not makeNewComp(newCompsFolder.FullName) Then Exit Sub
         With currComp
             .Title = txtTitle.Text.Trim
             .Description = txtDescription.Text.Trim
             .JudgeName = txtJudge.Text.Trim
+            .save()
             ' The upload question is asked only after the trimmed edits are stored on currComp.
             If MsgBox("Upload " & .Name & " to the web?", vbYesNo, appTitle) = MsgBoxResult.Yes Then
                 uploadNewComp()

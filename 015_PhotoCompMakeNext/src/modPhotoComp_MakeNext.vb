@@ -12,6 +12,9 @@ Module modPhotoComp_MakeNext
     Friend newCompsFolder As DirectoryInfo
     Friend compFolderList As New List(Of DirectoryInfo)  'list of folders containing groups of image folders
     Friend nextYearFolderPath As String = ""
+    ' True while next year's competitions are made from last year's (Next on frmMakeComp makes each
+    ' new one); False while the summary edits those already made.
+    Friend makeAllComps As Boolean = False
 
     Friend Function setDownloadPathLength() As Boolean
 

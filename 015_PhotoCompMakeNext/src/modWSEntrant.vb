@@ -115,6 +115,18 @@ Module modWSEntrant
     End Function
 
     ''' <summary>
+    ''' Uploads the new competition (currComp) to the web-entry site with its own web login, then copies
+    ''' it into a local web application's data folder where there is one.
+    ''' </summary>
+    Friend Sub uploadNewComp()
+        If Not setNetCredentials() Then
+            MsgBox(setCompOrEx("Check the Web password in ""Update your organisation's data"""), MsgBoxStyle.Exclamation, appTitle)
+            Return
+        End If
+        If uploadPCSStoWeb(currComp) Then copyToPCSDataFile(currComp)
+    End Sub
+
+    ''' <summary>
     ''' Copies the spec into a PCS_Data folder under the nearest "PCS" ancestor of the executable.
     ''' It returns silently if none is found.
     ''' </summary>

@@ -141,6 +141,11 @@ Public Class clsKeypad
         End Get
     End Property
 
+    ''' <summary>
+    ''' Whether the device was found when the devices were last listed (the keypad tester's list).
+    ''' </summary>
+    Property active As Boolean = False
+
 
     Private _TotalScore As Integer = 0
     ReadOnly Property TotalScore() As Integer

@@ -60,13 +60,13 @@ Public Class frmBlack
         Dim txtY As Integer = CInt(Me.Height / 2)
         If optShowAtStartup = "L" Then
             ' WARNING: don't resize the textbox or the image will be resized twice
-            If FileIO.FileSystem.FileExists(currComp.competitionLogo(True)) Then
+            If FileIO.FileSystem.FileExists(currComp.showLogoPath(True)) Then
                 With cmDisplay
                     .Visible = True
                     .Size = New Size(CInt(Me.Width / 2), CInt(Me.Height / 2))
                     ' With no title the logo is centred vertically, otherwise it sits at the top.
                     .Location = New Point(CInt(Me.Width / 4), IIf(optstartUptext = "&null", Me.Height / 4, 0))
-                    .Show(currComp.competitionLogo(True), True)
+                    .Show(currComp.showLogoPath(True), True)
                     txtY = .Location.Y + .Size.Height + 10
                 End With
             End If

@@ -28,7 +28,7 @@ Public Class frmDisplayImage
                     ' Records the held-back state at load, before the judge changes it.
                     thisEntry.wasHeldBack = thisEntry.isHeldBack
                     If thisEntry.isHeldBack Then heldBackCount += 1
-                    totalScores += thisEntry.maxScore
+                    totalScores += thisEntry.score
                 Next
                 ' When nothing has been scored yet and the show is not hold-back only, earlier
                 ' hold-backs are ignored and the count restarts at zero.

@@ -559,11 +559,11 @@ leave:
       RaiseEvent lightboxSelectionChanged(elem)
 
       With cmdRemove
-        If optLBAssign = AWARDS_ASSIGN AndAlso elem.entry.hasAward() Then
+        If optLBAssign = LBASSIGNMENT.AWARD AndAlso elem.entry.hasAward() Then
           .Text = "Remove award"
-        ElseIf optLBAssign = FLAG_RELEASE AndAlso elem.entry.held Then
+        ElseIf optLBAssign = LBASSIGNMENT.HELD AndAlso elem.entry.held Then
           .Text = "Release"
-        ElseIf optLBAssign = WEB_ACCEPTANCE AndAlso elem.entry.IsAccepted Then
+        ElseIf optLBAssign = LBASSIGNMENT.ACCEPT AndAlso elem.entry.IsAccepted Then
           .Text = "Un-accept"
         Else
           .Text = "Remove"
@@ -598,24 +598,24 @@ leave:
     For Each lbitm In lbSelectedElements
       With lbitm.entry
         Select Case optLBAssign
-          Case AWARDS_ASSIGN
+          Case LBASSIGNMENT.AWARD
             If .award IsNot Nothing Then
               .removeAward(.award, True)
               setButtons()
               assignChanged = False
             End If
-          Case FLAG_RELEASE
+          Case LBASSIGNMENT.HELD
             If .flagState Then
-              .ReleaseUnservedFlag()
+              .flagState = False
               assignChanged = False
             End If
 
           ' Nothing is cleared for a score.
-          Case NUMERIC_SCORE
-          Case USER_RANKING
+          Case LBASSIGNMENT.SCORE
+          Case LBASSIGNMENT.RANK
             .userRank = 0
             assignChanged = False
-          Case WEB_ACCEPTANCE
+          Case LBASSIGNMENT.ACCEPT
             If .IsAccepted Then
               .IsAccepted = False
               assignChanged = False
@@ -701,12 +701,12 @@ leave:
     If cmdShowAssignedAll.Text = "Show All" Then
       '  adds back assigned images
       Dim lb As Integer = lbElements.Count + 1
-      For Each lbelem In lbRemoved
+      For Each lbelem As clsLightBoxElement In lbRemoved
         lbelem.lbSeqNo = lb
         lb += 1
         lbElements.Add(lbelem)
       Next
-      For Each lbelem In lbElements
+      For Each lbelem As clsLightBoxElement In lbElements
         lbelem.showName = True
       Next
       lbRemoved.Clear()
@@ -726,15 +726,15 @@ leave:
 
     With lbelem
       Select Case optLBAssign
-        Case AWARDS_ASSIGN
+        Case LBASSIGNMENT.AWARD
           Return .entry.award IsNot Nothing
-        Case NUMERIC_SCORE
+        Case LBASSIGNMENT.SCORE
           Return .entry.score > 0
-        Case FLAG_RELEASE
+        Case LBASSIGNMENT.HELD
           Return .entry.held
-        Case USER_RANKING
+        Case LBASSIGNMENT.RANK
           Return .entry.userRank > 0
-        Case WEB_ACCEPTANCE
+        Case LBASSIGNMENT.ACCEPT
           Return .entry.IsAccepted
         Case Else
           Return False
@@ -827,13 +827,13 @@ leave:
       Case System.Windows.Forms.Keys.L, System.Windows.Forms.Keys.U
         cmdShowLastClick(Nothing, Nothing)
       Case Keys.A
-        If optLBAssign = WEB_ACCEPTANCE Then
+        If optLBAssign = LBASSIGNMENT.ACCEPT Then
           ' handleAward gets no sender here. That is valid only for acceptance and hold, because
           ' the award, score and ranking cases read the sender's Tag.
           handleAward(Nothing, lbSelectedElements)
         End If
       Case Keys.H
-        If optLBAssign = FLAG_RELEASE Then
+        If optLBAssign = LBASSIGNMENT.HELD Then
           handleAward(Nothing, lbSelectedElements)
         End If
       Case Keys.Tab
@@ -888,7 +888,7 @@ leave:
 
     Next
     If lblImageCount IsNot Nothing Then
-      If optLBAssign = WEB_ACCEPTANCE Then
+      If optLBAssign = LBASSIGNMENT.ACCEPT Then
         lblImageCount.Text = accText & " " & acceptedCount & " from " & setPlural(totalToAccept, "image", "", True, False)
       Else
         lblImageCount.Text = IIf(lbElements.Count = 0, "", setPlural(lbElements.Count, "image", "", True, False))
@@ -961,12 +961,12 @@ leave:
     For Each lbelem As clsLightBoxElement In targetList
       With lbelem.entry
         Select Case optLBAssign
-          Case FLAG_RELEASE
+          Case LBASSIGNMENT.HELD
             .held = True
-          Case WEB_ACCEPTANCE
+          Case LBASSIGNMENT.ACCEPT
             .IsAccepted = True
             acceptedCount += 1
-          Case AWARDS_ASSIGN
+          Case LBASSIGNMENT.AWARD
             ' For awards this is the Tag set in setAwards. For scores and rankings it is the pad
             ' value from makePadButton.
             Dim awd As clsAward = sender.tag
@@ -980,9 +980,9 @@ leave:
               .assignAward(awd, True)
             End If
 
-          Case NUMERIC_SCORE
+          Case LBASSIGNMENT.SCORE
             .score = sender.tag
-          Case USER_RANKING
+          Case LBASSIGNMENT.RANK
             .userRank = sender.tag
         End Select
         ' The full-screen view is modal and is shown once per target in turn.
@@ -1008,7 +1008,7 @@ leave:
           lbElements.Remove(lbelem)
           msg += lbelem.entry.ID & " "
         Else
-          If Not (optLBAssign = 2 Or optLBAssign = WEB_ACCEPTANCE) Then
+          If Not (optLBAssign = 2 Or optLBAssign = LBASSIGNMENT.ACCEPT) Then
 
             lbelem.showTitle = optLBTitleElem = "T"
             lbelem.showName = optLBTitleElem = "E"
@@ -1026,17 +1026,17 @@ leave:
 
   Private Sub setReportSequence()
 
-    If optLBAssign = USER_RANKING Then
+    If optLBAssign = LBASSIGNMENT.RANK Then
       currClass.rankEntries(False)
     End If
 
 
-    For Each lbelem In lbElements
+    For Each lbelem As clsLightBoxElement In lbElements
       '  re-number.
 
       With lbelem
         Select Case optLBAssign
-          Case AWARDS_ASSIGN
+          Case LBASSIGNMENT.AWARD
             If .entry.award IsNot Nothing Then
               .lbSeqNo = .entry.award.ReportSeq
             Else
@@ -1044,7 +1044,7 @@ leave:
               ' ReportSeq.
               .lbSeqNo += 1000
             End If
-          Case NUMERIC_SCORE
+          Case LBASSIGNMENT.SCORE
             ' With no scores at all the current order is kept rather than giving every entry the
             ' same number.
             If entriesHaveScores() Then
@@ -1053,20 +1053,20 @@ leave:
               ' score of 8.5 gives 20 - 17 = 3, a 10 gives 0 and an unscored entry gives 20.
               .lbSeqNo = (currClass.MaxScore * 2) - (.entry.score * 2)
             End If
-          Case FLAG_RELEASE
+          Case LBASSIGNMENT.HELD
             If .entry.held Then
               ' Held entries move ahead of the rest and keep their relative order. setPanel
               ' renumbers from 1 after sorting, so only the ordering of these values matters.
               .lbSeqNo = -10000 + .lbSeqNo
             End If
-          Case USER_RANKING
+          Case LBASSIGNMENT.RANK
             If .entry.rank < Integer.MaxValue Then
               .lbSeqNo = CInt(.entry.rank)
             Else
               ' Unranked entries go after ranked ones, ordered by ID.
               .lbSeqNo = .entry.ID + 1000
             End If
-          Case WEB_ACCEPTANCE
+          Case LBASSIGNMENT.ACCEPT
             If .entry.IsAccepted Then
               .lbSeqNo = -10000 + .lbSeqNo
             End If

@@ -24,10 +24,10 @@ Public Class frmPrintEntry
             ' assigning this property twice adds the awards to the snapshot twice.
             _EntryRecord = value
             With _EntryRecord
-                iScore = .totalScore
+                iScore = .score
                 iAccepted = .IsAccepted
                 iPreSelected = .PreSelected
-                iIsAwdCandidate = .IsAwardCandidate
+                iIsAwdCandidate = .isAwdCandidate
                 For Each award In .awards
                     iAwards.Add(award)
                 Next
@@ -257,7 +257,7 @@ Public Class frmPrintEntry
             .score = iScore
             .IsAccepted = iAccepted
             .PreSelected = iPreSelected
-            .IsAwardCandidate = iIsAwdCandidate
+            .isAwdCandidate = iIsAwdCandidate
             'restore original awards
             .awards.Clear()
             For Each award As clsAward In iAwards

@@ -5,7 +5,7 @@ Public Class frmResultImage
         ' Clicks on a child image or label don't reach the form's own MouseUp, so they are routed
         ' there to close it too.
         For Each ctl As Control In Me.Controls
-            If TypeOf ctl Is CMimage Or TypeOf ctl Is Label Then
+            If TypeOf ctl Is cmImage.CMimage Or TypeOf ctl Is Label Then
                 AddHandler ctl.MouseUp, AddressOf frmResultImage_MouseUp
             End If
 

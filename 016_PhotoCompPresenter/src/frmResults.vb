@@ -167,11 +167,11 @@ Public Class frmResults
                             ' number.
                             If resultItem.hasAward(False) Then
                                 Call addResultLine(resultItem.awardName,
-                                    resultItem.identifier & " by " & resultItem.entrant.FullName, resultItem.finalScore(-1),
+                                    resultItem.identifier & " by " & resultItem.entrant.FullName, resultItem.score(-1),
                                     resultItem.hasStar(-1), resultItem)
                             Else
                                 Call addResultLine(resultItem.formattedRank,
-                                    resultItem.identifier & " by " & resultItem.entrant.FullName, resultItem.finalScore(-1),
+                                    resultItem.identifier & " by " & resultItem.entrant.FullName, resultItem.score(-1),
                                     resultItem.hasStar(-1), resultItem)
                             End If
                         End If
@@ -302,7 +302,7 @@ Public Class frmResults
     Private Sub setTitleLine(er As clsEntry)
 
         Dim rankstring As String = ""
-        If er.finalScore(-1) > 0 Then rankstring = getOrdinal(er.rank)
+        If er.score(-1) > 0 Then rankstring = getOrdinal(er.rank)
 
         Dim aw As String = ""
         If er.hasAward Then aw = er.awardName & " - "
@@ -311,7 +311,7 @@ Public Class frmResults
         If er.compClass.hasAward Then
             getLabel.Text = aw & er.entrant.FullName
         Else
-            getLabel.Text = rankstring & er.entrant.FullName & IIf(er.finalScore(-1) > 0, " scored " & er.formattedScore(True), "") & aw
+            getLabel.Text = rankstring & er.entrant.FullName & IIf(er.score(-1) > 0, " scored " & er.formattedScore(True), "") & aw
         End If
 
     End Sub

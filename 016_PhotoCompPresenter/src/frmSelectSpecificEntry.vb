@@ -34,7 +34,7 @@ Public Class frmSelectSpecificEntry
                     ' Subitems follow column order Seq, ID, Score, Title, Entrant; ID shows last
                     ' only because of its DisplayIndex.
                     .SubItems.Add(CStr(row.ID))
-                    .SubItems.Add(CStr(row.item(-1)))
+                    .SubItems.Add(CStr(row(-1)))
                     .SubItems.Add(row.identifier)
                     .subitems.add(row.entrant.ShortName)
                 End With

@@ -40,7 +40,7 @@ Public Class frmShowControl
     'set by frmUpdatePresentationOptions as well: set default here
     showControl.rankAfterScore = True
 
-    CMlogo.Show(currComp(True), True)
+    CMlogo.Show(currComp.showLogoPath(True), True)
 
     lblCompTitle.Text = currComp.Name
 
@@ -479,7 +479,7 @@ Public Class frmShowControl
     showControl.keypadsSelected = optKeypadKeyPadScoring
     keypadsInitialized = False
 
-    CMlogo.Show(currComp(True))
+    CMlogo.Show(currComp.showLogoPath(True))
 
     lblCompTitle.Text = getCompetitionTitle()
 

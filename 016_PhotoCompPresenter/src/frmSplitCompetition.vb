@@ -66,9 +66,10 @@ Public Class frmSplitCompetition
 
     Private Sub cmdSplit_Click(sender As Object, e As EventArgs) Handles cmdSplit.Click
         ' This refuses a split that would move every entry: any score, the only class and the only
-        ' medium.
+        ' medium. The class count is the first medium's, which is the only one when this matters
+        ' (while "All" is chosen, currMedium is whatever was set before, possibly nothing).
         If (btnScoreIs.Checked And cboScoreType.SelectedIndex = 0) AndAlso (cboClass.SelectedIndex = 0 _
-                       And currMedium.ClassList.Count = 1) AndAlso (cboMedium.SelectedIndex = 0 _
+                       And currComp.MediumList(0).ClassList.Count = 1) AndAlso (cboMedium.SelectedIndex = 0 _
                  And currComp.MediumList.Count = 1) Then
             MsgBox("You can't select all the entries in the only class in the only medium", MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Exit Sub

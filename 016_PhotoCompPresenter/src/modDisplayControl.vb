@@ -43,6 +43,8 @@ Module modDisplayControl
     Friend cropBaseWidth As Object = 0  'base width used for calculating cropbox size
     Friend includeDisqualified As Boolean = False
     Friend heldBackCount As Integer = 0
+    ''' <summary>Set by frmAction when the program starts with the argument CDND; the show control then selects through its CDND buttons.</summary>
+    Friend isCDND As Boolean = False
 
     Friend Enum imageSelection
         all
@@ -383,6 +385,16 @@ Module modDisplayControl
                 End If
             End With
         End If
+    End Sub
+
+    ''' <summary>
+    ''' While a competition is loading over the LAN (ViaLan), an image not yet in the image folder
+    ''' is copied from the manager's image folder (PhotExImagePath) when it is there.
+    ''' </summary>
+    Friend Sub getImageViaLan(er As clsEntry)
+        If PhotExImagePath = "" Then Exit Sub
+        Dim src As String = IO.Path.Combine(PhotExImagePath, IO.Path.GetFileName(er.imageFilePath))
+        If FileIO.FileSystem.FileExists(src) Then FileIO.FileSystem.CopyFile(src, er.imageFilePath, True)
     End Sub
 
     Friend Sub displayImage(cmi As cmImage.CMimage, container As Panel, Optional ByVal delay As Boolean = False)

@@ -105,4 +105,21 @@ Module modPhotoCompCommon
 
     End Sub
 
+    ''' <summary>What a results screen lists: clubs, photographers or images.</summary>
+    Friend Enum resultsType
+        club
+        entrant
+        image
+    End Enum
+
+    ''' <summary>
+    ''' One set of results for frmResults: a class (Name "All" for every class, with a medium named
+    ''' "All" for every medium), what is ranked, and the lowest rank that is listed.
+    ''' </summary>
+    Friend Class resultsSpec
+        Friend resClass As clsClass
+        Friend resType As resultsType
+        Friend resScope As Integer
+    End Class
+
 End Module

@@ -64,7 +64,8 @@ Module modPresenterRecovery
         'Create the file name
         Dim rName As String = currComp.Name
         currRecoveryLog = New Global.System.IO.FileInfo(IO.Path.Combine(recDir.FullName, getLegalFileName(rName & ".txt", "")))
-        currRecoveryLog.Create()
+        ' The empty log is closed at once; each logged change then appends to it.
+        currRecoveryLog.Create().Dispose()
 
     End Sub
 
@@ -220,8 +221,8 @@ Module modPresenterRecovery
             ' Unknown types do nothing.
             Select Case _logType
                 Case "*"
-                    'ord field
-                    entry.Ord(_pass) = parseInt(_value)
+                    'star field
+                    entry.hasStar(_pass) = parseTF(_value)
 
                 Case "S"
                     'Score field

@@ -13,50 +13,140 @@ Public Class clsLeague
     End Sub
 
     ''' <summary>
-    ''' Loads each league competition that has a file (a missing one asks whether to go on, see
-    ''' useStoredComp) and adds a class spec named "Medium:Class" for every class not yet listed.
-    ''' Returns False when the user stops. Runs on currLeague, which the league classes read.
-    ''' The league entrants, aliases, class moves and member exclusions are not built here yet.
+    ''' Brings the league up to date: each competition that has a file is read and its results are
+    ''' stored in the league (class, league entrant, entries); a missing one keeps its stored
+    ''' results (see useStoredComp). Every class gets a spec named "Medium:Class", every entrant a
+    ''' league entrant (matched by name) and every alias (Aname) its entrant. Returns False when the
+    ''' user stops. Runs on currLeague, which the league classes read.
     ''' </summary>
     Friend Function buildLeague() As Boolean
         For Each lComp As clsLeagueComp In LeagueCompList
             If lComp.Path <> "" AndAlso FileIO.FileSystem.FileExists(lComp.Path) AndAlso importLeagueCompetition(lComp.Path) Then
-                For Each med As clsMedium In currComp.MediumList
-                    For Each cls As clsClass In med.ClassList
-                        If LeagueClassSpecList.Find(Function(s) s.Name = cls.leagueClassName) Is Nothing Then
-                            LeagueClassSpecList.Add(New clsLeagueClassSpec(Me) With {.Name = cls.leagueClassName})
-                        End If
-                        lComp.getLeagueClass(cls)
-                    Next
-                Next
+                storeResults(lComp)
             ElseIf Not lComp.useStoredComp() Then
                 Return False
             End If
         Next
+        For Each lEnt As clsLeagueEntrant In LeagueEntrantList
+            lEnt.totalEntries = 0
+        Next
+        For Each lComp As clsLeagueComp In LeagueCompList
+            For Each lCls As clsLeagueClass In lComp.LeagueClassList
+                lCls.Spec = LeagueClassSpecList.Find(Function(s) s.Name = lCls.Name)
+                If lCls.Spec Is Nothing Then
+                    lCls.Spec = New clsLeagueClassSpec(Me) With {.Name = lCls.Name}
+                    LeagueClassSpecList.Add(lCls.Spec)
+                End If
+                For Each lce As clsLeagueCompEntrant In lCls.LeagueCompEntrantList
+                    lce.entrant.totalEntries += lce.LeagueEntryList.Count
+                Next
+            Next
+        Next
         LeagueClassSpecList.Sort()
+        ' Someone combined with a member who has entered none of the competitions.
+        For Each lEnt As clsLeagueEntrant In LeagueEntrantList.ToArray
+            If lEnt.Aname <> "" AndAlso findAliasEntrant(lEnt.Aname) Is Nothing Then
+                Dim mbr As clsEntrant = membersList.Find(Function(m) m.ShortName = lEnt.Aname)
+                If mbr Is Nothing Then
+                    addEntrant(lEnt.Aname, "", True, True)
+                Else
+                    addEntrant(mbr.FirstName, mbr.LastName, True, mbr.IsPaidUp)
+                End If
+            End If
+        Next
         Return True
     End Function
 
     ''' <summary>
-    ''' Builds the league and gives each competition its list of classes for the report. The
-    ''' per-class scores, points and entries of the entrants are not worked out here yet.
+    ''' Replaces the stored results of lComp with those of the competition just read (currComp).
+    ''' </summary>
+    Private Sub storeResults(lComp As clsLeagueComp)
+        lComp.LeagueClassList.Clear()
+        For Each med As clsMedium In currComp.MediumList
+            For Each cls As clsClass In med.ClassList
+                cls.rankEntries(False)
+                lComp.getLeagueClass(cls)
+            Next
+        Next
+        For Each ent As clsEntrant In currEntrantList
+            For Each med As clsMedium In ent.MediumList
+                For Each cls As clsClass In med.ClassList
+                    If cls.EntryList.Count = 0 Then Continue For
+                    Dim lEnt As clsLeagueEntrant = LeagueEntrantList.Find(Function(l) l.FirstName = ent.FirstName AndAlso l.LastName = ent.LastName)
+                    If lEnt Is Nothing Then lEnt = addEntrant(ent.FirstName, ent.LastName, ent.isMember, ent.IsPaidUp)
+                    Dim lce As clsLeagueCompEntrant = lComp.getLeagueClass(cls.leagueClassName).getLeagueCompEntrant(lEnt.ID)
+                    For Each er As clsEntry In cls.EntryList
+                        Dim rank As Single = er.rank
+                        lce.LeagueEntryList.Add(New clsLeagueEntry(lce) With {.Score = er.score, .Rank = IIf(rank < 99999, rank, 99999), .Award = er.awardName})
+                    Next
+                Next
+            Next
+        Next
+    End Sub
+
+    Private Function addEntrant(firstName As String, lastName As String, isMember As Boolean, isPaidUp As Boolean) As clsLeagueEntrant
+        Dim lEnt As New clsLeagueEntrant(Me) With {.FirstName = firstName, .LastName = lastName, .IsMember = isMember, .IsPaidUp = isPaidUp}
+        lEnt.ID = 1 + LeagueEntrantList.Select(Function(l) l.ID).DefaultIfEmpty(0).Max
+        LeagueEntrantList.Add(lEnt)
+        Return lEnt
+    End Function
+
+    ''' <summary>
+    ''' Builds the league, then gives each competition its list of league classes (lClsList) with
+    ''' each counted entrant's Entries, Score and Points (leList). An entrant's entries in a class go
+    ''' to the class the entrant's move names (none if excluded), then to the class that class
+    ''' merges with, whose spec rules them; ignored classes, and non-members or non-paid-up
+    ''' entrants where the league excludes them, are left out; an alias counts for the entrant it
+    ''' names. Each entry's points follow the spec (setPoints); of an entrant's entries in a
+    ''' competition the first MaxEntries count, and of those the IncludeHighEntries best (else all
+    ''' but the ExcludeLowEntries lowest) make the score and points.
     ''' </summary>
     Friend Function buildResults() As Boolean
         If Not buildLeague() Then Return False
         For Each lComp As clsLeagueComp In LeagueCompList
             lComp.lClsList = New List(Of clsLeagueClass)
             For Each lCls As clsLeagueClass In lComp.LeagueClassList
-                If lCls.Spec IsNot Nothing AndAlso Not lCls.Spec.Ignore Then lComp.getlcls(lCls.Name)
+                For Each lce As clsLeagueCompEntrant In lCls.LeagueCompEntrantList
+                    Dim lEnt As clsLeagueEntrant = lce.entrant
+                    Dim toName As String = lCls.Name
+                    If lEnt(lCls.Name) IsNot Nothing Then toName = lEnt(lCls.Name).ToClass
+                    Dim spec As clsLeagueClassSpec = LeagueClassSpecList.Find(Function(s) s.Name = toName)
+                    If spec IsNot Nothing AndAlso Not spec.Ignore AndAlso spec.MergeWith <> "" Then spec = LeagueClassSpecList.Find(Function(s) s.Name = spec.MergeWith)
+                    If spec Is Nothing OrElse spec.Ignore Then Continue For
+                    If lEnt.Aname <> "" Then lEnt = findAliasEntrant(lEnt.Aname)
+                    If (ExcludeNonMembers AndAlso Not lEnt.IsMember) OrElse (ExcludeNonPaidUpMembers AndAlso Not lEnt.IsPaidUp) Then Continue For
+                    Dim counted As clsLeagueCompEntrant = lComp.getlcls(spec.Name).getLent(lEnt.ID)
+                    For Each le As clsLeagueEntry In lce.LeagueEntryList
+                        Dim entry As clsLeagueEntry = le.clone(counted)
+                        entry.leagueClassSpec = spec
+                        entry.setPoints()
+                        counted.LeagueEntryList.Add(entry)
+                    Next
+                Next
+            Next
+            For Each lCls As clsLeagueClass In lComp.lClsList
+                For Each counted As clsLeagueCompEntrant In lCls.leList
+                    Dim entries As List(Of clsLeagueEntry) = counted.LeagueEntryList
+                    If lCls.Spec.MaxEntries > 0 AndAlso entries.Count > lCls.Spec.MaxEntries Then entries = entries.GetRange(0, lCls.Spec.MaxEntries)
+                    counted.Entries = entries.Count
+                    If lCls.Spec.IncludeHighEntries > 0 Then
+                        entries = qualifyingList(New List(Of clsLeagueEntry)(entries), lCls.Spec.IncludeHighEntries)
+                    ElseIf lCls.Spec.ExcludeLowEntries > 0 Then
+                        entries = qualifyingList(New List(Of clsLeagueEntry)(entries), lCls.Spec.ExcludeLowEntries, True)
+                    End If
+                    counted.Score = entries.Sum(Function(e) e.Score)
+                    counted.Points = entries.Sum(Function(e) e.Points)
+                Next
             Next
         Next
         Return True
     End Function
 
     ''' <summary>
-    ''' The league entrant known by this name, or by it as an alias (Aname); Nothing if none.
+    ''' The league entrant whose name ("First Last") an alias (Aname) gives; Nothing if none.
     ''' </summary>
     Friend Function findAliasEntrant(ByVal aName As String) As clsLeagueEntrant
-        Return LeagueEntrantList.Find(Function(e) e.FirstName & " " & e.LastName = aName OrElse (e.Aname <> "" AndAlso e.Aname = aName))
+        Return LeagueEntrantList.Find(Function(e) e.shortName.Trim = aName)
     End Function
 #Region "sort"
     Public Function SortKey()

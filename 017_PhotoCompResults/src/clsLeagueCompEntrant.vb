@@ -7,7 +7,7 @@ Public Class clsLeagueCompEntrant : Inherits clsLeagueCompEntrantBase : Implemen
 #Region "properties"
     Overridable Property Entries As Integer = 0
     Overridable Property Score As Single = 0
-    Overridable Property Points As Integer = 0
+    Overridable Property Points As Single = 0
     Overridable Property Rank As Integer = 99999
     ''' <summary>
     ''' Shared by every instance. Changing it changes the order of every later sort, and CompareTo

@@ -25,12 +25,13 @@ Public Class clsLeagueEntry : Inherits clsLeagueEntryBase : Implements IComparab
             If .LeagueAwardList.Count = 0 Then
                 Dim sc = Score
                 ' Scaling only when both maxima are positive, which avoids dividing by zero.
-                ' Example with half marks: Score 15, MaxScore 20, MaxClassScore 10 gives 7.5.
+                ' Example: Score 15, MaxScore 20, MaxClassScore 10 gives 7.5 with half marks, else 7
+                ' (at least 1).
                 If .MaxClassScore > 0 And .MaxScore > 0 Then
                     If .UseHalfMarks Then
                         sc = Score * .MaxClassScore / .MaxScore
                     Else
-                        sc = Math.Min(Math.Floor(Score * .MaxClassScore / .MaxScore), 1)
+                        sc = Math.Max(Math.Floor(Score * .MaxClassScore / .MaxScore), 1)
                     End If
                 End If
                 ' MaxRank 0 means no rank limit. The score must still reach MinScore.
@@ -40,7 +41,7 @@ Public Class clsLeagueEntry : Inherits clsLeagueEntryBase : Implements IComparab
             ElseIf Award <> "" Then
                 ' Award names match case-insensitively under Option Compare Text.
                 Dim leagueAward = .LeagueAwardList.Find(Function(a) a.Name = Award)
-                Points += IIf(leagueAward Is Nothing, .NoAwardPoints, leagueAward.PointsValue)
+                Points += If(leagueAward Is Nothing, .NoAwardPoints, leagueAward.PointsValue)
             Else
                 Points += .NoAwardPoints
             End If

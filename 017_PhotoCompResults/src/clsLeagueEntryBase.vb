@@ -12,7 +12,7 @@ Public Class clsLeagueEntryBase
 ''' 99999 is not written either.
 ''' </summary>
 Private _Rank As Integer = 99999
-Private _Points As Integer = 0
+Private _Points As Single = 0
 Private _Award As String = ""
     
 Private _parent As Object
@@ -38,11 +38,11 @@ Public Overridable Property Rank As Integer
     End Set
 End Property
 
-Public Overridable Property Points As Integer
+Public Overridable Property Points As Single
     Get
       Return _Points
     End Get
-    Set(value As Integer)
+    Set(value As Single)
       _Points = value
     End Set
 End Property

@@ -58,7 +58,8 @@ Public Class frmAmendEntrant
 		' selected, so both of these clear the combine name.
 		With _entrant
 			' Apply the changes
-			.Aname = CStr(IIf(cboCombine.SelectedIndex > 0, cboCombine.SelectedItem, ""))
+			' The * that marks a non-member in the list is not part of the name.
+			.Aname = CStr(IIf(cboCombine.SelectedIndex > 0, cboCombine.SelectedItem, "")).TrimEnd("*"c)
 			.IsMember = chkMember.Checked
 			.IsPaidUp = chkPaidUp.Checked
 			.Honours = txtHonours.Text.Trim
@@ -120,6 +121,10 @@ Public Class frmAmendEntrant
 	'* members who have not entered into this league - for which you can't change their name
 	'***************************************************************************************
 	Private Sub setChangedName()
+		chkMember.Checked = _entrant.IsMember
+		chkPaidUp.Checked = _entrant.IsPaidUp
+		txtHonours.Text = _entrant.Honours
+
 		' Copying the list means that adding non-members below does not alter membersList.
 		Dim tempList As New List(Of clsEntrant)(membersList)		' Make local copy of the members list - which only allows one entry for each name
 

@@ -131,9 +131,14 @@ Public Class frmUpdateLeague
     End Sub
 
 
-    Private Sub lstClasses_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstIncluded.SelectedIndexChanged, lstMerged.SelectedIndexChanged, lstMerged.SelectedIndexChanged
+    Private Sub lstClasses_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstIncluded.SelectedIndexChanged, lstMerged.SelectedIndexChanged, lstIgnored.SelectedIndexChanged
         If sender.selectedindex > -1 Then
-            showForm(New frmLeagueClassSpec With {.leagueClassSpec = sender.SelectedItem}, True)
+            Dim spec As clsLeagueClassSpec = sender.SelectedItem
+            IO.File.AppendAllText("/tmp/w23/stack.txt", "=== " & spec.Name & vbLf & Environment.StackTrace & vbLf)
+            ' The list lets the mouse go: under Mono it keeps it until this click's handler returns,
+            ' and each click on the spec screen would then select a class here and open it too.
+            sender.Capture = False
+            showForm(New frmLeagueClassSpec With {.leagueClassSpec = spec}, True)
             ' The edited spec may now belong in a different list, so all three lists are refilled.
             setLeagueClassList()
         End If

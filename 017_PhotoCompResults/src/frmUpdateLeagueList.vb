@@ -19,6 +19,10 @@ Public Class frmUpdateLeagueList
         End With
     End Sub
 
+    Private Sub lstLeagues_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstLeagues.SelectedIndexChanged
+        setEnabled(lstLeagues.SelectedIndex > -1)
+    End Sub
+
     Private Sub cmdRemove_Click(sender As Object, e As EventArgs) Handles cmdRemove.Click
         ' Remove from the stored list first: once the item leaves the list box, SelectedItem no
         ' longer names it.

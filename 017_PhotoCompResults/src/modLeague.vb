@@ -168,8 +168,9 @@ Module modLeague
             ' The file must be closed, and so flushed, before it is uploaded.
             txf.Close()
             txf.Dispose()
-            If .selectedFTPPath <> "" Then
-                uploadFile(resFilePath, .selectedFTPPath, "")
+            If .selectedFTPPath <> "" Then uploadFile(resFilePath, .selectedFTPPath, "")
+            ' Only the temporary file goes; a page saved where the user chose stays.
+            If .selectedFilePath = "" Then
                 FileIO.FileSystem.DeleteFile(resFilePath, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
             End If
         End With

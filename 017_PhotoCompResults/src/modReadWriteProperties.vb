@@ -241,7 +241,7 @@ Friend Function setPropertyTags(tag As String, value As String, parms As Diction
             newLeagueEntry = New clsLeagueEntry(xmlParent.Peek)
             newLeagueEntry.Score = parseSng(getXMLparm(parms, "Score"))
             newLeagueEntry.Rank = parseInt(getXMLparm(parms, "Rank"))
-            newLeagueEntry.Points = parseInt(getXMLparm(parms, "Points"))
+            newLeagueEntry.Points = parseSng(getXMLparm(parms, "Points"))
             newLeagueEntry.Award = getXMLparm(parms, "Award")
             newLeagueEntry.newXMLsection(newLeagueEntry, xmlParent.Peek)
             xmlSection.Push("LeagueEntry")

@@ -7,6 +7,9 @@ Public Class frmAction
         ' Registered before the combo is filled, so any competitionRead raised while filling it
         ' reaches the handler.
         AddHandler competitionRead, AddressOf competitionReadHandler
+        ' Nothing to edit or sequence, and no debug mode to show, until a competition is read.
+        lblDebug.Visible = optDebug
+        enableForm(False)
         setRecentCompetitonsCombo(cboComps, lblStatus, ToolTip, True, Nothing)
         bypassSaveCurrent = True
 
@@ -116,7 +119,7 @@ Public Class frmAction
 
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked, lnkShowAbout.LinkClicked
         showAbout("")
     End Sub
 

@@ -42,7 +42,8 @@ Public Class frmEdit
     ''' Refits the form to the shorter list after a row is deleted.
     ''' </summary>
     Private Sub dgvEdit_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles dgvEdit.RowsRemoved
-        resizeToList(Me, 0)
+        ' Mono empties the grid while the closed form is disposed, when there is no form left to fit.
+        If Not Disposing Then resizeToList(Me, 0)
     End Sub
 
 

@@ -17,10 +17,19 @@ Friend Class Driver
         End Get
     End Property
 
-    ''' <summary>Acts on the first visible open form of type T once it shows.</summary>
-    Friend Function whenOpen(Of T As Form)(act As Action(Of T)) As Driver
+    ''' <summary>
+    ''' Acts on the first visible open form of type T once it shows, or once it has been open for
+    ''' settleMs (a screen that is still loading its first image ignores keys).
+    ''' </summary>
+    Friend Function whenOpen(Of T As Form)(act As Action(Of T), Optional settleMs As Integer = 0) As Driver
+        Dim seen As Date = Date.MaxValue
         steps.Enqueue(New KeyValuePair(Of Func(Of Form), Action(Of Form))(
-            Function() Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible),
+            Function()
+                Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                If f Is Nothing Then Return Nothing
+                If seen = Date.MaxValue Then seen = Now
+                Return If(Now >= seen.AddMilliseconds(settleMs), f, Nothing)
+            End Function,
             Sub(f) act(CType(f, T))))
         tim.Start()
         Return Me

@@ -31,6 +31,8 @@ Public Class PresenterJobs
         exportProperties(RecentCompList, recentCompsFile, False, False, False)
         currRecoveryLog = Nothing
         currRecoveryScored = False
+        ' The program's screens size themselves against its main window.
+        showFirstForm(New Form, Nothing)
         reopen()
         optKeypadKeyPadScoring = False
         Return root
@@ -86,7 +88,7 @@ Public Class PresenterJobs
                     For Each k In {Keys.D1, Keys.D5, Keys.Return, Keys.Up, Keys.F1, Keys.Escape}
                         f.keyboard_KeyUp(f, New KeyEventArgs(k))
                     Next
-                End Sub)
+                End Sub, settleMs:=1500)
             show.cmdShow.PerformClick()
             Assert.True(d.Done)
         End Using
