@@ -27,7 +27,7 @@ Public Module modMachineSpecific_Options
     Friend optClubShowLogo As String = ""
     Friend optKeyboardLayout As KBlayout = KBlayout.UK
     Friend optLastPOtab As Integer = 0
-    Friend optLBConstrainAR As Boolean = True
+    Friend optLBConstrainAR As Boolean = False
     Friend optDisplayTitleFontSize As Integer = 24
     Friend optSlideShowAutoRun As String = ""
     Friend optSlideShowMusic As String = ""
@@ -54,7 +54,7 @@ Public Module modMachineSpecific_Options
         optClubShowLogo = ""
         optKeyboardLayout = KBlayout.UK
         optLastPOtab = 0
-        optLBConstrainAR = True
+        optLBConstrainAR = False
         optDisplayTitleFontSize = 24
         optSlideShowAutoRun = ""
         optSlideShowMusic = ""
@@ -120,7 +120,7 @@ bad_tag:
         If optClubShowLogo <> "" Then xw.WriteElementString("optClubShowLogo", optClubShowLogo)
         If optKeyboardLayout <> KBlayout.UK Then xw.WriteElementString("optKeyboardLayout", CStr(CInt(optKeyboardLayout)))
         If optLastPOtab <> 0 Then xw.WriteElementString("optLastPOtab", CStr(optLastPOtab))
-        If Not optLBConstrainAR Then xw.WriteElementString("optLBConstrainAR", "False")
+        If optLBConstrainAR Then xw.WriteElementString("optLBConstrainAR", "True")
         If optDisplayTitleFontSize <> 24 Then xw.WriteElementString("optDisplayTitleFontSize", CStr(optDisplayTitleFontSize))
         If optSlideShowAutoRun <> "" Then xw.WriteElementString("optSlideShowAutoRun", optSlideShowAutoRun)
         If optSlideShowMusic <> "" Then xw.WriteElementString("optSlideShowMusic", optSlideShowMusic)

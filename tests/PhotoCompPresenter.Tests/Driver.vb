@@ -1,9 +1,10 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Answers the program's modal screens during a test. Each step waits on a Windows Forms timer
-''' (which ticks inside the modal loop of ShowDialog or MsgBox) until its screen is open, then acts
-''' on it; the next step then waits in turn.
+''' Works the program's modal screens that need more than a button (keys, lists, fields) during a
+''' test. Each step waits on a Windows Forms timer (which ticks inside the modal loop of ShowDialog)
+''' until its screen is open, then acts on it; the next step then waits in turn. Plain boxes are
+''' answered with the shared DialogAnswers.
 ''' </summary>
 Friend Class Driver
     Implements IDisposable
@@ -33,19 +34,6 @@ Friend Class Driver
             Sub(f) act(CType(f, T))))
         tim.Start()
         Return Me
-    End Function
-
-    ''' <summary>Presses the button with this text on the message box that shows next.</summary>
-    Friend Function answer(buttonText As String) As Driver
-        steps.Enqueue(New KeyValuePair(Of Func(Of Form), Action(Of Form))(
-            Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType.Name = "MessageBoxForm"),
-            Sub(f) allControls(f).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = buttonText).PerformClick()))
-        tim.Start()
-        Return Me
-    End Function
-
-    Private Shared Function allControls(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(allControls(x)))
     End Function
 
     ' The step is taken off the queue before it acts, so a screen that it opens modally is

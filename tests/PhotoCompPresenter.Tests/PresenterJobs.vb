@@ -64,14 +64,17 @@ Public Class PresenterJobs
         openCompetition()
         currComp = Nothing
         Dim launcher As New frmPhotoCompPresenter
-        Using d = New Driver().whenOpen(Of frmNoLicence)(Sub(f) f.cmdContinue.PerformClick()).
-                               whenOpen(Of frmDisplaySequenceUnset)(Sub(f) f.cmdApply.PerformClick())
+        ' The licence screen (evaluation: Continue), then the display-sequence warning (Apply).
+        Using answers As New DialogAnswers("Continue", "Apply")
             launcher.Show()
-            Assert.True(d.Done)
+            Assert.Equal(2, answers.Seen.Count)
         End Using
         Assert.Equal(compPath, currComp.CompFilePath)
         reopen()
         Assert.True(currComp.MediumList.All(Function(m) m.ClassList.All(Function(c) c.DisplaySequenceSet)))
+        ' The menu stays subscribed to every later open in this process; the other tests open
+        ' competitions without it.
+        GetType(modOpenCloseCompetition).GetField("competitionReadEvent", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, Nothing)
         launcher.Dispose()
     End Sub
 
@@ -174,9 +177,9 @@ Public Class PresenterJobs
         currRecoveryLog = Nothing
         reopen()
         Assert.Equal(0.0!, entry(lost.ID, "PDI", "Open")(-1))
-        Using d = New Driver().whenOpen(Of frmRecovery)(Sub(f) f.cmdRecover.PerformClick()).answer("OK")
+        Using answers As New DialogAnswers("Recover", "OK")
             initialiseRecovery()
-            Assert.True(d.Done)
+            Assert.Equal(2, answers.Seen.Count)
         End Using
         reopen()
         Assert.Equal(12.0!, entry(saved.ID, "PDI", "Open")(-1))
@@ -191,12 +194,12 @@ Public Class PresenterJobs
             er.Round = 2
         Next
         Dim exclude As New frmExcludeEntries
-        exclude.Show()
-        pump()
-        exclude.cboMedium.SelectedItem = "PDI"
-        exclude.cboClass.SelectedItem = "Open"
-        exclude.dgvExclude.Rows(1).Cells(1).Value = True
-        exclude.cmdApply.PerformClick()
+        Using showInProgram(exclude)
+            exclude.cboMedium.SelectedItem = "PDI"
+            exclude.cboClass.SelectedItem = "Open"
+            exclude.dgvExclude.Rows(1).Cells(1).Value = True
+            exclude.cmdApply.PerformClick()
+        End Using
         saveEntrantData(Nothing, Nothing)
         reopen()
         Assert.True(currComp.findMedium("PDI").findClass("Open").compEntries.All(Function(e) Not e.PreSelected))
