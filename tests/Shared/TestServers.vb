@@ -12,11 +12,11 @@ Friend Class TestServer
     Friend ReadOnly Port As Integer
     Friend ReadOnly Folder As String
 
-    Private Sub New(args As String, port As Integer, folder As String, Optional host As String = "127.0.0.1")
+    Private Sub New(args As String, port As Integer, folder As String, Optional host As String = "127.0.0.1", Optional program As String = "/usr/bin/python3")
         Me.Port = port
         Me.Folder = folder
         Directory.CreateDirectory(folder)
-        proc = Process.Start(New ProcessStartInfo("/usr/bin/python3", args) With {.UseShellExecute = False, .WorkingDirectory = folder})
+        proc = Process.Start(New ProcessStartInfo(program, args) With {.UseShellExecute = False, .WorkingDirectory = folder})
         For i As Integer = 1 To 100
             Try
                 Using c As New TcpClient(host, port)
@@ -56,6 +56,13 @@ Friend Class TestServer
     ''' </summary>
     Friend Shared Function ftp(folder As String, user As String, password As String, host As String) As TestServer
         Return New TestServer("-m pyftpdlib -i " & host & " -p 21 -w -d """ & folder & """ -u " & user & " -P " & password, 21, folder, host)
+    End Function
+
+    ''' <summary>The web-entry stand-in (stubs/WebEntryServer) keeping its data in folder.</summary>
+    Friend Shared Function webEntry(folder As String) As TestServer
+        Dim exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "WebEntryServer", "bin", "Debug", "net48", "WebEntryServer.exe"))
+        Dim p As Integer = freePort()
+        Return New TestServer("""" & exe & """ """ & folder & """ " & p, p, folder, program:="mono")
     End Function
 
     ''' <summary>The text of every mail the sink has received.</summary>
