@@ -43,6 +43,12 @@ Public Class frmLeagueEntrants
     End Sub
 
     Private Sub lsvEntrants_DoubleClick(sender As Object, e As EventArgs) Handles lsvEntrants.DoubleClick
+        ' Opened once the double-click is over: under Mono the list keeps the mouse until its
+        ' handler returns, and the clicks on the entrant's screen would go to the list.
+        If lsvEntrants.SelectedIndices.Count > 0 Then BeginInvoke(New MethodInvoker(AddressOf amendEntrant))
+    End Sub
+
+    Private Sub amendEntrant()
         If lsvEntrants.SelectedIndices.Count > 0 Then
             Dim frmLe As New frmAmendEntrant
             With frmLe

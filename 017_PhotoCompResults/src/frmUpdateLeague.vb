@@ -134,7 +134,6 @@ Public Class frmUpdateLeague
     Private Sub lstClasses_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstIncluded.SelectedIndexChanged, lstMerged.SelectedIndexChanged, lstIgnored.SelectedIndexChanged
         If sender.selectedindex > -1 Then
             Dim spec As clsLeagueClassSpec = sender.SelectedItem
-            IO.File.AppendAllText("/tmp/w23/stack.txt", "=== " & spec.Name & vbLf & Environment.StackTrace & vbLf)
             ' The list lets the mouse go: under Mono it keeps it until this click's handler returns,
             ' and each click on the spec screen would then select a class here and open it too.
             sender.Capture = False
