@@ -8,6 +8,7 @@ Option Compare Text
 Public Class frmPublishWebData
     Private Sub frmPublishWebData_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         showComp()
+        lblOld.Text = setCompOrEx(lblOld.Text)
         For Each recent As clsRecentComp In RecentCompList
             If Not recent.isTemplate AndAlso recent.Path <> currComp.CompFilePath AndAlso FileIO.FileSystem.FileExists(recent.Path) Then cboOldComps.Items.Add(recent)
         Next
@@ -69,6 +70,12 @@ Public Class frmPublishWebData
             lblStatus.Text = recent.Name & " was never published"
             Exit Sub
         End If
+        ' The old competition is removed with the web login of the current one, which is the
+        ' organisation's until the current one has been published.
+        With currComp
+            If .PCSEntryFTPPassword = "" Then .PCSEntryFTPPassword = optPCSentryFTPPassword
+            If .PCSEntryFTPUserID = "" Then .PCSEntryFTPUserID = optPCSentryFTPUserID
+        End With
         Dim frm As New frmRemoveOldComp With {.oldComp = oldComp}
         Dim removed As Boolean = showForm(frm, True) = DialogResult.OK
         lblStatus.Text = recent.Name & IIf(removed, " is removed from the web", " was not removed from the web")
