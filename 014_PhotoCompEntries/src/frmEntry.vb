@@ -235,6 +235,10 @@ Public Class frmEntry
     ''' </summary>
     Private Sub frameMaker_changeEntrant(fPath As String) Handles frameMaker.changeEntrant
         If Not checkSaved() Then Exit Sub
+        ' The entry that the image was dropped on is left empty, unless the save above dropped it.
+        For Each er As clsEntry In currEntrant.entries.FindAll(Function(x) x.isEmpty)
+            er.delete(False, False)
+        Next
         addSFNentrant(sfnEntrant, fPath)
         saveEntrantData(lblStatus, Nothing)
         fillEntrants(currEntrant)

@@ -35,6 +35,8 @@ Module modNameEntry
     ''' "LRPS EFIAP/b": each one known in honoursList takes that spelling, others stay as typed.
     ''' </summary>
     Friend Function makeHonoursString(honours As String) As String
+        ' Nothing else sets up the honours list: its first use takes the built-in one.
+        If honoursList.Count = 0 Then setHonoursList("")
         Dim result As New List(Of String)
         For Each h In honours.Split({" "c, ","c, ";"c}, StringSplitOptions.RemoveEmptyEntries)
             Dim known As String = honoursList.Find(Function(k) k = h)
