@@ -145,8 +145,9 @@ Module modReviewSupport
     Friend Function reUploadEntrants(fPath As String) As Boolean
 
         Dim currCompetition = currComp
-        ' The entrants file must be on the server before the service is asked to reload it.
-        If Not uploadFile(fPath, currComp.webCompetitionFolder, "") Then
+        ' The entrants file must be on the server, as Entrants.xml, before the service is asked to
+        ' reload it (the callers that apply a review pass a temporary file).
+        If Not uploadFile(fPath, currComp.webCompetitionFolder, "Entrants.xml") Then
             MsgBox("Error uploading entrants.xml", , appTitle)
             Return False
         End If

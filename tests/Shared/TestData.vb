@@ -100,6 +100,9 @@ Friend Module TestData
     ''' window. Disposing the result closes the program's window as the program's Finish does.
     ''' </summary>
     Friend Function showInProgram(frm As Form) As IDisposable
+        ' A main window that an earlier test closed leaves the closing flag set, and then no waited
+        ' screen would ever be seen to close.
+        modFormControl.inProcess = False
         Dim main As New Form
         main.Show()
         showFirstForm(main, New Form)
