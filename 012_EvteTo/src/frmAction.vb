@@ -153,6 +153,8 @@ Public Class frmAction
     End Sub
 
     Private Sub cmdAdvanced_Click(sender As Object, e As EventArgs) Handles cmdOptions.Click
+        ' The options act on the selected specification; [New] gives a new one, as Next does.
+        currSpec = If(cboSelect.SelectedIndex > 0, UEspecList(cboSelect.SelectedIndex - 1), New clsUEspec(Nothing))
         showForm(New frmOptions, True)
         buildSpeclist()
     End Sub

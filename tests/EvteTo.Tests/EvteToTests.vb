@@ -103,28 +103,36 @@ Public Class EvteToTests
     <Fact>
     Public Sub OptionsImportASpecificationUnderANewNameAndExportTheFieldNames()
         Dim pcss As String = openTestCompetition()
-        importCompetition(pcss)
         Dim root As String = Path.GetDirectoryName(Path.GetDirectoryName(pcss))
         Dim other As String = Path.Combine(root, "other.xml")
         exportProperties(New List(Of clsUEspec) From {entrantSpec("Email")}, other, False, False, False)
+        exportProperties(New List(Of clsUEspec) From {entrantSpec("LastName")}, specPath, False, False, False)
         UEspecList.Clear()
-        currSpec = entrantSpec("LastName")
-        UEspecList.Add(currSpec)
+        RecentCompList.Clear()
 
-        Dim names As String = Path.Combine(root, "fields.txt")
-        Dim frm As New frmOptions
-        Using w = showInProgram(frm), d As New DialogAnswers(other & "|Open", "Members 2|OK")
-            frm.cmdImportSpec.PerformClick()
-        End Using
-        frm = New frmOptions
-        Using w = showInProgram(frm), d As New DialogAnswers(names & "|Save")
-            frm.cmdExportFieldNames.PerformClick()
+        ' The menu asks for a competition (none is recent), then lists the saved specification.
+        Dim menu As New frmAction
+        Using d As New DialogAnswers(pcss & "|Open"), w = showInProgram(menu)
+            Application.DoEvents()
+            menu.cboSelect.SelectedIndex = 1
+            Using d2 As New DialogAnswers(other & "|Open", "Members 2|OK")
+                whenShown(Of frmOptions)(Sub(f) f.cmdImportSpec.PerformClick())
+                menu.cmdOptions.PerformClick()
+            End Using
+            Dim names As String = Path.Combine(root, "fields.txt")
+            Using d3 As New DialogAnswers(names & "|Save")
+                whenShown(Of frmOptions)(Sub(f)
+                                             f.cmdExportFieldNames.PerformClick()
+                                             f.cmdReturn.PerformClick()
+                                         End Sub)
+                menu.cmdOptions.PerformClick()
+            End Using
+            Assert.Contains("LastName", File.ReadAllText(names))
         End Using
 
         UEspecList.Clear()
         importProperties(specPath)
         Assert.Equal({"Members", "Members 2"}, UEspecList.Select(Function(s) s.Name).ToArray())
-        Assert.Contains("LastName", File.ReadAllText(names))
     End Sub
 
     <Fact>

@@ -119,4 +119,19 @@ Friend Module TestData
         End Sub
     End Class
 
+    ''' <summary>
+    ''' Runs act on the first form of type T once it shows: for a screen that the program opens and
+    ''' waits on (showForm(frm, True)), so that the test can work it while the program waits.
+    ''' </summary>
+    Friend Sub whenShown(Of T As Form)(act As Action(Of T))
+        Dim ticker As New Timer With {.Interval = 100}
+        AddHandler ticker.Tick, Sub()
+                                    Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                                    If f Is Nothing Then Return
+                                    ticker.Stop()
+                                    act(f)
+                                End Sub
+        ticker.Start()
+    End Sub
+
 End Module
