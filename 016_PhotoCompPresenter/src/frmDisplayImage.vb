@@ -43,6 +43,7 @@ Public Class frmDisplayImage
         End If
         initDisplay()
         cmImage.EnableCrop = optPDIAllowCrop
+        cmImage.MarqueeColour = cropMarqueeColour
     End Sub
 
     ''' <summary>

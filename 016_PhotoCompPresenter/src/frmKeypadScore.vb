@@ -329,6 +329,8 @@ Public Class frmKeypadScore
     End Sub
 
     Private Sub acceptKeypadScores()
+        ' The test is a modal dialog: its result ends it (hiding alone leaves Mono's other windows disabled).
+        If _Test Then DialogResult = DialogResult.OK
         Me.Visible = False
         For Each kp As clsKeypad In keyPads
             If kp.IsKeyPad Then

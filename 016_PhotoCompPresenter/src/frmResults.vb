@@ -287,6 +287,7 @@ Public Class frmResults
                 c2.Components.Add(obj)
                 c2.show()
             End If
+            displayForm.Show()
 
             Me.Cursor = Cursors.Default
         End If
@@ -296,7 +297,7 @@ Public Class frmResults
 
     Private Sub setTitleLine(ByVal ent As clsEntrant)
         ' getOrdinal supplies its own " : " separator, and returns "" for rank 0.
-        getLabel().Text = IIf(ent.score > 0, getOrdinal(ent.rank), "") & ent.FullName & IIf(ent.score > 0, " scored " & ent.formattedScore(reportHalfMarks), "")
+        getLabel().Text = IIf(ent.TotalScore > 0, getOrdinal(ent.rank), "") & ent.FullName & IIf(ent.TotalScore > 0, " scored " & ent.formattedScore(reportHalfMarks), "")
     End Sub
 
     Private Sub setTitleLine(er As clsEntry)

@@ -45,6 +45,11 @@ Public Class frmShowOnScreenResults
             Dim med As clsMedium = currComp.findMedium(cboMedium.Text)
             If med Is Nothing Then med = New clsMedium(currComp) With {.Name = "All"}
             spec.resClass = New clsClass(med) With {.Name = "All"}
+            ' It holds the entries of the classes that it stands for, so that their scores and
+            ' awards show.
+            For Each m In currComp.MediumList
+                If med.Name = "All" Or m.Name = med.Name Then m.ClassList.ForEach(Sub(c) spec.resClass.compEntries.AddRange(c.compEntries))
+            Next
         Else
             spec.resClass = currComp.findMedium(cboMedium.Text).findClass(cboClass.Text)
         End If
@@ -67,16 +72,17 @@ Public Class frmShowOnScreenResults
     End Sub
 
     ''' <summary>
-    ''' With no set added, the one chosen on the form is shown.
+    ''' With no set added, the one chosen on the form is shown. The control panel is not modal, so
+    ''' the projected results take their keys and clicks (a click on a line previews its images).
     ''' </summary>
     Private Sub cmdShow_Click(sender As Object, e As EventArgs) Handles cmdShow.Click
         If specs.Count = 0 Then cmdAdd_Click(sender, e)
         If specs.Count = 0 Then Exit Sub
         Dim results = resultsForm()
         Dim control As New frmResultsControl With {.resultsform = results, .TopMost = True}
+        AddHandler control.FormClosed, Sub() Me.Close()
         Me.Hide()
-        control.ShowDialog()
-        Me.Close()
+        control.Show()
     End Sub
 
     ''' <summary>The projected results form, holding the chosen sets in order.</summary>

@@ -41,6 +41,8 @@ Module modDisplayControl
     Friend inKeyPadCycle As Boolean = False
     Friend cropRect As New Drawing.Rectangle
     Friend cropBaseWidth As Object = 0  'base width used for calculating cropbox size
+    ''' <summary>The crop marquee's colour, chosen in the presentation options (cmImage draws it red by default).</summary>
+    Friend cropMarqueeColour As Color = Color.Red
     Friend includeDisqualified As Boolean = False
     Friend heldBackCount As Integer = 0
     ''' <summary>Set by frmAction when the program starts with the argument CDND; the show control then selects through its CDND buttons.</summary>
