@@ -552,15 +552,17 @@ Module modResequence
                     Next
                     clsEntry.setSortKey(key)
                     recs.Sort()
+                    ' Shown as dialogs, as the other methods below are, so that a caller that is
+                    ' itself a dialog (the Presenter's sequence warning) is not left waiting.
                     Dim method As New frmSeqMethod
-                    showForm(method, True)
+                    method.ShowDialog()
                     Select Case method.method
                         Case "K" 'keyboard sequencing
                             Dim keyboard As New frmSetEntrySequence
                             With keyboard
                                 .entries = recs
                                 .lblTitle.Text = currClass.Name & " " & currMedium.Name
-                                showForm(keyboard, True)
+                                .ShowDialog()
                             End With
                         Case "D" 'drag-and-drop sequencing
                             Dim seq As New frmResequence
