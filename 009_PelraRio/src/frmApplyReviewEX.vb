@@ -91,6 +91,65 @@ Public Class frmApplyReviewEX
         End If
     End Sub
 
+    ''' <summary>
+    ''' Applies the class judges' reviews of the web entries to the competition's entries: holds
+    ''' (H, R), acceptance by the number of judges chosen in cboJudges (I), the sum or average of
+    ''' the ratings (S, P) and a single judge's awards (A).
+    ''' </summary>
+    Private Sub updateEntries()
+        For Each webentry In webClassEntries
+            Dim compEntry As clsEntry = findCompEntry(webentry)
+            Select Case currClass.ReviewIntent
+                Case "H", "R", "I"
+                    Dim heldCount As Integer = 0
+                    For Each reviewer In classReviewers
+                        If reviewer.index < webentry.ReviewList.Count AndAlso webentry.ReviewList(reviewer.index).isHeld Then heldCount += 1
+                    Next
+                    If currClass.ReviewIntent = "I" Then
+                        ' The number shown (or typed) in cboJudges; one judge (no choice shown) accepts on their own hold.
+                        compEntry.accepted = heldCount >= Math.Max(1, parseInt(cboJudges.Text))
+                    Else
+                        compEntry.held = heldCount > 0
+                    End If
+
+                Case "S", "P"
+                    Dim newScore As Single = 0
+                    Dim scoreCount As Integer = 0
+                    For Each reviewer In classReviewers
+                        If reviewer.index < webentry.ReviewList.Count Then
+                            newScore += webentry.ReviewList(reviewer.index).Rating
+                            If webentry.ReviewList(reviewer.index).Rating > 0 Then scoreCount += 1
+                        End If
+                    Next
+                    If scoreCount = 0 Then scoreCount = 1
+                    ' A judge who has not rated the entry is given the average of the others' ratings.
+                    If chkNoScoreAverage.Checked AndAlso scoreCount < classReviewers.Count Then
+                        newScore += Math.Round(newScore / scoreCount, If(currClass.UseHalfMarks, 1, 0)) * (classReviewers.Count - scoreCount)
+                    End If
+                    If chkTotScore.Checked Then compEntry(-1) = newScore
+                    If chkAvScore.Checked Then compEntry(-1) = Math.Round(newScore / scoreCount, If(currClass.UseHalfMarks, 1, 0))
+
+                Case "A"
+                    For Each reviewer In classReviewers
+                        If reviewer.index < webentry.ReviewList.Count Then
+                            With webentry.ReviewList(reviewer.index)
+                                If .Award <> "" Then
+                                    Dim award As String = .Award
+                                    Dim currAward As clsAward = compEntry.compClass.AwardList.Find(Function(a) a.Name = award)
+                                    If classReviewers.Count = 1 AndAlso currAward IsNot Nothing AndAlso currAward.Available <> 0 Then
+                                        compEntry.assignAward(currAward, True)
+                                    Else
+                                        .Comment &= IIf(.Comment = "", "", "|") & reviewer.fullName & " awarded " & .Award &
+                                            IIf(classReviewers.Count = 1, "  but this award is not available for this class", "")
+                                    End If
+                                End If
+                            End With
+                        End If
+                    Next
+            End Select
+        Next
+    End Sub
+
     Private uploadRequired As Boolean = False
     Private Sub cmdFinish_Click(sender As Object, e As System.EventArgs) Handles cmdFinish.Click
         currComp.JudgeViaWeb = False

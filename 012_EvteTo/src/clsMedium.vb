@@ -147,6 +147,17 @@ Partial Public Class clsMedium : Inherits clsMediumBase : Implements IComparable
             MyBase.NameLit = value
         End Set
     End Property
+    ''' <summary>
+    ''' The short form of the medium's name: the initials of a name of several words ("Projected
+    ''' Digital Images" gives "PDI"), otherwise the name itself.
+    ''' </summary>
+    Public ReadOnly Property Abbrev(Optional translate As Boolean = False) As String
+        Get
+            Dim words() As String = NameLit(translate).Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+            If words.Length < 2 Then Return NameLit(translate)
+            Return String.Concat(words.Select(Function(w) Char.ToUpper(w(0))))
+        End Get
+    End Property
     Public Overrides Sub writeData(xmlwriter As clsXMLwriter)
         ' Under a competition parent the base format is written instead of this one.
         If TypeOf parent Is clsCompetition Then
