@@ -27,12 +27,13 @@ Public Class clsCSVexporter
     End Sub
 
     ''' <summary>
-    ''' Adds a field. asText quotes it, so that a spreadsheet keeps a value such as a phone number
-    ''' as it is; other values are quoted only when they hold the delimiter, a quote or a line break.
+    ''' Adds a field. In a comma file asText quotes it, so that a spreadsheet keeps a value such as a
+    ''' phone number as it is; other values are quoted only when they hold the delimiter, a quote or
+    ''' a line break. A tab file holds values as they are: its reader (readCSV) keeps quotes.
     ''' </summary>
     Public Sub add(value As String, asText As Boolean)
         If value Is Nothing Then value = ""
-        If asText OrElse value.Contains(_delim) OrElse value.Contains("""") OrElse value.Contains(vbCr) OrElse value.Contains(vbLf) Then
+        If _delim <> vbTab AndAlso (asText OrElse value.Contains(_delim) OrElse value.Contains("""") OrElse value.Contains(vbCr) OrElse value.Contains(vbLf)) Then
             value = """" & value.Replace("""", """""") & """"
         End If
         write(If(lineStarted, _delim, "") & value)

@@ -32,7 +32,7 @@ Public Class frmDefineAwards
         addUpdateAwards(allAwardsList.Item(lstAwards.SelectedIndex))
     End Sub
 
-    Private Sub lstAwards_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub lstAwards_DoubleClick(sender As Object, e As EventArgs) Handles lstAwards.DoubleClick
         addUpdateAwards(allAwardsList.Item(lstAwards.SelectedIndex))
     End Sub
 

@@ -14,15 +14,21 @@ Public Class frmEmailEditor
     Private Sub frmEmailEditor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         setToolTips()
         wbHTMLEditor.DocumentText = "<html><body></body></html>"
-        wbHTMLEditor.Document.Encoding = "utf-8"
-        htmlDoc = wbHTMLEditor.Document.DomDocument
+        ' Without a browser engine (Mono) there is no document: the HTML text box does the editing.
+        If wbHTMLEditor.Document IsNot Nothing Then wbHTMLEditor.Document.Encoding = "utf-8"
+        htmlDoc = wbHTMLEditor.Document?.DomDocument
         ' Design mode makes the document editable. The ExecCommand buttons and selection ranges
         ' depend on it.
-        htmlDoc.designMode = "On"
+        If htmlDoc IsNot Nothing Then htmlDoc.designMode = "On"
         ' The raw HTML box sits exactly over the browser, and only one of the two is visible at a
         ' time.
         txtHTML.Location = wbHTMLEditor.Location
         txtHTML.Size = wbHTMLEditor.Size
+        If htmlDoc Is Nothing Then
+            ' The text box takes the browser's place; the browser's commands and preview are off.
+            wbHTMLEditor.Visible = False : txtHTML.Visible = True : cmdViewEdit.Visible = False : pnlEditMode.Visible = False
+            For Each ctl As Control In pnlEdit.Controls : ctl.Enabled = ctl Is cmdAttach : Next
+        End If
         Dim FontsCollection As New System.Drawing.Text.InstalledFontCollection()
         For Each Font As FontFamily In FontsCollection.Families
             cboFont.Items.Add(Font.Name())
@@ -109,6 +115,7 @@ Public Class frmEmailEditor
     ''' and switching to HTML pulls InnerHtml into txtHTML.
     ''' </summary>
     Private Sub showEdit()
+        If wbHTMLEditor.Document Is Nothing Then Exit Sub
         If btnText.Checked Then
             wbHTMLEditor.Document.Body.InnerHtml = txtHTML.Text
             txtHTML.Visible = False
@@ -160,7 +167,7 @@ Public Class frmEmailEditor
             ' The old file is deleted before the empty check. Saving an empty body therefore
             ' removes the saved template and keeps the form open.
             If FileIO.FileSystem.FileExists(p) Then FileIO.FileSystem.DeleteFile(p, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
-            If wbHTMLEditor.Document.Body.InnerHtml = "" Then
+            If bodyHtml() = "" Then
                 MsgBox("You have not entered any text - the standard PhotEx message text will be used", vbOKOnly, appTitle)
                 Exit Sub
             Else
@@ -174,7 +181,7 @@ Public Class frmEmailEditor
                 For Each tmp As String In attachments
                     tw.WriteLine("att:" & tmp)
                 Next
-                tw.WriteLine(wbHTMLEditor.Document.Body.InnerHtml)
+                tw.WriteLine(bodyHtml())
                 tw.Close() : tw.Dispose()
             End If
             Close()
@@ -185,7 +192,7 @@ Public Class frmEmailEditor
     Private Sub sendMessage(Optional ByVal toAdd As String = "", Optional ByVal log As Boolean = True)
         Dim txt As String
         Me.Cursor = Cursors.WaitCursor
-        txt = emailCompileText(wbHTMLEditor.Document.Body.InnerHtml, currEntrant, False)
+        txt = emailCompileText(bodyHtml(), currEntrant, False)
         Me.Cursor = Cursors.Default
         ' An empty compiled body sends nothing and shows no message.
         If txt <> "" Then
@@ -272,6 +279,8 @@ Public Class frmEmailEditor
         ' Only entries starting with "%" are inserted, and "-" separators are ignored. Because
         ' this runs on selection change, picking the already selected item again inserts nothing.
         If lstPlaceHolders.SelectedIndex > -1 AndAlso lstPlaceHolders.SelectedItem.trim.startswith("%") Then
+            ' Without a browser engine the placeholder goes into the HTML text at the caret.
+            If htmlDoc Is Nothing Then txtHTML.SelectedText = lstPlaceHolders.SelectedItem : Exit Sub
             range = htmlDoc.selection.createRange
             range.pasteHTML(lstPlaceHolders.SelectedItem)
             ' Collapsing to the end puts the caret after the inserted placeholder, so the next one
@@ -286,17 +295,23 @@ Public Class frmEmailEditor
             txtHTML.Text = getTemplate(_messageType, languageCode, Nothing)
             ' A template without a subject gets the "%exhibition" placeholder.
             txtSubject.Text = IIf(templateSubject = "", "%exhibition", templateSubject)
-            wbHTMLEditor.Document.Body.InnerHtml = txtHTML.Text
+            If wbHTMLEditor.Document IsNot Nothing Then wbHTMLEditor.Document.Body.InnerHtml = txtHTML.Text
+            ' The template's attachments are the ones shown, saved and sent.
+            attachments.Clear() : attachments.AddRange(templateAttachmentList)
             tempSubj = txtSubject.Text
             ' Reading InnerHtml back makes txtHTML hold exactly what the browser produced from the
             ' template.
-            txtHTML.Text = wbHTMLEditor.Document.Body.InnerHtml
+            txtHTML.Text = bodyHtml()
             addElements()
         End If
         ' The caption is Send when the To panel is visible, otherwise Save. cmdSendSave_Click
         ' branches on it.
         cmdSendSave.Text = IIf(pnlTo.Visible, "Send", "Save")
     End Sub
+    ''' <summary>The message body: the browser's, or without a browser engine the HTML text box's.</summary>
+    Private Function bodyHtml() As String
+        Return If(wbHTMLEditor.Document Is Nothing, txtHTML.Text, wbHTMLEditor.Document.Body.InnerHtml)
+    End Function
     Private Sub addElements()
         lstPlaceHolders.Items.Clear()
         ' Names in op become "%if(name)" entries listed after the placeholders, followed by one

@@ -14,7 +14,7 @@ Public Class frmEmailEditorIndex
         If Not FileIO.FileSystem.FileExists(lclHlpFle) Then
             With wbInfo
                 .Navigate("about:blank")
-                .Document.Write("")
+                .Document?.Write("")
                 .DocumentText = "Missing help file"
             End With
         Else
@@ -62,7 +62,7 @@ Public Class frmEmailEditorIndex
 
         With wbInfo
             .Navigate("about:blank")
-            .Document.Write("")
+            .Document?.Write("")
             .DocumentText = msg
         End With
 
@@ -100,6 +100,10 @@ Public Class frmEmailEditorIndex
         ' "<!-- Results_All -->", so renaming a link also changes which section it shows.
         setMessage(sender.name.replace("lnk", ""))
 
+    End Sub
+
+    Private Sub lnlMissingPrints_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnlMissingPrints.LinkClicked
+        setMessage("MissingPrints")
     End Sub
 
     Private Sub cmdLogo_Click(sender As Object, e As EventArgs) Handles cmdLogo.Click

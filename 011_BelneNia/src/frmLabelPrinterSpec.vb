@@ -636,6 +636,8 @@ Public Class frmLabelPrinterSpec
 
         'label width is the full line
         fitSize.Width = pnlLabel.ClientSize.Width
+        ' The height is unlimited: GDI+ reads 0 so, but libgdiplus (Mono) then fits no character.
+        fitSize.Height = Single.MaxValue
 
         newText = lbl.Text
         linesFilled = 0

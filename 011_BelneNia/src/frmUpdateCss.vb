@@ -216,7 +216,7 @@ Public Class frmUpdateCss
         End With
         With wbShow
             .Navigate("about:blank")
-            .Document.Write("")
+            .Document?.Write("")
             .DocumentText = currPage
         End With
     End Sub

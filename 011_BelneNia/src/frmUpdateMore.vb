@@ -64,4 +64,8 @@ Public Class frmUpdateMore
 
         Me.Close()
     End Sub
+
+    Private Sub lnkAboutThisPage_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkAboutThisPage.LinkClicked
+        showAbout("")
+    End Sub
 End Class

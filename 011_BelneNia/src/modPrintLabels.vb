@@ -15,23 +15,33 @@ Module modPrintLabels
     Private currLabel As clsLabelSpec
 
     ''' <summary>
-    ''' Prints one label of the named type, with each element's name as its text, to a preview of
-    ''' the label printer's page.
+    ''' Prints one label of the named type, with each element's name as its text and the logo, score
+    ''' box, rule and bar code where the layout puts them, to a preview of the label printer's page.
     ''' </summary>
     Friend Sub testLabel(type As String)
         currLabel = LabelPrinterSpec.LabelSpecList.Find(Function(l) l.Name = type)
         If currLabel Is Nothing Then Exit Sub
         printerName = LabelPrinterSpec.PrinterName
+        ' The printing defaults replace the base font, which the label printer's screen shows and saves.
+        Dim labelFont As Font = baseFont
         initialisePrinter(AddressOf printLabel, 0, 0, 0, 0, measurementUnits.mm, Not LabelPrinterSpec.Portrait, "Test label")
         resetLabelPrinter = False
         printDocument(True)
+        baseFont = labelFont
     End Sub
 
     Private Function printLabel(gfx As Graphics) As Boolean
         For Each elem As clsLabelElement In currLabel.LabelElementList
             Dim y As Single = elem.Top
+            Dim box As New Rectangle(elem.Left, elem.Top, Math.Max(elem.Width, 10), Math.Max(elem.Height, 10))
             If elem.Name = "BarCode" Then
                 printImage(makeBarcode(getBarcodeString(Nothing)), New Rectangle(elem.Left, elem.Top, Math.Max(elem.Width, 119), Math.Max(elem.Height, 10)))
+            ElseIf elem.Name = "Logo" Then
+                If FileIO.FileSystem.FileExists(LabelPrinterSpec.Logo) Then printImageCentered(LabelPrinterSpec.Logo, box)
+            ElseIf elem.Name = "ScoreBox" Then
+                gfx.DrawRectangle(Pens.Black, box)
+            ElseIf elem.Name = "Line" Then
+                gfx.DrawLine(Pens.Black, elem.Left, elem.Top, printAreaWidth - elem.Left, elem.Top)
             ElseIf elem.IsText Then
                 If LabelIsTest OrElse elem.Text = "" Then elem.Text = If(elem.UserText <> "", elem.UserText, elem.Name)
                 elem.printText(y, LabelPrinterSpec)

@@ -25,6 +25,8 @@ Module modReadCSV
         If strlines(0).ToLower.StartsWith("sep=") Then
             sp(0) = CChar(strlines(0).Substring(4, 1))
             startLine = 1
+            ' Fields are split on that separator, outside quotes.
+            regex = New System.Text.RegularExpressions.Regex(System.Text.RegularExpressions.Regex.Escape(sp(0)) & regex.ToString.Substring(1))
         Else
             ' The first line holding a tab or comma decides the separator, and a tab wins within
             ' that line.
@@ -47,9 +49,9 @@ Module modReadCSV
             End If
             Dim tr As New List(Of String)
             For Each s As String In parts
-                If sp(0) = "," Then
-                    ' Outer quotes are removed and doubled quotes become single ones only for
-                    ' comma files.
+                If sp(0) <> vbTab AndAlso sp(0) <> vbCr Then
+                    ' Outer quotes are removed and doubled quotes become single ones in files
+                    ' with a separator other than tab.
                     If s.Length > 1 AndAlso s.StartsWith(Chr(34)) AndAlso s.EndsWith(Chr(34)) Then s = s.Substring(1, s.Length - 2)
                     s = s.Replace(Chr(34) & Chr(34), Chr(34))
                 End If

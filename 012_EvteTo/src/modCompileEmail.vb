@@ -70,6 +70,8 @@ Module modCompileEmail
 
         thisEntrant = entrant
         If thisEntrant Is Nothing Then thisEntrant = currEntrant
+        templateAttachmentList.Clear()
+        templateSubject = ""
 
         ' Get template
         If lang = "" Then
@@ -99,8 +101,6 @@ Module modCompileEmail
 
         Dim txtStream As IO.StreamReader = OpenTextFileReader(tmpPath, System.Text.Encoding.UTF8)
         Dim template As String = ""
-        templateAttachmentList.Clear()
-        templateSubject = ""
         Do While Not txtStream.EndOfStream
             Dim tmpStr As String = txtStream.ReadLine
             ' A later Sub: line replaces an earlier one, while Att: lines accumulate. The text

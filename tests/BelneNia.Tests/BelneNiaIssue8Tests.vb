@@ -33,6 +33,8 @@ Public Class BelneNiaIssue8Tests
         comp.save()
         RecentCompList.Add(New clsRecentComp(Nothing) With {.Name = comp.Name, .Path = comp.CompFilePath, .CompDate = comp.CompDate, .LastUsedDate = Now})
         exportPCSoptions(Nothing)
+        ' A main window that an earlier test closed leaves the closing flag set (see showInProgram).
+        modFormControl.inProcess = False
         Dim main As New Form
         Dim menu As New frmAction
         showFirstForm(main, menu)
@@ -46,21 +48,6 @@ Public Class BelneNiaIssue8Tests
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         Next
-    End Sub
-
-    ''' <summary>
-    ''' Runs act on the screen of type T as soon as the program shows it (screens opened with
-    ''' showForm, which the program then waits for).
-    ''' </summary>
-    Private Shared Sub whenShown(Of T As Form)(act As Action(Of T))
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   Dim frm As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
-                                   If frm Is Nothing Then Exit Sub
-                                   timer.Stop()
-                                   act(frm)
-                               End Sub
-        timer.Start()
     End Sub
 
     ''' <summary>A click on a control that has no PerformClick, such as the arrows.</summary>

@@ -308,18 +308,6 @@ Public Class PelraRioTests
         Return menu
     End Function
 
-    ''' <summary>Acts on a screen as soon as it shows (the program waits for the user while it is open).</summary>
-    Private Sub whenShown(Of T As Form)(act As Action(Of T))
-        Dim watch As New Timer With {.Interval = 100}
-        AddHandler watch.Tick, Sub()
-                                   Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
-                                   If f Is Nothing Then Return
-                                   watch.Stop()
-                                   act(f)
-                               End Sub
-        watch.Start()
-    End Sub
-
     ''' <summary>Answers the next file box (one with a Save button) with the file's path.</summary>
     Private Sub saveAs(file As String)
         Dim watch As New Timer With {.Interval = 100}

@@ -410,18 +410,6 @@ Public Class EntriesIssue5Tests
         Return Path.Combine(Path.GetTempPath(), "pcs-" & name & "-" & Guid.NewGuid.ToString("N").Substring(0, 8))
     End Function
 
-    ''' <summary>Acts on a screen as soon as it shows (the program waits while it is open).</summary>
-    Private Sub whenShown(Of T As Form)(act As Action(Of T))
-        Dim watch As New Timer With {.Interval = 100}
-        AddHandler watch.Tick, Sub()
-                                   Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
-                                   If f Is Nothing Then Return
-                                   watch.Stop()
-                                   act(f)
-                               End Sub
-        watch.Start()
-    End Sub
-
     ''' <summary>
     ''' Until disposed, each print preview that shows is laid out again into page images and
     ''' closed: pages gets its page count, or 0 when its first page holds no drawing.

@@ -57,18 +57,6 @@ Public Class MakeNextJobs
         Next
     End Sub
 
-    ''' <summary>Acts on the form of type T once the program shows it.</summary>
-    Private Shared Sub whenShown(Of T As Form)(act As Action(Of T))
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   Dim frm As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
-                                   If frm Is Nothing Then Exit Sub
-                                   timer.Stop()
-                                   act(frm)
-                               End Sub
-        timer.Start()
-    End Sub
-
     <Fact>
     Public Sub TheLauncherShowsTheMenuWhereLastAndNextYearsFoldersAreChosen()
         makeLastYear()

@@ -362,18 +362,4 @@ Public Class LeagueTests
         Return menu
     End Function
 
-    ''' <summary>
-    ''' Acts on a screen as soon as the program shows it (the program then waits for it to close).
-    ''' </summary>
-    Private Sub whenShown(Of T As Form)(act As Action(Of T))
-        Dim watch As New Timer With {.Interval = 100}
-        AddHandler watch.Tick, Sub()
-                                   Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault
-                                   If f IsNot Nothing AndAlso f.Visible Then
-                                       watch.Stop()
-                                       act(f)
-                                   End If
-                               End Sub
-        watch.Start()
-    End Sub
 End Class

@@ -31,18 +31,6 @@ Public Class ShowMakerJobs
         Next
     End Sub
 
-    ''' <summary>Acts on the form of type T once the program shows it.</summary>
-    Private Shared Sub whenShown(Of T As Form)(act As Action(Of T))
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   Dim frm As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
-                                   If frm Is Nothing Then Exit Sub
-                                   timer.Stop()
-                                   act(frm)
-                               End Sub
-        timer.Start()
-    End Sub
-
     ''' <summary>The menu (with no competition to open), then the show made from the folder.</summary>
     Private Function makeShow() As frmAction
         Dim menu As New frmAction
