@@ -43,13 +43,6 @@ Public Class BelneNiaIssue8Tests
         Return menu
     End Function
 
-    Private Shared Sub pump(Optional times As Integer = 20)
-        For i = 1 To times
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Next
-    End Sub
-
     ''' <summary>A click on a control that has no PerformClick, such as the arrows.</summary>
     Private Shared Sub click(ctl As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctl, {EventArgs.Empty})

@@ -29,13 +29,6 @@ Public Class BelneNiaIssue9Tests
         Return comp
     End Function
 
-    Private Shared Sub pump(Optional times As Integer = 20)
-        For i = 1 To times
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Next
-    End Sub
-
     Private Shared Sub raise(ctl As Control, handler As String, e As EventArgs)
         GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctl, {e})
     End Sub

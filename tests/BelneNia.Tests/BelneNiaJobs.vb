@@ -30,13 +30,6 @@ Public Class BelneNiaJobs
         Return tpl.CompFilePath
     End Function
 
-    Private Shared Sub pump(Optional times As Integer = 20)
-        For i = 1 To times
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Next
-    End Sub
-
     <Fact>
     Public Sub TheLauncherShowsTheWelcomePageBehindTheLicenceThenTheMenuWithTheTemplate()
         Dim template As String = newOrganisation()

@@ -50,13 +50,6 @@ Public Class MakeNextJobs
         Return menu
     End Function
 
-    Private Shared Sub pump()
-        For i = 1 To 20
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Next
-    End Sub
-
     <Fact>
     Public Sub TheLauncherShowsTheMenuWhereLastAndNextYearsFoldersAreChosen()
         makeLastYear()

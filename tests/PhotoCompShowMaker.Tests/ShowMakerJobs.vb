@@ -24,13 +24,6 @@ Public Class ShowMakerJobs
         Next
     End Sub
 
-    Private Shared Sub pump()
-        For i = 1 To 20
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Next
-    End Sub
-
     ''' <summary>The menu (with no competition to open), then the show made from the folder.</summary>
     Private Function makeShow() As frmAction
         Dim menu As New frmAction

@@ -119,6 +119,14 @@ Friend Module TestData
         End Sub
     End Class
 
+    ''' <summary>Lets the program handle its queued events for about a fifth of a second.</summary>
+    Friend Sub pump(Optional times As Integer = 20)
+        For i = 1 To times
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Next
+    End Sub
+
     ''' <summary>
     ''' Runs act on the first form of type T once it shows: for a screen that the program opens and
     ''' waits on (showForm(frm, True)), so that the test can work it while the program waits.
