@@ -24,7 +24,7 @@ Public Class PelraRioTests
         Using site As New WebSite()
             site.publish(File.ReadAllText(currComp.entrantsFilePath))
             site.review(1, "<Rating>8</Rating><Comment>Strong colour</Comment>", "<Rating>9</Rating>")
-            Dim menu As frmAction = startMenu()
+            Dim menu As frmAction = startMenu(Of frmAction)()
             Assert.Equal({8.0!, 9.0!}, webEntrantList(0).entries(0).ReviewList.Select(Function(r) r.Rating))
             Assert.True(menu.cmdApply.Enabled)
             Assert.True(menu.cmdComments.Enabled)
@@ -42,7 +42,7 @@ Public Class PelraRioTests
         Using site As New WebSite()
             Dim menu As frmAction
             Using New DialogAnswers("OK")  ' nothing is on the site yet
-                menu = startMenu()
+                menu = startMenu(Of frmAction)()
             End Using
             whenShown(Of frmCreateReviewEX)(
                 Sub(f)
@@ -88,7 +88,7 @@ Public Class PelraRioTests
         Using site As New WebSite()
             site.publish(webXml)
             File.WriteAllText(Path.Combine(site.Comp, "Images", "img1.jpg"), "")
-            Dim menu As frmAction = startMenu()
+            Dim menu As frmAction = startMenu(Of frmAction)()
             Dim imagesGo As DialogAnswers = Nothing
             whenShown(Of frmApplyReviewEX)(
                 Sub(f)
@@ -129,7 +129,7 @@ Public Class PelraRioTests
         currComp.ReviewUploaded = True
         Using site As New WebSite()
             site.publish(webXml)
-            Dim menu As frmAction = startMenu()
+            Dim menu As frmAction = startMenu(Of frmAction)()
             Dim open As clsClass = currComp.MediumList(0).ClassList(0)
             open.compEntries(0)(-1) = 17
             Dim comments As String = Path.Combine(root, "comments.txt")
@@ -294,36 +294,6 @@ Public Class PelraRioTests
         a.cmdFind.PerformClick()
         a.cboThreshold.SelectedIndex = threshold
         a.cmdAccept.PerformClick()
-    End Sub
-
-    ''' <summary>The program's start behind the licence screen: the menu in the main window.</summary>
-    Private Function startMenu() As frmAction
-        RecentCompList.Clear()
-        RecentCompList.Add(New clsRecentComp(Nothing) With {.Path = currComp.CompFilePath, .Name = currComp.Name})
-        Dim main As New Form
-        main.Show()
-        Dim menu As New frmAction
-        showFirstForm(main, menu)
-        Application.DoEvents()
-        Return menu
-    End Function
-
-    ''' <summary>Answers the next file box (one with a Save button) with the file's path.</summary>
-    Private Sub saveAs(file As String)
-        Dim watch As New Timer With {.Interval = 100}
-        Dim all As Func(Of Control, IEnumerable(Of Control)) = Nothing
-        all = Function(c) c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(all(x)))
-        AddHandler watch.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       Dim save As Button = all(box).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Save")
-                                       If save Is Nothing OrElse Not box.Visible Then Continue For
-                                       watch.Stop()
-                                       all(box).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = file
-                                       save.PerformClick()
-                                       Return
-                                   Next
-                               End Sub
-        watch.Start()
     End Sub
 
     ''' <summary>

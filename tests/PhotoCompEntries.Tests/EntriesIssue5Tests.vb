@@ -92,7 +92,7 @@ Public Class EntriesIssue5Tests
         currComp.IsInterclub = True
         Dim photo As String = Path.Combine(root, "Eve Evans_Open_'Red Sky'.jpg")
         File.Copy(Path.Combine(currComp.ImageFolder, "img1.jpg"), photo)
-        Dim menu As frmAction = startMenu()
+        Dim menu As frmAction = startMenu(Of frmAction)()
         answerFileBox(photo, "Open")
         menu.cmdImportImages.PerformClick()
         Dim club As frmSelectClub = Application.OpenForms.OfType(Of frmSelectClub).Single
@@ -116,7 +116,7 @@ Public Class EntriesIssue5Tests
     <Fact>
     Public Sub FileNamesDecodeByTheMediumsSpecification()
         openCompetition(newSandbox())
-        startMenu()
+        startMenu(Of frmAction)()
         currMedium = currComp.MediumList(0)
         currMedium.SFNspec = "Y'"
         Assert.True(decodeFileName("'Misty Morning' by Ann Able of Alpha CC in PDI-Nature.jpg"))
@@ -172,7 +172,7 @@ Public Class EntriesIssue5Tests
     Public Sub EditEntrantsSetsMembershipCompletesNamesAndRemoves()
         openCompetition(newSandbox())
         optHomeClubName = "Alpha CC"
-        Dim menu As frmAction = startMenu()
+        Dim menu As frmAction = startMenu(Of frmAction)()
         clsClub.setSortKey(cskName)
         getClub("Alpha CC")
         membersList.Add(New clsEntrant(Nothing) With {.FirstName = "Mo", .LastName = "Member", .Email = "mo@example.org"})
@@ -227,7 +227,7 @@ Public Class EntriesIssue5Tests
         Assert.DoesNotContain(lines, Function(l) l.Contains("False"))
 
         File.Copy(Path.Combine(currComp.ImageFolder, "img1.jpg"), Path.Combine(currComp.ImageFolder, "stray.jpg"))
-        Dim menu As frmAction = startMenu()
+        Dim menu As frmAction = startMenu(Of frmAction)()
         whenShown(Of frmOrphans)(Sub(f) f.cmdApply.PerformClick())
         menu.cmdOrphans.PerformClick()
         CloseMainForm(True)
@@ -298,7 +298,7 @@ Public Class EntriesIssue5Tests
     Public Sub ScoreSheetsAndALabelArePreviewed()
         Assert.True(Drawing.Printing.PrinterSettings.InstalledPrinters.Count > 0, "printing needs a printer (CUPS with a PDF queue)")
         openCompetition(newSandbox())
-        Dim menu As frmAction = startMenu()
+        Dim menu As frmAction = startMenu(Of frmAction)()
         Dim pages As New List(Of Integer)
         Using previewPages(pages)
             menu.cmdScoresheets.PerformClick()
@@ -393,18 +393,6 @@ Public Class EntriesIssue5Tests
         currComp.ProjectorResolutionX = 1920
         currComp.ProjectorResolutionY = 1080
     End Sub
-
-    ''' <summary>The program's start behind the licence screen: the menu in the main window.</summary>
-    Private Function startMenu() As frmAction
-        RecentCompList.Clear()
-        RecentCompList.Add(New clsRecentComp(Nothing) With {.Path = currComp.CompFilePath, .Name = currComp.Name})
-        Dim main As New Form
-        main.Show()
-        Dim menu As New frmAction
-        showFirstForm(main, menu)
-        Application.DoEvents()
-        Return menu
-    End Function
 
     Private Function tempFolder(name As String) As String
         Return Path.Combine(Path.GetTempPath(), "pcs-" & name & "-" & Guid.NewGuid.ToString("N").Substring(0, 8))

@@ -22,7 +22,7 @@ Public Class EntriesIssue6Tests
         openCompetition(newSandbox())
         Dim open As clsClass = currComp.MediumList(0).ClassList(0)
         open.DefaultSequence = "000020"
-        Dim menu As frmAction = startMenu()
+        Dim menu As frmAction = startMenu(Of frmAction)()
         menu.cboClass.SelectedIndex = 1
         whenShown(Of frmSeqMethod)(Sub(f) f.cmdList.PerformClick())
         Using New DialogAnswers("Down", "Apply")
@@ -121,7 +121,7 @@ Public Class EntriesIssue6Tests
         Dim pdi As clsMedium = currComp.MediumList(0)
         pdi.ClassList(0).AwardList.Add(New clsAward(pdi.ClassList(0)) With {.Name = "Gold", .MaxAwards = 1, .Available = 1})
         pdi.ClassList(1).AwardList.Add(New clsAward(pdi.ClassList(1)) With {.Name = "Gold", .MaxAwards = 2, .Available = 2})
-        Dim menu As frmAction = startMenu()
+        Dim menu As frmAction = startMenu(Of frmAction)()
         Dim selectWidth As Integer = 0
         whenShown(Of frmSelectCombinedClasses)(
             Sub(f)
@@ -178,7 +178,7 @@ Public Class EntriesIssue6Tests
     <Fact>
     Public Sub ClassAwardsAreDefinedAddedToTheLibraryAndTakenFromIt()
         openCompetition(newSandbox())
-        Dim menu As frmAction = startMenu()
+        Dim menu As frmAction = startMenu(Of frmAction)()
         menu.cboClass.SelectedIndex = 1
         whenShown(Of frmUpdateAwards)(
             Sub(f)
@@ -221,7 +221,7 @@ Public Class EntriesIssue6Tests
         Dim root As String = newSandbox()
         openCompetition(root)
         Using site As New WebSite(root)
-            Dim menu As frmAction = startMenu()
+            Dim menu As frmAction = startMenu(Of frmAction)()
             createReview(menu)
             Assert.Equal(8, Directory.GetFiles(Path.Combine(site.Comp, "Images")).Length)
             Assert.Equal(10, currComp.MediumList(0).ClassList(0).MaxScore)
@@ -253,7 +253,7 @@ Public Class EntriesIssue6Tests
         Dim open As clsClass = currComp.MediumList(0).ClassList(0)
         open.Judges = "|1|2|"
         Using site As New WebSite(root)
-            Dim menu As frmAction = startMenu()
+            Dim menu As frmAction = startMenu(Of frmAction)()
             createReview(menu)
             site.review(1, "<Rating>4</Rating><Comment>Strong colour</Comment>", "<Rating>5</Rating>")
             site.review(4, "", "")
@@ -349,7 +349,7 @@ Public Class EntriesIssue6Tests
             Dim explorerLog As String = fakeExplorer(root)
             Dim newBackup As String = Directory.CreateDirectory(Path.Combine(root, "backup2")).FullName
             Using ftp As TestServer = TestServer.ftp(Path.Combine(root, "web", "club"), "club", "secret", ftpHost)
-                Dim menu As frmAction = startMenu()
+                Dim menu As frmAction = startMenu(Of frmAction)()
                 Dim ftpStatus As String = ""
                 whenShown(Of frmUpdateOptionsBase)(
                     Sub(f)
@@ -502,37 +502,6 @@ Public Class EntriesIssue6Tests
         Dim compPath As String = makeCompetition(Path.Combine(root, "comp")).CompFilePath
         currComp = Nothing
         Assert.True(importCompetition(compPath))
-    End Sub
-
-    ''' <summary>The program's start behind the licence screen: the menu in the main window.</summary>
-    Private Function startMenu() As frmAction
-        modFormControl.inProcess = False
-        RecentCompList.Clear()
-        RecentCompList.Add(New clsRecentComp(Nothing) With {.Path = currComp.CompFilePath, .Name = currComp.Name})
-        Dim main As New Form
-        main.Show()
-        Dim menu As New frmAction
-        showFirstForm(main, menu)
-        Application.DoEvents()
-        Return menu
-    End Function
-
-    ''' <summary>Answers the next file box (one with a Save button) with the file's path.</summary>
-    Private Sub saveAs(file As String)
-        Dim watch As New Timer With {.Interval = 100}
-        Dim all As Func(Of Control, IEnumerable(Of Control)) = Nothing
-        all = Function(c) c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(all(x)))
-        AddHandler watch.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       Dim save As Button = all(box).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Save")
-                                       If save Is Nothing OrElse Not box.Visible Then Continue For
-                                       watch.Stop()
-                                       all(box).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = file
-                                       save.PerformClick()
-                                       Return
-                                   Next
-                               End Sub
-        watch.Start()
     End Sub
 
     ''' <summary>The order of the first class's entrants after sequencing by spec.</summary>

@@ -27,7 +27,7 @@ Public Class EntriesJobs
         RecentCompList.Clear()
         currComp = Nothing
 
-        Dim menu As frmAction = startMenu()
+        Dim menu As frmAction = startMenu(Of frmAction)()
 
         Assert.Equal("Test Salon", currComp.Name)
         Assert.Equal(3, currEntrantList.Count)
@@ -132,7 +132,7 @@ Public Class EntriesJobs
         Dim payOnly As New clsEntrant(Nothing) With {.ID = 9, .Email = "bob@example.org", .FeePaid = 5}
         payOnly.PayPalRequestList.Add(New clsPayPalRequest(payOnly) With {.TXID = "T1"})
         currEntrantList.Add(payOnly)
-        startMenu()
+        startMenu(Of frmAction)()
         Dim listed As String() = Nothing
         closeWhenShown(Of frmDuplicateEntrants)(Sub(f) listed = f.dgvResults.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("colID").Value)).ToArray)
 
@@ -162,7 +162,7 @@ Public Class EntriesJobs
         End While
         Assert.False(broken.hasValidImage)
 
-        startMenu()
+        startMenu(Of frmAction)()
         Dim validate As New frmValidate
         showForm(validate)
         Application.DoEvents()
@@ -184,23 +184,6 @@ Public Class EntriesJobs
         Assert.True(importCompetition(compPath))
         importPastEntrants()
     End Sub
-
-    ''' <summary>
-    ''' The launcher's work behind the licence screen: the menu shown in the main window. An open
-    ''' competition is made the most recent one, so the menu opens it again.
-    ''' </summary>
-    Private Function startMenu() As frmAction
-        If currComp IsNot Nothing Then
-            RecentCompList.Clear()
-            RecentCompList.Add(New clsRecentComp(Nothing) With {.Path = currComp.CompFilePath, .Name = currComp.Name})
-        End If
-        Dim main As New Form
-        main.Show()
-        Dim menu As New frmAction
-        showFirstForm(main, menu)
-        Application.DoEvents()
-        Return menu
-    End Function
 
     ''' <summary>
     ''' A screen that waits until it is closed is closed as soon as it shows, after found has read it.

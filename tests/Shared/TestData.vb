@@ -119,6 +119,42 @@ Friend Module TestData
         End Sub
     End Class
 
+    ''' <summary>
+    ''' The program's start behind the licence screen: its menu (T) as the first form in the main
+    ''' window, with the open competition, if any, as the only recent one.
+    ''' </summary>
+    Friend Function startMenu(Of T As {Form, New})() As T
+        modFormControl.inProcess = False
+        If currComp IsNot Nothing Then
+            RecentCompList.Clear()
+            RecentCompList.Add(New clsRecentComp(Nothing) With {.Path = currComp.CompFilePath, .Name = currComp.Name})
+        End If
+        Dim main As New Form
+        main.Show()
+        Dim menu As New T
+        showFirstForm(main, menu)
+        Application.DoEvents()
+        Return menu
+    End Function
+
+    ''' <summary>Answers the next file box (one with a Save button) with the file's path.</summary>
+    Friend Sub saveAs(file As String)
+        Dim watch As New Timer With {.Interval = 100}
+        Dim all As Func(Of Control, IEnumerable(Of Control)) = Nothing
+        all = Function(c) c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(all(x)))
+        AddHandler watch.Tick, Sub()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       Dim save As Button = all(box).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Save")
+                                       If save Is Nothing OrElse Not box.Visible Then Continue For
+                                       watch.Stop()
+                                       all(box).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = file
+                                       save.PerformClick()
+                                       Return
+                                   Next
+                               End Sub
+        watch.Start()
+    End Sub
+
     ''' <summary>Lets the program handle its queued events for about a fifth of a second.</summary>
     Friend Sub pump(Optional times As Integer = 20)
         For i = 1 To times
