@@ -303,7 +303,7 @@ Public Class PelraRioTests
     Private Class WebSite
         Implements IDisposable
         Friend ReadOnly Comp As String
-        Private ReadOnly web As Process
+        Private ReadOnly web As TestServer
         Private ReadOnly ftp As TestServer
 
         Friend Sub New()
@@ -318,16 +318,13 @@ Public Class PelraRioTests
                 .EntriesClose = Today.AddDays(-1)
                 .save()
             End With
-            Dim port As Integer = TestServer.freePort()
-            optPCSServer = "localhost:" & port
+            web = TestServer.webEntry(data)
+            optPCSServer = "localhost:" & web.Port
             optUseHTTPS = False
             optFTPServer = ftpHost
             ' An exhibition reads its options again from the exhibitions' folder once it is open.
             Dim photEx As String = Directory.CreateDirectory(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), appGroup, "PhotEx")).FullName
             exportMachineSpecific_Options(Path.Combine(photEx, "Machine-Specific_options.xml"))
-            Dim exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "WebEntryServer", "bin", "Debug", "net48", "WebEntryServer.exe"))
-            web = Process.Start(New ProcessStartInfo("mono", """" & exe & """ """ & data & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            web.StandardOutput.ReadLine()
             ftp = TestServer.ftp(Path.Combine(data, "club"), "club", "secret", ftpHost)
         End Sub
 
@@ -350,8 +347,7 @@ Public Class PelraRioTests
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            web.Kill()
-            web.WaitForExit()
+            web.Dispose()
             ftp.Dispose()
         End Sub
     End Class

@@ -589,7 +589,7 @@ Public Class EntriesIssue6Tests
     Private Class WebSite
         Implements IDisposable
         Friend ReadOnly Comp As String
-        Private ReadOnly web As Process
+        Private ReadOnly web As TestServer
         Private ReadOnly ftp As TestServer
 
         Friend Sub New(root As String)
@@ -603,13 +603,10 @@ Public Class EntriesIssue6Tests
                 .PCSEntryDirectory = "TestSalon"
                 .EntriesClose = Today.AddDays(-1)
             End With
-            Dim port As Integer = TestServer.freePort()
-            optPCSServer = "localhost:" & port
+            web = TestServer.webEntry(data)
+            optPCSServer = "localhost:" & web.Port
             optUseHTTPS = False
             optFTPServer = ftpHost
-            Dim exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "WebEntryServer", "bin", "Debug", "net48", "WebEntryServer.exe"))
-            web = Process.Start(New ProcessStartInfo("mono", """" & exe & """ """ & data & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            web.StandardOutput.ReadLine()
             ftp = TestServer.ftp(Path.Combine(data, "club"), "club", "secret", ftpHost)
         End Sub
 
@@ -625,8 +622,7 @@ Public Class EntriesIssue6Tests
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            web.Kill()
-            web.WaitForExit()
+            web.Dispose()
             ftp.Dispose()
         End Sub
     End Class
