@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' One test a job of the competition creator (issue 7), through its own screens and modules, on
+''' One test a job of the competition creator, through its own screens and modules, on
 ''' data made in a sandbox: an organisation "Testville CC" and a template "Club" with a PDI medium
 ''' (Open, Nature). The tests share the program's module state, so they run one at a time.
 ''' </summary>

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Xunit
 
 ''' <summary>
-''' One test a job of the next-year maker (issue 18), through its own screens, on last year's
+''' One test a job of the next-year maker, through its own screens, on last year's
 ''' competitions made in a sandbox. The tests share the program's module state, so they run one at
 ''' a time.
 ''' </summary>

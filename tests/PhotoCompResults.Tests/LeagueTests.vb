@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports Xunit
 
 ''' <summary>
-''' The club leagues of PhotoCompResults (issue 13): each job from the menu on two judged rounds
+''' The club leagues of PhotoCompResults: each job from the menu on two judged rounds
 ''' (see LeagueData), then the scoring rules the league results rest on.
 ''' </summary>
 <Collection("PhotoCompResults")>

@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' The jobs of PhotoCompResults (issue 12), each run through the program's own screens and
+''' The jobs of PhotoCompResults, each run through the program's own screens and
 ''' modules on a judged competition made in a temporary folder. They share the program's module
 ''' state, so they run one at a time.
 ''' </summary>

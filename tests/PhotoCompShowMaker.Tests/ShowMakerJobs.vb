@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' One test a job of the slide-show maker (issue 18), through its own screens, on a folder of
+''' One test a job of the slide-show maker, through its own screens, on a folder of
 ''' images made in a sandbox. The tests share the program's module state, so they run one at a time.
 ''' </summary>
 <Collection("PhotoCompShowMaker")>

@@ -7,11 +7,11 @@ Imports Xunit
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Issue 11's jobs of the Presenter (presentation options, keypad setup, results, options and
+''' The jobs of the Presenter (presentation options, keypad setup, results, options and
 ''' Finish) through its own screens, on TestData's competition with each entry scored 9 + its ID
 ''' (PDI Open: 1 → 10, 4 → 13, 7 → 16; photographers: Bob 42, Ann 33, Cy 33).
 ''' </summary>
-Public Class PresenterIssue11Tests
+Public Class OptionsKeypadsResultsTests
 
     Private compPath As String
 

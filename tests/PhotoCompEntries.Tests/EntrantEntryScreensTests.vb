@@ -9,7 +9,7 @@ Imports PhotoCompEntries
 ''' module state, so they run one at a time with the other PhotoCompEntries tests.
 ''' </summary>
 <Collection("PhotoCompEntries")>
-Public Class EntriesIssue5Tests
+Public Class EntrantEntryScreensTests
 
     ' ---------------- 1. entries by hand ----------------
 

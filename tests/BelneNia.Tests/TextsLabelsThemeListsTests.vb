@@ -4,11 +4,11 @@ Imports Xunit
 
 ''' <summary>
 ''' One test a job of the competition creator's e-mail texts, label printer, web theme and member
-''' and club lists (issue 9), through its screens, on an exhibition "Test Salon" made in a sandbox;
+''' and club lists, through its screens, on an exhibition "Test Salon" made in a sandbox;
 ''' then the rules that these jobs rest on: CSV quoting and delimiters, and the labels' bar code.
 ''' </summary>
 <Collection("BelneNia")>
-Public Class BelneNiaIssue9Tests
+Public Class TextsLabelsThemeListsTests
 
     ''' <summary>The loopback address that the FTP server of these tests listens on.</summary>
     Private Const Host As String = "127.0.0.129"

@@ -10,7 +10,7 @@ Imports PhotoCompEntries
 ''' run one at a time with the other PhotoCompEntries tests.
 ''' </summary>
 <Collection("PhotoCompEntries")>
-Public Class EntriesIssue6Tests
+Public Class JudgingScreensOptionsTests
 
     ''' <summary>The loopback address of this project's FTP server (the programs name no port).</summary>
     Private Const ftpHost As String = "127.0.0.26"

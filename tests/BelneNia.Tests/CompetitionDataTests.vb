@@ -2,12 +2,12 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' One test a job of the competition data screen (issue 8), through the menu and the screens it
+''' One test a job of the competition data screen, through the menu and the screens it
 ''' opens, on an exhibition "Test Salon" (PDI: Open, Nature; Prints: Mono) made in a sandbox; then
 ''' the fee rules that the fees job rests on, through the program's fee check.
 ''' </summary>
 <Collection("BelneNia")>
-Public Class BelneNiaIssue8Tests
+Public Class CompetitionDataTests
 
     ''' <summary>This project's loopback address: FTP servers of these tests listen on it.</summary>
     Private Const Host As String = "127.0.0.28"
