@@ -50,13 +50,13 @@ Module modClubMembers
         ' Read clubs file, clubs.xml
         CommunityList.Clear()
 
+        ' The sort key is set before sorting, with or without a clubs file, because the
+        ' BinarySearch in getClub needs the list ordered by the same comparison.
+        clsClub.setSortKey(cskName)
+
         If importProperties(clubsPath) Then
             If CommunityList.Count > 0 Then
                 clubList = CommunityList(0).ClubList
-
-                ' The sort key is set before sorting because the BinarySearch in getClub needs the
-                ' list ordered by the same comparison.
-                clsClub.setSortKey(cskName)
                 clubList.Sort()
             End If
         Else

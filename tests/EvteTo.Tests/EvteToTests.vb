@@ -136,6 +136,16 @@ Public Class EvteToTests
     End Sub
 
     <Fact>
+    Public Sub ClubsAddedWithoutAClubsFileAreFoundAndKeptInNameOrder()
+        clsClub.sortKeys = Nothing
+        newSandbox()
+        getClub("Gamma CC")
+        getClub("Alpha CC")
+        getClub("Gamma CC")
+        Assert.Equal({"Alpha CC", "Gamma CC"}, clubList.Select(Function(c) c.Name))
+    End Sub
+
+    <Fact>
     Public Sub CheckNowFindsANewerVersionOnTheUpdateSite()
         Dim root As String = newSandbox()
         Dim notes As String = Path.Combine(root, "site", "downloads", "Release_Notes")
