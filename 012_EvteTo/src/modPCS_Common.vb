@@ -535,7 +535,7 @@ Module modPCS_Common
 	''' trimmed.
 	''' </summary>
 	Friend Function getValidMedClsName(ByRef name As String, deflt As String, Optional med As clsMedium = Nothing) As Boolean
-		Dim cmLit As String = IIf(med Is Nothing, "class", "medium")
+		Dim cmLit As String = IIf(med Is Nothing, "medium", "class")
 		Do
 			name = InputBox("Enter a name for the New " & cmLit, appTitle, deflt)
 			If name.Trim = "" Then Return False        'allow user to cancel

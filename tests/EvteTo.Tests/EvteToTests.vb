@@ -146,6 +146,17 @@ Public Class EvteToTests
     End Sub
 
     <Fact>
+    Public Sub TheNameBoxForANewMediumAsksForAMedium()
+        newSandbox()
+        Dim name As String = ""
+        Using d As New DialogAnswers("Slides|OK")
+            Assert.True(getValidMedClsName(name, "", Nothing))
+            Assert.Equal("EvteTo: Enter a name for the New medium", d.Seen.Single())
+        End Using
+        Assert.Equal("Slides", name)
+    End Sub
+
+    <Fact>
     Public Sub CheckNowFindsANewerVersionOnTheUpdateSite()
         Dim root As String = newSandbox()
         Dim notes As String = Path.Combine(root, "site", "downloads", "Release_Notes")
