@@ -59,7 +59,9 @@ Public Class frmProgress
         EntrantList.Clear()
         Select Case msgType
             Case "Invitation", "Reminder" : importProperties(currComp.pastEntrantsFilePath)
-            Case "Members" : importMembers()
+            ' The members list where the sending program keeps it (getMembersPath): beside the
+            ' competition, else in its family folder of the PCS group, not of VelraRia's group.
+            Case "Members" : importProperties(If(getMembersPath.Exists, getMembersPath.FullName, Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "PCS", If(currComp.IsExhibition, "PhotEx", "PhotoComp"), "Members.xml")))
             Case Else : importProperties(currComp.entrantsFilePath)
         End Select
         currEntrantList = New List(Of clsEntrant)(EntrantList)

@@ -51,11 +51,7 @@ Public Class VelraRiaTests
     <Fact>
     Public Sub SendBatchEmailsStartsVelraRiaWhichMailsEachEntrantTheCompiledText()
         Using sink As TestServer = newSink()
-            Dim root As String = setUp(sink)
-            ' The install layout: IXRORIO_Utility in the programs folder is VelraRia's build folder.
-            optProgramFilesFolder = Path.Combine(root, "programs")
-            Directory.CreateDirectory(optProgramFilesFolder)
-            Process.Start("ln", "-s """ & AppDomain.CurrentDomain.BaseDirectory & """ """ & Path.Combine(optProgramFilesFolder, "IXRORIO_Utility") & """").WaitForExit()
+            install(setUp(sink))
 
             sendBatchEmails("Acknowledgement")
 
@@ -66,6 +62,31 @@ Public Class VelraRiaTests
                 Assert.Contains("Dear " & ent.FirstName & ",", mail)
                 Assert.Contains(ent.MediumList(0).ClassList(0).EntryList(0).Text, mail)
             Next
+        End Using
+    End Sub
+
+    ''' <summary>The install layout: IXRORIO_Utility in the programs folder is VelraRia's build folder.</summary>
+    Private Sub install(root As String)
+        optProgramFilesFolder = Path.Combine(root, "programs")
+        Directory.CreateDirectory(optProgramFilesFolder)
+        Process.Start("ln", "-s """ & AppDomain.CurrentDomain.BaseDirectory & """ """ & Path.Combine(optProgramFilesFolder, "IXRORIO_Utility") & """").WaitForExit()
+    End Sub
+
+    ''' <summary>
+    ''' The e-mail to all club members: the members are kept where the entries program keeps them
+    ''' (its family folder), and each mail is compiled for its member.
+    ''' </summary>
+    <Fact>
+    Public Sub TheMembersBatchIsCompiledForEachMember()
+        Using sink As TestServer = newSink()
+            install(setUp(sink))
+            membersList = New List(Of clsEntrant) From {New clsEntrant(Nothing) With {.FirstName = "Dee", .LastName = "Dunn", .Email = "dee@example.org"}}
+            exportMembers()
+
+            sendBatchEmails("members", New List(Of String) From {membersList(0).emailID}, "Dear %FirstName", "Club news")
+
+            Assert.True(waitFor(Function() sink.mails().Count = 1 AndAlso batchFolder().GetFiles().Length = 0))
+            Assert.Contains("Dear Dee", sink.mails()(0))
         End Using
     End Sub
 
