@@ -320,10 +320,10 @@ Partial Public Class clsClass
     End Property
 
     ''' <summary>
-    ''' Counters are only added to here and never zeroed, so each call adds on top of what earlier
-    ''' calls counted.
+    ''' Counters are zeroed first, so each call gives the true totals.
     ''' </summary>
     Friend Sub recalcTotals()
+        _EntryCount = 0 : _AcceptanceCount = 0 : _MedalCount = 0 : _CommendCount = 0 : _TotalScore = 0 : _TotalPoints = 0 : _MailBackCount = 0 : _DestroyCount = 0 : _HoldCount = 0 : _ForwardCount = 0
         For Each en In EntryList
             With en
                 ' Reads as (Not IsExhibition) Or PreSelected: in a competition every entry counts,

@@ -211,9 +211,10 @@ Public Class clsCompetition
     Dim _ForwardCount As Integer
 
     ''' <summary>
-    ''' Counters are added to, not assigned, so every call accumulates onto the current values.
+    ''' Counters are zeroed first, so every call gives the true totals.
     ''' </summary>
     Friend Sub recalcTotals()
+        _EntrantCount = 0 : _EntryCount = 0 : _AcceptanceCount = 0 : _MedalCount = 0 : _CommendCount = 0 : _TotalScore = 0 : _TotalPoints = 0 : _DestroyCount = 0 : _HoldCount = 0 : _ForwardCount = 0
         For Each entrnt As clsEntrant In currEntrantList
             With entrnt
                 For Each med As clsMedium In entrnt.MediumList

@@ -633,10 +633,10 @@ Public Class clsEntrant : Inherits clsEntrantBase : Implements IComparable(Of cl
     End Property
 
     Friend Sub recalcTotals()
+        _MediaCount = 0 : _ClassCount = 0 : _EntryCount = 0 : _AcceptanceCount = 0 : _MedalCount = 0 : _CommendCount = 0 : _TotalScore = 0 : _TotalPoints = 0 : _MailBackCount = 0 : _DestroyCount = 0 : _HoldCount = 0 : _ForwardCount = 0
         For Each med As clsMedium In MediumList
             med.recalcTotals()
-            ' A medium counts only when it has entries. Each medium's totals are added to the
-            ' current values of these counters.
+            ' A medium counts only when it has entries.
             If med.EntryCount > 0 Then _MediaCount += 1
             _ClassCount += med.ClassCount
             _EntryCount += med.EntryCount

@@ -85,10 +85,11 @@ Partial Public Class clsMedium : Inherits clsMediumBase : Implements IComparable
         End Get
     End Property
     ''' <summary>
-    ''' Totals are added onto the current values and are not zeroed here, so a second call adds
-    ''' every class again. Each class recalculates before its totals are read.
+    ''' Totals are zeroed first, so each call gives the true totals. Each class recalculates before
+    ''' its totals are read.
     ''' </summary>
     Friend Sub recalcTotals()
+        _ClassCount = 0 : _EntryCount = 0 : _AcceptanceCount = 0 : _MedalCount = 0 : _CommendCount = 0 : _TotalScore = 0 : _TotalPoints = 0 : _MailBackCount = 0 : _DestroyCount = 0 : _HoldCount = 0 : _ForwardCount = 0
         For Each c As clsClass In ClassList
             With c
                 .recalcTotals()

@@ -164,10 +164,11 @@ Partial Public Class clsPackage : Inherits clsPackageBase : Implements IComparab
         End Get
     End Property
     ''' <summary>
-    ''' Totals are added onto the current values without zeroing. EntrantCount counts only IDs that
-    ''' resolve to an entrant.
+    ''' Totals are zeroed first, so each call gives the true totals. EntrantCount counts only IDs
+    ''' that resolve to an entrant.
     ''' </summary>
     Friend Sub recalcTotals()
+        _EntrantCount = 0 : _EntryCount = 0 : _AcceptanceCount = 0 : _MedalCount = 0 : _CommendCount = 0 : _TotalScore = 0 : _TotalPoints = 0 : _MailBackCount = 0 : _DestroyCount = 0 : _HoldCount = 0 : _ForwardCount = 0
         For Each Ent As clsEntrant In EntrantList
             With Ent
                 _EntrantCount += 1

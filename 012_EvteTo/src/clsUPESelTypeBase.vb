@@ -35,11 +35,12 @@ Public Class clsUPESelTypeBase
 
     ''' <summary>
     ''' Always builds a clsUPESelType, even when called on a derived type. The new object gets the
-    ''' given parent.
+    ''' given parent and shares this type's field dictionary.
     ''' </summary>
     Friend Function clone(parent As Object, Optional children As Boolean = True) As clsUPESelType
         clone = New clsUPESelType(parent)
         clone.updateFrom(Me, children)
+        clone.dict = CType(Me, clsUPESelType).dict
     End Function
 
     ''' <summary>

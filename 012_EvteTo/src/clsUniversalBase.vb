@@ -34,10 +34,10 @@ Public Class clsUEBase
     Public ReadOnly Property TotalPoints As Integer
 
     ''' <summary>
-    ''' Adds each entrant's figures onto the current totals without clearing them first, so every
-    ''' call adds the whole list again.
+    ''' Clears the totals, then adds each entrant's figures, so every call gives the true totals.
     ''' </summary>
     Friend Sub recalcTotals()
+        _EntrantCount = 0 : _MediaCount = 0 : _ClassCount = 0 : _EntryCount = 0 : _AcceptanceCount = 0 : _MedalCount = 0 : _CommendCount = 0 : _TotalScore = 0 : _TotalPoints = 0
         For Each b As clsEntrant In Elist
             ' An entrant with no entries is left out of EntrantCount, but their other figures are
             ' still added.

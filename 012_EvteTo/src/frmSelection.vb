@@ -17,10 +17,6 @@ Public Class frmSelection
         uetEntrant = currSpec.UEElemTypeList.Find(Function(u) u.Name = "Entrant")
         uetEntry = currSpec.UEElemTypeList.Find(Function(u) u.Name = "Entry")
 
-        ' This runs before the tabs are built, so it sees only selection types already in the
-        ' spec, not ones makeTabPage creates below.
-        setUES()
-
         ' The designer's tab pages are discarded and the tabs are rebuilt from the spec.
         tcSelection.TabPages.Clear()
 
@@ -43,6 +39,10 @@ Public Class frmSelection
         makeTabPage("Medium")
         makeTabPage("Class")
         makeTabPage("Entry")
+
+        ' This runs after the tabs are built, so it also sees the selection types that makeTabPage
+        ' created.
+        setUES()
 
         Dim Ind As Integer = 0
 

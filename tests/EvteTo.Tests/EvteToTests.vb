@@ -27,6 +27,28 @@ Public Class EvteToTests
         Return spec
     End Function
 
+    ''' <summary>
+    ''' Exports currSpec from the selection screen into csv, after adding the criterion, if any, on
+    ''' the Entrant tab.
+    ''' </summary>
+    Private Function exportFromSelectionScreen(csv As String, Optional criterion As clsUPESelection = Nothing) As String()
+        Dim frm As New frmSelection
+        Using showInProgram(frm)
+            If criterion IsNot Nothing Then
+                frm.tcSelection.SelectedTab = frm.tcSelection.TabPages.Cast(Of TabPage).First(Function(t) t.Text = "Entrant")
+                whenShown(Of frmAddUpdateUPESelection)(Sub(a)
+                                                           a.selection = criterion
+                                                           a.DialogResult = DialogResult.OK
+                                                       End Sub)
+                frm.cmdAdd.PerformClick()
+            End If
+            Using New DialogAnswers(csv & "|Save")
+                frm.cmdExport.PerformClick()
+            End Using
+        End Using
+        Return File.ReadAllLines(csv)
+    End Function
+
     <Fact>
     Public Sub OpeningACompetitionLoadsItAndListsItAmongTheRecentOnes()
         Dim pcss As String = openTestCompetition()
@@ -98,6 +120,37 @@ Public Class EvteToTests
         ee.close(csv, False, False, False)
 
         Assert.Equal({"sep=,", "Last Name,First Name", "Able,Ann", "Cole,Cy"}, File.ReadAllLines(csv))
+    End Sub
+
+    <Fact>
+    Public Sub EveryExportGivesTheTrueEntryAndClassCounts()
+        Dim root As String = Path.GetDirectoryName(Path.GetDirectoryName(openTestCompetition()))
+        importCompetition(Path.Combine(root, "comp", "Test Salon.pcss"))
+        currComp.recalcTotals()
+        currSpec = entrantSpec("LastName", "EntryCount", "ClassCount")
+        Assert.Equal("Able,3,3", exportFromSelectionScreen(Path.Combine(root, "1.csv"))(2))
+        Assert.Equal("Able,3,3", exportFromSelectionScreen(Path.Combine(root, "2.csv"))(2))
+    End Sub
+
+    <Fact>
+    Public Sub ACriterionAddedOnTheSelectionScreenFiltersTheFirstExport()
+        Dim root As String = Path.GetDirectoryName(Path.GetDirectoryName(openTestCompetition()))
+        importCompetition(Path.Combine(root, "comp", "Test Salon.pcss"))
+        currSpec = entrantSpec("LastName")
+        Dim lines = exportFromSelectionScreen(Path.Combine(root, "out.csv"), New clsUPESelection(Nothing) With {.Name = "ClubName", .Value = "Beta PS"})
+        Assert.Equal({"sep=,", "Last Name", "Baker"}, lines)
+    End Sub
+
+    <Fact>
+    Public Sub ASavedAsCopyOfASpecificationWithACriterionExports()
+        Dim root As String = Path.GetDirectoryName(Path.GetDirectoryName(openTestCompetition()))
+        importCompetition(Path.Combine(root, "comp", "Test Salon.pcss"))
+        Dim spec As clsUEspec = entrantSpec("LastName")
+        Dim ues As New clsUPESelType(spec) With {.Name = "Entrant", .Type = "Entrant", .dict = getElemDictionary("Entrant")}
+        ues.UPESelectionList.Add(New clsUPESelection(ues) With {.Name = "ClubName", .Value = "Beta PS"})
+        spec.UPESelTypeList.Add(ues)
+        currSpec = spec.clone(Nothing, True)
+        Assert.Equal({"sep=,", "Last Name", "Baker"}, exportFromSelectionScreen(Path.Combine(root, "out.csv")))
     End Sub
 
     <Fact>
