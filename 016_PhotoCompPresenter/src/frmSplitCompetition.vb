@@ -105,7 +105,7 @@ Public Class frmSplitCompetition
     Private Function split() As Boolean
         Dim newCompName As String
 
-        Dim selectedFolder As String = getFolder("Create or select the folder for the new competition", True, 5)
+        Dim selectedFolder As String = getFolder("Create or select the folder for the new competition", True, Environment.GetFolderPath(Environment.SpecialFolder.Personal))
         ' An empty string means no folder was chosen, so nothing is created.
         If selectedFolder = "" Then Return False
         newCompetitionFolder = selectedFolder
@@ -211,9 +211,9 @@ Public Class frmSplitCompetition
             End If
         End If
 
-        ' The same entry object moves to the new entrant, so it leaves the current entrant in
-        ' memory even when chkRemoveQualifiers is unticked.
-        er.entryClass.EntryList.Remove(er)
+        ' Ticked, the entry itself moves to the new entrant; unticked, a copy goes and the current
+        ' entrant keeps the entry.
+        If chkRemoveQualifiers.Checked Then er.entryClass.EntryList.Remove(er) Else er = er.clone(er.parent)
         Dim nC As clsClass = newEnt.getMedium(er.compClass.medium.Name, Nothing).getClass(er.compClass.Name)
         nC.EntryList.Add(er)
         er.parent = nC

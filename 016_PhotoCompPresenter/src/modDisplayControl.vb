@@ -264,6 +264,7 @@ Module modDisplayControl
         startTime = Now
         timClockSeqActivate()
         secondEsc = False
+        invalidScore = False
         busy = False
         showImage()
     End Sub
@@ -484,10 +485,9 @@ Module modDisplayControl
         Dim keySensed As Boolean = False
         Dim scoreEntered As Boolean = False
         Dim awardChanged As Boolean = False
-        ' Keys are ignored while showImage is loading an entry. invalidScore is cleared on every
-        ' key, so the red error score lasts only until the next key.
+        ' Keys are ignored while showImage is loading an entry. A refused score (invalidScore)
+        ' holds the show until a score in range is entered.
         If busy Then Exit Sub
-        invalidScore = False
 
         Select Case actionCode
             Case KeyAction.null         'no key action
@@ -605,6 +605,7 @@ Module modDisplayControl
                 End Select
 
                 If scoreEntered And currEntry IsNot Nothing Then
+                    validateScore(newScore)
                     setScoreString(newScore)
                     If Not invalidScore Then
                         ' hasAddScore is +1, -1 or 0. A nonzero value gives the sign for this one

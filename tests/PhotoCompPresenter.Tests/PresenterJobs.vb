@@ -78,17 +78,18 @@ Public Class PresenterJobs
         launcher.Dispose()
     End Sub
 
-    <Fact>
-    Public Sub Job2_ShowScoresAndHoldsFromTheKeyboardAndSaves()
-        openCompetition()
-        Dim first, second As Integer
+    ''' <summary>
+    ''' Runs the show from the show screen, typing keys on its first image, and reads the
+    ''' competition back; returns the IDs of the first two images.
+    ''' </summary>
+    Private Function showWithKeys(ParamArray keys() As Keys) As Integer()
+        Dim ids As Integer() = Nothing
         Dim show As New frmShowControl
         show.Show()
         Using d = New Driver().whenOpen(Of frmDisplayImage)(
                 Sub(f)
-                    first = imageSet(0).ID
-                    second = imageSet(1).ID
-                    For Each k In {Keys.D1, Keys.D5, Keys.Return, Keys.Up, Keys.F1, Keys.Escape}
+                    ids = {imageSet(0).ID, imageSet(1).ID}
+                    For Each k In keys
                         f.keyboard_KeyUp(f, New KeyEventArgs(k))
                     Next
                 End Sub, settleMs:=1500)
@@ -97,8 +98,23 @@ Public Class PresenterJobs
         End Using
         show.Dispose()
         reopen()
-        Assert.Equal(15.0!, entry(first, "PDI", "Open")(-1))
-        Assert.True(entry(second, "PDI", "Open").held(-1))
+        Return ids
+    End Function
+
+    <Fact>
+    Public Sub Job2_ShowScoresAndHoldsFromTheKeyboardAndSaves()
+        openCompetition()
+        Dim ids = showWithKeys(Keys.D1, Keys.D5, Keys.Return, Keys.Up, Keys.F1, Keys.Escape)
+        Assert.Equal(15.0!, entry(ids(0), "PDI", "Open")(-1))
+        Assert.True(entry(ids(1), "PDI", "Open").held(-1))
+    End Sub
+
+    <Fact>
+    Public Sub Job2_ARefusedScoreHoldsTheShowUntilAScoreInRange()
+        openCompetition()
+        ' 25 is over the class's 20: refused, so Return stays on the image, which the maximum (/) then scores.
+        Dim ids = showWithKeys(Keys.D2, Keys.D5, Keys.Return, Keys.Divide, Keys.Escape)
+        Assert.Equal(20.0!, entry(ids(0), "PDI", "Open")(-1))
     End Sub
 
     <Fact>
@@ -204,6 +220,28 @@ Public Class PresenterJobs
         reopen()
         Assert.True(currComp.findMedium("PDI").findClass("Open").compEntries.All(Function(e) Not e.PreSelected))
         Assert.True(currComp.findMedium("PDI").findClass("Nature").compEntries.All(Function(e) e.PreSelected))
+    End Sub
+
+    <Fact>
+    Public Sub Job7_SplitWithRemoveUntickedCopiesTheQualifiersAndKeepsTheOriginal()
+        Dim root = openCompetition()
+        Dim folder = Directory.CreateDirectory(Path.Combine(root, "Open only")).FullName
+        Dim split As New frmSplitCompetition
+        Using program = showInProgram(split), answers As New DialogAnswers(folder & "|OK", "Open only|OK")
+            split.cboMedium.SelectedIndex = 1
+            split.cboClass.SelectedItem = "Open"
+            ' The entries are unscored: all three in Open have a score less than 1.
+            split.cboScoreType.SelectedIndex = 1
+            split.txtScore.Text = "1"
+            split.cmdSplit.PerformClick()
+        End Using
+        saveEntrantData(Nothing, Nothing)
+        reopen()
+        Assert.Equal(3, currComp.findMedium("PDI").findClass("Open").compEntries.Count)
+        compPath = Path.Combine(folder, "Open only.pcss")
+        reopen()
+        Assert.Equal(3, currComp.findMedium("PDI").findClass("Open").compEntries.Count)
+        Assert.Empty(currComp.findMedium("PDI").findClass("Nature").compEntries)
     End Sub
 
 End Class
