@@ -83,6 +83,28 @@ Public Class BelneNiaJobs
         main.Dispose()
     End Sub
 
+    ''' <summary>
+    ''' On a new machine the plain template shipped with the program is the only competition there
+    ''' is, and Create new makes the first competition from it.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFirstCompetitionIsCreatedFromTheShippedTemplate()
+        Dim templates As String = Path.GetDirectoryName(newOrganisation())
+        File.Delete(Path.Combine(templates, "Club.pcst"))
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Templates", "PhotoComp", "Competition.pcst"), Path.Combine(templates, "Competition.pcst"))
+        Dim menu As frmAction = startMenu(Of frmAction)()
+        Assert.True(currComp.isTemplate)
+
+        whenShown(Of frmUpdateCompetition)(Sub(frm) frm.cmdCancel.PerformClick())
+        Using d As New DialogAnswers("Spring 2027|OK", root & "|OK")
+            menu.cmdNewComp.PerformClick()
+        End Using
+        CompetitionList.Clear()
+        Assert.True(importComp(Path.Combine(root, "Spring 2027", "Spring 2027.pcss")))
+        Assert.Equal("Spring 2027", currComp.Name)
+        CloseMainForm(True)
+    End Sub
+
     <Fact>
     Public Sub TheOrganisationsDataIsStoredWithTheWebPasswordEncrypted()
         newOrganisation()
