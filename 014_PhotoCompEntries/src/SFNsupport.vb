@@ -166,6 +166,11 @@ Module SFNsupport
             addSFNentrant(sfnEntrant, fPath)
             processed += 1
         Next
+        ' As after a download, the classes' entry caches are cleared so that statistics and score
+        ' sheets see the imported entries.
+        For Each cls As clsClass In currMedium.ClassList
+            cls.invalidateCompEntriesCache()
+        Next
         saveEntrantData(Nothing, Nothing)
         If undecoded.Count > 0 Then
             Dim list As New frmUndecodedEntries
@@ -226,7 +231,7 @@ Module SFNsupport
 
         If currEntrant.ClubName = "" Or currEntrant.ClubName = "None" Then
             If currComp.IsInterclub Then
-                showForm(New frmSelectClub, False)
+                showForm(New frmSelectClub, True)
             ElseIf currComp.IsMembersOnly Then
                 currEntrant.ClubName = optHomeClubName
             End If

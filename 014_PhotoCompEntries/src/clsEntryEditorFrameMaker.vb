@@ -1453,9 +1453,10 @@ quit:
 		' The data is copied into the target before the source is removed. When the source class
 		' is left with no entries, the whole class is taken out of the entrant's medium.
 		newEntry.updateFrom(er, True)
-		' set the import flag so that the entry is not identified as new
+		' Numbered by medium or class, the entry is due a new number there, which the save gives
+		' an entry with ID 0.
 		If currComp.IDSequence > 0 Then
-			newEntry.ID = -1
+			newEntry.ID = 0
 		End If
 		er.entryClass.EntryList.Remove(er)
 

@@ -70,8 +70,8 @@ Friend Class clsProcessEntry
                     For Each ent In EntrantList
                         _thisEntrant = ent
                         ' An entrant that already has an AcknowledgedOn date is not acknowledged
-                        ' again.
-                        processEntrant(dataDir, downloaded, _thisPackage, _thisEntrant, ack And ent.AcknowledgedOn = Nothing)
+                        ' again; #1/1/1900# means never acknowledged.
+                        processEntrant(dataDir, downloaded, _thisPackage, _thisEntrant, ack And ent.AcknowledgedOn = #1/1/1900#)
                     Next
                 End If
                 For Each se In PTXTSingleEntryList

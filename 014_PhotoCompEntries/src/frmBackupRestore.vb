@@ -51,10 +51,15 @@ Public Class frmBackupRestore
             backupFile(di, appFamilyFolder("Presentation_options.xml"))
             backupFile(di, appFamilyFolder("Awards_Library.xml"))
             backupFile(di, appFamilyFolder("Members.xml"))
+            ' The folders exist only once something was saved there; made empty, they are backed
+            ' up as the subfolders that a restore looks for.
+            FileSystem.CreateDirectory(appFamilyFolder("Templates"))
+            FileSystem.CreateDirectory(appFamilyFolder("Email_Text"))
             FileSystem.CopyDirectory(appFamilyFolder("Templates"), Path.Combine(di.FullName, "Templates"), True)
             FileSystem.CopyDirectory(appFamilyFolder("Email_Text"), Path.Combine(di.FullName, "Email_Text"), True)
             If appFamily = "PhotEx" Then
                 backupFile(di, appFamilyFolder("Labels_Specification.xml"))
+                FileSystem.CreateDirectory(appFamilyFolder("Results_Text"))
                 FileSystem.CopyDirectory(appFamilyFolder("Results_Text"), Path.Combine(di.FullName, "Results_Text"), True)
             Else
                 backupFile(di, appFamilyFolder("Leagues.xml"))

@@ -109,6 +109,9 @@ Public Class frmCreateReview
                         ' Start from "R". Only one radio button can be checked, so at most one of
                         ' the following tests overrides it.
                         compClass.ReviewIntent = "R"
+                        ' Every reviewer reviews the class: the judges' score sheet reads them from
+                        ' Judges by their place in the list, "|1|2|" for two.
+                        compClass.Judges = "|" & String.Join("|", Enumerable.Range(1, Reviewers)) & "|"
 
                         If btnHoldBack.Checked Then
                             compClass.ReviewIntent = "H"

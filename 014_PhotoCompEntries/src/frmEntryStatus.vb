@@ -113,12 +113,12 @@ Public Class frmEntryStatus
     Private Function EntryUIget() As Boolean
         Dim entryX As clsEntry = _entry
         Dim scorePassNdx As Integer = cboScorePass.SelectedIndex
-        ' SelectedIndex is -1 only when ScorePassList was empty at load, so the new pass goes at
-        ' index Count.
+        ' SelectedIndex is -1 only when ScorePassList was empty at load, so the new pass is pass 0;
+        ' an Apply refused for a wrong field has already added it.
         If scorePassNdx = -1 Then
             'we're adding a new score pass
-            scorePassNdx = entryX.ScorePassList.Count
-            entryX.ScorePassList.Add(New clsScorePass(_entry, scorePassNdx))
+            scorePassNdx = 0
+            If entryX.ScorePassList.Count = 0 Then entryX.ScorePassList.Add(New clsScorePass(_entry, scorePassNdx))
         End If
         hasError = Not gatherScoreData(scorePassNdx)
         entryX.Round = CInt(cboRound.SelectedItem)

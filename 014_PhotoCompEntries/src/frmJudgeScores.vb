@@ -36,7 +36,8 @@ Public Class frmJudgeScores
                             ' second export would add to the old total.
                             entry.score = 0
                             For r As Integer = 0 To reviewerIDList.Length - 1
-                                entry.score += entry.ReviewList(CInt(reviewerIDList(r) - 1)).Rating
+                                ' An entry holds no review from a reviewer past the last who reached it.
+                                If CInt(reviewerIDList(r)) <= entry.ReviewList.Count Then entry.score += entry.ReviewList(CInt(reviewerIDList(r) - 1)).Rating
                             Next
 
                             entryColl.Add(entry)
@@ -67,7 +68,7 @@ Public Class frmJudgeScores
 
                         exporter.setCellRC(0, "A", CObj(entry.ID))
                         For r As Integer = 0 To reviewerIDList.Length - 1
-                            exporter.setCell(entry.ReviewList(CInt(reviewerIDList(r) - 1)).Rating, , 0)
+                            exporter.setCell(If(CInt(reviewerIDList(r)) <= entry.ReviewList.Count, entry.ReviewList(CInt(reviewerIDList(r) - 1)).Rating, ""), , 0)
                         Next
                         exporter.setCell(entry.score, , 0)
 

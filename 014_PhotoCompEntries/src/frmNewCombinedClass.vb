@@ -97,10 +97,11 @@ Public Class frmNewCombinedClass
 	End Sub
 
 	''' <summary>
-	''' Cancelling keeps focus in the box until isInvalid accepts the text.
+	''' While scores are recorded, cancelling keeps focus in the box until isInvalid accepts the
+	''' text.
 	''' </summary>
 	Private Sub txtScore_Validating(sender As Object, e As CancelEventArgs) Handles txtMaxScore.Validating
-		e.Cancel = isInvalid(txtMaxScore.Text, "The maximum score", True, False)
+		e.Cancel = chkRecordScores.Checked AndAlso isInvalid(txtMaxScore.Text, "The maximum score", True, False)
 
 	End Sub
 

@@ -485,6 +485,8 @@ Public Class frmValidate
         currComp.ImageFolder = getFolder("Select the image folder", False, "")
     End Sub
     Private Sub sendAcknowledgement(target As Object)
+        ' Recorded as the download records it, so the entrant leaves the list and is not sent it again.
+        CType(target, clsEntrant).AcknowledgedOn = Now
         sendBatchEmails("acknowledgement", Nothing, "", "", Nothing, "", target, Nothing)
     End Sub
     Private Sub showEntryData(target As Object)

@@ -77,12 +77,61 @@ Public Class EntrantEntryScreensTests
         Assert.Equal(15.0F, er.ScorePassList(0).Score)
     End Sub
 
+    ''' <summary>
+    ''' A score put right after the status refused it (over the class's maximum) is the one the
+    ''' status shows when it opens again.
+    ''' </summary>
+    <Fact>
+    Public Sub EntryStatusReopensWithTheScorePutRight()
+        openCompetition(newSandbox())
+        Dim frm As New frmEntry With {.entrant = currEntrantList.Find(Function(e) e.FirstName = "Bob")}
+        Dim shown As String = Nothing
+        Using program = showInProgram(frm)
+            Dim status As Button = CType(frameOf(frm, 0, 0).Controls("pnlData").Controls("pnlCommands").Controls("cmdEntryStatus"), Button)
+            whenShown(Of frmEntryStatus)(Sub(s)
+                                             s.txtScore.Text = "25"
+                                             Using answers As New DialogAnswers("OK")
+                                                 s.cmdApply.PerformClick()
+                                             End Using
+                                             s.txtScore.Text = "12"
+                                             s.cmdApply.PerformClick()
+                                         End Sub)
+            status.PerformClick()
+            whenShown(Of frmEntryStatus)(Sub(s)
+                                             shown = s.txtScore.Text
+                                             s.cmdCancel.PerformClick()
+                                         End Sub)
+            status.PerformClick()
+        End Using
+        Assert.Equal("12", shown)
+    End Sub
+
+    ''' <summary>
+    ''' Change class moves Ann's Open entry into Nature, where the save numbers it.
+    ''' </summary>
+    <Fact>
+    Public Sub ChangeClassMovesAnEntryThatTheSaveNumbers()
+        openCompetition(newSandbox())
+        Dim ann As clsEntrant = currEntrantList.Find(Function(e) e.FirstName = "Ann")
+        Dim frm As New frmEntry With {.entrant = ann}
+        Using program = showInProgram(frm)
+            whenShown(Of frmChangeClass)(Sub(c)
+                                             c.cboClass.SelectedIndex = 1
+                                             c.cmdChange.PerformClick()
+                                         End Sub)
+            CType(frameOf(frm, 0, 0).Controls("pnlData").Controls("pnlCommands").Controls("cmdChangeClass"), Button).PerformClick()
+            frm.cmdSave.PerformClick()
+        End Using
+        Dim moved As clsEntry = ann.findMedium("PDI").findClass("Nature").EntryList.Single(Function(e) e.Text = "Picture 1")
+        Assert.InRange(moved.ID, 1, 99)
+    End Sub
+
     ' ---------------- 2. structured file names ----------------
 
     ''' <summary>
     ''' Import images from the menu: a file named "Eve Evans_Open_'Red Sky'.jpg" brings in a new
     ''' entrant with a titled Open entry, and in an interclub competition the club is chosen in
-    ''' frmSelectClub.
+    ''' frmSelectClub before the import saves; the class's entries then count the new one.
     ''' </summary>
     <Fact>
     Public Sub ImportImagesAddsEntrantsFromStructuredNames()
@@ -93,15 +142,19 @@ Public Class EntrantEntryScreensTests
         Dim photo As String = Path.Combine(root, "Eve Evans_Open_'Red Sky'.jpg")
         File.Copy(Path.Combine(currComp.ImageFolder, "img1.jpg"), photo)
         Dim menu As frmAction = startMenu(Of frmAction)()
+        Dim open As clsClass = currComp.MediumList(0).ClassList(0)
+        Assert.Equal(3, open.compEntries.Count)
         answerFileBox(photo, "Open")
+        whenShown(Of frmSelectClub)(Sub(club)
+                                        club.cboClub.Text = "Gamma CC"
+                                        club.cmdApply.PerformClick()
+                                    End Sub)
         menu.cmdImportImages.PerformClick()
-        Dim club As frmSelectClub = Application.OpenForms.OfType(Of frmSelectClub).Single
-        club.cboClub.Text = "Gamma CC"
-        club.cmdApply.PerformClick()
+        Assert.Contains("<ClubName>Gamma CC</ClubName>", File.ReadAllText(currComp.entrantsFilePath))
+        Assert.Equal(4, open.compEntries.Count)
         CloseMainForm(True)
 
         Dim eve As clsEntrant = currEntrantList.Single(Function(e) e.LastName = "Evans")
-        Assert.Equal("Gamma CC", eve.ClubName)
         Dim er As clsEntry = eve.findMedium("PDI").findClass("Open").EntryList.Single
         Assert.Equal("Red Sky", er.Text)
         Assert.True(er.TextIsTitle)

@@ -55,9 +55,7 @@ Public Class EntriesJobs
         currEntrantList.Find(Function(e) e.FirstName = "Bob").writeData(Path.Combine(site, "Entries", "Deleted", "bob.xml"))
         currComp.PCSEntryFTPUserID = "club"
         currComp.PCSEntryDirectory = "TestSalon"
-        ' The mailer is a program that only starts, so the acknowledgement batch stays for the test.
-        optProgramFilesFolder = Directory.CreateDirectory(Path.Combine(root, "programs", "IXRORIO_Utility")).Parent.FullName
-        File.Copy("/bin/true", Path.Combine(optProgramFilesFolder, "IXRORIO_Utility", "VelraRia.exe"))
+        quietMailer(root)
         Dim port As Integer = TestServer.freePort()
         optPCSServer = "localhost:" & port
         optUseHTTPS = False
@@ -169,10 +167,50 @@ Public Class EntriesJobs
         Dim row As DataGridViewRow = validate.dgvIssues.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colIssue").Value).Contains("does not exist"))
         Dim opened As frmEntry = Nothing
         closeWhenShown(Of frmEntry)(Sub(f) opened = f)
-        GetType(frmValidate).GetMethod("dgvIssues_CellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).
-            Invoke(validate, {validate.dgvIssues, New DataGridViewCellEventArgs(0, row.Index)})
+        clickIssue(validate, row)
 
         Assert.Same(missing, opened.entryRecord)
+    End Sub
+
+    ''' <summary>
+    ''' Check unprocessed: an entrant downloaded on their own (no package) is acknowledged, and the
+    ''' acknowledgement is recorded.
+    ''' </summary>
+    <Fact>
+    Public Sub CheckUnprocessedAcknowledgesANewEntrant()
+        Dim root As String = newSandbox()
+        openCompetition(root)
+        quietMailer(root)
+        Dim gus As New clsEntrant(Nothing) With {.FirstName = "Gus", .LastName = "Gray", .Email = "gus@example.org"}
+        addEntryToEntrant(gus, currComp.MediumList(0).ClassList(0), New clsEntry(Nothing) With {.Text = "Gus 1", .ImageFileName = "gus1.jpg"})
+        Dim gusDir As String = Directory.CreateDirectory(Path.Combine(downloadBackupDirectory("", True).FullName, "gus@example[org")).FullName
+        gus.writeData(Path.Combine(gusDir, "Entrant.pcse"))
+        File.Copy(Path.Combine(currComp.ImageFolder, "img1.jpg"), Path.Combine(gusDir, "gus1.jpg"))
+
+        checkUnprocessed(New Label, True, True)
+
+        Assert.NotEqual(#1/1/1900#, currEntrantList.Single(Function(e) e.FirstName = "Gus").AcknowledgedOn)
+    End Sub
+
+    ''' <summary>
+    ''' Validate: "Send acknowledgement" for an entrant not yet acknowledged records it, so the
+    ''' entrant leaves the list.
+    ''' </summary>
+    <Fact>
+    Public Sub ValidateSendsAndRecordsAnAcknowledgement()
+        Dim root As String = newSandbox()
+        openCompetition(root)
+        quietMailer(root)
+        startMenu(Of frmAction)()
+        Dim validate As New frmValidate
+        showForm(validate)
+        Application.DoEvents()
+        Dim ackRow = Function() validate.dgvIssues.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells("colIssue").Value) = "Ann Able - entry has not been acknowledged")
+
+        clickIssue(validate, ackRow())
+
+        Assert.Null(ackRow())
+        Assert.NotEqual(#1/1/1900#, currEntrantList.Find(Function(e) e.FirstName = "Ann").AcknowledgedOn)
     End Sub
 
     ''' <summary>
@@ -199,6 +237,18 @@ Public Class EntriesJobs
                                     End If
                                 End Sub
         closer.Start()
+    End Sub
+
+    ''' <summary>The mailer is a program that only starts, so the batches it is given stay for the test.</summary>
+    Private Sub quietMailer(root As String)
+        optProgramFilesFolder = Directory.CreateDirectory(Path.Combine(root, "programs", "IXRORIO_Utility")).Parent.FullName
+        File.Copy("/bin/true", Path.Combine(optProgramFilesFolder, "IXRORIO_Utility", "VelraRia.exe"))
+    End Sub
+
+    ''' <summary>Clicks the action of an issue listed on the validate screen.</summary>
+    Private Sub clickIssue(validate As frmValidate, row As DataGridViewRow)
+        GetType(frmValidate).GetMethod("dgvIssues_CellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).
+            Invoke(validate, {validate.dgvIssues, New DataGridViewCellEventArgs(0, row.Index)})
     End Sub
 
     Private Function startWebEntryServer(dataFolder As String, port As Integer) As Process

@@ -134,11 +134,7 @@ Public Class JudgingScreensOptionsTests
                         c.cboMedTo.SelectedIndex = 0
                         c.cboClsTo.SelectedIndex = c.cboClsTo.Items.Count - 1
                         c.btnRemoveYes.Checked = True
-                        whenShown(Of frmNewCombinedClass)(Sub(n)
-                                                              n.chkRecordScores.Checked = True
-                                                              n.txtMaxScore.Text = "20"
-                                                              n.cmdApply.PerformClick()
-                                                          End Sub)
+                        whenShown(Of frmNewCombinedClass)(Sub(n) n.cmdApply.PerformClick())
                         c.cmdCombine.PerformClick()
                     End Sub)
                 f.cmdApply.PerformClick()
@@ -251,7 +247,6 @@ Public Class JudgingScreensOptionsTests
         Dim root As String = newSandbox()
         openCompetition(root)
         Dim open As clsClass = currComp.MediumList(0).ClassList(0)
-        open.Judges = "|1|2|"
         Using site As New WebSite(root)
             Dim menu As frmAction = startMenu(Of frmAction)()
             createReview(menu)
@@ -434,8 +429,6 @@ Public Class JudgingScreensOptionsTests
     Public Sub BackupKeepsTheEmailSettingsAndRestoreReadsThemBack()
         Dim root As String = newSandbox(2600)
         openCompetition(root)
-        Directory.CreateDirectory(appFamilyFolder("Templates"))
-        Directory.CreateDirectory(appFamilyFolder("Email_Text"))
         Dim bu As String = Directory.CreateDirectory(Path.Combine(root, "bu")).FullName
         Dim frm As New frmBackupRestore
         Using showInProgram(frm)
