@@ -705,7 +705,7 @@ Public Class frmLabelPrinterSpec
         'set the resolution of the new image to be the same as the old
 
         Dim newBmap As New Bitmap(CInt(sizeImage.Width), CInt(sizeImage.Height))
-        newBmap.SetResolution(oldBmap.HorizontalResolution, oldBmap.VerticalResolution)
+        If oldBmap.HorizontalResolution > 0 Then newBmap.SetResolution(oldBmap.HorizontalResolution, oldBmap.VerticalResolution)
         'draw the image into the new bitmap
 
         Dim g As Graphics = Graphics.FromImage(newBmap)

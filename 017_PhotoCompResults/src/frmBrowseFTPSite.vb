@@ -5,17 +5,10 @@ Option Compare Text
 Public Class frmBrowseFTPSite
 
     ''' <summary>
-    ''' Returns an empty string when no node is selected.
+    ''' The folder chosen with Select, taken while the tree is shown: once the dialog has closed,
+    ''' Mono's tree answers with the node selected before it was shown. Empty when none is chosen.
     ''' </summary>
-    Public ReadOnly Property selectedPath As String
-        Get
-            If treFolders.SelectedNode IsNot Nothing Then
-                Return pathToNode(treFolders.SelectedNode)
-            Else
-                Return ""
-            End If
-        End Get
-    End Property
+    Public ReadOnly Property selectedPath As String = ""
 
     Private Sub frmBrowseFTPSite_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.Text = My.Application.Info.Title & " - Browse web folders"
@@ -56,6 +49,7 @@ Public Class frmBrowseFTPSite
     End Sub
 
     Private Sub cmdSelect_Click(sender As System.Object, e As System.EventArgs) Handles cmdSelect.Click
+        If treFolders.SelectedNode IsNot Nothing Then _selectedPath = pathToNode(treFolders.SelectedNode)
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

@@ -228,7 +228,7 @@ Public Class frmLargeImageSpec
             gr.DrawString(imageTitle, basefont, Brushes.White, r, sf) '   place the image title
 
             ' The saved file keeps the source image's resolution metadata.
-            canvas.SetResolution(srcImage.HorizontalResolution, srcImage.VerticalResolution)
+            If srcImage.HorizontalResolution > 0 Then canvas.SetResolution(srcImage.HorizontalResolution, srcImage.VerticalResolution)
             ' For example, an 800 px canvas with a 26 px title leaves 774 px. A 700 px high image
             ' then gets top = 26 + 37 = 63.
             top = gr.MeasureString(imageTitle, basefont).Height + (availableSize.Height - imageSize.Height) / 2  '  centre the image in the area below the title

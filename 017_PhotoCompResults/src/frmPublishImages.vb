@@ -557,7 +557,7 @@ Public Class frmPublishImages
             newImage = New Bitmap(CInt(newSize.Width), CInt(newSize.Height))
             Dim gfx As Graphics = Graphics.FromImage(newImage)
             ' The source resolution is kept only until 1204 sets the dpi from txtDPI.
-            newImage.SetResolution(currimage.HorizontalResolution, currimage.VerticalResolution)
+            If currimage.HorizontalResolution > 0 Then newImage.SetResolution(currimage.HorizontalResolution, currimage.VerticalResolution)
             gfx.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
             gfx.DrawImage(currimage, 0, 0, newSize.Width, newSize.Height)
 
@@ -698,7 +698,7 @@ Public Class frmPublishImages
             Dim newSize As SizeF = setImageSize(currimage, New SizeF(thumbsize, thumbsize))
             newImage = New Bitmap(CInt(newSize.Width), CInt(newSize.Height))
             gfx = Graphics.FromImage(newImage)
-            newImage.SetResolution(currimage.HorizontalResolution, currimage.VerticalResolution)
+            If currimage.HorizontalResolution > 0 Then newImage.SetResolution(currimage.HorizontalResolution, currimage.VerticalResolution)
             gfx.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
             gfx.DrawImage(currimage, 0, 0, CInt(newSize.Width), CInt(newSize.Height))
 

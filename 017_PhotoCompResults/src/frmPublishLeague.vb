@@ -90,6 +90,8 @@ Public Class frmPublishLeague
         'excludes ignored classes, and disqualified entrants
 
         'set report structure
+        LeagueReportClassList.Clear()
+        LeagueReportList.Clear()
         Dim compIndex As Integer = 0
 
         For Each c In currLeague.LeagueCompList         'c = current comp
@@ -281,7 +283,7 @@ Public Class frmPublishLeague
             For Each lEnt In lRes.leagueReportEntrantList
                 ' Entrants with no entries in this report get no row.
                 If lEnt.Entries > 0 Then
-                    xl.setCellRC(0, "B", lEnt.entrant.shortName, lEnt.Entries)
+                    xl.setCellRC(0, "A", lEnt.Rank, lEnt.entrant.shortName, lEnt.Entries)
                     For r = 0 To currLeague.LeagueCompList.Count - 1
                         If useRound(r) Then xl.setCell(lEnt(r))
                     Next

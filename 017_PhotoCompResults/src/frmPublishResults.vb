@@ -107,6 +107,10 @@ Public Class frmPublishResults
     End Sub
 
     Private Function buildOutput() As Boolean
+        ' Copies the form's choices into the shared opt values. The check below and the
+        ' selectEntries call read them, not the boxes and buttons.
+        savePrintOptions()
+
         ' check that a selection has been made
 
         If Not (optPrintClubs Or optPrintRank Or optPrintScore Or optPrintImageTitle Or optPrintEntrant Or optPrintClub) Then
@@ -116,10 +120,6 @@ Public Class frmPublishResults
 
 
         End If
-
-        ' Copies the form's choices into the shared opt values. The selectEntries call below reads
-        ' the sequence values from them, not from the buttons.
-        savePrintOptions()
 
         Dim limit As Boolean
 
@@ -148,7 +148,7 @@ Public Class frmPublishResults
             For Each myEntrant In setAggregatedEntrantRank(currEntrantList)
                 limit = True
 
-                If btnEntriesTop.Checked And currEntrantList.Count >= minValue Then
+                If btnEntriesTop.Checked And entrantsToOutput.Count >= minValue Then
                     limit = False
 
                 End If

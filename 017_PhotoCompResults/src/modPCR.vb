@@ -303,7 +303,7 @@ Module modPCR
             printedClass = Nothing
             printLine(currComp.DisplayName & " - Results", -1, headerFont, 0, StringAlignment.Center)
             If optPrintHostClub AndAlso optHomeClubName <> "" Then printLine(optHomeClubName, -1, Nothing, 0, StringAlignment.Center)
-            If optPrintDate Then printLine(Format(currComp.CompDate, "long date"), -1, Nothing, 0, StringAlignment.Center)
+            If optPrintDate Then printLine(Format(Today, "long date"), -1, Nothing, 0, StringAlignment.Center)
             printLine()
             If optPrintClubs AndAlso currComp.IsInterclub Then
                 printLine("Club totals", -1, boldFont)

@@ -140,6 +140,40 @@ Public Class LeagueTests
     End Sub
 
     ''' <summary>
+    ''' Publish, twice from the same screen (no program here opens the exported .csv, so the screen
+    ''' stays): the .csv rows start with the entrant's rank, and the page made next holds each class
+    ''' once, with its entries counted once.
+    ''' </summary>
+    <Fact>
+    Public Sub PublishLeagueAgainFromTheSameScreen()
+        Dim root As String = newSandbox()
+        makeLeague(root)
+        Dim page As String = Path.Combine(root, "league.htm")
+        Dim menu As frmAction = startMenu()
+        whenShown(Of frmPublishLeague)(
+            Sub(pub)
+                pub.chkShowClasses.Checked = True
+                Using New DialogAnswers(Path.Combine(root, "league.csv") & "|Save")
+                    Try
+                        pub.cmdExcel.PerformClick()
+                    Catch ex As ComponentModel.Win32Exception
+                    End Try
+                End Using
+                whenShown(Of frmPublishDestination)(Sub(dest)
+                                                        dest.txtFolderPath.Text = page
+                                                        dest.cmdPublish.PerformClick()
+                                                    End Sub)
+                pub.cmdHTML.PerformClick()
+            End Sub)
+        menu.cmdPublishLeague.PerformClick()
+
+        Assert.Contains("1,Ann Able,2,11,19,30", File.ReadAllLines(Path.Combine(root, "league.csv")))
+        Dim html As String = File.ReadAllText(page)
+        Assert.Equal(1, html.Split({"<h2>PDI:Open</h2>"}, StringSplitOptions.None).Length - 1)
+        Assert.Contains("<td align=right>30&nbsp;&nbsp;&nbsp;</td>" & Environment.NewLine & "<td align=right>2&nbsp;", html)
+    End Sub
+
+    ''' <summary>
     ''' The list of leagues: a league removed there is gone from the leagues file and the menu.
     ''' </summary>
     <Fact>

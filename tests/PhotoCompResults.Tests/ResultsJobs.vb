@@ -49,6 +49,77 @@ Public Class ResultsJobs
     End Sub
 
     ''' <summary>
+    ''' Results report: Print with every element unticked asks for one; ticked again, the element is
+    ''' exported (the boxes are judged as ticked, not as the last output saved them).
+    ''' </summary>
+    <Fact>
+    Public Sub PublishResultsJudgesTheTickedElements()
+        Dim root As String = judged()
+        Dim frm As frmPublishResults = publishResults()
+        For Each chk As CheckBox In {frm.chkClubs, frm.chkRank, frm.chkScore, frm.chkImageTitle, frm.chkEntrant, frm.chkClub}
+            chk.Checked = False
+        Next
+        Dim csv As String = Path.Combine(root, "results.csv")
+        Using New DialogAnswers("OK", csv & "|Save")
+            frm.cmdPrint.PerformClick()
+            frm.chkEntrant.Checked = True
+            frm.cmdExport.PerformClick()
+        End Using
+
+        Assert.Contains("PDI,Open,Cy Cole,Gold medal", File.ReadAllLines(csv))
+    End Sub
+
+    ''' <summary>
+    ''' Results report of the entrants' totals, top 2: Bob's 45 and Ann's 36 are exported, Cy's 35 not.
+    ''' </summary>
+    <Fact>
+    Public Sub PublishResultsTotalsKeepTheTopEntrants()
+        Dim root As String = judged()
+        Dim frm As frmPublishResults = publishResults()
+        frm.chkTotScore.Checked = True
+        frm.btnEntriesTop.Checked = True
+        frm.cboEntriesMinimum.SelectedIndex = 1
+        Dim csv As String = Path.Combine(root, "totals.csv")
+        Using New DialogAnswers(csv & "|Save")
+            frm.cmdExport.PerformClick()
+        End Using
+
+        Assert.Equal({"1,Bob Baker,45", "2,Ann Able,36"}, File.ReadAllLines(csv).Skip(4).ToArray)
+    End Sub
+
+    ''' <summary>
+    ''' Results print: "Today's date" prints today's date, whatever the competition's date.
+    ''' </summary>
+    <Fact>
+    Public Sub ResultsPrintShowsTodaysDate()
+        judged()
+        optPrintDate = True
+        Dim frm As frmPublishResults = publishResults()
+        frm.chkPreview.Checked = True
+        ' Each preview is laid out again into a page image; the ink of each line of its header is kept.
+        Dim headers As New List(Of String)
+        Dim watch As New Timer With {.Interval = 100}
+        AddHandler watch.Tick, Sub()
+                                   Dim dlg As PrintPreviewDialog = Application.OpenForms.OfType(Of PrintPreviewDialog).FirstOrDefault(Function(x) x.Visible)
+                                   If dlg Is Nothing Then Return
+                                   Dim pc As New Drawing.Printing.PreviewPrintController
+                                   dlg.Document.PrintController = pc
+                                   dlg.Document.Print()
+                                   Dim page As New Bitmap(pc.GetPreviewPageInfo()(0).Image)
+                                   headers.Add(String.Join(",", Enumerable.Range(0, page.Height \ 6).Select(Function(y) Enumerable.Range(0, page.Width).Count(Function(x) page.GetPixel(x, y).GetBrightness < 0.5))))
+                                   dlg.Close()
+                               End Sub
+        watch.Start()
+        frm.cmdPrint.PerformClick()
+        currComp.CompDate = Today
+        frm.cmdPrint.PerformClick()
+        watch.Stop()
+
+        Assert.Equal(2, headers.Count)
+        Assert.Equal(headers(0), headers(1))
+    End Sub
+
+    ''' <summary>
     ''' Export to a workbook: without Office each class becomes a .csv file of its ranked entries.
     ''' </summary>
     <Fact>
@@ -121,11 +192,14 @@ Public Class ResultsJobs
 
     ''' <summary>
     ''' Large web images: the top entry of each class becomes a captioned image and its page in the
-    ''' folder chosen on the menu.
+    ''' folder chosen on the menu, also from a JPEG without a resolution (as Mono writes one).
     ''' </summary>
     <Fact>
     Public Sub LargeImagesMakesImagesAndPages()
         Dim root As String = judged()
+        Dim jpg As Byte() = File.ReadAllBytes(Path.Combine(currComp.ImageFolder, "img7.jpg"))
+        jpg(13) = 0
+        File.WriteAllBytes(Path.Combine(currComp.ImageFolder, "img7.jpg"), jpg)
         Dim folder As String = Path.Combine(root, "large")
         Assert.True(setHTMLImageFolder(folder))
         createHTMLPages = True
@@ -197,17 +271,21 @@ Public Class ResultsJobs
             settings.cmdApply.PerformClick()
 
             Dim menu As frmAction = startMenu(currComp.CompFilePath)
+            Dim address As String = ""
             whenShown(Of frmPublishDestination)(Sub(dest)
                                                      dest.txtFolderPath.Text = Path.Combine(pages, "index.htm")
                                                      dest.chkWeb.Checked = True
-                                                     dest.txtWebAddress.Text = "club.example/results"
-                                                     Using New DialogAnswers("Select")
-                                                         dest.cmdBrowseWeb.PerformClick()
-                                                     End Using
+                                                     whenShown(Of frmBrowseFTPSite)(Sub(browse)
+                                                                                         browse.treFolders.SelectedNode = browse.treFolders.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "results")
+                                                                                         browse.cmdSelect.PerformClick()
+                                                                                     End Sub)
+                                                     dest.cmdBrowseWeb.PerformClick()
+                                                     address = dest.txtWebAddress.Text
                                                      dest.cmdPublish.PerformClick()
                                                  End Sub)
             menu.cmdWebPublish.PerformClick()
 
+            Assert.Equal("club.example/results", address)
             Assert.True(File.Exists(Path.Combine(site, "club.example", "results", "gallery", "index.htm")))
         End Using
     End Sub
@@ -265,6 +343,12 @@ Public Class ResultsJobs
         importEmailSettings(appCommonFolder("EmailSettings.xml"))
         optOrgID = "testclub"
     End Sub
+
+    ''' <summary>The results report screen, opened from the menu.</summary>
+    Private Function publishResults() As frmPublishResults
+        startMenu(currComp.CompFilePath).cmdPublishResults.PerformClick()
+        Return CType(currentForm, frmPublishResults)
+    End Function
 
     Private Function startMenu(compPath As String) As frmAction
         RecentCompList.Clear()
