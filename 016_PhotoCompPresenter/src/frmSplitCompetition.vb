@@ -92,7 +92,7 @@ Public Class frmSplitCompetition
         Else
             sMaxScore = CInt(currClass.MaxScore)
         End If
-        e.Cancel = isInvalid(txtScore.Text, "The score", True, False, False, 0, sMaxScore, Nothing, Nothing, False, False, False, False, False, False)
+        e.Cancel = txtScore.Visible AndAlso isInvalid(txtScore.Text, "The score", True, False, False, 0, sMaxScore, Nothing, Nothing, False, False, False, False, False, False)
     End Sub
 
     Private Sub btn_CheckedChanged(sender As Object, e As EventArgs) Handles _

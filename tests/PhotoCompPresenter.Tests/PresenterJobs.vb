@@ -230,10 +230,9 @@ Public Class PresenterJobs
         Using program = showInProgram(split), answers As New DialogAnswers(folder & "|OK", "Open only|OK")
             split.cboMedium.SelectedIndex = 1
             split.cboClass.SelectedItem = "Open"
-            ' The entries are unscored: all three in Open have a score less than 1.
-            split.cboScoreType.SelectedIndex = 1
-            split.txtScore.Text = "1"
+            ' Every entry in Open qualifies (a score of anything); the hidden score box lets the form close.
             split.cmdSplit.PerformClick()
+            Assert.False(split.Visible)
         End Using
         saveEntrantData(Nothing, Nothing)
         reopen()
