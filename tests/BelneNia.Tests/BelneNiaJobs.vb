@@ -43,7 +43,7 @@ Public Class BelneNiaJobs
         Assert.True(welcome.Visible)
         welcome.cmdReturn.PerformClick()
         pump()
-        Dim menu As frmAction = Application.OpenForms.OfType(Of frmAction).Single()
+        Dim menu As frmAction = launcher.MdiChildren.OfType(Of frmAction).Single()
         Assert.True(menu.Visible)
         Assert.Equal(template, currComp.CompFilePath)
         Assert.True(currComp.isTemplate)
