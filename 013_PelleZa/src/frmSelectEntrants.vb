@@ -13,12 +13,12 @@ Public Class frmSelectEntrants
 
     ''' <summary>
     ''' The dialog stays open when nothing matches, so the user can widen the criteria. The criteria
-    ''' are stored on currUPEselType before selectEntries runs.
+    ''' are stored on currUPEselType before selectEntrants runs.
     ''' </summary>
     Private Sub cmdSelect_Click(sender As Object, e As EventArgs) Handles cmdSelect.Click
         Call getSelection()
         currUPEselType.saveSortKeys(clsEntrant.sortKeys)
-        If selectEntries(False) Then
+        If selectEntrants() Then
             Me.DialogResult = DialogResult.OK
             Close()
         Else

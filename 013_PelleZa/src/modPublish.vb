@@ -140,7 +140,7 @@ Module modPublish
 
         Return Selected
     End Function
-    Private Function selectEntrants() As Boolean
+    Friend Function selectEntrants() As Boolean
         selectedData.Clear()
         For Each eR In currEntrantList
             If entSelected(eR) Then selectedData.Add(eR)

@@ -135,6 +135,21 @@ Public Class JobTests
             Assert.True(Enumerable.Range(0, 827).Any(Function(x) bmp.GetPixel(x, 10).R < 128), "the name is drawn at the top of the cell")
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Job6_AwardedEntrantsSelectedWithAnOutputSequence()
+        currUPEselType = New clsUPESelType(currSpec) With {.Name = "Awarded"}
+        loadCompetition()
+
+        Dim f As New frmSelectEntrants
+        f.Show()
+        f.btnHasAwardTrue.Checked = True
+        f.chkIncludeCommendeds.Checked = True
+        f.cboSeq1.SelectedItem = "Entrant name"
+        f.cmdSelect.PerformClick()
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+        Assert.Equal({"Adams", "Clark"}, selectedData.Cast(Of clsEntrant).Select(Function(e) e.LastName).OrderBy(Function(n) n))
+    End Sub
 End Class
 
 ''' <summary>Job 3 in the exe: the label sheet picked from the list and turned in frmOutputSpec.</summary>
