@@ -35,6 +35,7 @@ Partial Class frmAction
         Me.cmdReview = New System.Windows.Forms.Button()
         Me.cmdFinish = New System.Windows.Forms.Button()
         Me.lblDebug = New System.Windows.Forms.Label()
+        Me.cmdPrefOptions = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'lblVersion
@@ -139,11 +140,22 @@ Partial Class frmAction
         Me.lblDebug.TabIndex = 12
         Me.lblDebug.Text = "Debug Mode - set off with Settings"
         '
+        'cmdPrefOptions
+        '
+        Me.cmdPrefOptions.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.cmdPrefOptions.Location = New System.Drawing.Point(117, 191)
+        Me.cmdPrefOptions.Name = "cmdPrefOptions"
+        Me.cmdPrefOptions.Size = New System.Drawing.Size(75, 23)
+        Me.cmdPrefOptions.TabIndex = 13
+        Me.cmdPrefOptions.Text = "Settings"
+        Me.cmdPrefOptions.UseVisualStyleBackColor = True
+        '
         'frmAction
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(689, 226)
+        Me.Controls.Add(Me.cmdPrefOptions)
         Me.Controls.Add(Me.lblDebug)
         Me.Controls.Add(Me.cmdFinish)
         Me.Controls.Add(Me.cmdReview)
@@ -175,4 +187,5 @@ Partial Class frmAction
     Friend WithEvents cmdReview As Button
     Friend WithEvents cmdFinish As Button
     Friend WithEvents lblDebug As Label
+    Friend WithEvents cmdPrefOptions As Button
 End Class

@@ -166,6 +166,11 @@ Public Class frmAction
         makeAllComps = True
     End Sub
 
+    Private Sub cmdPrefOptions_Click(sender As Object, e As EventArgs) Handles cmdPrefOptions.Click
+        Call showForm(New frmUpdateOptions, True)
+        lblDebug.Visible = optDebug
+    End Sub
+
     Private Sub cmdFinish_Click(sender As Object, e As EventArgs) Handles cmdFinish.Click
         bypassSaveCurrent = True
         Call CloseMainForm(True)

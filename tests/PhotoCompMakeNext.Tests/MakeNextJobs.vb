@@ -129,6 +129,21 @@ Public Class MakeNextJobs
         Assert.Equal("Summary Judge", currComp.JudgeName)
     End Sub
 
+    <Fact>
+    Public Sub SettingsOpensTheOptionsWhereDebugModeIsSetOn()
+        makeLastYear()
+        Dim menu As frmAction = startMenu()
+        whenShown(Of frmUpdateOptions)(Sub(opts)
+                                           opts.chkDebug.Checked = True
+                                           opts.cmdApply.PerformClick()
+                                       End Sub)
+        menu.cmdPrefOptions.PerformClick()
+        Dim shown As Boolean = menu.lblDebug.Visible
+        optDebug = False
+        CloseMainForm(True)
+        Assert.True(shown)
+    End Sub
+
 End Class
 
 ''' <summary>The suite's web entry stand-in (stubs/WebEntryServer) run on a free port for a test.</summary>
