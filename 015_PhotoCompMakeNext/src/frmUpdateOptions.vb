@@ -45,7 +45,7 @@ Public Class frmUpdateOptions
         Dim startFont As Font = New Font(optPrintFontFamily, optPrintFontSize, FontStyle.Regular, GraphicsUnit.Pixel)
         Dim newFont As Font = Nothing
 
-        If selectFont(newFont) Then
+        If selectFont(startFont) Then
             optPrintFontFamily = startFont.FontFamily.Name()
             optPrintFontSize = CType(startFont.Size, Integer)
             lblFontSample.Font = startFont

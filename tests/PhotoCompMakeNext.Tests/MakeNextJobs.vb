@@ -130,11 +130,22 @@ Public Class MakeNextJobs
     End Sub
 
     <Fact>
-    Public Sub SettingsOpensTheOptionsWhereDebugModeIsSetOn()
+    Public Sub SettingsOpensTheOptionsWhereDebugModeAndThePrintFontAreSet()
         makeLastYear()
         Dim menu As frmAction = startMenu()
         whenShown(Of frmUpdateOptions)(Sub(opts)
                                            opts.chkDebug.Checked = True
+                                           ' The font box: Liberation Serif picked from its list of names, then OK.
+                                           Dim pick As New Timer With {.Interval = 100}
+                                           AddHandler pick.Tick, Sub()
+                                                                     Dim box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                                                                     If box Is Nothing Then Return
+                                                                     pick.Stop()
+                                                                     box.Controls.OfType(Of ListBox).First(Function(l) l.Items.Contains("Liberation Serif")).SelectedItem = "Liberation Serif"
+                                                                     box.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                                                 End Sub
+                                           pick.Start()
+                                           opts.cmdFont.PerformClick()
                                            opts.cmdApply.PerformClick()
                                        End Sub)
         menu.cmdPrefOptions.PerformClick()
@@ -142,6 +153,7 @@ Public Class MakeNextJobs
         optDebug = False
         CloseMainForm(True)
         Assert.True(shown)
+        Assert.Equal("Liberation Serif", optPrintFontFamily)
     End Sub
 
 End Class
