@@ -1461,9 +1461,9 @@ Module modPCS_Common
 	Friend currRecoveryScored As Boolean = False
 	Friend suspendLog As Boolean = False
 	''' <summary>
-	''' Shared across log files; it changes only when a header line is written.
+	''' The header last written to the log; cleared when a log is set, so each log starts with one.
 	''' </summary>
-	Private lastMedClass As String = ""
+	Friend lastMedClass As String = ""
 
 	''' <summary>
 	''' Appends to the recovery log only when optRecovery is on, logging is not suspended and a log

@@ -17,6 +17,7 @@ Module modPresenterRecovery
     Friend Sub initialiseRecovery()
         'On entry, currComp is the set competition
         Dim recDir As Global.System.IO.DirectoryInfo
+        lastMedClass = ""
 
         'Check the scores backup directory exists
         recDir = New Global.System.IO.DirectoryInfo(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), setCompOrEx("PhotoComp") & "/Scores_Backup"))
@@ -119,6 +120,7 @@ Module modPresenterRecovery
             If currRecoveryLog.Exists Then
                 ' The log goes to the Recycle Bin rather than being removed for good.
                 FileIO.FileSystem.DeleteFile(currRecoveryLog.FullName, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                lastMedClass = ""
             End If
 
             'Save the competition

@@ -201,6 +201,18 @@ Public Class PresenterJobs
         Assert.Equal(12.0!, entry(saved.ID, "PDI", "Open")(-1))
         Assert.Equal(17.0!, entry(lost.ID, "PDI", "Open")(-1))
         Assert.True(entry(lost.ID, "PDI", "Open").hasStar(-1))
+        ' A second crash in the same class after that recovery is recovered too.
+        saveEntrantData(Nothing, Nothing)
+        Threading.Thread.Sleep(1100)
+        entry(lost.ID, "PDI", "Open")(-1) = 18
+        currRecoveryLog = Nothing
+        reopen()
+        Using answers As New DialogAnswers("Recover", "OK")
+            initialiseRecovery()
+            Assert.Equal({"Recover", "OK"}.Length, answers.Seen.Count)
+        End Using
+        reopen()
+        Assert.Equal(18.0!, entry(lost.ID, "PDI", "Open")(-1))
     End Sub
 
     <Fact>
