@@ -403,7 +403,7 @@ Public Class clsEmailMessage
                                Return True
                             End If 
                          Finally
-                            mail.Dispose
+                            mail.Attachments.Dispose : mail.Dispose
                         End Try 
                     End SyncLock                    
                 End If

@@ -137,14 +137,14 @@ Public Class VelraRiaTests
     End Sub
 
     <Fact>
-    Public Sub ABatchWithItsOwnTextSendsItLineByLineWithTheAttachment()
+    Public Sub ABatchWithItsOwnTextSendsItLineByLineWithTheAttachmentToEachRecipient()
         Using sink As TestServer = newSink()
             Dim root As String = setUp(sink)
             optProgramFilesFolder = Path.Combine(root, "none")
             Dim attachment As String = Path.Combine(root, "Rules.txt")
             File.WriteAllText(attachment, "rules")
             Try
-                sendBatchEmails("general", New List(Of String) From {currEntrantList(2).emailID}, "Hello %FirstName" & vbCrLf & "Results soon",
+                sendBatchEmails("general", New List(Of String) From {currEntrantList(1).emailID, currEntrantList(2).emailID}, "Hello %FirstName" & vbCrLf & "Results soon",
                                 "News from %Competition", New List(Of String) From {attachment})
             Catch ex As ComponentModel.Win32Exception
             End Try
@@ -152,15 +152,15 @@ Public Class VelraRiaTests
             settingsPath = ""
             diBatchFolder = batchFolder()
 
-            Using frm As New frmProgress With {.fiBatch = diBatchFolder.GetFiles().Single()}
+            ' A file still held by the first send would be reported in use (Cancel) and then left out (Ignore).
+            Using answers As New DialogAnswers("Cancel", "Ignore"), frm As New frmProgress With {.fiBatch = diBatchFolder.GetFiles().Single()}
                 frm.Show()
-                Assert.True(waitFor(Function() sink.mails().Count = 1 AndAlso diBatchFolder.GetFiles().Length = 0))
+                Assert.True(waitFor(Function() sink.mails().Count = 2 AndAlso diBatchFolder.GetFiles().Length = 0))
             End Using
-            Dim mail As String = sink.mails().Single()
-            Assert.Contains("To: cy@example.org", mail)
+            Assert.All(sink.mails(), Sub(m) Assert.Contains("Rules.txt", m))
+            Dim mail As String = sink.mails().Single(Function(m) m.Contains("To: cy@example.org"))
             Assert.Contains("Subject: News from Test Salon", mail)
             Assert.Contains("Hello Cy<br>Results soon", mail)
-            Assert.Contains("Rules.txt", mail)
         End Using
     End Sub
 
