@@ -213,7 +213,9 @@ Module modFormControl
             inProcess = True
             If Not mainFormClosing Then
                 mainFormClosing = True
-                mainForm.Close()
+                ' Closed once firstForm has finished closing, so that Mono does not give focus to
+                ' a child of a main window that has already gone.
+                mainForm.BeginInvoke(New MethodInvoker(AddressOf mainForm.Close))
             End If
 
         Else

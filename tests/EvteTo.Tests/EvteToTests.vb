@@ -209,6 +209,23 @@ Public Class EvteToTests
         Assert.Equal("Slides", name)
     End Sub
 
+    ''' <summary>
+    ''' Finish (CloseMainForm, as the menu's endup calls it). Under Mono a closing screen gives the
+    ''' focus back to the active program window, so the first screen must be gone before the
+    ''' program window closes (else the error report opens and the program stays without a window).
+    ''' </summary>
+    <Fact>
+    Public Sub FinishClosesTheFirstScreenAndThenTheProgramWindow()
+        Dim first As Form = startMenu(Of Form)()
+        Dim main As Form = first.MdiParent
+        Dim firstGone As Boolean = False
+        AddHandler main.FormClosed, Sub() firstGone = first.IsDisposed
+        CloseMainForm(True)
+        pump()
+        Assert.True(main.IsDisposed)
+        Assert.True(firstGone)
+    End Sub
+
     <Fact>
     Public Sub CheckNowFindsANewerVersionOnTheUpdateSite()
         Dim root As String = newSandbox()
