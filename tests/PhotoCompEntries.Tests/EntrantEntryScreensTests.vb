@@ -456,33 +456,12 @@ Public Class EntrantEntryScreensTests
     ''' closed: pages gets its page count, or 0 when its first page holds no drawing.
     ''' </summary>
     Private Function previewPages(pages As List(Of Integer)) As IDisposable
-        Dim watch As New Timer With {.Interval = 100}
-        AddHandler watch.Tick, Sub()
-                                   Dim dlg As PrintPreviewDialog = Application.OpenForms.OfType(Of PrintPreviewDialog).FirstOrDefault(Function(x) x.Visible)
-                                   If dlg Is Nothing Then Return
-                                   Dim pc As New Drawing.Printing.PreviewPrintController
-                                   dlg.Document.PrintController = pc
-                                   dlg.Document.Print()
-                                   Dim images = pc.GetPreviewPageInfo()
-                                   Dim page As New Bitmap(images(0).Image)
-                                   Dim inked As Boolean = Enumerable.Range(0, page.Width \ 4).Any(Function(x) Enumerable.Range(0, page.Height \ 8).Any(Function(y) page.GetPixel(x * 4, y * 8).GetBrightness < 0.5))
-                                   pages.Add(If(inked, images.Length, 0))
-                                   dlg.Close()
-                               End Sub
-        watch.Start()
-        Return New Stopper(watch)
+        Return whenPreviewed(Sub(images)
+                                 Dim page As New Bitmap(images(0).Image)
+                                 Dim inked As Boolean = Enumerable.Range(0, page.Width \ 4).Any(Function(x) Enumerable.Range(0, page.Height \ 8).Any(Function(y) page.GetPixel(x * 4, y * 8).GetBrightness < 0.5))
+                                 pages.Add(If(inked, images.Length, 0))
+                             End Sub)
     End Function
-
-    Private Class Stopper
-        Implements IDisposable
-        Private ReadOnly watch As Timer
-        Friend Sub New(watch As Timer)
-            Me.watch = watch
-        End Sub
-        Public Sub Dispose() Implements IDisposable.Dispose
-            watch.Stop()
-        End Sub
-    End Class
 
     ''' <summary>
     ''' Answers the next file box with a path and its button as DialogAnswers does, but half a second

@@ -98,22 +98,14 @@ Public Class ResultsJobs
         frm.chkPreview.Checked = True
         ' Each preview is laid out again into a page image; the ink of each line of its header is kept.
         Dim headers As New List(Of String)
-        Dim watch As New Timer With {.Interval = 100}
-        AddHandler watch.Tick, Sub()
-                                   Dim dlg As PrintPreviewDialog = Application.OpenForms.OfType(Of PrintPreviewDialog).FirstOrDefault(Function(x) x.Visible)
-                                   If dlg Is Nothing Then Return
-                                   Dim pc As New Drawing.Printing.PreviewPrintController
-                                   dlg.Document.PrintController = pc
-                                   dlg.Document.Print()
-                                   Dim page As New Bitmap(pc.GetPreviewPageInfo()(0).Image)
-                                   headers.Add(String.Join(",", Enumerable.Range(0, page.Height \ 6).Select(Function(y) Enumerable.Range(0, page.Width).Count(Function(x) page.GetPixel(x, y).GetBrightness < 0.5))))
-                                   dlg.Close()
-                               End Sub
-        watch.Start()
-        frm.cmdPrint.PerformClick()
-        currComp.CompDate = Today
-        frm.cmdPrint.PerformClick()
-        watch.Stop()
+        Using whenPreviewed(Sub(images)
+                                Dim page As New Bitmap(images(0).Image)
+                                headers.Add(String.Join(",", Enumerable.Range(0, page.Height \ 6).Select(Function(y) Enumerable.Range(0, page.Width).Count(Function(x) page.GetPixel(x, y).GetBrightness < 0.5))))
+                            End Sub)
+            frm.cmdPrint.PerformClick()
+            currComp.CompDate = Today
+            frm.cmdPrint.PerformClick()
+        End Using
 
         Assert.Equal(2, headers.Count)
         Assert.Equal(headers(0), headers(1))

@@ -178,4 +178,23 @@ Friend Module TestData
         ticker.Start()
     End Sub
 
+    ''' <summary>
+    ''' Until disposed, each print preview that shows is laid out again into page images, which
+    ''' act gets, and closed.
+    ''' </summary>
+    Friend Function whenPreviewed(act As Action(Of Drawing.Printing.PreviewPageInfo())) As IDisposable
+        Dim watch As New Timer With {.Interval = 100}
+        AddHandler watch.Tick, Sub()
+                                   Dim dlg As PrintPreviewDialog = Application.OpenForms.OfType(Of PrintPreviewDialog).FirstOrDefault(Function(x) x.Visible)
+                                   If dlg Is Nothing Then Return
+                                   Dim pc As New Drawing.Printing.PreviewPrintController
+                                   dlg.Document.PrintController = pc
+                                   dlg.Document.Print()
+                                   act(pc.GetPreviewPageInfo())
+                                   dlg.Close()
+                               End Sub
+        watch.Start()
+        Return watch
+    End Function
+
 End Module
