@@ -61,7 +61,9 @@ Public Class frmProgress
             Case "Invitation", "Reminder" : importProperties(currComp.pastEntrantsFilePath)
             ' The members list where the sending program keeps it (getMembersPath): beside the
             ' competition, else in its family folder of the PCS group, not of VelraRia's group.
-            Case "Members" : importProperties(If(getMembersPath.Exists, getMembersPath.FullName, Path.Combine(pcsPath, If(currComp.IsExhibition, "PhotEx", "PhotoComp"), "Members.xml")))
+            Case "Members"
+                Dim members = getMembersPath()
+                importProperties(If(members.Exists, members.FullName, Path.Combine(pcsPath, If(currComp.IsExhibition, "PhotEx", "PhotoComp"), "Members.xml")))
             Case Else : importProperties(currComp.entrantsFilePath)
         End Select
         currEntrantList = New List(Of clsEntrant)(EntrantList)

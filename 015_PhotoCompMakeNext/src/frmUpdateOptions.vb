@@ -43,7 +43,6 @@ Public Class frmUpdateOptions
 
     Private Sub cmdFont_Click(sender As Object, e As EventArgs) Handles cmdFont.Click
         Dim startFont As Font = New Font(optPrintFontFamily, optPrintFontSize, FontStyle.Regular, GraphicsUnit.Pixel)
-        Dim newFont As Font = Nothing
 
         If selectFont(startFont) Then
             optPrintFontFamily = startFont.FontFamily.Name()

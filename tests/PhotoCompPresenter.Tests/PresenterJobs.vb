@@ -209,7 +209,7 @@ Public Class PresenterJobs
         reopen()
         Using answers As New DialogAnswers("Recover", "OK")
             initialiseRecovery()
-            Assert.Equal({"Recover", "OK"}.Length, answers.Seen.Count)
+            Assert.Equal(2, answers.Seen.Count)
         End Using
         reopen()
         Assert.Equal(18.0!, entry(lost.ID, "PDI", "Open")(-1))
