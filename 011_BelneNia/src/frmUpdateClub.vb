@@ -36,6 +36,7 @@ Public Class frmUpdateClub
             If currClub Is Nothing Then
                 currClub = getClub(txtClubName.Text, txtClubCode.Text, cboCountry.Text)
             Else
+                currClub = Nothing
                 MsgBox("This " & lit & " is already in the list", vbInformation + vbOKOnly, appTitle)
                 Exit Sub
             End If

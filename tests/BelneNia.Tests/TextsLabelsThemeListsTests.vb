@@ -289,6 +289,26 @@ Public Class TextsLabelsThemeListsTests
         Assert.Equal({"Alpha Camera Club", "Gamma, Delta PS"}, clubList.Select(Function(c) c.Name))
     End Sub
 
+    <Fact>
+    Public Sub ANameCorrectedAfterARefusedDuplicateIsAdded()
+        newExhibition()
+        importClubs()
+        CommunityList(0).ClubList.Add(New clsClub(Nothing) With {.Name = "Gamma Camera Club"})
+        Dim frm As New frmUpdateClubData
+        Using showInProgram(frm)
+            whenShown(Of frmUpdateClub)(Sub(add)
+                                            add.txtClubName.Text = "Gamma Camera Club"
+                                            Using New DialogAnswers("OK")
+                                                add.cmdApply.PerformClick()
+                                            End Using
+                                            add.txtClubName.Text = "Beta Lens Club"
+                                            add.cmdApply.PerformClick()
+                                        End Sub)
+            frm.cmdAdd.PerformClick()
+            Assert.Equal({"Beta Lens Club", "Gamma Camera Club"}, frm.lstClubs.Items.Cast(Of String))
+        End Using
+    End Sub
+
     ' ---------------- the rules the jobs rest on ----------------
 
     ''' <summary>
