@@ -241,6 +241,9 @@ Module modFormControl
         ' it closes, which ends the loop. A nested wait runs inside DoEvents and pops its own form
         ' first, so the top is waitForm again when control returns here.
         Do Until formToComplete.Count = 0 OrElse formToComplete.Peek IsNot waitForm
+            ' Under Mono, Application.Exit (after the error report) disposes the forms without
+            ' FormClosed, and the quit it posts is taken by DoEvents, so the program ends here.
+            If waitForm.IsDisposed Then End
             Application.DoEvents()
         Loop
     End Sub

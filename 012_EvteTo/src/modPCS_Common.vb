@@ -532,14 +532,16 @@ Module modPCS_Common
 
 	''' <summary>
 	''' Repeats the prompt until the name passes checkClsMedName or is left blank. name comes back
-	''' trimmed.
+	''' trimmed, and is left as it was when the prompt is cancelled.
 	''' </summary>
 	Friend Function getValidMedClsName(ByRef name As String, deflt As String, Optional med As clsMedium = Nothing) As Boolean
 		Dim cmLit As String = IIf(med Is Nothing, "medium", "class")
+		Dim newName As String
 		Do
-			name = InputBox("Enter a name for the New " & cmLit, appTitle, deflt)
-			If name.Trim = "" Then Return False        'allow user to cancel
-		Loop Until checkClsMedName(name, cmLit, med)
+			newName = InputBox("Enter a name for the New " & cmLit, appTitle, deflt)
+			If newName.Trim = "" Then Return False        'allow user to cancel
+		Loop Until checkClsMedName(newName, cmLit, med)
+		name = newName
 		Return True
 	End Function
 

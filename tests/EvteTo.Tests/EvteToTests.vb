@@ -254,6 +254,21 @@ Public Class EvteToTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' An error in a screen that is waited on ends the program after the report, as one in the
+    ''' first screen does: run in this assembly's own exe (ErrorInAWaitedScreen).
+    ''' </summary>
+    <Fact>
+    Public Sub AnErrorInAWaitedScreenEndsTheProgram()
+        Dim exe As String = New Uri(GetType(EvteToTests).Assembly.CodeBase).LocalPath
+        Using p = Process.Start(New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False})
+            Dim ended As Boolean = p.WaitForExit(30000)
+            If Not ended Then p.Kill()
+            Assert.True(ended, "the program still runs after the error")
+            Assert.Equal(0, p.ExitCode)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TheLicenceScreenRefusesAWrongCodeAndContinuesInEvaluationMode()
         newSandbox()
@@ -273,3 +288,37 @@ Public Class EvteToTests
     End Sub
 
 End Class
+
+''' <summary>
+''' The exe's run: a screen that is waited on throws once as it is closed, and the program's own
+''' error handler reports it (the note box and the unsent mail's box are answered).
+''' </summary>
+Friend Module ErrorInAWaitedScreen
+    Sub Main()
+        newSandbox(1)
+        Dim main As New Form
+        AddHandler main.Load, Sub() showFirstForm(main, New Form)
+        Dim waited As New Form
+        Dim thrown As Boolean = False
+        AddHandler waited.FormClosing, Sub()
+                                           If thrown Then Return
+                                           thrown = True
+                                           Throw New InvalidOperationException("error in a waited screen")
+                                       End Sub
+        Dim close As New Timer With {.Interval = 200}
+        AddHandler close.Tick, Sub()
+                                   close.Stop()
+                                   waited.Close()
+                               End Sub
+        Dim open As New Timer With {.Interval = 200}
+        AddHandler open.Tick, Sub()
+                                  open.Stop()
+                                  close.Start()
+                                  showForm(waited, True)
+                              End Sub
+        open.Start()
+        Using New DialogAnswers("OK", "OK")
+            Application.Run(main)
+        End Using
+    End Sub
+End Module

@@ -169,6 +169,19 @@ Public Class JudgingScreensOptionsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CancellingTheNewClassNameKeepsThePlaceholder()
+        openCompetition(newSandbox())
+        Dim frm As New frmCombineClasses With {.selectedItems = New List(Of clsClass)(currComp.MediumList(0).ClassList)}
+        Using showInProgram(frm)
+            frm.cboMedTo.SelectedIndex = 0
+            Using New DialogAnswers("Cancel")
+                frm.cboClsTo.SelectedIndex = frm.cboClsTo.Items.Count - 1
+            End Using
+            Assert.Equal("[New]", CType(frm.cboClsTo.SelectedItem, clsClass).Name)
+        End Using
+    End Sub
+
     ' ---------------- 3. class awards ----------------
 
     <Fact>
