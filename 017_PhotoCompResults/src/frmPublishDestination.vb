@@ -137,7 +137,8 @@ Public Class frmPublishDestination
             ' Leaves the dialog open so the user can correct the address or wait for a connection.
             If isInvalid(webURL(), "The ftp address", True, False, False, Nothing, Nothing, Nothing, Nothing, False, False, False, False, False, False) OrElse Not waitUntilOnline() Then Exit Sub
 
-            makeFTPFolder(webFTPaddress)
+            _SelectedFTPPath = webFTPaddress()
+            makeFTPFolder(_SelectedFTPPath)
         Else
             ' The caller reads "" as "not chosen" for the unchecked destination.
             _SelectedFTPPath = ""

@@ -283,6 +283,38 @@ Public Class ResultsJobs
     End Sub
 
     ''' <summary>
+    ''' FTP: a folder typed in the box, without browsing the site, is made and gets the web pages.
+    ''' </summary>
+    <Fact>
+    Public Sub WebPagesGoToTheTypedSiteFolder()
+        Dim root As String = judged()
+        Dim site As String = Path.Combine(root, "ftp")
+        Directory.CreateDirectory(Path.Combine(site, "club.example"))
+        Dim pages As String = Directory.CreateDirectory(Path.Combine(root, "gallery")).FullName
+        File.WriteAllText(Path.Combine(pages, "index.htm"), "<html></html>")
+        optFTPServer = host
+        Using ftp As TestServer = TestServer.ftp(site, "club", "secret", host)
+            Dim menu As frmAction = startMenu(currComp.CompFilePath)
+            whenShown(Of frmUpdateFTPsettings)(Sub(settings)
+                                                    settings.txtClubFTPaddress.Text = "club.example"
+                                                    settings.txtClubUID.Text = "club"
+                                                    settings.txtClubPassword.Text = "secret"
+                                                    settings.cmdApply.PerformClick()
+                                                End Sub)
+            menu.cmdFTPsettings.PerformClick()
+            whenShown(Of frmPublishDestination)(Sub(dest)
+                                                     dest.txtFolderPath.Text = Path.Combine(pages, "index.htm")
+                                                     dest.chkWeb.Checked = True
+                                                     dest.txtWebAddress.Text = "club.example/typed"
+                                                     dest.cmdPublish.PerformClick()
+                                                 End Sub)
+            menu.cmdWebPublish.PerformClick()
+
+            Assert.True(File.Exists(Path.Combine(site, "club.example", "typed", "gallery", "index.htm")))
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' The selection rules behind the reports and images: by rank, by score (awards always in),
     ''' top n, and the sequence.
     ''' </summary>
