@@ -275,7 +275,7 @@ Public Class PelraRioTests
         Next
         Dim xml As String = File.ReadAllText(currComp.entrantsFilePath)
         For i As Integer = 0 To 2
-            xml = WebSite.withReviews(xml, {1, 4, 7}(i), reviews(i))
+            xml = withReviews(xml, {1, 4, 7}(i), reviews(i))
         Next
         currComp.save()
         webXml = xml
@@ -340,11 +340,6 @@ Public Class PelraRioTests
             Dim file As String = Path.Combine(Comp, "Site", "Entrants.xml")
             IO.File.WriteAllText(file, withReviews(IO.File.ReadAllText(file), entryID, reviews))
         End Sub
-
-        Friend Shared Function withReviews(xml As String, entryID As Integer, reviews() As String) As String
-            Dim entry As Match = Regex.Match(xml, "<Entry ID=""" & entryID & """[^>]*>")
-            Return xml.Insert(xml.IndexOf("</Entry>", entry.Index), String.Concat(reviews.Select(Function(r) "<Review>" & r & "</Review>")))
-        End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
             web.Dispose()

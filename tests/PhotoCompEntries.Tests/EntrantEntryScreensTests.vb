@@ -476,21 +476,12 @@ Public Class EntrantEntryScreensTests
                                    seenFor += 1
                                    If seenFor < 5 Then Return
                                    watch.Stop()
-                                   Dim ctls As List(Of Control) = allControls(box)
+                                   Dim ctls As List(Of Control) = DialogAnswers.allControls(box)
                                    ctls.First(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle <> ComboBoxStyle.DropDownList)).Text = filePath
                                    ctls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
                                End Sub
         watch.Start()
     End Sub
-
-    Private Function allControls(c As Control) As List(Of Control)
-        Dim l As New List(Of Control)
-        For Each child As Control In c.Controls
-            l.Add(child)
-            l.AddRange(allControls(child))
-        Next
-        Return l
-    End Function
 
     ''' <summary>The frame of an entry: the frameNo'th of the first class of the medium tab.</summary>
     Private Function frameOf(frm As frmEntry, medium As Integer, frameNo As Integer) As Control

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Text.RegularExpressions
 Imports Xunit
 Imports PhotoCompEntries
 
@@ -544,7 +543,7 @@ Public Class JudgingScreensOptionsTests
         currComp.ReviewerList.Add(New clsReviewer(currComp) With {.FirstName = "Sam", .LastName = "Second", .Email = "sam@club.example"})
         Dim xml As String = File.ReadAllText(currComp.entrantsFilePath)
         For i As Integer = 0 To 2
-            xml = WebSite.withReviews(xml, {1, 4, 7}(i), reviews(i))
+            xml = withReviews(xml, {1, 4, 7}(i), reviews(i))
         Next
         EntrantList.Clear()
         Assert.True(importFromXMLstring(xml, False))
@@ -621,11 +620,6 @@ Public Class JudgingScreensOptionsTests
             Dim file As String = Path.Combine(Comp, "Site", "Entrants.xml")
             IO.File.WriteAllText(file, withReviews(IO.File.ReadAllText(file), entryID, reviews))
         End Sub
-
-        Friend Shared Function withReviews(xml As String, entryID As Integer, reviews() As String) As String
-            Dim entry As Match = Regex.Match(xml, "<Entry ID=""" & entryID & """[^>]*>")
-            Return xml.Insert(xml.IndexOf("</Entry>", entry.Index), String.Concat(reviews.Select(Function(r) "<Review>" & r & "</Review>")))
-        End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
             web.Dispose()

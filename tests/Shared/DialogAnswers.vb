@@ -39,7 +39,7 @@ Friend Class DialogAnswers
         Next
     End Sub
 
-    Private Function allControls(c As Control) As List(Of Control)
+    Friend Shared Function allControls(c As Control) As List(Of Control)
         Dim l As New List(Of Control)
         For Each child As Control In c.Controls
             l.Add(child)

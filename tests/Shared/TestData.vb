@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Reflection
+Imports System.Text.RegularExpressions
 Imports Microsoft.VisualBasic.ApplicationServices
 
 ''' <summary>
@@ -109,6 +110,12 @@ Friend Module TestData
         showForm(frm)
         Application.DoEvents()
         Return New ProgramWindow
+    End Function
+
+    ''' <summary>Reviews added to an entry of a site's Entrants.xml, as the reviewers' work leaves it.</summary>
+    Friend Function withReviews(xml As String, entryID As Integer, reviews() As String) As String
+        Dim entry As Match = Regex.Match(xml, "<Entry ID=""" & entryID & """[^>]*>")
+        Return xml.Insert(xml.IndexOf("</Entry>", entry.Index), String.Concat(reviews.Select(Function(r) "<Review>" & r & "</Review>")))
     End Function
 
     Private Class ProgramWindow
