@@ -80,7 +80,7 @@ Public Class clsSectionBase
             If children Then
                 'copy objects from obj to ComponentList
                 For Each Component_ As clsComponentBase In .ComponentList
-                    ComponentList.Add(Component_.clone(obj, children))
+                    ComponentList.Add(Component_.clone(Me, children))
                 Next
             End If
         End With
