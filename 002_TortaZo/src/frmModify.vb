@@ -11,8 +11,9 @@ Public Class frmModify
     End Sub
 
     Private Sub dgvElements_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvComponent.CellContentClick
-        If e.RowIndex > 0 Then
-            cmdRemove.Visible = False
+        If e.RowIndex >= 0 Then
+            dgvComponent.Rows(e.RowIndex).Selected = True
+            cmdRemove.Visible = True
         End If
     End Sub
 
@@ -24,7 +25,7 @@ Public Class frmModify
             newName = InputBox("Enter the program name", "PhotoComp Launcher", "")
             If newName = "" Then
                 Exit Sub
-            ElseIf currSection.ComponentList.Find(Function(c) c.Name = newName) IsNot Nothing Then
+            ElseIf currSection.ComponentList.Find(Function(c) c.Name = newName.Replace(".exe", "")) IsNot Nothing Then
                 Continue While
             Else
                 With dgvComponent
@@ -57,12 +58,16 @@ Public Class frmModify
                 dgvComponent.Height -= row.Height()
                 Height -= row.Height
                 cmdRemove.Visible = False
+                ' One row at most is selected, and the rows may not be walked on once one is gone.
+                Exit For
             End If
         Next
 
     End Sub
 
     Private Sub cmdFinish_Click(sender As Object, e As EventArgs) Handles cmdFinish.Click
+        ' The components whose rows were removed leave the section.
+        currSection.ComponentList.RemoveAll(Function(c) Not dgvComponent.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Tag Is c))
         For Each row As DataGridViewRow In dgvComponent.Rows
             gatherDgvComponentRow(row)
         Next
@@ -111,7 +116,7 @@ Public Class frmModify
             .IconColour = row.Cells(colIconColour.Index).Value
             .directory = row.Cells(colDirectory.Index).Value
             .ProgramName = row.Cells(colProgramName.Index).Value
-            .Notes = row.Cells(colNotes.Index).Value.Replace(vbCrLf, "|")
+            .Notes = Convert.ToString(row.Cells(colNotes.Index).Value).Replace(vbCrLf, "|")
         End With
     End Sub
 

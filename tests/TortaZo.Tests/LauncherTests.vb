@@ -105,6 +105,39 @@ Public Class LauncherTests
         frm.Close()
     End Sub
 
+    ''' <summary>
+    ''' In the editor a clicked row can be removed, and Finish saves the section without it, also
+    ''' when the notes of another row were cleared.
+    ''' </summary>
+    <Fact>
+    Public Sub RemovedProgramIsGoneAfterFinishAndAClearedNoteSaves()
+        newHome()
+        Dim sect As New clsSection(Nothing) With {.Name = "PhotoComp", .Seq = 1, .Directory = "PhotoComp"}
+        For Each name In {"EvteTo", "PhotoCompPresenter"}
+            sect.ComponentList.Add(New clsComponent(sect) With {.Name = name, .Seq = sect.ComponentList.Count + 1, .IconColour = "Grey", .Directory = "", .ProgramName = name & ".exe", .Notes = "old"})
+        Next
+        exportProperties(New List(Of clsSection)({sect}), appDataFolder("PCS_Utility\Launcher.xml"), False, False, False)
+        SectionList.Clear()
+        Dim frm = showLauncher()
+        whenOpen(Of frmModify)(
+            Sub(editor)
+                Dim dgv = editor.dgvComponent
+                GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dgv, {New DataGridViewCellEventArgs(0, 0)})
+                editor.cmdRemove.PerformClick()
+                dgv.Rows(0).Cells(editor.colNotes.Index).Value = DBNull.Value
+                editor.cmdFinish.PerformClick()
+            End Sub)
+        Dim ico As Control = frm.tcPages.TabPages(0).Controls("icoEvteTo")
+        raise(ico, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0))
+        raise(ico, "OnClick", EventArgs.Empty)
+
+        SectionList.Clear()
+        importProperties(appDataFolder("PCS_Utility\Launcher.xml"))
+        Dim left = SectionList.Single().ComponentList.Single()
+        Assert.Equal({"PhotoCompPresenter", ""}, {left.Name, left.Notes})
+        frm.Close()
+    End Sub
+
     <Fact>
     Public Sub LeftClickStartsTheProgramFromTheMachinesProgramFolder()
         Dim programs As String = Path.Combine(newHome(), "programs")
