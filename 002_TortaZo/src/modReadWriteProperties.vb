@@ -64,7 +64,7 @@ Module modReadWriteProperties
                 ' compares against Nothing.
                 Select Case If(xmlSection.Count > 0, xmlSection.Peek, Nothing)
                     Case "Section"
-                        newSection.setXMLTag(tag, value, parms, debug)
+                        CType(xmlParent.Peek, clsSection).setXMLTag(tag, value, parms, debug)
                     Case "Component"
                         newComponent.setXMLTag(tag, value, parms, debug)
                     Case Else
@@ -89,8 +89,8 @@ err_Handler:
         Select Case tag
             Case "Section"
                 xmlSection.Pop()
-                xmlParent.Pop()
-                newSection.endXMLsection(newSection, xmlParent.Peek)
+                Dim closedSection As clsSection = CType(xmlParent.Pop(), clsSection)
+                closedSection.endXMLsection(closedSection, xmlParent.Peek)
             Case "Component"
                 xmlSection.Pop()
                 xmlParent.Pop()
