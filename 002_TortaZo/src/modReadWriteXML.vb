@@ -76,6 +76,9 @@ Module modReadWriteXML
         ' The Nothing at the bottom gives top-level sections a parent of Nothing and keeps Peek
         ' valid after the last object is popped.
         xmlParent.Push(Nothing)
+        elemName = ""
+        elemValue = ""
+        elemAttr.Clear()
 
         ' Drops the text through the first ">", which removes the declaration only when it comes
         ' first.
@@ -250,7 +253,7 @@ Module modReadWriteXML
             End With
         Loop
 
-        FileIO.FileSystem.CopyDirectory(cdPath, backupFld.SelectedPath)
+        FileIO.FileSystem.CopyDirectory(FileIO.FileSystem.GetParentPath(cdPath), backupFld.SelectedPath)
         ' For example, cdPath D:\data\props.xml with folder C:\Backup gives C:\Backup\props.xml.
         Return IO.Path.Combine(backupFld.SelectedPath, FileIO.FileSystem.GetName(cdPath))
 
