@@ -25,6 +25,7 @@ Public Class frmPCS_Relocator
         If dlgResult <> DialogResult.Cancel Then
             lblPCSS.Text = BrowseDialog.FileName
             ToolTip.SetToolTip(lblPCSS, lblPCSS.Text)
+            txtMissingFiles.Text = ""
 
             pcssText = FileIO.FileSystem.ReadAllText(lblPCSS.Text)
             ' Option Compare Text makes this match "true" in any case.
@@ -195,7 +196,8 @@ Public Class frmPCS_Relocator
     ''' settingsPath is empty and the file goes to the current directory.
     ''' </summary>
     Private Sub replaceRecentComps()
-        Dim ret As String = "<?xml version=""1.0"" encoding=""ISO-8859-1""?>"
+        Dim ret As String = "<?xml version=""1.0"" encoding=""UTF-8""?>"
+        ' The values are copied as the competition file holds them, already escaped for XML.
         ret &= "<RecentComp Name=""" & IO.Path.GetFileNameWithoutExtension(getElem(pcssText, "CompFilePath")) & """><CompDate>" & getElem(pcssText, "CompDate") & "</CompDate>"
         ' The month abbreviation follows the current culture.
         ret &= "<LastUsedDate>" & Format(Now(), "d-MMM-yyyy H:mm") & "</LastUsedDate>"
@@ -213,7 +215,7 @@ Public Class frmPCS_Relocator
         Dim FolderBrowser As New Ookii.Dialogs.VistaFolderBrowserDialog
         FolderBrowser.UseDescriptionForTitle = True
         FolderBrowser.Description = Description
-        FolderBrowser.ShowNewFolderButton = True
+        FolderBrowser.ShowNewFolderButton = NewFolderButton
         If RootFolder <> "" Then
             FolderBrowser.SelectedPath = RootFolder
         End If
