@@ -196,6 +196,7 @@ Public Class CMimage
             While (bgwPreload.IsBusy) : Application.DoEvents() : End While
             If preloadedBmap IsNot Nothing Then
                 bmapLoad = preloadedBmap.Clone
+                preloadedBmap.Dispose()
             End If
             ' The preload is used only once. Showing the same file again reloads it from disk.
             preloadImage = ""
@@ -275,6 +276,18 @@ Public Class CMimage
         ' The image is always centred. CropImage relies on this when it subtracts the centring
         ' offset.
         MyBase.SizeMode = PictureBoxSizeMode.CenterImage
+
+        ' Rotation runs before fitting, so the fit is worked out on the displayed width and
+        ' height. A 3000x4000 photo tagged 6 is turned to landscape and then fitted.
+        Select Case orient 'auto-rotate jpeg based on exif data
+            Case 3
+                imgbmap.RotateFlip(RotateFlipType.RotateNoneFlipXY)   '180
+            Case 6
+                imgbmap.RotateFlip(RotateFlipType.Rotate90FlipNone)   '90
+            Case 8
+                imgbmap.RotateFlip(RotateFlipType.Rotate270FlipNone)  '270
+        End Select
+
         'resize the bmap to fit the picturebox size
         Dim tooBig As Boolean = imgbmap.Width > Me.Width Or imgbmap.Height > Me.Height
         Dim tooSmall As Boolean = imgbmap.Width < Me.Width And imgbmap.Height < Me.Height
@@ -286,17 +299,6 @@ Public Class CMimage
             bmapLoad = New Bitmap(imgbmap)
         End If
         imgbmap.Dispose()
-
-        ' Rotation runs after fitting, so the fit is worked out on the stored width and height. A
-        ' 3000x4000 photo tagged 6 is fitted as portrait and then turned to landscape.
-        Select Case orient 'auto-rotate jpeg based on exif data
-            Case 3
-                bmapLoad.RotateFlip(RotateFlipType.RotateNoneFlipXY)   '180
-            Case 6
-                bmapLoad.RotateFlip(RotateFlipType.Rotate90FlipNone)   '90
-            Case 8
-                bmapLoad.RotateFlip(RotateFlipType.Rotate270FlipNone)  '270
-        End Select
 
         Return bmapLoad
     End Function
@@ -334,7 +336,9 @@ Public Class CMimage
         Dim bfile As Bitmap
         ' An unreadable file gives 0 instead of throwing.
         Try : bfile = New Bitmap(imagefile) : Catch ex As Exception : Return 0 : End Try
-        Return aspectRatio(bfile)
+        Dim ratio As Single = aspectRatio(bfile)
+        bfile.Dispose()
+        Return ratio
     End Function
 
     Friend Function aspectRatio(ByVal bitmap As Bitmap) As Single
@@ -358,6 +362,7 @@ Public Class CMimage
         inCrop = True
         cropMarquee = Nothing
         cropMouseStart = e.Location
+        RemoveHandler Me.Paint, AddressOf Image_Paint
         AddHandler Me.Paint, AddressOf Image_Paint
         ' The pen is thin while dragging and goes back to width 2 on release.
         marqueePen.Width = 1
@@ -449,6 +454,7 @@ Public Class CMimage
             ' With CropFill the crop is always fitted to the control, whatever ResizeIfLarger and
             ' ResizeIfSmaller say.
             Image = resizeBmap(bmapLoad, Me.Size)
+            bmapLoad.Dispose()
         Else
             Image = bmapLoad
         End If
