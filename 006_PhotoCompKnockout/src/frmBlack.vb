@@ -21,7 +21,7 @@ Public Class frmBlack
     End Sub
 
     Private Sub frmBlack_Click(sender As Object, e As EventArgs) Handles Me.Click
-        Me.Close()
+        If _clickToClose Then Me.Close()
     End Sub
 
     ''' <summary>
