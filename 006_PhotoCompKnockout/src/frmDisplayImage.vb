@@ -7,7 +7,7 @@ Public Class frmDisplayImage
         pnlImg1.Top = 0
         pnlImg2.Top = 0
         pnlImg1.Width = (Me.ClientRectangle.Width / 2) - 5
-        pnlImg1.Height = Me.ClientRectangle.Width - (pnlImg1.Width / currComp.ProjectorResolutionX * currComp.ProjectorResolutionY)
+        pnlImg1.Height = pnlImg1.Width / currComp.ProjectorResolutionX * currComp.ProjectorResolutionY
 
         'just in case the window height is too small
         If pnlImg1.Height > Me.ClientRectangle.Height Then

@@ -58,6 +58,18 @@ Public Class KnockoutTests
         End Using
     End Sub
 
+    ''' <summary>The two image panels keep the projector's shape (1280x1024).</summary>
+    <Fact>
+    Public Sub TheImagePanelsHaveTheProjectorsShape()
+        Using openControl()
+            control.cboClass.SelectedIndex = 0
+            control.cmdStart.PerformClick()
+            Dim display = openForm(Of frmDisplayImage)()
+            Assert.InRange(display.pnlImg1.Height, display.pnlImg1.Width * 1024 \ 1280 - 1, display.pnlImg1.Width * 1024 \ 1280 + 1)
+            display.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub AClassWithOneEntryHasNoKnockout()
         Using openControl()
