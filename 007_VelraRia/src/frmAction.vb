@@ -89,7 +89,8 @@ Public Class frmAction
                 Dim batchMutex As New Mutex(True, System.IO.Path.GetFileName(dgv.Rows(e.RowIndex).Tag), cAns)
                 If cAns Then
                     Try
-                        If MsgBox("Are you sure you want to delete this batch?", MsgBoxStyle.YesNo, appTitle) = MsgBoxResult.Yes AndAlso FileIO.FileSystem.FileExists(dgv.Rows(e.RowIndex).Tag) Then
+                        If MsgBox("Are you sure you want to delete this batch?", MsgBoxStyle.YesNo, appTitle) <> MsgBoxResult.Yes Then Exit Sub
+                        If FileIO.FileSystem.FileExists(dgv.Rows(e.RowIndex).Tag) Then
                             FileIO.FileSystem.DeleteFile(dgv.Rows(e.RowIndex).Tag, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
                         End If
                     Finally
@@ -99,12 +100,13 @@ Public Class frmAction
                     End Try
                 Else
                     MsgBox("The batch is currently being processed", MsgBoxStyle.OkOnly, appTitle)
+                    Exit Sub
                 End If
             Else
                 Exit Sub
             End If
-            ' Both the send and the delete branch reach this point, so the clicked row is removed
-            ' either way.
+            ' The send branch and a confirmed delete reach this point, so the clicked row is removed
+            ' in those cases.
             With dgvBatches
                 .Rows.RemoveAt(e.RowIndex)
                 If .Rows.Count = 0 Then
