@@ -28,7 +28,7 @@ Module modEmailTextElements
     Friend Function getEmailText(ByVal ref As String, ParamArray params() As String) As String
         Dim ndx As Integer = 1
         If Not optEmailUseEnglish AndAlso currEntrant IsNot Nothing Then ndx = getNdx(currEntrant.Language)
-        Return getTextbyLang(ref, getNdx(ndx), params)
+        Return getTextbyLang(ref, ndx, params)
     End Function
 
     Friend Function getTextFor(ByVal ref As String, lang As String, ParamArray params() As String) As String
@@ -57,12 +57,12 @@ Module modEmailTextElements
     End Function
 
     ''' <summary>
-    ''' Returns 1, the English column, when there is no current entrant or its Language isn't in lc.
+    ''' Returns 1, the English column, when lang is Nothing or isn't in lc.
     ''' </summary>
     Private Function getNdx(lang As String) As Integer
-        If currEntrant Is Nothing Then Return 1
+        If lang Is Nothing Then Return 1
         For i As Integer = 0 To lc.Length - 1
-            If lc(i) = currEntrant.Language Then Return i + 1
+            If lc(i) = lang Then Return i + 1
         Next
         Return 1
     End Function
