@@ -203,7 +203,7 @@ Public Class HTMLEditor
             ' The unpreviewed markup is kept in txtHTML before the preview overwrites the body,
             ' and Edit restores it from there.
             If isWYSIWYG() Then txtHTML.Text = wbHTMLEditor.Document.Body.InnerHtml
-            Dim text As String = wbHTMLEditor.Document.Body.InnerHtml
+            Dim text As String = txtHTML.Text
             ' Design mode is off during the preview so sample values cannot be edited into the
             ' template.
             htmlDoc.designMode = "Off"
@@ -213,7 +213,7 @@ Public Class HTMLEditor
             If isWYSIWYG() Then
                 showInEditor(txtHTML.Text)
             Else
-                showRawHTML()
+                enableEditor(False)
             End If
             htmlDoc.designMode = "On"
             enableView(True)
@@ -239,8 +239,9 @@ Public Class HTMLEditor
         ' "%Name" is looked up as "Name". getPlaceholderHelp must be set before a right-click.
         If ph.StartsWith("%") Then
             If e.Button = Windows.Forms.MouseButtons.Right Then
-                ' Only the latest help form is kept here, and that is the one closed when the
-                ' control is disposed.
+                ' An earlier help form is closed first, so the one kept here is the only one open,
+                ' and it is closed when the control is disposed.
+                If Not phHelpForm Is Nothing AndAlso Not phHelpForm.IsDisposed Then phHelpForm.Close()
                 phHelpForm = New frmPHhelp
                 Dim helpText As String = _getPlaceholderHelp(ph.Substring(1))
                 If helpText <> "" Then
@@ -251,8 +252,9 @@ Public Class HTMLEditor
                         .Show()
                     End With
                 End If
-            ElseIf htmlDoc Is Nothing Then
-                ' Without a browser engine the placeholder goes into the HTML text at the caret.
+            ElseIf htmlDoc Is Nothing OrElse Not isWYSIWYG() Then
+                ' Without a browser engine, or in HTML text mode, the placeholder goes into the HTML
+                ' text at the caret.
                 txtHTML.SelectedText = ph
             Else
                 Dim rng As mshtml.IHTMLTxtRange = htmlDoc.selection.createRange()
@@ -358,7 +360,7 @@ Public Class HTMLEditor
 
     Private Sub KeyPressed(ByVal sender As Object, ByVal e As HtmlElementEventArgs)
         If e.CtrlKeyPressed Then
-            If e.KeyPressedCode = 118 Then
+            If e.KeyPressedCode = 86 Then
                 pasteIt()
                 ' Cancels the browser's own handling of the key so the paste happens once, through
                 ' pasteIt.
@@ -414,7 +416,9 @@ Public Class HTMLEditor
         extractHtml = System.Text.RegularExpressions.Regex.Replace(extractHtml, "<([^>]*)(?:class|lang|style|size|face|[ovwxp]:\w+)=(?:'[^']*'|""[^""]*""|[^\s>]+)([^>]*)>", "<$1$2>", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
         extractHtml = extractHtml.Replace("xmlns:o=""urn:schemas-microsoft-com:office:office""", "")
         extractHtml = extractHtml.Replace(" Class=MsoNormal style=""MARGIN: 0cm""", "")
-        extractHtml = extractHtml.Replace(" & vbcrlf", "")
+        ' A line break in clipboard HTML stands where the source wrapped a line at a space, so it
+        ' becomes a space rather than joining the two words.
+        extractHtml = extractHtml.Replace(vbCrLf, " ")
     End Function
 
     Private Class clsTag
