@@ -14,7 +14,7 @@ Public Class frmPHhelp
         lblText.BackColor = BackColor
         Me.Focus()
     End Sub
-    Private Sub lblText_Mouseup(sender As Object, e As EventArgs) Handles Me.MouseUp
+    Private Sub lblText_Mouseup(sender As Object, e As EventArgs) Handles Me.MouseUp, lblText.MouseUp
         Me.Close()
     End Sub
 End Class
