@@ -20,6 +20,7 @@ Public Class frmCreateReviewEX
             Next
 
             If cboMedium.Items.Count > 0 Then cboMedium.SelectedIndex = 0
+            RemoveHandler cboClass.SelectedIndexChanged, AddressOf cboClass_SelectedIndexChanged
             AddHandler cboClass.SelectedIndexChanged, AddressOf cboClass_SelectedIndexChanged
             ' PSA competitions always open with titles hidden, whatever ReviewTitles holds.
             chkReviewTitles.Checked = IIf(.IsPSA, False, .ReviewTitles)
@@ -35,7 +36,7 @@ Public Class frmCreateReviewEX
             MsgBox("You must first finalise entries with PhotExManager", MsgBoxStyle.OkOnly, appTitle)
             Exit Sub
         End If
-        currClass = currMedium.ClassList(0)
+        currClass = CType(cboClass.SelectedItem, clsClass)
         setClassJudges()
         resizeToList(Me, baseHeight)
     End Sub
@@ -59,6 +60,7 @@ Public Class frmCreateReviewEX
         If judgesChanged AndAlso MsgBox("Do you want to save your changes to " & currClass.className, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then applyClass()
         currClass = cboClass.SelectedItem
         setClassJudges()
+        judgesChanged = False
         ' A ReviewMaxScore of zero means unset, so the default optJudgeMaxScore is shown.
         txtMaxScore.Text = IIf(currClass.ReviewMaxScore = 0, optJudgeMaxScore, currClass.ReviewMaxScore)
     End Sub
@@ -77,7 +79,7 @@ Public Class frmCreateReviewEX
         dgvJudges.Rows.Clear()
         For n As Integer = 0 To currComp.JudgeList.Count - 1
             Dim judge As clsJudge = currComp.JudgeList(n)
-            Dim row As Integer = dgvJudges.Rows.Add(New Object() {judge.FirstName, judge.LastName, judge.Email, classJudges.Contains(CStr(n + 1))})
+            Dim row As Integer = dgvJudges.Rows.Add(New Object() {judge.FirstName, judge.LastName, judge.Email, classJudges.Contains(judge.ID)})
             If classJudges.Contains(judge.ID) Then judgeCount += 1
             ' The Tag holds the clsJudge, so later steps read the object rather than the cell
             ' text.
@@ -88,7 +90,10 @@ Public Class frmCreateReviewEX
     End Sub
 
     Private Sub cmdFinish_Click(sender As Object, e As EventArgs) Handles cmdFinish.Click
-        If judgesChanged AndAlso MsgBox("Do you want to save your changes to " & currClass.className, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then applyClass()
+        If judgesChanged AndAlso MsgBox("Do you want to save your changes to " & currClass.className, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            applyClass()
+            If judgesChanged Then Exit Sub
+        End If
         ' missingClassJudges adds every class, across all media, that has no judges.
         If MsgBox("Do you want to upload data to the web now?" & vbCr & "(This will overwrite the entrant data on the web with the data from this machine)" & missingClassJudges(), MsgBoxStyle.YesNo, appTitle) = MsgBoxResult.Yes Then
             applyComp()
@@ -104,9 +109,15 @@ Public Class frmCreateReviewEX
             isInvalid(txtMaxScore.Text, "The maximum score", True, False, False, 1, 99)
             If hasError Then Exit Sub
             lblJudgeCount.Visible = False
+            Dim oldJudges As String = currClass.Judges
+            Dim oldClassJudges As List(Of clsJudge) = currClass.classJudges.Cast(Of clsJudge)().ToList()
             getClassjudges()
             With currClass
                 If .classJudges.Count = 0 Then
+                    .Judges = oldJudges
+                    For Each oldJudge As clsJudge In oldClassJudges
+                        .classJudges.Add(oldJudge)
+                    Next
                     MsgBox("You must have at least one judge", MsgBoxStyle.OkOnly, appTitle)
                     Exit Sub
                 End If
@@ -169,9 +180,12 @@ Public Class frmCreateReviewEX
         ' Starting with "|" keeps each ID pipe-wrapped, for example "|2|5|".
         currClass.Judges = "|"
         currClass.classJudges.Clear()
-        ' Judges without an ID get the next number after the row count. With 4 rows, the first new
-        ' ID is 5.
+        ' Judges without an ID get the next number after the row count or the highest existing ID,
+        ' whichever is larger. With 4 rows and no higher ID, the first new ID is 5.
         Dim newJudgeId As Integer = dgvJudges.Rows.Count + 1
+        For Each listJudge As clsJudge In currComp.JudgeList
+            If IsNumeric(listJudge.ID) AndAlso CInt(listJudge.ID) >= newJudgeId Then newJudgeId = CInt(listJudge.ID) + 1
+        Next
         For Each row As DataGridViewRow In dgvJudges.Rows
             Dim judge As clsJudge = CType(row.Tag, clsJudge)
             If row.Cells("colInclude").Value = True Then
@@ -219,9 +233,8 @@ Public Class frmCreateReviewEX
         If selectedRow > -1 Then
             Dim updateJudge As New frmUpdateJudge
             With updateJudge
-                ' selectedRow indexes both JudgeList and the grid rows, so the two must stay in
-                ' the same order.
-                .judge = currComp.JudgeList(selectedRow)
+                ' selectedRow indexes the grid rows, whose Tag holds the judge.
+                .judge = CType(dgvJudges.Rows(selectedRow).Tag, clsJudge)
                 If showForm(updateJudge, True) = DialogResult.Cancel Then Exit Sub
                 dgvJudges.Rows(selectedRow).Cells(0).Value = .judge.FirstName
                 dgvJudges.Rows(selectedRow).Cells(1).Value = .judge.LastName

@@ -238,6 +238,34 @@ Public Class PelraRioTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Class judges are kept by judge ID, not list position: with judge 3 first in the list, the
+    ''' class's judge 3 is the one ticked, and a ticked judge without an ID (as older files hold)
+    ''' gets an unused one.
+    ''' </summary>
+    <Fact>
+    Public Sub ClassJudgesFollowTheirIds()
+        openExhibition()
+        For Each j In {"3|Bob|Brook", "|Dan|Dale"}
+            Dim n = j.Split("|"c)
+            currComp.JudgeList.Add(New clsJudge(currComp) With {.ID = n(0), .FirstName = n(1), .LastName = n(2), .Email = n(1).ToLower & "@club.example"})
+        Next
+        Dim open As clsClass = currComp.MediumList(0).ClassList(0)
+        open.Judges = "|3|"
+        open.ReviewMaxScore = 10
+        Dim frm As New frmCreateReviewEX
+        Using showInProgram(frm)
+            Assert.Equal({True, False}, frm.dgvJudges.Rows.Cast(Of DataGridViewRow).Select(Function(r) CBool(r.Cells("colInclude").Value)))
+            frm.dgvJudges.Rows(1).Cells("colInclude").Value = True
+            GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm.dgvJudges, {New DataGridViewCellEventArgs(frm.colInclude.Index, 1)})
+            ' Save Open's changes, sequence by round, no upload.
+            Using New DialogAnswers("Yes", "No", "No")
+                frm.cmdFinish.PerformClick()
+            End Using
+        End Using
+        Assert.Equal("|3|4|", open.Judges)
+    End Sub
+
     ' ---------------- helpers ----------------
 
     ''' <summary>The test exhibition, open as the program opens it; returns the sandbox folder.</summary>
