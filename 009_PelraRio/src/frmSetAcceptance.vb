@@ -35,9 +35,14 @@ Public Class frmSetAcceptance
     Private Sub cmdFind_Click(sender As Object, e As EventArgs) Handles cmdFind.Click
         Dim nEntries As Integer
         ' Pairs with the growth at the end so that repeated Finds do not keep enlarging the form.
-        If pnlThreshold.Visible Then Me.Height = Me.Height - pnlThreshold.Height
+        If pnlThreshold.Visible Then
+            Me.Height = Me.Height - pnlThreshold.Height
+            pnlThreshold.Visible = False
+        End If
         chkBandWithMax.Visible = False
         chkAnyWithMax.Visible = False
+        chkBandWithMax.Checked = False
+        chkAnyWithMax.Checked = False
         lblToTarget.Visible = False
         If cboTargetType.Text = cLitTotal Then
             If isInvalid(txtTarget.Text, "The target", True, False, False, 1, eList.Count, Nothing, Nothing, False, False, False, False, False, False) Then Exit Sub

@@ -266,6 +266,37 @@ Public Class PelraRioTests
         Assert.Equal("|3|4|", open.Judges)
     End Sub
 
+    ''' <summary>
+    ''' An include-with-max box ticked after one Find is cleared by the next Find, so an exact
+    ''' threshold accepts only the entries at or above it.
+    ''' </summary>
+    <Fact>
+    Public Sub AnotherFindClearsTheIncludeWithMaxBox()
+        openExhibition()
+        Dim open As clsClass = currComp.MediumList(0).ClassList(0)
+        Dim entries = {1, 4, 7}.Select(Function(id) open.compEntries.Find(Function(e) e.ID = id)).ToArray()
+        entries(0)(-1) = 17
+        entries(1)(-1) = 13
+        entries(2)(-1) = 13
+        entries(2).judgeScores.Add(optJudgeMaxScore)
+        currMedium = currComp.MediumList(0)
+        currClass = open
+        currRound = -1
+        whenShown(Of frmSetAcceptance)(Sub(a)
+                                           a.txtTarget.Text = "2"
+                                           a.cboTargetType.SelectedIndex = 1
+                                           a.cmdFind.PerformClick()
+                                           a.chkAnyWithMax.Checked = True
+                                           a.txtTarget.Text = "1"
+                                           a.cmdFind.PerformClick()
+                                           Using New DialogAnswers("OK")
+                                               a.cmdAccept.PerformClick()
+                                           End Using
+                                       End Sub)
+        Assert.Equal(DialogResult.OK, New frmSetAcceptance().ShowDialog())
+        Assert.Equal({True, False, False}, entries.Select(Function(e) e.IsAccepted))
+    End Sub
+
     ' ---------------- helpers ----------------
 
     ''' <summary>The test exhibition, open as the program opens it; returns the sandbox folder.</summary>
