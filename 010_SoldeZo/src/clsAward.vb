@@ -32,7 +32,7 @@ Partial Public Class clsAward : Inherits clsAwardBase : Implements IComparable(O
         If iw > -1 Then
             ' The marker is stored as "%Judge" so that the case-sensitive String.Replace calls
             ' below find it.
-            MyBase.Name = MyBase.Name.Replace("%judge", "%Judge")
+            MyBase.Name = Strings.Replace(MyBase.Name, "%judge", "%Judge", 1, -1, CompareMethod.Text)
             Dim findPat = "%Judge"
             Dim judgeNo As Integer = 0
             ' The digits after the 6-character marker form judgeNo, so "%Judge12" gives 12. With
@@ -121,7 +121,7 @@ Partial Public Class clsAward : Inherits clsAwardBase : Implements IComparable(O
 
     Function CompareTo(other As clsAward) As Integer Implements IComparable(Of clsAward).CompareTo
         For Each key In sortKeys
-            If SortKey(key) <> other.SortKey(key) Then Return IIf(other.SortKey(key) > SortKey(key), -1, 1) * Math.Sign(key)
+            If SortKey(Math.Abs(key)) <> other.SortKey(Math.Abs(key)) Then Return IIf(other.SortKey(Math.Abs(key)) > SortKey(Math.Abs(key)), -1, 1) * Math.Sign(key)
         Next
         Return 0
     End Function
