@@ -10,10 +10,11 @@ Public Class clsLabelElement : Inherits clsLabelElementBase : Implements ICompar
     ReadOnly Property font As Font
         Get
             Dim baseF As Font = modPrintingSupport.baseFont
-            Dim f As New Font(FontFamily, 12)
-            If f.Name <> FontFamily Then
-                FontFamily = "Times New Roman"
-            End If
+            Using f As New Font(FontFamily, 12)
+                If FontFamily <> "" AndAlso f.Name <> FontFamily Then
+                    FontFamily = "Times New Roman"
+                End If
+            End Using
             Dim fontfam As FontFamily = If(FontFamily = "", baseF.FontFamily, New FontFamily(FontFamily))
             Dim size As Integer = IIf(FontSize = 0, baseF.Size, FontSize)
             Return New Font(fontfam, size, FontStyle, GraphicsUnit.Point)
@@ -28,7 +29,7 @@ Public Class clsLabelElement : Inherits clsLabelElementBase : Implements ICompar
         Dim lines() As String = Nothing
 
         If _Text.Contains(vbCrLf) Then
-            lines = _Text.Split(vbCr)
+            lines = _Text.Split(New String() {vbCrLf}, StringSplitOptions.None)
         ElseIf _Text.Contains("|") Then
             lines = _Text.Split("|")
         End If
@@ -54,7 +55,9 @@ Public Class clsLabelElement : Inherits clsLabelElementBase : Implements ICompar
         Dim w As Integer = IIf(IsCentered, printAreaWidth, printAreaWidth - Left)
         While ppea.Graphics.MeasureString(lineText, f).Width > w And fz >= 6
             fz -= 1
-            f = New Font(f.FontFamily, fz, FontStyle, GraphicsUnit.Point)
+            Dim shrunk As New Font(f.FontFamily, fz, FontStyle, GraphicsUnit.Point)
+            f.Dispose()
+            f = shrunk
         End While
         Dim sf As New StringFormat
         If IsCentered Then
@@ -67,7 +70,7 @@ Public Class clsLabelElement : Inherits clsLabelElementBase : Implements ICompar
             ' pad characters are available.
             If AlignMax > 0 And AlignMax > lineText.Length Then
                 Dim padding As String = "9999999999"
-                x += ppea.Graphics.MeasureString(padding.Substring(0, AlignMax - lineText.Length), f).Width
+                x += ppea.Graphics.MeasureString(padding.Substring(0, Math.Min(AlignMax - lineText.Length, padding.Length)), f).Width
             End If
         End If
 
@@ -75,6 +78,7 @@ Public Class clsLabelElement : Inherits clsLabelElementBase : Implements ICompar
 
         ' The spacing uses the shrunk font, so smaller lines also sit closer together.
         yPos += f.GetHeight(ppea.Graphics) * 1.2       ' line spacing
+        f.Dispose()
     End Sub
     Sub New(Optional parent As Object = Nothing)
         MyBase.New(parent)
