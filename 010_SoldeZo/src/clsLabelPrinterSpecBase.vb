@@ -49,7 +49,7 @@ Public Class clsLabelPrinterSpecBase
             If children Then
                 Me.LabelSpecList.Clear()
                 For Each labelSpec As clsLabelSpecBase In .LabelSpecList
-                    Me.LabelSpecList.Add(labelSpec.clone(obj, children))
+                    Me.LabelSpecList.Add(labelSpec.clone(Me, children))
                 Next
             End If
         End With
