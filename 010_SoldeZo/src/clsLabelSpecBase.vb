@@ -35,7 +35,7 @@ Public Class clsLabelSpecBase
                 ' Cleared first so repeated updates do not duplicate elements.
                 Me.LabelElementList.Clear()
                 For Each chld As clsLabelElementBase In .LabelElementList
-                    Me.LabelElementList.Add(chld.clone(obj, children))
+                    Me.LabelElementList.Add(chld.clone(Me, children))
                 Next
             End If
         End With
