@@ -114,6 +114,7 @@ Public Class clsResultBase
     Friend Sub setXMLTag(ByVal tag As String, ByVal value As String, ByVal parms As Dictionary(Of String, String), ByVal debug As Boolean)
         Dim obj = Me.xmlPropertyValue(tag, value)
         Select Case tag
+            Case "ID" : Me.ID = obj
             Case "Comment" : Me.Comment = obj
             Case "JudgeID" : Me.JudgeID = obj
             Case "NotEntitled" : Me.Entitled = False
