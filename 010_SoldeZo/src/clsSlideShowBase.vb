@@ -93,7 +93,7 @@ Public Class clsSlideShowBase
             ' Each class entry is cloned into a new object, so the two shows do not share class
             ' objects. Every item must be a clsSlideShowClassBase, or the loop fails at run time.
             For Each ssc As clsSlideShowClassBase In c.SlideShowClassList
-                SlideShowClassList.Add(ssc.clone(obj, children))
+                SlideShowClassList.Add(ssc.clone(Me, children))
             Next
         End If
         c = Nothing
