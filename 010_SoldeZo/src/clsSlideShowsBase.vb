@@ -28,7 +28,7 @@ Public Class clsSlideShowsBase
                 For Each itm As clsSlideShowBase In .SlideShowList
                     ' Copies are appended, so calling this on a non-empty collection adds to the
                     ' existing shows.
-                    Me.SlideShowList.Add(itm.clone(obj, children))
+                    Me.SlideShowList.Add(itm.clone(Me, children))
                 Next
             End If
         End With
