@@ -421,7 +421,7 @@ Partial Public Class frmAction
                 End If
                 Dim medx = entx.MediumList.Find(Function(m) m.Name = "PDI")
                 If medx Is Nothing Then
-                    medx = New clsMedium(Me)
+                    medx = New clsMedium(entx)
                     medx.Name = "PDI"
                     entx.MediumList.Add(medx)
                 End If
@@ -694,8 +694,6 @@ SaveNewFile:
 
     Private Sub setCompHeaderText(ByRef bmp As Bitmap)
 
-        Dim gx As Graphics = Graphics.FromImage(bmp)
-
         'Vertical position as a fraction 0-1 from top of slide
         yPos = bmp.Height / 2
 
@@ -725,8 +723,6 @@ SaveNewFile:
     End Sub
 
     Private Sub setCompFooterText(ByRef bmp As Bitmap)
-
-        Dim gx As Graphics = Graphics.FromImage(bmp)
 
         'Vertical position as a fraction 0-1 from top of slide
         yPos = bmp.Height / 2
@@ -771,8 +767,6 @@ SaveNewFile:
 
     Private Sub setClassHeaderText(ByRef bmp As Bitmap)
 
-        Dim gx As Graphics = Graphics.FromImage(bmp)
-
         'Vertical position as a fraction 0-1 from top of slide
 
         yPos = bmp.Height / 2
@@ -789,7 +783,7 @@ SaveNewFile:
 
     Private Sub setAwardHeader(row As DataGridViewRow)
 
-        If row.Cells(colAwardsHeader.Index).Value = "none" Then Exit Sub
+        If row.Cells(colAwardsHeader.Index).Value Is Nothing OrElse row.Cells(colAwardsHeader.Index).Value = "none" Then Exit Sub
         Dim img As New clsImageSpec
 
         With img
@@ -805,8 +799,6 @@ SaveNewFile:
 
     Private Sub setAwardHeaderText(ByRef bmp As Bitmap)
 
-        Dim gx As Graphics = Graphics.FromImage(bmp)
-
         'Vertical position as a fraction 0-1 from top of slide
         yPos = bmp.Height / 2
         setLine(currClass.nameLit, currSlideShow.font.SizeInPoints, bmp, bmp.Width - offset * 2 - 20)
@@ -816,7 +808,7 @@ SaveNewFile:
 
     Private Sub setHCHeader(row As DataGridViewRow)
 
-        If row.Cells(colHCheader.Index).Value = "none" Then Exit Sub
+        If row.Cells(colHCheader.Index).Value Is Nothing OrElse row.Cells(colHCheader.Index).Value = "none" Then Exit Sub
 
         Dim img As New clsImageSpec
 
@@ -833,8 +825,6 @@ SaveNewFile:
 
     Private Sub setHCHeaderText(ByRef bmp As Bitmap)
 
-        Dim gx As Graphics = Graphics.FromImage(bmp)
-
         'Vertical position as a fraction 0-1 from top of slide
         yPos = bmp.Height / 2
         setLine(currClass.nameLit, currSlideShow.font.SizeInPoints, bmp, bmp.Width - offset * 2 - 20)
@@ -845,7 +835,7 @@ SaveNewFile:
 
     Private Sub setCommendedHeader(row As DataGridViewRow)
 
-        If row.Cells(colCheader.Index).Value = "none" Then Exit Sub
+        If row.Cells(colCheader.Index).Value Is Nothing OrElse row.Cells(colCheader.Index).Value = "none" Then Exit Sub
         Dim img As New clsImageSpec
 
         With img
@@ -860,8 +850,6 @@ SaveNewFile:
     End Sub
 
     Private Sub setCommendedHeaderText(ByRef bmp As Bitmap)
-
-        Dim gx As Graphics = Graphics.FromImage(bmp)
 
         'Vertical position as a fraction 0-1 from top of slide
         yPos = bmp.Height / 2
@@ -1043,6 +1031,7 @@ SaveNewFile:
                     sizex = grx.MeasureString(fil.Name, Font)
                     wid = CInt(Math.Max(sizex.Width, wid))
                 Next
+                grx.Dispose()
                 setHeaderCombo(cboHeader, lst)
                 cboHeader.DropDownWidth = wid
                 setHeaderCombo(cboFooter, lst)
@@ -1212,6 +1201,6 @@ SaveNewFile:
 
     Private Sub dgvSlideShowClass_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles dgvSlideShowClass.DataError
         MsgBox("Data error row=" & e.RowIndex & "  col=" & e.ColumnIndex)
-        Stop
+        e.ThrowException = False
     End Sub
 End Class
