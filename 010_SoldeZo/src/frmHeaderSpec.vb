@@ -27,8 +27,8 @@ Public Class frmHeaderSpec
             lblFont.Text = CStr(.font.Size) & "," & .font.Name
             lblFont.Font = New System.Drawing.Font(.font.FontFamily, 10, .font.Style)
             ' Colours are stored by name, as written back in cmdApply_Click.
-            cpTextColour.Color = Color.FromName(.FontColour)
-            cpFillColour.Color = Color.FromName(.FillColour)
+            cpTextColour.Color = colourFromName(.FontColour)
+            cpFillColour.Color = colourFromName(.FillColour)
 
         End With
 

@@ -53,8 +53,8 @@ Module modSoldeZo
         ' offset is module-level and gets 10 added below, so it must be reset here or each header
         ' would shrink. setLogo reads the later value of 30.
         offset = 20
-        fillBrush = New System.Drawing.SolidBrush(Color.FromName(currSlideShow.FillColour))
-        textBrush = New System.Drawing.SolidBrush(Color.FromName(currSlideShow.FontColour))
+        fillBrush = New System.Drawing.SolidBrush(colourFromName(currSlideShow.FillColour))
+        textBrush = New System.Drawing.SolidBrush(colourFromName(currSlideShow.FontColour))
         Dim gr As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bmp)
         ' The fill is inset 20 pixels from every edge. On a 1920x1080 screen the rectangle is
         ' 1879x1039.
@@ -140,6 +140,16 @@ Module modSoldeZo
         yPos = CSng(yPos + gr.MeasureString(text, font).Height * 1.4)
         gr.Dispose()
     End Sub
+
+    Friend Function colourFromName(name As String) As Color
+        ' Colours without a known name are stored as their ARGB value in hex.
+        Dim c As Color = Color.FromName(name)
+        Dim argb As Integer
+        If Not c.IsKnownColor AndAlso Integer.TryParse(name, Globalization.NumberStyles.HexNumber, Nothing, argb) Then
+            Return Color.FromArgb(argb)
+        End If
+        Return c
+    End Function
 
     Friend Function serialiseFont(font As System.Drawing.Font) As String
         If font Is Nothing Then

@@ -159,6 +159,25 @@ Public Class SlideShowTests
     End Sub
 
     <Fact>
+    Public Sub Job2_HeadersUseACustomFillColour()
+        Dim fill = Color.FromArgb(10, 120, 200)
+        Dim frm = openShow(New clsSlideShow With {.Name = "Club Night", .FillColour = fill.Name})
+        whileModal(Function()
+                       Dim spec = Application.OpenForms.OfType(Of frmHeaderSpec).FirstOrDefault
+                       If spec IsNot Nothing AndAlso spec.Visible Then spec.cmdApply.PerformClick() : Return False
+                       Dim img = Application.OpenForms.OfType(Of frmImage).FirstOrDefault
+                       If img Is Nothing Then Return False
+                       img.Close()
+                       Return True
+                   End Function)
+        frm.cmdShow.PerformClick()
+
+        Using bmp As New Bitmap(Path.Combine(root, "comp", "SlideShowHeaders", "Start of Show.png"))
+            Assert.Equal(fill.ToArgb, bmp.GetPixel(25, 25).ToArgb)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Job3_ListsSlidesAndMakesCombinedCompetition()
         Dim frm = openShow()
         frm.chkPDIonly.Checked = True
