@@ -153,7 +153,7 @@ Public Class frmImage
             Else
                 showMissingImage(CMimage, imageList(ndx).er)
             End If
-            If ndx + 1 < imageList.Count - 1 AndAlso imageList(ndx + 1).er IsNot Nothing Then CMimage.Preload = imageList(ndx + 1).er.imageFilePath
+            If ndx + 1 < imageList.Count AndAlso imageList(ndx + 1).er IsNot Nothing Then CMimage.Preload = imageList(ndx + 1).er.imageFilePath
         End If
         ' 5000000 ticks of 100 ns is half a second. DoEvents keeps painting and input flowing
         ' during the wait, which is why busy is set first.
@@ -163,7 +163,7 @@ Public Class frmImage
         CMimage.Visible = True
         If hasTitleLine AndAlso currEntry IsNot Nothing AndAlso Not titleForm.IsDisposed Then titleForm.showTitleLine()
         Me.busy = False
-        If (continuous And Not ndx = imageList.Count - 1) Or showLoop Then
+        If continuous And ((Not ndx = imageList.Count - 1) Or showLoop) Then
             Me.timAutoAdvance.Enabled = True
         End If
     End Sub

@@ -159,6 +159,29 @@ Public Class SlideShowTests
     End Sub
 
     <Fact>
+    Public Sub Job2_ManualLoopingShowWaitsForTheUser()
+        Dim frm = openShow()
+        frm.chkShowContinuous.Checked = False
+        frm.chkShowLoop.Checked = True
+        Dim seen As New List(Of String)
+        Dim waited As Integer = 0
+        whileModal(Function()
+                       Dim spec = Application.OpenForms.OfType(Of frmHeaderSpec).FirstOrDefault
+                       If spec IsNot Nothing AndAlso spec.Visible Then spec.cmdApply.PerformClick() : Return False
+                       Dim img = Application.OpenForms.OfType(Of frmImage).FirstOrDefault
+                       If img Is Nothing Then Return False
+                       If img.Tag Is Nothing Then img.Tag = True : AddHandler img.newSlide, Sub(h) seen.Add(h)
+                       waited += 1
+                       If waited < 20 Then Return False
+                       img.Close()
+                       Return True
+                   End Function)
+        frm.cmdShow.PerformClick()
+
+        Assert.Equal({"Start of Show"}, seen)
+    End Sub
+
+    <Fact>
     Public Sub Job2_HeadersUseACustomFillColour()
         Dim fill = Color.FromArgb(10, 120, 200)
         Dim frm = openShow(New clsSlideShow With {.Name = "Club Night", .FillColour = fill.Name})
