@@ -131,7 +131,7 @@ Module modPleskIF
                     ' tag "id" at 10, it starts at 14.
                     Dim substr As String = _value.Substring(sx + tag.Length + 2, ex - (sx + tag.Length + 2))
 
-                    If Not subtag = "" Then substr = getTag(_value, subtag, start:=startx)
+                    If Not subtag = "" Then substr = getTag(subtag, start:=sx + tag.Length + 2)
 
                     ' Catering for first occurence only
 
@@ -185,14 +185,14 @@ Module modPleskIF
             request.Headers.Add("HTTP_AUTH_LOGIN", Login)
             request.Headers.Add("HTTP_AUTH_PASSWD", Password)
             request.ContentType = "text/xml"
-            ' ASCII encoding gives one byte per character, so the character count equals the byte
-            ' count. Non-ASCII characters are sent as "?".
-            request.ContentLength = message.Length
-            Dim encoding As New ASCIIEncoding()
+            ' UTF-8 encoding may use several bytes per character, so the length is taken from the
+            ' encoded bytes.
+            Dim encoding As New UTF8Encoding(False)
             Dim byte1 As Byte() = encoding.GetBytes(message)
+            request.ContentLength = byte1.Length
 
             Using requestStream As Stream = request.GetRequestStream()
-                requestStream.Write(byte1, 0, message.Length)
+                requestStream.Write(byte1, 0, byte1.Length)
             End Using
 
             Return request
