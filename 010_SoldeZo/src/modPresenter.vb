@@ -86,11 +86,11 @@ Module modPresenter
 
         Dim announceFile As String = ""
 
-        ' ID 55 with no file of its own plays ann5 plus the voice, then ID becomes 5 and ann5
-        ' plays again below. ID 70 plays ann7 only, because the units are zero.
+        ' ID 55 with no file of its own plays ann50 plus the voice, then ID becomes 5 and ann5
+        ' plays below. ID 70 plays ann70 only, because the units are zero.
         If IsNumeric(ID) AndAlso ID > 20 AndAlso Not FileIO.FileSystem.FileExists(IO.Path.Combine(Application.StartupPath, "IXRORIO_Announcements" & "\" & "ann" & ID & CStr(voice) & ".wav")) Then
 
-            Dim IDq As Integer = ID \ 10
+            Dim IDq As Integer = (ID \ 10) * 10
             ID = ID Mod 10
 
             announceFile = IO.Path.Combine(Application.StartupPath, "IXRORIO_Announcements" & "\" & "ann" & IDq & CStr(voice) & ".wav")
