@@ -53,6 +53,8 @@ Module modSoldeZo
         ' offset is module-level and gets 10 added below, so it must be reset here or each header
         ' would shrink. setLogo reads the later value of 30.
         offset = 20
+        If fillBrush IsNot Nothing Then fillBrush.Dispose()
+        If textBrush IsNot Nothing Then textBrush.Dispose()
         fillBrush = New System.Drawing.SolidBrush(colourFromName(currSlideShow.FillColour))
         textBrush = New System.Drawing.SolidBrush(colourFromName(currSlideShow.FontColour))
         Dim gr As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bmp)
@@ -62,6 +64,7 @@ Module modSoldeZo
         offset += 10
         Dim pen As New Pen(textBrush)
         gr.DrawRectangle(pen, offset, offset, sr.Width - offset * 2 - 1, sr.Height - offset * 2 - 1)
+        pen.Dispose()
 
         ' The brushes are set above, so setText can draw with textBrush. The logo is drawn first,
         ' so text lands on top of it.
@@ -93,6 +96,7 @@ Module modSoldeZo
                     MsgBox("The Show logo specified in the .pcss file does not exist:" & vbCr & currComp.showLogoPath(True), , appTitle)
                     logoMsgShown = True
                 End If
+                gr.Dispose()
                 Exit Sub
             End If
 
@@ -123,12 +127,14 @@ Module modSoldeZo
 
     Friend Sub setLine(text As String, fsize As Integer, ByRef bmp As Bitmap, maxW As Integer)
         Dim gr As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bmp)
-        Dim font As Font = New Drawing.Font(New System.Drawing.FontFamily(currSlideShow.font.Name), fsize, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point)
+        Dim family As New System.Drawing.FontFamily(currSlideShow.font.Name)
+        Dim font As Font = New Drawing.Font(family, fsize, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point)
 
         ' The font shrinks one point at a time until the text fits. It never goes below 5 points.
         While gr.MeasureString(text, font).Width > maxW And fsize >= 6
             fsize -= 1
-            font = New Drawing.Font(New System.Drawing.FontFamily(currSlideShow.font.Name), fsize, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point)
+            font.Dispose()
+            font = New Drawing.Font(family, fsize, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point)
         End While
 
 
@@ -138,6 +144,9 @@ Module modSoldeZo
         gr.DrawString(text, font, textBrush, CSng(bmp.Width / 2), yPos, fmt)
         ' Each call moves yPos down 1.4 line heights, so later lines stack below.
         yPos = CSng(yPos + gr.MeasureString(text, font).Height * 1.4)
+        font.Dispose()
+        family.Dispose()
+        fmt.Dispose()
         gr.Dispose()
     End Sub
 
