@@ -19,8 +19,8 @@ Class clsBarCodeData
     Public Sub New(bcData As String)
         Dim decNum As Long = base36ToDec(bcData)
         ' Decimal digits: 0 ID flag, 1-4 day count, 5 medium, 6-7 class, 8-10 sequence; shorter
-        ' strings make Substring throw.
-        Dim bcStr = decNum.ToString
+        ' numbers are padded with leading zeros to 11 digits.
+        Dim bcStr = decNum.ToString.PadLeft(11, "0"c)
         isID = bcStr.Substring(0, 1) = 1
         ' Day count must match the company date's offset from the base date; 31 days gives "0031".
         If bcStr.Substring(1, 4) = CInt((currComp.CompDate - #1/1/2021#).TotalDays) Then
