@@ -285,7 +285,7 @@ Public Class frmAction
         ' each other and only neighbours need comparing. Each match sets the later entry's Suffix
         ' to one more than the entry before it, so three entrants sharing an address get
         ' successive suffixes.
-        For j = 1 To EntrantList.Count - 2
+        For j = 0 To EntrantList.Count - 2
             If EntrantList(j).Email = EntrantList(j + 1).Email Then ' Duplicate emails
                 EntrantList(j + 1).Suffix = CStr(parseInt(EntrantList(j).Suffix) + 1) ' flag second email (arbitrary) by incrementing suffix
             End If
