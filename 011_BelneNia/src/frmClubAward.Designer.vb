@@ -89,7 +89,7 @@ Partial Class frmClubAward
         '
         'cmdApply
         '
-        Me.cmdApply.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdApply.DialogResult = System.Windows.Forms.DialogResult.None
         Me.cmdApply.Location = New System.Drawing.Point(334, 113)
         Me.cmdApply.Name = "cmdApply"
         Me.cmdApply.Size = New System.Drawing.Size(75, 23)
