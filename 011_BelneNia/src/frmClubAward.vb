@@ -49,7 +49,7 @@ Public Class frmClubAward
             End If
             ' set the available number to match the maximum
             _awd.Available = _awd.MaxAwards
-            _awd.scoreValue = parseInt(Me.txtPoints.Text)
+            If Not (Me.txtPoints.Text.Trim = "" AndAlso _awd.scoreValue = 100) Then _awd.scoreValue = parseInt(Me.txtPoints.Text)
             ' The flag follows the name, ignoring case, so "Highly Commended" sets it.
             _awd.Commended = _awd.Name.ToLower.Contains("commended")
             Me.DialogResult = DialogResult.OK
