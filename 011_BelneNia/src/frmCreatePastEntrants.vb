@@ -37,13 +37,12 @@ Public Class frmCreatePastEntrants
     End Sub
 
     Private Sub cmdBrowse_Click(sender As Object, e As EventArgs) Handles cmdBrowse.Click
-        enableForm(False)
-
         With New OpenFileDialog
             .CheckFileExists = True
             .Filter = "*.csv;*.txt|*.csv;*.txt"
             .Title = "Select the .csv file"
             If .ShowDialog = DialogResult.Cancel Then Exit Sub
+            enableForm(False)
 
             txtFilePath.Text = .FileName
             ToolTip.SetToolTip(txtFilePath, .FileName)
@@ -70,7 +69,7 @@ Public Class frmCreatePastEntrants
                 ' elements give "", A, B and C.
                 cbo.Items.Add("")
                 For i As Integer = 1 To lineCount
-                    cbo.Items.Add("ABCDEFGHIJKLMNOPQRSTUVWXYZ"(i - 1))
+                    cbo.Items.Add(columnName(i))
                 Next
             End If
         Next
@@ -105,6 +104,7 @@ Public Class frmCreatePastEntrants
 
     Private Sub cmdApply_Click(sender As Object, e As EventArgs) Handles cmdApply.Click
         abort = False
+        Dim startCount As Integer = _pastEntrantList.Count
         Dim record As List(Of List(Of String)) = readCSV(txtFilePath.Text, True)
         setProgress(pgrBar, record.Count)
 
@@ -186,12 +186,14 @@ Public Class frmCreatePastEntrants
                 'Check email validity
                 Do
                     If isInvalid(email, "Email address " & email, True, False, False, Nothing, Nothing, Nothing, Nothing, True, False, False, False, True, True) Then
-                        ' Cancel returns "" and abandons the whole import without closing, leaving
-                        ' entrants already added in the list. A single space passes that check and
+                        ' Cancel returns "" and abandons the whole import without closing, removing
+                        ' entrants already added by it. A single space passes that check and
                         ' trims to "", which removes the address.
                         email = InputBox("Correct the email address - enter a space to remove it, cancel to exit",
                                          appTitle, email)
                         If email = "" Then
+                            _pastEntrantList.RemoveRange(startCount, _pastEntrantList.Count - startCount)
+                            setProgress(pgrBar, 0)
                             Exit Sub
                         End If
                         email = email.Trim
@@ -278,6 +280,16 @@ Public Class frmCreatePastEntrants
 
         Close()
     End Sub
+
+    Private Function columnName(n As Integer) As String
+        Dim s As String = ""
+        Do While n > 0
+            n -= 1
+            s = Chr(65 + n Mod 26) & s
+            n \= 26
+        Loop
+        Return s
+    End Function
 
     ''' <summary>
     ''' Because item 0 is blank, item n reads column n-1: choosing "C" (index 3) returns elems(2),
@@ -367,10 +379,11 @@ Public Class frmCreatePastEntrants
     End Function
 
     Private Sub removeHonour(ByRef str As String, hon As String)
-        ' Detection ignores case but String.Replace is case-sensitive, so the name is only changed
-        ' where the case matches.
-        If str.ToUpper.Contains(hon.ToUpper) Then
-            str = str.Replace(hon, "")
+        ' Whole words only, ignoring case, and removed in whatever case they appear.
+        Dim re As New System.Text.RegularExpressions.Regex("\b" & System.Text.RegularExpressions.Regex.Escape(hon) & "\b",
+                                                           System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        If re.IsMatch(str) Then
+            str = re.Replace(str, "")
             ' At most four honours are kept per record.
             If hons.Count < 4 Then hons.Add(hon.ToUpper)
         End If
@@ -402,7 +415,7 @@ Public Class frmCreatePastEntrants
 
         If pc.Length < 5 Then
             rtn = ""
-        ElseIf pc.StartsWith("G") And IsNumeric(pc.Substring(1, 1)) Then
+        ElseIf pc.StartsWith("G", StringComparison.OrdinalIgnoreCase) And IsNumeric(pc.Substring(1, 1)) Then
             rtn = "Scotland"
         Else
             ' Option Compare Text makes these cases match lowercase prefixes as well.

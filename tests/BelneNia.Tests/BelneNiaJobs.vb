@@ -157,6 +157,20 @@ Public Class BelneNiaJobs
     End Sub
 
     <Fact>
+    Public Sub ACsvFileOfMoreThan26ColumnsOffersThemAllForMapping()
+        newOrganisation()
+        Dim csv As String = Path.Combine(root, "wide.csv")
+        File.WriteAllText(csv, String.Join(",", Enumerable.Range(1, 28).Select(Function(i) "C" & i)) & vbCrLf)
+        Dim frm As New frmCreatePastEntrants With {.pastEntrantList = New List(Of clsEntrant)}
+        frm.txtFilePath.Text = csv
+        frm.Show()
+        pump()
+        Assert.Equal({"Z", "AA", "AB"}, frm.cboFullName.Items.Cast(Of Object).Skip(26).Select(Function(o) o.ToString))
+        Assert.True(frm.cmdApply.Enabled)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub TheOptionsShowTheMemberManagementTabWhoseDownloadFetchesTheWebMembers()
         newOrganisation()
         Dim site As String = Path.Combine(root, "site")
