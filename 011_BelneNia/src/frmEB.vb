@@ -61,6 +61,13 @@ Public Class frmEB
 
     Private Sub cmdApply_Click(sender As Object, e As EventArgs) Handles cmdApply.Click
         With currComp
+            If chkAllowEB.Checked Then
+                For ccyNdx = 1 To 3
+                    If Me.findControl("lblEBCCY" & ccyNdx).Text <> "" Then
+                        If isInvalid(getText(Me, "txtEBCCY" & ccyNdx), "The fee for " & Me.findControl("lblEBCCY" & ccyNdx).Text.Trim, True, True, False) Then Exit Sub
+                    End If
+                Next
+            End If
             ' Refilled in currency order, one entry per labelled currency.
             .FeeEB.Clear()
             If chkAllowEB.Checked Then

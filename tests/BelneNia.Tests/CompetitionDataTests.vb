@@ -519,6 +519,23 @@ Public Class CompetitionDataTests
             Assert.Equal("pay@example.org", .PPAccount)
         End With
 
+        ' An early-bird fee that is not a number is refused, and the fees kept stay as they were.
+        whenShown(Of frmEB)(Sub(frm)
+                                frm.txtEBCCY2.Text = "five"
+                                frm.cmdApply.PerformClick()
+                                frm.Close()
+                            End Sub)
+        Using d As New DialogAnswers("OK")
+            updateCompetition(menu, Sub(frm)
+                                        frm.tcSettings.SelectedTab = frm.tpFees
+                                        frm.cmdEBFees.PerformClick()
+                                        frm.cmdCancel.PerformClick()
+                                    End Sub)
+            Assert.Single(d.Seen)
+        End Using
+        Assert.Equal({"4", "5"}, currComp.FeeEB.Cast(Of String))
+        Assert.Equal(Today.AddDays(5), currComp.EBDate.Date)
+
         Using d As New DialogAnswers("Yes")
             updateCompetition(menu, Sub(frm)
                                         frm.tcSettings.SelectedTab = frm.tpFees
