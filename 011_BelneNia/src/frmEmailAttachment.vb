@@ -33,7 +33,10 @@ Public Class frmEmailAttachment
             _attachments.Add(ofd.FileName)
             lstAtt.Items.Add(ofd.FileName)
             Me.Refresh()
+            ofd.Dispose()
             ofd = Nothing
+        Else
+            ofd.Dispose()
         End If
     End Sub
 
