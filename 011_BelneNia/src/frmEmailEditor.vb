@@ -63,6 +63,7 @@ Public Class frmEmailEditor
     Private tempSubj As String = ""
     Private Sub cboLanguage_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboLanguage.SelectedIndexChanged
         cmdViewEdit.Text = "View"
+        pnlEditMode.Visible = htmlDoc IsNot Nothing
         Select Case cboLanguage.SelectedItem
             Case "French"
                 languageCode = "_fr"
@@ -390,7 +391,7 @@ Public Class frmEmailEditor
     End Sub
     ''' <summary>
     ''' Stacks the visible panels below the message-type panel in the order To, Subject, Edit, and
-    ''' gives the editor the remaining height. At the designed height of 590 with To hidden, Subject
+    ''' gives the editor the remaining height. At a client height of 590 with To hidden, Subject
     ''' sits at 39, Edit at 69, and the editor at 99 with height 590 - 99 - 49 = 442.
     ''' </summary>
     Private Sub setPage()
@@ -410,7 +411,9 @@ Public Class frmEmailEditor
         End If
         If wbHTMLEditor.Visible Then
             wbHTMLEditor.Top = h
-            wbHTMLEditor.Height = Me.Height - h - pnlCommands.Height
+            wbHTMLEditor.Height = Me.ClientSize.Height - h - pnlCommands.Height
+            txtHTML.Location = wbHTMLEditor.Location
+            txtHTML.Size = wbHTMLEditor.Size
         End If
     End Sub
 
@@ -489,13 +492,13 @@ Public Class frmEmailEditor
                 For Each clsA In medA.ClassList
                     clsE = medE.getClass(clsA.Name)
                     ' If the class has no acceptance threshold, MaxScore - 4 is used and is also
-                    ' written back to the competition's class. With MaxScore 20 that gives 16, so
+                    ' written to the test entrant's class. With MaxScore 20 that gives 16, so
                     ' the entries below get 20 (award), 17 (accepted) or 15.
                     AT = clsA.MaxScore - 4
                     If clsA.AcceptanceThreshold > 0 Then
                         AT = clsA.AcceptanceThreshold
                     Else
-                        clsA.AcceptanceThreshold = AT
+                        clsE.AcceptanceThreshold = AT
                     End If
                     For e = 1 To clsA.MaxEntries
                         ent = New clsEntry(Nothing)
@@ -555,7 +558,7 @@ Public Class frmEmailEditor
         End If
     End Sub
     Private Sub wbHTMLEditor_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles wbHTMLEditor.Validating
-        cmdSendSave.Text = "Save"
+        cmdSendSave.Text = IIf(pnlTo.Visible, "Send", "Save")
 
     End Sub
 End Class

@@ -67,6 +67,8 @@ Public Class TextsLabelsThemeListsTests
                 Assert.Contains("Subject: Invitation to Test Salon", mail)
                 Assert.Contains("Dear Test Entrant, please enter Test Salon.", mail)
                 Assert.Contains("rules.pdf", mail)
+                ' The test message's acceptance threshold is made up for it and stays out of the exhibition.
+                Assert.All(currComp.MediumList.SelectMany(Function(m) m.ClassList), Sub(c) Assert.Equal(0, c.AcceptanceThreshold))
                 Dim saved As String = Path.Combine(root, "Salon", "Email_Text", "Invitation.txt")
                 Assert.Equal({"sub:Invitation to %Exhibition", "att:" & rules, "<p>Dear %Entrant, please enter %Exhibition.</p>"}, File.ReadAllLines(saved))
                 Assert.Equal(CheckState.Unchecked, index.chkInvitation.CheckState)
