@@ -120,7 +120,7 @@ Public Class frmEmailEditorIndex
 
         Dim fd As New OpenFileDialog With {
             .Title = "Select your " & imgType & " file which must be correctly sized.",
-            .Filter = "jpg;gif;png|*.jpg;*.jpeg;*gif;*.png)",
+            .Filter = "jpg;gif;png|*.jpg;*.jpeg;*gif;*.png",
             .CheckFileExists = True
         }
 
@@ -129,11 +129,13 @@ Public Class frmEmailEditorIndex
             ' Any type other than "Logo" is treated as the signature.
             If imgType = "Logo" Then
                 optEmailLogo = fd.FileName
+                If picLogo.Image IsNot Nothing Then picLogo.Image.Dispose()
                 picLogo.Image = Image.FromFile(optEmailLogo)
                 chkLogo.CheckState = CheckState.Unchecked
                 chkLogo.Enabled = True
             Else
                 optEmailSignature = fd.FileName
+                If picSignature.Image IsNot Nothing Then picSignature.Image.Dispose()
                 picSignature.Image = Image.FromFile(optEmailSignature)
                 chkSignature.CheckState = CheckState.Unchecked
                 chkSignature.Enabled = True
@@ -233,11 +235,13 @@ Public Class frmEmailEditorIndex
             Case "chkLogo"
                 If FileIO.FileSystem.FileExists(optEmailLogo) Then
                     chk.CheckState = CheckState.Unchecked
+                    If picLogo.Image IsNot Nothing Then picLogo.Image.Dispose()
                     picLogo.Image = Image.FromFile(optEmailLogo)
                     chk.Enabled = True
                 End If
             Case "chkSignature"
                 If FileIO.FileSystem.FileExists(optEmailSignature) Then
+                    If picSignature.Image IsNot Nothing Then picSignature.Image.Dispose()
                     picSignature.Image = Image.FromFile(optEmailSignature)
                     chk.CheckState = CheckState.Unchecked
                     chk.Enabled = True
@@ -255,7 +259,7 @@ Public Class frmEmailEditorIndex
     Private Sub deleteUserText(chk As CheckBox)
 
         ' Only ticked boxes are acted on, and unticked ones keep their files.
-        If chk.Checked Then
+        If chk.CheckState = CheckState.Checked Then
             Select Case chk.Name
                 Case "chkLogo", "chkSignature"
                     If chk.Name = "chkLogo" Then
