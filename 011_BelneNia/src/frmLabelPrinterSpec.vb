@@ -90,6 +90,7 @@ Public Class frmLabelPrinterSpec
         cboPaperTypes.Items.Clear()
         'get a list of paper sizes (include label papers)
         Using doc As New System.Drawing.Printing.PrintDocument
+            doc.PrinterSettings.PrinterName = cboPrinters.Text
             For Each paper As PaperSize In doc.PrinterSettings.PaperSizes
                 cboPaperTypes.Items.Add(paper.Kind)
             Next
@@ -101,6 +102,7 @@ Public Class frmLabelPrinterSpec
 
         If cboPaperTypes.SelectedIndex > -1 Then
             Using doc As New System.Drawing.Printing.PrintDocument
+                doc.PrinterSettings.PrinterName = cboPrinters.Text
                 ' The index is only meaningful against the list built in
                 ' cboPrinters_SelectedIndexChanged, which walks the same PaperSizes collection in
                 ' the same order.
@@ -109,6 +111,7 @@ Public Class frmLabelPrinterSpec
                     ' rounds to 216 mm.
                     txtWidth.Text = CInt(.Width * 25.4 / 100) 'convert to mm
                     txtHeight.Text = CInt(.Height * 25.4 / 100)
+                    currUnits = "m"
                     cboUnits.SelectedIndex = 0
                     setSize()
                 End With
@@ -280,7 +283,7 @@ Public Class frmLabelPrinterSpec
             ' A saved index of -1 keeps the typed size. Any other index fires
             ' cboPaperTypes_SelectedIndexChanged, which replaces width and height with that
             ' paper's size in millimetres.
-            cboPaperTypes.SelectedIndex = .PaperIndex
+            If .PaperIndex < cboPaperTypes.Items.Count Then cboPaperTypes.SelectedIndex = .PaperIndex
 
         End With
     End Sub
@@ -288,7 +291,7 @@ Public Class frmLabelPrinterSpec
     Private Sub setElements()
 
         'set the label elements from the Label.xml file
-        If labelSpec IsNot Nothing Then gatherElements()
+        If labelSpec IsNot Nothing Then gatherElements() Else hasError = False
 
         If Not hasError Then resetElements()
 
@@ -303,11 +306,13 @@ Public Class frmLabelPrinterSpec
             If grpElements.Controls(i).Name = "cmdAddText" Then
                 i = 1
             Else
-                grpElements.Controls.RemoveAt(i)
+                disposeElement(grpElements.Controls(i))
             End If
         Loop
 
-        pnlLabel.Controls.Clear()
+        Do While pnlLabel.Controls.Count > 0
+            disposeElement(pnlLabel.Controls(0))
+        Loop
 
         ' Option Compare Text makes this name match case-insensitive.
         labelSpec = LabelPrinterSpecList(0).LabelSpecList.Find(Function(ls) ls.Name = cboType.Text)
@@ -355,6 +360,13 @@ Public Class frmLabelPrinterSpec
             End If
         Next
 
+    End Sub
+
+    Private Sub disposeElement(ctl As Control)
+        If TypeOf ctl Is PictureBox AndAlso DirectCast(ctl, PictureBox).Image IsNot Nothing Then
+            DirectCast(ctl, PictureBox).Image.Dispose()
+        End If
+        ctl.Dispose()
     End Sub
 
     Private Sub setPrint()
@@ -489,7 +501,7 @@ Public Class frmLabelPrinterSpec
                 If labelElement Is Nothing Then
                     .Size = New Size(grpElements.Width - 20, 5)
                 Else
-                    .Size = New Size(labelElement.Width, 5)
+                    .Size = New Size(toPX(labelElement.Width), 5)
                 End If
                 ' The bitmap is wider than the control. The picture box shows only its own width
                 ' of it, so lines of any width get a full stroke at y = 3.
@@ -497,6 +509,8 @@ Public Class frmLabelPrinterSpec
                 Dim g As Graphics = Graphics.FromImage(bmap)
                 Dim aPen As Pen = New Pen(Color.Black, 1)
                 g.DrawLine(aPen, 0, 3, bmap.Width, 3)
+                aPen.Dispose()
+                g.Dispose()
                 .Image = bmap
             End With
 
@@ -563,7 +577,7 @@ Public Class frmLabelPrinterSpec
 
             End If
 
-            If .Name = "BarCode" Then
+            If elemName = "BarCode" Then
                 DirectCast(.Tag, clsLabelElement).Text = getBarcodeString(Nothing)
             End If
 
@@ -664,6 +678,8 @@ Public Class frmLabelPrinterSpec
                 .Height = (lbl.Font.GetHeight(g) * nLines) + 10 'the height of one line of text * no of lines + some more for margin
             End If
         End With
+
+        g.Dispose()
 
     End Sub
 
@@ -766,7 +782,12 @@ Public Class frmLabelPrinterSpec
 
                 g.FillRectangle(aBrush, 0, 0, .Size.Width - 1, .Size.Height - 1) 'NB bitmap size is 1 less than the control
                 g.DrawRectangle(aPen, 0, 0, .Size.Width - 1, .Size.Height - 1)
+                aPen.Dispose()
+                aBrush.Dispose()
+                g.Dispose()
+                Dim oldImage As Image = .Image
                 .Image = bmap
+                If oldImage IsNot Nothing Then oldImage.Dispose()
 
             End With
 
@@ -861,19 +882,27 @@ Public Class frmLabelPrinterSpec
     ''' = 72 px, and fromPX turns 72 px back into 75.
     ''' </summary>
     Private Function toPX(v As Single) As Single
-        Return v * Me.CreateGraphics.DpiX / 100 'dpi is per inch
+        Using g As Graphics = Me.CreateGraphics
+            Return v * g.DpiX / 100 'dpi is per inch
+        End Using
     End Function
 
     Private Function toPY(v As Single) As Single
-        Return v * Me.CreateGraphics.DpiY / 100
+        Using g As Graphics = Me.CreateGraphics
+            Return v * g.DpiY / 100
+        End Using
     End Function
 
     Private Function fromPX(v As Single) As Single
-        Return v / Me.CreateGraphics.DpiX * 100
+        Using g As Graphics = Me.CreateGraphics
+            Return v / g.DpiX * 100
+        End Using
     End Function
 
     Private Function fromPY(v As Single) As Single
-        Return v / Me.CreateGraphics.DpiY * 100
+        Using g As Graphics = Me.CreateGraphics
+            Return v / g.DpiY * 100
+        End Using
     End Function
 
     ''' <summary>
@@ -992,7 +1021,7 @@ Public Class frmLabelPrinterSpec
                     If lastElemParent.name = "pnlLabel" Then
                         ' A User element dropped here is not re-added to any container. It leaves
                         ' the form and gatherElements does not save it.
-                        If Not .name.startswith("User") Then
+                        If Not .tag.name.startswith("User") Then
                             grpElements.Controls.Add(lastElemClicked)
                             .Location = New Point(10, elemTop)
                             .font = baseFont

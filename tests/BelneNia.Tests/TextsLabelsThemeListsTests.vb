@@ -169,6 +169,23 @@ Public Class TextsLabelsThemeListsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ALinesWidthIsKeptWhenTheLayoutIsAppliedAgain()
+        newExhibition()
+        Dim print As New clsLabelSpec(Nothing) With {.Name = "Print"}
+        print.LabelElementList.Add(New clsLabelElement(Nothing) With {.Name = "Line", .Left = 10, .Top = 50, .Width = 150})
+        Dim seed As New clsLabelPrinterSpec(Nothing) With {.FontFamily = "Liberation Serif", .FontSize = 12}
+        seed.LabelSpecList.Add(print)
+        exportProperties(New List(Of clsLabelPrinterSpec) From {seed}, appFamilyFolder("Labels_Specification.xml"), False, False, False)
+        Dim frm As New frmLabelPrinterSpec
+        Using showInProgram(frm)
+            frm.cmdApply.PerformClick()
+        End Using
+        LabelPrinterSpecList.Clear()
+        importProperties(appFamilyFolder("Labels_Specification.xml"), False)
+        Assert.Equal(150, LabelPrinterSpecList.Single().LabelSpecList.Find(Function(l) l.Name = "Print").LabelElementList.Single(Function(e) e.Name = "Line").Width, 0)
+    End Sub
+
     ' ---------------- 3. web theme ----------------
 
     <Fact>
