@@ -45,7 +45,7 @@ Public Class frmRemoveOldComp
             Catch ex As Exception
                 Dim errMsg = ""
                 ' The report carries the current competition's name and FTP user ID, or "No
-                ' currcomp" when none is loaded.
+                ' currcomp" when none is loaded, followed by the error message.
                 If currComp Is Nothing Then
                     errMsg = "No currcomp"
                 Else
@@ -54,8 +54,10 @@ Public Class frmRemoveOldComp
                     End With
                 End If
 
+                errMsg &= " " & ex.Message
                 sendEmail("support@contest-helper.example", errMsg, "Old comp removal", Nothing, "", False, False, False)
                 Close()
+                Return False
             End Try
 
             setStatus(lblStatus, setCompOrEx("Deleting the old competition from the web"), Nothing)
