@@ -35,6 +35,11 @@ Public Class frmUpdateClub
             currClub = findClubByName(txtClubName.Text)
             If currClub Is Nothing Then
                 currClub = getClub(txtClubName.Text, txtClubCode.Text, cboCountry.Text)
+                With currClub
+                    .RepFirstName = txtRepFirstName.Text.Trim
+                    .RepLastName = txtRepLastName.Text.Trim
+                    .RepEmail = txtRepEmail.Text
+                End With
             Else
                 currClub = Nothing
                 MsgBox("This " & lit & " is already in the list", vbInformation + vbOKOnly, appTitle)

@@ -321,10 +321,15 @@ Public Class TextsLabelsThemeListsTests
                                                 add.cmdApply.PerformClick()
                                             End Using
                                             add.txtClubName.Text = "Beta Lens Club"
+                                            add.txtRepFirstName.Text = "Rita"
+                                            add.txtRepLastName.Text = "Reed"
+                                            add.txtRepEmail.Text = "rita@example.org"
                                             add.cmdApply.PerformClick()
                                         End Sub)
             frm.cmdAdd.PerformClick()
             Assert.Equal({"Beta Lens Club", "Gamma Camera Club"}, frm.lstClubs.Items.Cast(Of String))
+            Dim beta As clsClub = clubList.Single(Function(c) c.Name = "Beta Lens Club")
+            Assert.Equal({"Rita", "Reed", "rita@example.org"}, {beta.RepFirstName, beta.RepLastName, beta.RepEmail})
         End Using
     End Sub
 
