@@ -91,6 +91,8 @@ Public Class frmUpdateClubData
 
     Private Sub updateClub()
         showForm(New frmUpdateClub(), True)
+
+        buildClubsList()
     End Sub
 
     Private Sub cmdRemove_Click(sender As Object, e As EventArgs) Handles cmdRemove.Click
