@@ -31,7 +31,7 @@ Public Class frmUpdateCompAwards
         For Each med As clsMedium In currComp.MediumList
             If chkApplyAllComp.Checked OrElse med Is currMedium Then
                 For Each cls As clsClass In med.ClassList
-                    If chkApplyAllMed.Checked Or cls Is currClass Then
+                    If chkApplyAllMed.Checked OrElse chkApplyAllComp.Checked OrElse cls Is currClass Then
                         cls.AwardList.Clear()
                         For Each awd As clsAward In tempAwardList
                             ' Resets availability on the working item first, so every class
@@ -71,9 +71,8 @@ Public Class frmUpdateCompAwards
         frmAward.awd = tempAwd.clone(True, True)
         frmAward.ShowDialog()
         If frmAward.DialogResult = DialogResult.OK Then
-            tempAwardList.Remove(tempAwd)
-            ' The edited award goes to the end of the list and setList renumbers it last.
-            tempAwardList.Add(frmAward.awd)
+            ' The edited award takes the place of the original, so its position is kept.
+            tempAwardList(tempAwardList.IndexOf(tempAwd)) = frmAward.awd
         End If
         setList()
         enableEdit(False)
@@ -111,10 +110,12 @@ Public Class frmUpdateCompAwards
     End Sub
 
     Private Sub cloneAwards(cls As clsClass)
-        tempAwardList.Sort()
+        Dim added As New List(Of clsAward)
         For Each awd As clsAward In cls.AwardList
-            tempAwardList.Add(awd.clone(True, True))
+            added.Add(awd.clone(True, True))
         Next
+        added.Sort()
+        tempAwardList.AddRange(added)
         setList()
     End Sub
 
