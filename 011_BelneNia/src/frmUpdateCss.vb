@@ -233,9 +233,9 @@ Public Class frmUpdateCss
             While tr.Peek > 0
                 Dim ln() As String = tr.ReadLine.Split(CChar("|"))
                 ' Added fonts are appended to whatever addedFontsList already holds. Each import,
-                ' including choosing a preset, adds its entries to the list again.
+                ' including choosing a preset, adds only the entries not already in the list.
                 If ln.Length = 1 Then ' it's an additional font name 
-                    addedFontsList.Add(ln(0))
+                    If Not addedFontsList.Contains(ln(0)) Then addedFontsList.Add(ln(0))
                 Else
                     ' The first field must match a name added in Load, because getSpec returns
                     ' Nothing for any other name.
@@ -283,6 +283,7 @@ Public Class frmUpdateCss
         setTemplate()
     End Sub
     Private Sub setButtonColors()
+        Dim navBack As Color = getSpec("NavBack").colour
         cpMainBack.Color = getSpec("MainBack").colour
         cpSepLines.Color = getSpec("SepLines").colour
         cpMainText.Color = getSpec("MainText").colour
@@ -290,7 +291,7 @@ Public Class frmUpdateCss
         cpEmphasised.Color = getSpec("Emphasised").colour
         cpHeaderBack.Color = getSpec("HeaderBack").colour
         cpHeaderText.Color = getSpec("HeaderText").colour
-        cpNavBack.Color = getSpec("NavBack").colour
+        cpNavBack.Color = navBack
         cpNavText.Color = getSpec("NavText").colour
         cpFooterBack.Color = getSpec("FooterBack").colour
         cpFooterText.Color = getSpec("FooterText").colour
