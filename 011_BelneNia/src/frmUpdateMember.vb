@@ -3,6 +3,7 @@ Option Compare Text
 Public Class frmUpdateMember
 
     Private _member As clsEntrant
+    Private _oldSortName As String
 
     ''' <summary>
     ''' If this is left unset, the dialog adds a new member instead of editing one.
@@ -62,7 +63,7 @@ Public Class frmUpdateMember
 
     Private Sub cmdDelete_Click(sender As Object, e As EventArgs) Handles cmdDelete.Click
         ' Only the first selected row is removed, and never the placeholder row.
-        If Not dgvDefaultClasses.SelectedRows(0).IsNewRow Then
+        If dgvDefaultClasses.SelectedRows.Count > 0 AndAlso Not dgvDefaultClasses.SelectedRows(0).IsNewRow Then
             dgvDefaultClasses.Rows.Remove(dgvDefaultClasses.SelectedRows(0))
             resizeToList(Me, 0)
         End If
@@ -101,18 +102,15 @@ Public Class frmUpdateMember
 
         ' When adding, a member already listed with the same name is reused rather than
         ' duplicated.
+        Dim newMember As clsEntrant = Nothing
+        Dim wasAdding As Boolean = _member Is Nothing
         If _member Is Nothing Then
             _member = checkDuplicateMember(txtFirstName.Text, txtLastName.Text)
             If _member Is Nothing Then
-                _member = New clsEntrant(Nothing)
-                membersList.Add(_member)
+                newMember = New clsEntrant(Nothing)
+                _member = newMember
             End If
         End If
-
-        With _member                                                                ' update the master members list
-            .FirstName = txtFirstName.Text
-            .LastName = txtLastName.Text
-        End With
 
         Dim otherMember As clsEntrant
 
@@ -122,9 +120,21 @@ Public Class frmUpdateMember
             otherMember = memberNumberValid()
             If otherMember IsNot Nothing Then
                 MsgBox("Membership number " + txtMemberNo.Text.Trim + " is already allocated to " & otherMember.ShortName, vbExclamation, appTitle)
+                If wasAdding Then _member = Nothing
                 Return
             End If
         End If
+
+        If newMember IsNot Nothing Then
+            membersList.Add(newMember)
+        End If
+
+        _oldSortName = If(newMember Is Nothing, _member.SortName, Nothing)
+        With _member                                                                ' update the master members list
+            .FirstName = txtFirstName.Text
+            .LastName = txtLastName.Text
+        End With
+        If _oldSortName Is Nothing Then _oldSortName = _member.SortName
 
         With _member
             .Honours = txtHonours.Text
@@ -185,11 +195,13 @@ Public Class frmUpdateMember
         Dim firstEntrant As clsEntrant
 
         If currEntrantList IsNot Nothing Then
-            ' Matched by SortName after the name has been updated above, so the lookup uses the
-            ' edited name.
-            firstEntrant = currEntrantList.Find(Function(e As clsEntrant) e.SortName = _member.SortName)
+            ' Matched by the SortName held before the edit, since the entrant still carries the
+            ' old name.
+            firstEntrant = currEntrantList.Find(Function(e As clsEntrant) e.SortName = _oldSortName)
             If firstEntrant IsNot Nothing Then
                 With _member
+                    firstEntrant.FirstName = .FirstName
+                    firstEntrant.LastName = .LastName
                     firstEntrant.Honours = .Honours
                     firstEntrant.Email = .Email
                     firstEntrant.Phone = .Phone

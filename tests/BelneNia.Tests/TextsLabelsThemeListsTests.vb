@@ -290,6 +290,26 @@ Public Class TextsLabelsThemeListsTests
     End Sub
 
     <Fact>
+    Public Sub AMemberGivenATakenMembershipNumberIsRefusedAndNotAdded()
+        newExhibition()
+        membersList = New List(Of clsEntrant) From {New clsEntrant(Nothing) With {.FirstName = "Ann", .LastName = "Able", .MembershipNumber = "M1"}}
+        Dim frm As New frmUpdateMemberData
+        Using showInProgram(frm)
+            whenShown(Of frmUpdateMember)(Sub(add)
+                                              add.txtFirstName.Text = "Bob"
+                                              add.txtLastName.Text = "Baker"
+                                              add.txtMemberNo.Text = "M1"
+                                              Using New DialogAnswers("OK")
+                                                  add.cmdApply.PerformClick()
+                                              End Using
+                                              add.cmdCancel.PerformClick()
+                                          End Sub)
+            frm.cmdAdd.PerformClick()
+            Assert.Equal({"Ann Able"}, membersList.Select(Function(m) m.FirstName & " " & m.LastName))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ClubsAreReplacedFromACsvFile()
         newExhibition()
         Dim csv As String = Path.Combine(root, "clubs.csv")
