@@ -212,6 +212,7 @@ Public Class frmUpdateMemberData
             MsgBox("There are " & setPlural(membersList.Count, "member", "", True, False), MsgBoxStyle.OkOnly, appTitle)
         Else
             ' Any dialog result other than OK, including a cancel, gets this message.
+            Call setMembers
             MsgBox("This is not a valid members update file (a tab or comma delimited file with more than three elements)", MsgBoxStyle.Exclamation, appTitle)
         End If
 
