@@ -65,6 +65,7 @@ Public Class frmUpdateNameLit
             For Each tmpObj As Object In CurrCollection
                 ' Option Compare Text makes this match case-insensitive. It checks names and
                 ' English titles, whatever language is selected.
+                If tmpObj Is IIf(isMed, currMedium, currClass) Then Continue For
                 If tmpObj.Name = tmpName OrElse tmpObj.nameLit = tmpName Then
                     MsgBox("You already have a " & IIf(isMed, "medium", "class") & " with this name", MsgBoxStyle.Information, appTitle)
                     Exit Sub
