@@ -95,16 +95,16 @@ Public Class frmUpdateOrgDataPhotEx
             optPCSentryFTPPassword = Encrypt(txtEntryPassword.Text.Trim(), optPCSentryFTPUserID)
             Dim addr = txtClubAddress.Text.Replace(vbCrLf, "|")
             ' The address is reformatted only when none was stored before. This runs before the
-            ' country is updated, so the previously stored country is the one passed.
+            ' country is updated, so the newly selected country is the one passed.
             If optClubAddress = "" Then
-                optClubAddress = formatAddress(addr, optClubHomeCountry)
+                optClubAddress = formatAddress(addr, cboCountry.Text)
             Else
                 optClubAddress = addr
             End If
             optClubHomeCountry = cboCountry.Text
             optClubDefaultCCYsymbol = txtCCYSymbol.Text
             optClubDefaultCCYcode = txtCCYcode.Text
-            optClubTimeZone = IIf(cboTimeZone.Text = TimeZoneInfo.Local.Id, "", cboTimeZone.SelectedItem.id)
+            optClubTimeZone = IIf(cboTimeZone.SelectedItem.id = TimeZoneInfo.Local.Id, "", cboTimeZone.SelectedItem.id)
             optClubWebSite = txtWebSite.Text.Trim()
             optClubShowLogo = lblLogo.Text
 
