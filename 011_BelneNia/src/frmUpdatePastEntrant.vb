@@ -68,7 +68,7 @@ Public Class frmUpdatePastEntrant
 
             ' Fetch the data
             .FirstName = txtFirstName.Text.Trim
-            .LastName = txtLastName.Text
+            .LastName = txtLastName.Text.Trim
             .Honours = txtHonours.Text
             ' This array order must match the cboLanguage items. The list accepts typed text, so
             ' SelectedIndex can be -1, which falls back to EN.
