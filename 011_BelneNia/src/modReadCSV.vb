@@ -13,8 +13,10 @@ Module modReadCSV
         Dim table As New List(Of List(Of String))
         elemCount = 0
         If fileInUse(filePath, True, True) Then Return table
-        ' Lines are recognised by CR alone, and every LF is dropped first.
-        Dim strtext As String = FileIO.FileSystem.ReadAllText(filePath, System.Text.Encoding.UTF8).Replace(vbLf, "")
+        ' Lines are recognised by CR, and every LF is dropped first; a file without any CR has
+        ' LF line ends, which become CR.
+        Dim strtext As String = FileIO.FileSystem.ReadAllText(filePath, System.Text.Encoding.UTF8)
+        strtext = If(strtext.Contains(vbCr), strtext.Replace(vbLf, ""), strtext.Replace(vbLf, vbCr))
         Dim sp() As Char = {ControlChars.Cr}
         ' Blank lines are skipped and produce no row.
         Dim strlines As String() = strtext.Split(sp, StringSplitOptions.RemoveEmptyEntries)

@@ -389,7 +389,7 @@ Public Class TextsLabelsThemeListsTests
 
     ''' <summary>
     ''' The file's own "sep=" line, else its first line with a tab or comma, decides the delimiter;
-    ''' blank lines give no row.
+    ''' blank lines give no row, and lines may end in CR LF or in LF alone.
     ''' </summary>
     <Fact>
     Public Sub TheDelimiterComesFromASepLineOrTheFirstDelimitedLine()
@@ -402,6 +402,10 @@ Public Class TextsLabelsThemeListsTests
         Dim columns As Integer
         Assert.Equal({"Club", "Alpha, Beta CC|ABC", """Gamma""|G"}, readCSV(file2, columns).Select(Function(r) String.Join("|", r)))
         Assert.Equal(2, columns)
+        ' A file with LF line ends only is read line by line too.
+        Dim file3 As String = Path.Combine(root, "lf.csv")
+        File.WriteAllText(file3, "Club,Code" & vbLf & "Alpha CC,A" & vbLf & "Beta CC,B" & vbLf)
+        Assert.Equal({"Club|Code", "Alpha CC|A", "Beta CC|B"}, readCSV(file3).Select(Function(r) String.Join("|", r)))
     End Sub
 
     ''' <summary>Code 39: bar, space, bar ... for each character; w is a wide element.</summary>
