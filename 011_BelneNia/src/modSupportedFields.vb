@@ -94,6 +94,8 @@ Partial Module modSupportedFields
         _forPrint = forPrint
         If _forPrint Then
             _addressSep = vbCr
+        Else
+            _addressSep = ","
         End If
         ' All lists are emptied before setFields so they are rebuilt from nothing.
         competitionFields.Clear()
