@@ -35,7 +35,7 @@ Partial Public Class clsAward : Inherits clsAwardBase : Implements IComparable(O
         If jx > -1 Then
             ' String.Replace is case-sensitive, so the stored name is normalised so that the
             ' Replace calls below match s; this changes the base name for good.
-            MyBase.Name = MyBase.Name.Replace("%judge", "%Judge")
+            MyBase.Name = Strings.Replace(MyBase.Name, "%judge", "%Judge", Compare:=CompareMethod.Text)
             Dim s As String = "%Judge"
             Dim jno As Integer = 0
             ' Six is the length of "%judge"; digits are read until the first non-digit.
@@ -56,7 +56,7 @@ Partial Public Class clsAward : Inherits clsAwardBase : Implements IComparable(O
                         End If
                     End If
                 Next
-            ElseIf currComp.ReviewerList.Count > 0 Then
+            ElseIf currComp.ReviewerList.Count > 0 AndAlso jno >= 1 AndAlso jno <= currComp.ReviewerList.Count Then
                 ' Without judges, the number indexes ReviewerList directly, counting from 1.
                 Dim rvr As clsReviewer = currComp.ReviewerList(jno - 1)
                 Return MyBase.Name.Replace(s, rvr.fullName)
@@ -160,8 +160,8 @@ Partial Public Class clsAward : Inherits clsAwardBase : Implements IComparable(O
     Public Overloads Function CompareTo(ByVal other As clsAward) As Integer Implements IComparable(Of clsAward).CompareTo
         For Each skey In sortKeys
             ' Keys are compared in list order, and the first key that differs decides.
-            If SortKey(skey) <> other.SortKey(skey) Then
-                Return CInt(IIf(other.SortKey(skey) > SortKey(skey), -1, 1) * Math.Sign(skey))
+            If SortKey(Math.Abs(skey)) <> other.SortKey(Math.Abs(skey)) Then
+                Return CInt(IIf(other.SortKey(Math.Abs(skey)) > SortKey(Math.Abs(skey)), -1, 1) * Math.Sign(skey))
             End If
         Next skey
         Return 0
