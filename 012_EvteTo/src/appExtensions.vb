@@ -38,7 +38,7 @@ Module appExtensions
 
         replaceInString = False
         Dim ndx As Integer = startAt
-        Do While ndx < aString.Length - 1
+        Do While ndx < aString.Length
             ' Matching ignores case. After each replacement the search resumes past the inserted
             ' text, so a replacement containing toFind is not replaced again. For example, "aXbx"
             ' with "x" and "yy" gives "ayybyy". Returns True if anything was replaced.
