@@ -31,7 +31,7 @@ Public Class clsAwardsBase
                 ' rather than adding duplicates.
                 AwardList.Clear()
                 For Each cls As clsAwardBase In .AwardList
-                    AwardList.Add(cls.clone(obj, children))
+                    AwardList.Add(cls.clone(Me, children))
                 Next
             End If
         End With
