@@ -591,7 +591,7 @@ Partial Public Class clsClass
     ''' </summary>
     Private Function getNextRankEntry(entries As List(Of clsEntry), ByRef ndx As Integer) As Boolean
         ndx += 1
-        If ndx >= entries.Count - 1 Then Return False
+        If ndx > entries.Count - 1 Then Return False
         Do While entries(ndx).userRank > -1
             ndx += 1
             If ndx > entries.Count - 1 Then Return False
