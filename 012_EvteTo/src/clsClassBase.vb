@@ -605,15 +605,15 @@ Public Class clsClassBase
             If children Then
                 AwardList.Clear()
                 For Each award As clsAwardBase In .AwardList
-                    AwardList.Add(award.clone(obj, children))
+                    AwardList.Add(award.clone(Me, children))
                 Next
                 EntryList.Clear()
                 For Each entry As clsEntryBase In .EntryList
-                    EntryList.Add(entry.clone(obj, children))
+                    EntryList.Add(entry.clone(Me, children))
                 Next
                 FeeGroupList.Clear()
                 For Each feeGroup As clsFeeGroupBase In .FeeGroupList
-                    FeeGroupList.Add(feeGroup.clone(obj, children))
+                    FeeGroupList.Add(feeGroup.clone(Me, children))
                 Next
             End If
         End With
