@@ -147,7 +147,7 @@ Public Class clsClubBase
                 ' Cleared first so that calling updateFrom twice does not leave duplicate awards.
                 AwardList.Clear()
                 For Each sourceCls As clsAwardBase In .AwardList
-                    AwardList.Add(sourceCls.clone(obj, children))
+                    AwardList.Add(sourceCls.clone(Me, children))
                 Next
             End If
         End With
