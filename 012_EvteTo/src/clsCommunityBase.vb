@@ -76,7 +76,7 @@ Public Class clsCommunityBase
                 ' Cleared first so a repeated update does not duplicate clubs.
                 ClubList.Clear()
                 For Each sourceCls As clsClubBase In .ClubList
-                    ClubList.Add(sourceCls.clone(obj, children))
+                    ClubList.Add(sourceCls.clone(Me, children))
                 Next
             End If
         End With
