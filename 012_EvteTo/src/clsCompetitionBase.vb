@@ -1792,7 +1792,7 @@ Public Class clsCompetitionBase
     End Property
     Public ReadOnly Property hasPDIPortfolio As Boolean
         Get
-            For Each med As clsMedium In currComp.MediumList
+            For Each med As clsMedium In MediumList
                 If med.IsPortfolio = True And med.isPDI() Then
                     Return True
                 End If
@@ -1802,7 +1802,7 @@ Public Class clsCompetitionBase
     End Property
     Public ReadOnly Property hasPrintPortfolio As Boolean
         Get
-            For Each med As clsMedium In currComp.MediumList
+            For Each med As clsMedium In MediumList
                 If med.IsPortfolio = True And med.IsPrint Then
                     Return True
                 End If
@@ -2006,31 +2006,31 @@ Public Class clsCompetitionBase
             If children Then
                 _MediumList.Clear()
                 For Each med As clsMediumBase In .MediumList
-                    _MediumList.Add(med.clone(obj, children))
+                    _MediumList.Add(med.clone(Me, children))
                 Next
                 _FeeGroupList.Clear()
                 For Each FeeGroup As clsFeeGroupBase In .FeeGroupList
-                    _FeeGroupList.Add(FeeGroup.clone(obj, children))
+                    _FeeGroupList.Add(FeeGroup.clone(Me, children))
                 Next
                 _ReviewerList.Clear()
                 For Each clsRev As clsReviewerBase In .ReviewerList
-                    _ReviewerList.Add(clsRev.clone(obj, children))
+                    _ReviewerList.Add(clsRev.clone(Me, children))
                 Next
                 _JudgeList.Clear()
                 For Each clsJnx As clsJudgeBase In .JudgeList
-                    _JudgeList.Add(clsJnx.clone(obj, children))
+                    _JudgeList.Add(clsJnx.clone(Me, children))
                 Next
                 _CCYList.Clear()
                 For Each cCCY As clsCCYBase In .CCYList
-                    _CCYList.Add(cCCY.clone(obj, children))
+                    _CCYList.Add(cCCY.clone(Me, children))
                 Next
                 _OfferList.Clear()
                 For Each cOffer As clsOfferBase In .OfferList
-                    _OfferList.Add(cOffer.clone(obj, children))
+                    _OfferList.Add(cOffer.clone(Me, children))
                 Next
                 _GroupFeeList.Clear()
                 For Each clsGF As clsGroupFeeBase In .GroupFeeList
-                    _GroupFeeList.Add(clsGF.clone(obj, children))
+                    _GroupFeeList.Add(clsGF.clone(Me, children))
                 Next
             End If
         End With
@@ -2580,7 +2580,7 @@ Public Class clsCompetitionBase
         For Each ent As clsEntrant In currEntrantList
             If ent.ID > _lastEntrantID Then _lastEntrantID = ent.ID
         Next
-        For Each med As clsMedium In currComp.MediumList
+        For Each med As clsMedium In MediumList
             For Each pCls As clsClass In med.ClassList
                 ' Collects this class's positive entry IDs, which are used below to find the
                 ' numbers from 1 to the entry count that are still free.
@@ -2631,7 +2631,7 @@ Public Class clsCompetitionBase
         ' after a reset returns -1.
         _lastPrintPlaceholderID = 0
         _lastJudgeID = 0
-        For Each med As clsMedium In currComp.MediumList
+        For Each med As clsMedium In MediumList
             med.lastEntryID = 0
             For Each cls As clsClass In med.ClassList
                 cls.lastEntryID = 0
