@@ -289,15 +289,15 @@ Public Class clsEntrantBase
         If children Then
             MediumList.Clear()
             For Each mdm As clsMediumBase In entrantobj.MediumList
-                MediumList.Add(mdm.clone(obj, children))
+                MediumList.Add(mdm.clone(Me, children))
             Next
             AwardList.Clear()
             For Each awd As clsAwardBase In entrantobj.AwardList
-                AwardList.Add(awd.clone(obj, children))
+                AwardList.Add(awd.clone(Me, children))
             Next
             PayPalRequestList.Clear()
             For Each ppr As clsPayPalRequestBase In entrantobj.PayPalRequestList
-                PayPalRequestList.Add(ppr.clone(obj, children))
+                PayPalRequestList.Add(ppr.clone(Me, children))
             Next
         End If
         entrantobj = Nothing
