@@ -264,7 +264,7 @@ Partial Public Class clsEntry : Inherits clsEntryBase : Implements IComparable(O
             End If
         End Get
     End Property
-    Public ReadOnly Property formattedRank(Optional prefix As String = "", Optional ord As Boolean = False) As String
+    Public ReadOnly Property formattedRank(prefix As String, Optional ord As Boolean = False) As String
         Get
             ' A user rank above 0 overrides the score rank. For example, userRank 0, scoreRank 3
             ' and prefix "#" give "#3".
