@@ -212,7 +212,7 @@ Public Class clsEntryBase
             End If
         End Get
         Set(value As Boolean)
-            scorePass(pass).Held = False
+            scorePass(pass).Held = value
         End Set
     End Property
 
@@ -225,14 +225,14 @@ Public Class clsEntryBase
             ElseIf entryClass.isPortfolio Then
                 Return scorePass(pass).baseScore > 0.0
             Else
-                Return sortScore() > 0.0
+                Return sortScore(pass) > 0.0
             End If
         End Get
     End Property
 
     Public ReadOnly Property isUnscored(Optional pass As Integer = -1) As Boolean
         Get
-            Return Not isScored()
+            Return Not isScored(pass)
         End Get
     End Property
 
@@ -301,13 +301,16 @@ Public Class clsEntryBase
                     strm = New FileStream(imageFilePath, FileMode.Open, FileAccess.Read)
                     ' The image is copied into a new Bitmap because an image from Image.FromStream
                     ' needs its stream open, and the stream is closed in Finally.
-                    b = New Bitmap(Image.FromStream(strm, True, True))
+                    Using img As Image = Image.FromStream(strm, True, True)
+                        b = New Bitmap(img)
+                    End Using
                 Catch ex As Exception
                     Return False
                 Finally
                     If strm IsNot Nothing Then strm.Close()
                 End Try
                 _imageIsReadable = IIf(b IsNot Nothing AndAlso b.Size.Width > 0 And b.Size.Height > 0, 1, 0)
+                If b IsNot Nothing Then b.Dispose()
             End If
 
             Return _imageIsReadable = 1
@@ -403,17 +406,17 @@ Public Class clsEntryBase
             If children Then
                 AwardList.Clear()
                 For Each awb As clsAwardBase In .AwardList
-                    AwardList.Add(awb.clone(obj, children))
+                    AwardList.Add(awb.clone(Me, children))
                 Next
 
                 ScorePassList.Clear()
                 For Each spb As clsScorePassBase In .ScorePassList
-                    ScorePassList.Add(spb.clone(obj, children))
+                    ScorePassList.Add(spb.clone(Me, children))
                 Next
 
                 ReviewList.Clear()
                 For Each rev As clsReviewBase In .ReviewList
-                    ReviewList.Add(rev.clone(obj, children))
+                    ReviewList.Add(rev.clone(Me, children))
                 Next
             End If
         End With
