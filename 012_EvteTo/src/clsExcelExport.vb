@@ -86,10 +86,11 @@ Public Class clsExcelExport
             ow.writeLine("")
         End Sub
         Private Function enquote(ByVal v As String) As String
-            ' Only values containing the separator are quoted. sep is read when the file is
+            ' Values containing the separator, a double quote or a line break are quoted, with
+            ' inner quotes doubled. sep is read when the file is
             ' written, so quoting matches the separator close() chooses from the extension.
-            If v.Contains(sep) Then
-                Return """" & v & """"
+            If v.Contains(sep) OrElse v.Contains("""") OrElse v.Contains(vbCr) OrElse v.Contains(vbLf) Then
+                Return """" & v.Replace("""", """""") & """"
             Else
                 Return v
             End If
@@ -147,7 +148,10 @@ Public Class clsExcelExport
                 currWB.Sheets(1).delete
             Next ctr
         Else
-            If Not FileIO.FileSystem.FileExists(templatePath) Then Throw New FileNotFoundException(templatePath & " does not exist")
+            If Not FileIO.FileSystem.FileExists(templatePath) Then
+                Me.terminateExcel()
+                Throw New FileNotFoundException(templatePath & " does not exist")
+            End If
             currWB = excelApp.Workbooks.Open(templatePath)
             currWB.EnableAutoRecover = False            'to preserve the template 
         End If
@@ -204,7 +208,7 @@ Public Class clsExcelExport
             With currWB.Worksheets(1)
                 ' A1 that is Nothing compares equal to "". A fresh workbook's first sheet is
                 ' therefore reused instead of leaving an empty sheet in front.
-                If .UsedRange.Rows.Count = 1 And .UsedRange.Columns.Count = 1 And .Cells(1, 1).Value = "" Then
+                If .UsedRange.Rows.Count = 1 AndAlso .UsedRange.Columns.Count = 1 AndAlso CStr(.Cells(1, 1).Value) = "" Then
                     currWS = currWB.Worksheets(1)
                 Else
                     currWS = currWB.Worksheets.Add(, currWB.Sheets(currWB.Sheets.Count))
@@ -238,7 +242,7 @@ Public Class clsExcelExport
                 Next ws
                 wsSelector.lstWS.Items.Add("New")
                 ' Cancelling returns False and leaves the current cell position untouched.
-                If wsSelector.ShowDialog() = DialogResult.Cancel Then Return False
+                If wsSelector.ShowDialog() = DialogResult.Cancel Then wsSelector.Dispose() : Return False
                 If wsSelector.lstWS.SelectedItem = "New" Then
                     currWS = currWB.Worksheets.Add(, currWB.Sheets(currWB.Sheets.Count))
                     name = InputBox("Enter the name of the new worksheet", appTitle)
@@ -249,7 +253,7 @@ Public Class clsExcelExport
                         If ws.Name = wsSelector.lstWS.SelectedItem Then currWS = ws : Exit For
                     Next ws
                 End If
-                wsSelector = Nothing
+                wsSelector.Dispose()
             End If
         End If
         ' Writing restarts at A1 of the selected sheet.
@@ -327,10 +331,12 @@ Public Class clsExcelExport
                         If fileInUse(New FileInfo(_savePath), True, False) Then
                             'will be prompted about not saving
                         Else
+                            Dim backupPath As String = ""
                             If FileIO.FileSystem.FileExists(_savePath) Then
-                                ' The old file is removed and alerts are turned off, so SaveAs
-                                ' does not stop on an overwrite prompt.
-                                FileIO.FileSystem.DeleteFile(_savePath, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+                                ' The old file is moved aside and alerts are turned off, so SaveAs
+                                ' does not stop on an overwrite prompt. It is put back if the save is cancelled.
+                                backupPath = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(_savePath), System.IO.Path.GetRandomFileName())
+                                FileIO.FileSystem.MoveFile(_savePath, backupPath)
                             End If
                             Me.excelApp.DisplayAlerts = False
                             Do
@@ -348,11 +354,15 @@ Public Class clsExcelExport
                                 Catch ex As Exception
                                     ' Retry repeats the save. Cancel leaves the workbook unsaved
                                     ' and carries on closing it.
-                                    If MsgBox("Excel reported - " & ex.Message, MsgBoxStyle.RetryCancel, appTitle) = MsgBoxResult.Cancel Then Exit Do
+                                    If MsgBox("Excel reported - " & ex.Message, MsgBoxStyle.RetryCancel, appTitle) = MsgBoxResult.Cancel Then
+                                        If backupPath <> "" Then FileIO.FileSystem.MoveFile(backupPath, _savePath, True)
+                                        Exit Do
+                                    End If
                                     Continue Do
                                 End Try
                                 Exit Do
                             Loop
+                            If backupPath <> "" AndAlso FileIO.FileSystem.FileExists(backupPath) Then FileIO.FileSystem.DeleteFile(backupPath)
                         End If
                     End If
                     If _savePath.ToLower.Contains("desktop") Then
@@ -524,7 +534,7 @@ Public Class clsExcelExport
                 Dim cfi As System.Globalization.NumberFormatInfo = CultureInfo.CurrentCulture.NumberFormat
                 ' The dot is turned into the locale's decimal separator, so "3.5" becomes "3,5"
                 ' where commas are used and Excel stores a number, not text.
-                v = v.Replace(".", cfi.CurrencyDecimalSeparator)
+                v = v.Replace(".", cfi.NumberDecimalSeparator)
             End If
             currWS.Cells(currRow, currCol).Value = v
         End If
