@@ -83,7 +83,8 @@ Public Class clsMediumBase
             Else
                 ' When the parent is not a competition, the lookup goes through the current
                 ' competition's medium with the same name.
-                Return compMedium.parent
+                Dim cm As clsMedium = compMedium
+                If cm Is Nothing Then Return Nothing Else Return cm.parent
             End If
         End Get
     End Property
@@ -159,17 +160,20 @@ Public Class clsMediumBase
             _MaxEntries = .MaxEntries
             _EntryForwarding = .EntryForwarding
             _ByCD = .ByCD
-            _PFTitle = .PFTitle
+            _PFTitle = New Collection
+            For Each t As Object In .PFTitle
+                _PFTitle.Add(t)
+            Next
 
             If children Then
                 ClassList.Clear()
                 For Each ccb As clsClassBase In .ClassList
-                    ClassList.Add(ccb.clone(obj, children))
+                    ClassList.Add(ccb.clone(Me, children))
                 Next
 
                 FeeGroupList.Clear()
                 For Each fgb As clsFeeGroupBase In .FeeGroupList
-                    FeeGroupList.Add(fgb.clone(obj, children))
+                    FeeGroupList.Add(fgb.clone(Me, children))
                 Next
             End If
         End With
