@@ -47,7 +47,7 @@ Public Class clsScorePassBase
 
     ReadOnly Property formattedUserRank()
         Get
-            Return IIf(_UserRank = Integer.MaxValue, "", Rank)
+            Return IIf(_UserRank = Integer.MaxValue, "", _UserRank)
         End Get
     End Property
 
