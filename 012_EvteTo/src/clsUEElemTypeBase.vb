@@ -40,7 +40,7 @@ Public Class clsUEElemTypeBase
             _FirstColumn = .FirstColumn
             If children Then
                 For Each elem As clsUEelementBase In .UEelementList
-                    UEelementList.Add(elem.clone(obj, children))
+                    UEelementList.Add(elem.clone(Me, children))
                 Next
             End If
         End With
