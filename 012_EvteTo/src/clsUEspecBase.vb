@@ -171,10 +171,10 @@ Public Class clsUEspecBase
             _ShowExtended = .ShowExtended                      'dr36066 added
             If children Then
                 For Each elemtype As clsUEElemTypeBase In .UEElemTypeList
-                    UEElemTypeList.Add(elemtype.clone(obj, children))
+                    UEElemTypeList.Add(elemtype.clone(Me, children))
                 Next
                 For Each seltype As clsUPESelTypeBase In .UPESelTypeList
-                    UPESelTypeList.Add(seltype.clone(obj, children))
+                    UPESelTypeList.Add(seltype.clone(Me, children))
                 Next
             End If
         End With
