@@ -75,7 +75,7 @@ Partial Public Class clsUPESelType : Inherits clsUPESelTypeBase : Implements ICo
             Dim keyvalue = SortKeysArray(i)
             Select Case keyvalue
                 Case cskCountry : setKeyName(sortcombo, "Country")
-                Case cskID : setKeyName(sortcombo, "Entrant ID")
+                Case cskID : setKeyName(sortcombo, If(currSpec.DataType = "Y", "Entry ID", "Entrant ID"))
                 Case cskName : setKeyName(sortcombo, "Entrant name")
                 Case cskMedClass : setKeyName(sortcombo, "Medium/Class")
                 Case cskPackageID : setKeyName(sortcombo, "Package ID")
