@@ -70,7 +70,7 @@ Public Class clsUPESelTypeBase
 
             If children Then
                 For Each c As clsUPESelectionBase In .UPESelectionList
-                    Me.UPESelectionList.Add(c.clone(obj, children))
+                    Me.UPESelectionList.Add(c.clone(Me, children))
                 Next
 
             End If
