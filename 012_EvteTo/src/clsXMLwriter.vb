@@ -74,8 +74,9 @@ Public Class clsXMLwriter
         ' With no path or no output, no file is written. A non-append writer instead sends any
         ' existing file to the Recycle Bin.
         If _path <> "" And _xml.Length > 0 Then
+            Dim writer As outputWriter = Nothing
             Try
-                Dim writer = New outputWriter("", ".csv",
+                writer = New outputWriter("", ".csv",
                                    "", _path,
                                    _append,
                                    "", False)
@@ -88,6 +89,12 @@ Public Class clsXMLwriter
                 writer.close()
                 writer = Nothing
             Catch ex As Exception
+                If writer IsNot Nothing Then
+                    Try
+                        writer.close()
+                    Catch
+                    End Try
+                End If
                 MsgBox(ex.Message, MsgBoxStyle.Critical, appTitle)
             End Try
         Else
