@@ -33,6 +33,7 @@ Class frmAddElemSpec
 	End Sub
 
 	Private Sub lstFields_Click(sender As Object, e As EventArgs) Handles lstFields.Click
+		If lstFields.SelectedIndex < 0 Then Return
 		_elem = New clsUEelement(Nothing)
 		_elem.Name = CStr(fields(lstFields.SelectedIndex).Invoke("N"c, Nothing))
 
