@@ -48,6 +48,16 @@ Public Class frmAddUpdateUPESelection
                 Select Case cmdField.Text
                     Case "Country", "MediumName", "ClassName"
                         setCboFromValue(cboComparison, .Value)
+                        ' Class entries read "medium : class", and only the class part is stored.
+                        If cmdField.Text = "ClassName" Then
+                            For i As Integer = 0 To cboComparison.Items.Count - 1
+                                If cboComparison.Items(i).ToString.EndsWith(" : " & .Value) Then
+                                    cboComparison.SelectedIndex = i
+                                    Exit For
+                                End If
+                            Next
+                        End If
+                        si = cboComparison.SelectedIndex
                     Case Else
                         Select Case currtype
                             Case "DA", "IN", "SI"
@@ -85,7 +95,10 @@ Public Class frmAddUpdateUPESelection
         If drr <> Windows.Forms.DialogResult.Cancel Then
             cmdField.Text = sf.fName
             setCombos()
+            sf.Dispose()
             sf = Nothing
+        Else
+            sf.Dispose()
         End If
     End Sub
 
@@ -212,7 +225,7 @@ Public Class frmAddUpdateUPESelection
                             Case "BO"
                                 .IsEQ = (si = 0)
                             Case "MC"
-                                .Value = cboComparison.SelectedText
+                                .Value = cboComparison.Text
                             Case "ST"
                                 If si > 2 Then
                                     .Negate = True
@@ -232,8 +245,8 @@ Public Class frmAddUpdateUPESelection
 
                 ' When the panel is hidden, IsOr keeps its earlier value.
                 If pnlAndOr.Visible Then .IsOr = btnOr.Checked
-                ' A new selection takes the field as its name, and an existing one keeps its name.
-                If .Name = "" Then .Name = cmdField.Text
+                ' The selection takes the chosen field as its name.
+                .Name = cmdField.Text
             End With
 
             Return True
