@@ -32,9 +32,7 @@ Public Class frmCheckUpdates
 
     Private Sub cmdApply_Click(sender As Object, e As EventArgs) Handles cmdApply.Click
 
-        If chkCheckOption.Checked = False Then
-            optCheckForUpdates = False
-        End If
+        optCheckForUpdates = chkCheckOption.Checked
 
         If btnDownload.Checked Then
             Try
