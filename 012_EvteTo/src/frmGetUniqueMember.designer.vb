@@ -148,7 +148,6 @@ Partial Class frmGetUniqueMember
         'cmdApply
         '
         Me.cmdApply.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdApply.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.cmdApply.Location = New System.Drawing.Point(522, 10)
         Me.cmdApply.Name = "cmdApply"
         Me.cmdApply.Size = New System.Drawing.Size(75, 23)
@@ -159,7 +158,7 @@ Partial Class frmGetUniqueMember
         'frmGetUniqueMember
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
-        Me.CancelButton = Me.cmdApply
+        Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(604, 171)
         Me.Controls.Add(Me.pnlCommands)
         Me.Controls.Add(Me.Label1)
