@@ -47,10 +47,10 @@ Public Class frmGetUniqueMember
             If isInvalid(txtLastName.Text, "The last name", True, False, False, Nothing, Nothing, Nothing, Nothing, False, False, False, False, False, False) Then Exit Sub
 
             ' try again: candidates may be emptied and just one may be left
-            _candidates = membersList.FindAll(Function(m) m.LastName = lastName.Trim())
+            _candidates = membersList.FindAll(Function(m) m.LastName = txtLastName.Text.Trim())
             ' The dialog stays open with a refreshed list when several matches remain, or when the
             ' only one has the same first name. Otherwise the typed names are accepted.
-            If _candidates.Count > 0 AndAlso (Not _candidates.Count = 1 Or _candidates(0).FirstName = firstName.Trim()) Then
+            If _candidates.Count > 0 AndAlso (Not _candidates.Count = 1 Or _candidates(0).FirstName = txtFirstName.Text.Trim()) Then
                 setList()
                 Exit Sub
             End If
