@@ -24,7 +24,18 @@ Public Class frmManageRecentComps
 
 		' The backing list is removed from first, while SelectedIndex still points at the chosen
 		' row.
-		RecentCompList.RemoveAt(lstRcomps.SelectedIndex)
+		Dim target As Integer = -1
+		Dim shown As Integer = -1
+		For i As Integer = 0 To RecentCompList.Count - 1
+			If Not RecentCompList(i).isTemplate Then
+				shown += 1
+				If shown = lstRcomps.SelectedIndex Then
+					target = i
+					Exit For
+				End If
+			End If
+		Next
+		RecentCompList.RemoveAt(target)
 		lstRcomps.Items.RemoveAt(lstRcomps.SelectedIndex)
 		Call resizeToList(Me, 0)
 
