@@ -15,15 +15,17 @@ Public Class frmOptions
         Dim OFD As New OpenFileDialog
         OFD.Filter = "*.txt;*.xml|*.txt;*.xml"
         If OFD.ShowDialog <> DialogResult.Cancel Then
+            Dim oldList As List(Of clsUEspec) = Nothing
             Try
                 ' Imported specs are read into an emptied list to separate them from existing
                 ' ones; the old list is then restored and only the specs getSpecName accepts are
                 ' appended.
-                Dim oldList As New List(Of clsUEspec)(UEspecList)
+                oldList = New List(Of clsUEspec)(UEspecList)
                 UEspecList.Clear()
                 importProperties(OFD.FileName)
                 Dim newList As New List(Of clsUEspec)(UEspecList)
                 UEspecList = New List(Of clsUEspec)(oldList)
+                oldList = Nothing
                 For Each spec In newList
                     If getSpecName(spec,spec.Name) Then
                         UEspecList.Add(spec)
@@ -33,6 +35,7 @@ Public Class frmOptions
                 Next
                 saveChanges()
             Catch ex As Exception
+                If oldList IsNot Nothing Then UEspecList = oldList
                 MsgBox("Error reading specification -" & vbCr & ex.Message, vbExclamation, appTitle)
             End Try
             ' The form closes whether or not the import succeeded.
