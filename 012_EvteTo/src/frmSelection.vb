@@ -117,9 +117,13 @@ Public Class frmSelection
             ee.fileName = "Exported"
         End If
 
-        export()
-        ee.close("", False, False, False)
-        ee.terminateExcel(chkShowFile.Checked)
+        Try
+            export()
+        Finally
+            ee.close("", False, False, False)
+            ee.terminateExcel(chkShowFile.Checked)
+            Cursor = Cursors.Default
+        End Try
         currSpec.ShowFile = chkShowFile.Checked
         Close()
 
