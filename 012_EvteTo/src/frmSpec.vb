@@ -195,8 +195,8 @@ Public Class frmSpec
         'Resequence
         Dim nextColumn As Integer = CType(currUEelemType.FirstColumn, Integer)
         For Each row As DataGridViewRow In dgvSpec.Rows
-            ' Writing the cell raises CellValueChanged, which stores a value offset by
-            ' FirstColumn. The next line must come after it so that its value wins.
+            ' Writing the cell raises CellValueChanged, which stores the cell value. The next
+            ' line sets the same value directly.
             row.Cells(0).Value = nextColumn
             With CType(row.Tag, clsUEelement)
                 .Column = nextColumn
@@ -227,7 +227,7 @@ Public Class frmSpec
                 End With 'dgvSpec.Rows(rowN)
             Else
                 If MsgBox("Spec field " & elem.Name & " is not supported for " & tcSelection.SelectedTab.Text,
-                          MsgBoxStyle.OkCancel, appTitle) = MsgBoxResult.Cancel Then Exit Sub
+                          MsgBoxStyle.OkCancel, appTitle) = MsgBoxResult.Cancel Then Exit For
             End If
         Next
 
@@ -241,9 +241,8 @@ Public Class frmSpec
 
     Private Sub dgvSpec_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs)
         Dim elem As clsUEelement = CType(dgvSpec.Rows(e.RowIndex).Tag, clsUEelement)
-        ' The cell shows the absolute column, but Column is stored relative to FirstColumn. A cell
-        ' of 5 with FirstColumn 3 stores 2.
-        If elem IsNot Nothing Then elem.Column = CInt(dgvSpec.Rows(e.RowIndex).Cells("colColumn").Value - currUEelemType.FirstColumn)
+        ' The cell shows the absolute column, and Column is stored as that same absolute value.
+        If elem IsNot Nothing Then elem.Column = CInt(dgvSpec.Rows(e.RowIndex).Cells("colColumn").Value)
     End Sub
 
     Private Sub dgvSpec_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSpec.CellContentClick
@@ -254,7 +253,7 @@ Public Class frmSpec
 
             cmdRemove.Visible = e.RowIndex > -1
             fld = CStr(dgvSpec.Rows(e.RowIndex).Cells("colField").Value)
-            cmdUpdate.Visible = (currUEelemType.dict(fld)("F"c, Nothing) = "BO" Or fld = "Post")
+            cmdUpdate.Visible = (currUEelemType.dict(fld)("F"c, Nothing) = "BO" Or fld = "Post" Or fld = "Address")
         End If
     End Sub
 

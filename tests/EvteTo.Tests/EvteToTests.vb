@@ -103,6 +103,22 @@ Public Class EvteToTests
     End Sub
 
     <Fact>
+    Public Sub AColumnTypedIntoTheSpecGridIsStoredAsTyped()
+        importCompetition(openTestCompetition())
+        currSpec = entrantSpec("LastName", "FirstName")
+        Dim frm As New frmSpec
+        Using showInProgram(frm)
+            Dim row = frm.dgvSpec.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("colField").Value) = "FirstName")
+            frm.ActiveControl = frm.dgvSpec
+            frm.dgvSpec.CurrentCell = row.Cells("colColumn")
+            frm.dgvSpec.BeginEdit(True)
+            frm.dgvSpec.EditingControl.Text = "4"
+            frm.dgvSpec.EndEdit()
+            Assert.Equal(4, CType(row.Tag, clsUEelement).Column)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ExportWritesTheChosenColumnsOfTheSelectedRows()
         Dim root As String = Path.GetDirectoryName(Path.GetDirectoryName(openTestCompetition()))
         importCompetition(Path.Combine(root, "comp", "Test Salon.pcss"))
