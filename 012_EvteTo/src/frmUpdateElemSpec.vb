@@ -53,8 +53,15 @@ Friend Class frmUpdateElemSpec
                 .FalseLit = txtFalseLit.Text
             Else
                 If .Name = "Post" Or .Name = "Address" Then
-                    ' CInt throws if the editable combo holds empty or non-numeric text.
-                    .Columns = CInt(cboAddressLines.Text)
+                    ' The editable combo may hold empty or non-numeric text; keep the dialog open then.
+                    Dim cols As Integer
+                    If Not Integer.TryParse(cboAddressLines.Text, cols) Then
+                        MsgBox("Enter a whole number of address lines.", MsgBoxStyle.Exclamation, appTitle)
+                        Me.DialogResult = DialogResult.None
+                        cboAddressLines.Focus()
+                        Exit Sub
+                    End If
+                    .Columns = cols
                     .Flag = chkIncludeCountry.Checked
                 End If
             End If
