@@ -13,4 +13,7 @@ Public Class frmwaitUntilOnline
         Me.DialogResult = DialogResult.Cancel
         Me.Close()
     End Sub
+    Private Sub frmwaitUntilOnline_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler My.Computer.Network.NetworkAvailabilityChanged, AddressOf netStatus_Changed
+    End Sub
 End Class
