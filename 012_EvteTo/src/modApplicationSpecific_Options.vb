@@ -919,8 +919,8 @@ bad_tag:
         Next
 
         If optReportUseWindowEnvelopes = False Then xmlOut.WriteElementString("optReportUseWindowEnvelopes", "False")
-        If optReportWindowTop <> 5.2 Then xmlOut.WriteElementString("optReportWindowTop", optReportWindowTop)
-        If optReportWindowBottom <> 8.7 Then xmlOut.WriteElementString("optReportWindowBottom", optReportWindowBottom)
+        If optReportWindowTop <> 5.2! Then xmlOut.WriteElementString("optReportWindowTop", optReportWindowTop)
+        If optReportWindowBottom <> 8.7! Then xmlOut.WriteElementString("optReportWindowBottom", optReportWindowBottom)
         If optReportWindowLeft <> 2.0! Then xmlOut.WriteElementString("optReportWindowLeft", optReportWindowLeft)
         If optReportUseHeadedPaper = True Then xmlOut.WriteElementString("optReportUseHeadedPaper", "True")
         If optReportMarginTop <> 3.0 Then xmlOut.WriteElementString("optReportMarginTop", optReportMarginTop)
@@ -929,7 +929,7 @@ bad_tag:
 
         If optReportLabelRows <> 5 Then xmlOut.WriteElementString("optReportLabelRows", optReportLabelRows)
         If optReportLabelCols <> 2 Then xmlOut.WriteElementString("optReportLabelCols", optReportLabelCols)
-        If optReportLabelTop <> 1.3 Then xmlOut.WriteElementString("optReportLabelTop", optReportLabelTop)
+        If optReportLabelTop <> 1.3! Then xmlOut.WriteElementString("optReportLabelTop", optReportLabelTop)
         If optReportLabelLeft <> 0.5 Then xmlOut.WriteElementString("optReportLabelLeft", optReportLabelLeft)
 
 
@@ -1207,10 +1207,10 @@ bad_tag:
 
         optReportCountry = True
         optReportBannerClass = False
-        ' This reset value is a different string from the literal the export tests, so saving
-        ' right after setDefaults writes this option to the file.
-        optReportFNelements = "1,4,0,0,0"
-        optReportFNseps = "||||"
+        ' This reset value is the same string as the literal the export tests, so saving
+        ' right after setDefaults does not write this option to the file.
+        optReportFNelements = "1,4,6,0,0"
+        optReportFNseps = "|-|-||"
         optReportLogoPosition = 0
 
         optEmailUseEnglish = True
