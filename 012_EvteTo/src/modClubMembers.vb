@@ -179,6 +179,8 @@ Module modClubMembers
             ' absent, and Xor -1 reverses it (for example -3 becomes 2), so the list stays in sort
             ' order.
             clubList.Insert(i Xor -1, tClub)
+        Else
+            tClub = clubList(i)
         End If
 
         Return tClub
@@ -196,7 +198,9 @@ Module modClubMembers
         If c Is Nothing Then
             c = New clsClub With {.Name = ent.ClubName}
 
-            clubList.Add(c)
+            Dim i = clubList.BinarySearch(c)
+
+            clubList.Insert(If(i < 0, i Xor -1, i), c)
         End If
 
         Return c

@@ -208,10 +208,12 @@ Public Class EvteToTests
     Public Sub ClubsAddedWithoutAClubsFileAreFoundAndKeptInNameOrder()
         clsClub.sortKeys = Nothing
         newSandbox()
-        getClub("Gamma CC")
+        Dim gamma As clsClub = getClub("Gamma CC")
         getClub("Alpha CC")
-        getClub("Gamma CC")
-        Assert.Equal({"Alpha CC", "Gamma CC"}, clubList.Select(Function(c) c.Name))
+        Assert.Same(gamma, getClub("Gamma CC"))
+        getClub(New clsEntrant With {.ClubName = "Beta PS"})
+        Assert.Equal({"Alpha CC", "Beta PS", "Gamma CC"}, clubList.Select(Function(c) c.Name))
+        Assert.Same(gamma, getClub("Gamma CC"))
     End Sub
 
     <Fact>
