@@ -288,10 +288,9 @@ Module modCommon
                     If currComp.entrantsFilePath <> "" AndAlso FileIO.FileSystem.FileExists(currComp.entrantsFilePath) Then attach.Add(currComp.entrantsFilePath)
                 End If
                 mailMday = sendToLastResort(txt.Trim, appTitle & " error", attach)
-                mailMday = True
             Else
                 ' The body is %-encoded by encodeChars; the subject is added as typed.
-                Dim em As String = "mailto:support@vendor-support.example?messageSubject=" & appTitle & " error " &
+                Dim em As String = "mailto:support@vendor-support.example?subject=" & appTitle & " error " &
                                 "&body=" & encodeChars("Please send this email..." & vbNewLine &
                                 "(You may need to start your email program to ensure the message is actually sent.)" & vbNewLine & txt)
                 ' Long mailto links are cut to 2020 characters, backing off so a %XX escape is
@@ -325,7 +324,7 @@ Module modCommon
 
     Friend Function sendToLastResort(ByVal txt As String, Optional ByVal subject As String = "", Optional ByVal attach As List(Of String) = Nothing) As Boolean
         Try
-            Dim myMail As New MailMessage("support@entries-host.example", "support@entries-host.example")
+            Using myMail As New MailMessage("support@entries-host.example", "support@entries-host.example")
 
             With myMail
                 .Subject = If(subject = "", currComp.Name & " error", subject)
@@ -340,10 +339,11 @@ Module modCommon
 
             End With
 
-            Dim cl As SmtpClient = postMarkClient()
-            cl.Send(myMail)
-            cl.Dispose()
+            Using cl As SmtpClient = postMarkClient()
+                cl.Send(myMail)
+            End Using
             Return True
+            End Using
 
         Catch ex As Exception
             MsgBox("Unable to send email to support - " & vbLf & ex.Message)
@@ -618,7 +618,7 @@ Module modCommon
                 If invariantCulture Then
                     Dim dt As Date
                     Dim cc As System.Globalization.CultureInfo = Globalization.CultureInfo.CurrentCulture
-                    If Date.TryParse(fld, Globalization.CultureInfo.GetCultureInfo("fr-FR"), Globalization.DateTimeStyles.None, dt) Then msgNo = 3 'there is a result in format dd/mm/yyyy
+                    If Not Date.TryParse(fld, Globalization.CultureInfo.GetCultureInfo("fr-FR"), Globalization.DateTimeStyles.None, dt) Then msgNo = 3 'there is no result in format dd/mm/yyyy
                 Else
                     If Not IsDate(fld) Then msgNo = 3
                 End If
@@ -629,10 +629,10 @@ Module modCommon
             ElseIf web Then
                 If Not isWebAddress(fld) Then msgNo = 4
             ElseIf fileName Then
-                If fld.IndexOfAny(IO.Path.GetInvalidFileNameChars) > 0 Then msgNo = 5
+                If fld.IndexOfAny(IO.Path.GetInvalidFileNameChars) >= 0 Then msgNo = 5
                 If IO.Path.GetExtension(fld) = "" Then msgNo = 6
             ElseIf filePath Then
-                If fld.IndexOfAny(IO.Path.GetInvalidPathChars) > 0 Then msgNo = 5
+                If fld.IndexOfAny(IO.Path.GetInvalidPathChars) >= 0 Then msgNo = 5
             End If
         End If
 
@@ -916,6 +916,7 @@ Module modCommon
             Case 0, 4, 5, 6, 7, 8, 9
                 ss = vv & "th"
         End Select
+        If v Mod 100 >= 11 AndAlso v Mod 100 <= 13 Then ss = vv & "th"
         If v < 10 Then Return ss
         ' The tens are placed before the ordinal of the last digit, so 23 gives "2" & "3rd" =
         ' "23rd".
@@ -1122,11 +1123,12 @@ Module modCommon
         Dim s As String = str
         If s = "" OrElse ctl Is Nothing Then Return s
 
-        Dim g As Graphics = ctl.Parent.CreateGraphics
-        While g.MeasureString(s, ctl.Font).Width > ctl.Width And skip > 1
-            s = "..." & str.Substring(skip)
-            skip += 1
-        End While
+        Using g As Graphics = ctl.Parent.CreateGraphics
+            While g.MeasureString(s, ctl.Font).Width > ctl.Width And skip < str.Length
+                s = "..." & str.Substring(skip)
+                skip += 1
+            End While
+        End Using
         Return s
     End Function
 
@@ -1134,9 +1136,9 @@ Module modCommon
         ctl.Font = New System.Drawing.Font(ctl.Font.Name, baseSize, fs, GraphicsUnit.Point)
         Using g As Graphics = ctl.Parent.CreateGraphics
             ' The font shrinks one unit at a time until the text fits or the size drops below 8.
-            ' The first font is in points; later ones are in pixels.
+            ' All sizes are in points.
             While g.MeasureString(str, ctl.Font).Width > ctl.Width And ctl.Font.Size >= 8
-                ctl.Font = New System.Drawing.Font(ctl.Font.Name, ctl.Font.Size - 1, fs, GraphicsUnit.Pixel)
+                ctl.Font = New System.Drawing.Font(ctl.Font.Name, ctl.Font.Size - 1, fs, GraphicsUnit.Point)
             End While
         End Using
         ctl.Text = str
@@ -1576,14 +1578,16 @@ Module modCommon
         str = str.Replace(">", "&gt;")
         Dim dd As Integer
         'special preset characters
-        For i As Integer = 0 To str.Length - 1
+        Dim i As Integer = 0
+        While i < str.Length
             ' Characters above 127 become numeric references of their Asc value. Replace changes
             ' every occurrence of that character at once.
             dd = Asc(str.Substring(i, 1))
             If dd > 127 Then
                 str = str.Replace(Chr(dd), "&#" & dd & ";")
             End If
-        Next
+            i += 1
+        End While
         Return str
     End Function
 
@@ -1627,11 +1631,9 @@ Module modCommon
         If System.IO.File.Exists(fn) AndAlso Path.GetExtension(fn) = ".lnk" Then
             ' The shortcut target is read through the WScript.Shell COM object. Anything that is
             ' not an existing .lnk file is returned unchanged.
-            Using compShell As Object = CreateObject("WScript.Shell")
-                Using s As Object = compShell.createshortcut(fn)
-                    Return s.target
-                End Using
-            End Using
+            Dim compShell As Object = CreateObject("WScript.Shell")
+            Dim s As Object = compShell.createshortcut(fn)
+            Return s.TargetPath
         End If
         Return fn
     End Function

@@ -309,7 +309,7 @@ End Class
 
 ''' <summary>
 ''' The exe's run: a screen that is waited on throws once as it is closed, and the program's own
-''' error handler reports it (the note box and the unsent mail's box are answered).
+''' error handler reports it (the note box, the unsent mail's box and the clipboard's box are answered).
 ''' </summary>
 Friend Module ErrorInAWaitedScreen
     Sub Main()
@@ -335,7 +335,7 @@ Friend Module ErrorInAWaitedScreen
                                   showForm(waited, True)
                               End Sub
         open.Start()
-        Using New DialogAnswers("OK", "OK")
+        Using New DialogAnswers("OK", "OK", "OK")
             Application.Run(main)
         End Using
     End Sub
