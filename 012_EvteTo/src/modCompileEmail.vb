@@ -163,12 +163,12 @@ Module modCompileEmail
         End Property
 
         ''' <summary>
-        ''' The branches split at the first %else in the inner text, and the + 5 skips "%else". Only
+        ''' The branches split at the first %else outside nested blocks, and the + 5 skips "%else". Only
         ''' the chosen branch is compiled again, so its nested blocks resolve and the other branch's
         ''' conditions are never evaluated.
         ''' </summary>
         Function txt() As String
-            Dim elseN As Integer = innerText.IndexOf("%else", 0, StringComparison.OrdinalIgnoreCase)
+            Dim elseN As Integer = topLevelElse(innerText)
             If ifConditionTrue(cond) Then ' the condiional statement is true
                 If elseN = -1 Then
                     Return compileIf(innerText)
@@ -182,6 +182,25 @@ Module modCompileEmail
                     Return compileIf(innerText.Substring(elseN + 5))
                 End If
             End If
+        End Function
+
+        Private Function topLevelElse(text As String) As Integer
+            Dim depth As Integer = 0
+            Dim i As Integer = 0
+            Do While i < text.Length
+                If String.Compare(text, i, "%if(", 0, 4, StringComparison.OrdinalIgnoreCase) = 0 Then
+                    depth += 1
+                    i += 4
+                ElseIf String.Compare(text, i, "%endif", 0, 6, StringComparison.OrdinalIgnoreCase) = 0 Then
+                    depth -= 1
+                    i += 6
+                ElseIf depth = 0 AndAlso String.Compare(text, i, "%else", 0, 5, StringComparison.OrdinalIgnoreCase) = 0 Then
+                    Return i
+                Else
+                    i += 1
+                End If
+            Loop
+            Return -1
         End Function
 
         ''' <summary>
@@ -224,13 +243,15 @@ Module modCompileEmail
             ' Acceptances are recounted on every condition check.
             Dim entrant As clsEntrant = thisEntrant
             Dim nAcceptances As Integer = 0
-            For Each med As clsMedium In entrant.MediumList
-                For Each compClass As clsClass In med.ClassList
-                    For Each entry As clsEntry In compClass.EntryList
-                        If entry.IsAccepted Then nAcceptances += 1
+            If entrant IsNot Nothing Then
+                For Each med As clsMedium In entrant.MediumList
+                    For Each compClass As clsClass In med.ClassList
+                        For Each entry As clsEntry In compClass.EntryList
+                            If entry.IsAccepted Then nAcceptances += 1
+                        Next
                     Next
                 Next
-            Next
+            End If
 
             ' Option Compare Text makes these names case-insensitive. The &gt; forms match
             ' conditions written inside HTML-escaped templates.
@@ -255,7 +276,7 @@ Module modCompileEmail
                     If entrant.hasAward(False, "All") Then Return returnValue
                 Case "hasMissingPrint"
                     If entrant.hasMissingPrint Then Return returnValue
-                Case "hasMisisngPDI"
+                Case "hasMissingPDI", "hasMisisngPDI"
                     If entrant.hasMissingPDI Then Return returnValue
                 Case "hasAward"
                     If entrant.hasAward(True, "All") Then Return returnValue
@@ -312,6 +333,7 @@ Module modCompileEmail
         Dim cComp As clsCompetition = currComp
 
         ' hasScores feeds the compHasScores condition.
+        hasScores = False
         For Each med As clsMedium In cComp.MediumList
             For Each compClass As clsClass In med.ClassList
                 If compClass.MaxScore > 0 Then
@@ -373,8 +395,8 @@ Module modCompileEmail
                 replaceTag(compText, "%Entries", AddressOf getAckText)
                 replaceTag(compText, "%PrintEntries", AddressOf getPrintCount)
                 replaceTag(compText, "%PDIEntries", AddressOf getPDICount)
-                replaceTag(compText, "%Fee", .FeeCcy & Format(thisEntrant.Fee, "0.00"))
                 replaceTag(compText, "%FeePaid", .FeeCcy & Format(thisEntrant.FeePaid, "0.00"))
+                replaceTag(compText, "%Fee", .FeeCcy & Format(thisEntrant.Fee, "0.00"))
                 ' Both values are plain differences and may be negative. Fee 30 and FeePaid 20
                 ' give PaymentDue 10.00 and Refund -10.00, each prefixed with FeeCcy.
                 replaceTag(compText, "%PaymentDue", .FeeCcy & Format(.Fee - .FeePaid, "0.00"))
@@ -401,8 +423,8 @@ Module modCompileEmail
         replaceTag(compText, "%Patronage", AddressOf getPatronage)
         replaceTag(compText, "%Footer", AddressOf getFooter)
         ' This collapses a doubled article left when a name starting with "The" follows "the" in
-        ' the template. Under Option Compare Text the match ignores case.
-        Return Replace(compText, "the the", "The")
+        ' the template. The match ignores case and takes whole words only.
+        Return System.Text.RegularExpressions.Regex.Replace(compText, "\bthe the\b", "The", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
     End Function
 
     Private Function htmlText(value As String) As String
@@ -479,15 +501,15 @@ Module modCompileEmail
             If ".jpg,.jpeg,.png,.gif,.tif,.tiff,".Contains(fi.Extension.ToLower & ",") Then
                 Dim imgPath As String = fi.FullName
                 Dim imgSize As Size = Nothing
-                ' Using releases the file before convertImageFile writes beside it.
+                ' Using releases the file before convertImageFile reads it.
                 Using bmp As New Bitmap(fi.FullName)
                     imgSize = bmp.Size
                 End Using
                 If imgSize.Width > badgeWidth Then
-                    ' The resized copy is a PNG with the same base name in the same folder, and
+                    ' The resized copy is a PNG with the same base name in the temporary folder, and
                     ' the e-mail links to that copy.
                     Dim newName As String = IO.Path.GetFileNameWithoutExtension(fi.Name) & ".png"
-                    imgPath = IO.Path.Combine(IO.Path.GetDirectoryName(fi.FullName), newName)
+                    imgPath = IO.Path.Combine(IO.Path.GetTempPath(), newName)
                     ' The aspect ratio is kept, so a 400x300 image becomes 100x75. "/" is floating
                     ' division, so fractional heights are kept.
                     Dim newSize As New SizeF(badgeWidth, imgSize.Height * badgeWidth / imgSize.Width)
@@ -525,7 +547,7 @@ Module modCompileEmail
             End If
             newIdx = str.IndexOf(")", oldIdx)
             If newIdx = -1 Then
-                MsgBox("The email text is missing a ) for " & str.Substring(oldIdx, 10) & "...", , appTitle)
+                MsgBox("The email text is missing a ) for " & str.Substring(oldIdx, Math.Min(10, str.Length - oldIdx)) & "...", , appTitle)
                 Return ""
             End If
 
@@ -549,7 +571,7 @@ Module modCompileEmail
                 End If
                 If ifIndex < endifIndex Then
                     nIfs += 1
-                    searchIndex += 4
+                    searchIndex = ifIndex + 4
                 Else
                     nIfs -= 1
                     If nIfs = 0 Then
