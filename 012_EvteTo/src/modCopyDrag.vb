@@ -94,7 +94,7 @@ Module modCopyDrag
     End Sub
 
     Friend Sub dragEnterHandler(ByVal sender As Object, ByVal e As DragEventArgs)
-        If e.Data.GetDataPresent(DataFormats.Text) Or e.Data.GetDataPresent("FileNameW") Or e.Data.GetDataPresent("FileDrop") Then
+        If e.Data.GetDataPresent(DataFormats.Text) Or e.Data.GetDataPresent("FileNameW") Or e.Data.GetDataPresent("FileDrop") Or e.Data.GetDataPresent("FileGroupDescriptor") Then
             e.Effect = DragDropEffects.Copy
         Else
             e.Effect = DragDropEffects.None
