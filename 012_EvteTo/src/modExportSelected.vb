@@ -288,7 +288,7 @@ Module modExportSelected
         Next
         Dim olist As New List(Of clsUEGroup)
         For Each group In tlist
-            If recordSelected(group, uesGroup) Then olist.Add(group)
+            If uesGroup Is Nothing OrElse recordSelected(group, uesGroup) Then olist.Add(group)
             group.recalcTotals()
         Next
         olist.Sort()
@@ -365,7 +365,7 @@ Module modExportSelected
                 uvm.Name = ovm.Name
                 tlist.Add(uvm)
             End If
-            uvm.Elist.AddRange(ovm.ClassList)
+            uvm.Elist.Add(ent)
         Next
         Dim olist As New List(Of clsUEMedium)
         For Each ovm In tlist
@@ -375,13 +375,10 @@ Module modExportSelected
     End Function
 
     Private Function selectClasses(ent As clsEntrant) As List(Of clsUEClass)
-        If ent.LastName = "Exampleton" Then
-            Stop
-        End If
         Dim tlist As New List(Of clsUEClass)
         For Each med In ent.MediumList
             For Each ocls In med.ClassList
-                Dim ucls As clsUEClass = tlist.Find(Function(uc) uc.Name = ocls.Name)
+                Dim ucls As clsUEClass = tlist.Find(Function(uc) uc.Name = med.Name & " : " & ocls.Name)
                 If ucls Is Nothing Then
                     ucls = New clsUEClass
                     ucls.Name = med.Name & " : " & ocls.Name
