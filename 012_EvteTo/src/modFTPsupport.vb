@@ -167,7 +167,7 @@ Module modFTPsupport
         Using client As FtpClient = ftp()
             If Not client.DirectoryExists(reformFTPaddress(webPath)) Then Return False
             client.DownloadDirectory(toFolder, reformFTPaddress(webPath))
-            If deleteRemoteFolder Then client.DeleteDirectory(webPath)
+            If deleteRemoteFolder Then client.DeleteDirectory(reformFTPaddress(webPath))
         End Using
 
         Return True
@@ -182,9 +182,9 @@ Module modFTPsupport
         If txt.StartsWith("ftp:", StringComparison.OrdinalIgnoreCase) Then txt = txt.Substring(4)
         If txt.StartsWith("ftps:", StringComparison.OrdinalIgnoreCase) Then txt = txt.Substring(5)
 
-        If txt.StartsWith("www.", StringComparison.OrdinalIgnoreCase) Then txt = txt.Substring(4)
         'remove any double slash
         If txt.StartsWith("//") Then txt = txt.Substring(2)
+        If txt.StartsWith("www.", StringComparison.OrdinalIgnoreCase) Then txt = txt.Substring(4)
 
         Return txt
 
