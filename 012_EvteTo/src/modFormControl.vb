@@ -29,7 +29,7 @@ Module modFormControl
 
     'close button to main form
     <DllImport("user32", SetLastError:=True, CharSet:=CharSet.Ansi)>
-    Private Function RemoveMenu(ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Long) As IntPtr
+    Private Function RemoveMenu(ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Integer) As IntPtr
     End Function
     <DllImport("user32", SetLastError:=True, CharSet:=CharSet.Ansi)>
     Private Function GetSystemMenu(ByVal hWnd As IntPtr, ByVal bRevert As Boolean) As IntPtr
