@@ -44,15 +44,17 @@ Module modHelp
             shakeStyleSheet = commonHelpPath("StyleSheet.css")
             If FileIO.FileSystem.FileExists(shakeStyleSheet) Then
                 shakeStyleSheet = FileIO.FileSystem.ReadAllText(shakeStyleSheet)
+            Else
+                shakeStyleSheet = Nothing
             End If
 
             ' Remove the reference to the stylesheet and replace with the content of the stylesheet in the content itself
             ' This has to be done for each page in the help...
             Dim lp As Integer = content.IndexOf("<link")
-            If lp > -1 Then
-                Dim ep As Integer = content.IndexOf("/>", lp)
+            If lp > -1 AndAlso shakeStyleSheet IsNot Nothing Then
+                Dim ep As Integer = content.IndexOf(">", lp)
                 If ep > -1 Then
-                    Dim linkText As String = content.Substring(lp, ep - lp + 2)
+                    Dim linkText As String = content.Substring(lp, ep - lp + 1)
                     content = content.Replace(linkText, "<style>" + shakeStyleSheet + "</style>")
                 End If
             End If
