@@ -29,7 +29,7 @@ Module modOpenCloseCompetition
         If parentToolTip IsNot Nothing Then parentToolTip.SetToolTip(cboComps, "Select " & IIf(appIsExhibition, "an exhibition", "a competition"))
         'populate the recent competitions list
         If RecentCompList.Count = 0 Then 'use recent comps.xml
-            importComp(recentCompsFile)
+            importProperties(recentCompsFile)
             RecentCompList.Sort()
             RecentCompList.Reverse()
         End If
@@ -70,7 +70,7 @@ AddHandlers:
     Friend Function newCompetition() As Boolean
         If parentEnable IsNot Nothing Then parentEnable(False)
         If Not GetCompetitionFolder(Nothing, "") Then Return False
-        parentToolTip.SetToolTip(recentCompsCombo, currComp.CompFilePath) 'set tool tip with the filepath
+        If parentToolTip IsNot Nothing Then parentToolTip.SetToolTip(recentCompsCombo, currComp.CompFilePath) 'set tool tip with the filepath
         currPackageList = Nothing
         currEntrantList = Nothing
         'add the file to the list of recent competitions
