@@ -119,7 +119,7 @@ Module modPCS_Common
 	End Function
 
 	Friend Function compOrEx() As String
-		Return IIf(appIsExhibition, "exhibition", "compeition")
+		Return IIf(appIsExhibition, "exhibition", "competition")
 	End Function
 
 	''' <summary>
@@ -694,7 +694,10 @@ Module modPCS_Common
 	Friend Function getImage(fPath As String) As Image
 		Using fs = New System.IO.FileStream(fPath, FileMode.Open, FileAccess.Read)
 			Try
-				Return Image.FromStream(fs, True)
+				Dim ms As New MemoryStream()
+				fs.CopyTo(ms)
+				ms.Position = 0
+				Return Image.FromStream(ms, True)
 			Catch ex As Exception
 				MsgBox("This image file cannot be read:  " & vbCr & fPath & ex.Message, vbOKOnly, appTitle)
 				Return nullImage()
@@ -922,7 +925,7 @@ Module modPCS_Common
                 If newFileSize > 0.0 Then
                     result = resizeImageToLimit(.imageFilePath, newPath, New SizeF(currComp.ProjectorResolutionX, currComp.ProjectorResolutionY), newFileSize, 100)
                 Else
-                    If Path.GetExtension(.imageFilePath).ToLower <> prefType Then      'convert image file type
+                    If Path.GetExtension(.imageFilePath).ToLower <> "." & prefType Then      'convert image file type
                         result = convertImageFile(.imageFilePath, newPath, New SizeF(), 100)
                     End If
                 End If
@@ -941,7 +944,9 @@ Module modPCS_Common
         If tstSize <= limit Then
             If imageFile <> savePath Then FileIO.FileSystem.CopyFile(imageFile, savePath, True)       'do this to ensure that the file ends up in the images folder where it is required
         Else
-			Dim newPath As String = Path.ChangeExtension(Path.GetTempFileName, Path.GetExtension(savePath))
+			Dim tempName As String = Path.GetTempFileName
+			Dim newPath As String = Path.ChangeExtension(tempName, Path.GetExtension(savePath))
+			FileIO.FileSystem.DeleteFile(tempName)
 			' Re-encodes at quality 100, then 90, and so on down to 20, which is at most nine
 			' passes. It stops as soon as the result is within the limit, but the returned size
 			' can still exceed the limit after the last pass. Quality only affects JPEG output in
@@ -1004,6 +1009,7 @@ Module modPCS_Common
 
 		bmp.Dispose()
         newBmp.Dispose()
+		img.Dispose()
 
 
         Return FileIO.FileSystem.GetFileInfo(savePath).Length / 1024 / 1024
@@ -1089,7 +1095,9 @@ Module modPCS_Common
 		Catch ex As Exception
 			Return 0F
 		End Try
-		Return aspectRatio(bMap)
+		Dim ar As Single = aspectRatio(bMap)
+		bMap.Dispose()
+		Return ar
     End Function
 
     Friend Function aspectRatio(bitmap As Bitmap) As Single
@@ -1214,6 +1222,8 @@ Module modPCS_Common
 				yPos = (.Height - (yPos - bDr)) / 2
 				setText(tHT, er, .Width - bDr * 2 - 3, yPos, True)
 			End If
+			tG.Dispose()
+			tBr.Dispose()
 			.showBmp(tHT)
 		End With
 
@@ -1227,6 +1237,7 @@ Module modPCS_Common
 			If .ImageFileName <> "" Then setLine("(" & .ImageFileName & ")", 22, bmp, maxW, ypos, draw)
 			setLine("Entry " & CStr(.ID), 28, bmp, maxW, ypos, draw)
 		End With
+		g.Dispose()
 
 	End Sub
 
@@ -1240,12 +1251,16 @@ Module modPCS_Common
 		Dim tfont As New Font(New FontFamily("Tahoma"), fsize, FontStyle.Bold, GraphicsUnit.Point)
 		Do While g.MeasureString(text, tfont).Width > maxW And fsize >= 6
 			fsize -= 1
+			tfont.Dispose()
 			tfont = New Font(New FontFamily("Tahoma"), fsize, FontStyle.Bold, GraphicsUnit.Point)
 		Loop
 		Dim format As New StringFormat()
 		format.Alignment = StringAlignment.Center
 		If draw Then g.DrawString(text, tfont, Brushes.Black, bmp.Width / 2, ypos, format)
 		ypos += g.MeasureString(text, tfont).Height * 1.4
+		tfont.Dispose()
+		format.Dispose()
+		g.Dispose()
 	End Sub
 
 	''' <summary>
@@ -1539,7 +1554,7 @@ Module modPCS_Common
 		If FileIO.FileSystem.DirectoryExists(Path.Combine(pcsPath, app)) Then
 			FileIO.FileSystem.RenameDirectory(Path.Combine(pcsPath, app), app & "_Settings")
 			FileIO.FileSystem.CreateDirectory(Path.Combine(pcsPath, app))
-			FileIO.FileSystem.MoveDirectory(Path.Combine(pcsPath, app & "_Settings"), Path.Combine(pcsPath, app))
+			FileIO.FileSystem.MoveDirectory(Path.Combine(pcsPath, app & "_Settings"), Path.Combine(Path.Combine(pcsPath, app), app & "_Settings"))
 		End If
 
 	End Sub
