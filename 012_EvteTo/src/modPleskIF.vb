@@ -93,7 +93,7 @@ Module modPleskIF
                     ' 18.
                     line = _value.Substring(s + tag.Length + 2, f - (s + tag.Length + 2))
                     If Not subtag = "" Then
-                        line = getTag(_value, subtag, "", p)
+                        line = getTag(subtag, "", "", s)
                     End If
                     If sep = "" Then
                         retValue &= line
@@ -143,18 +143,17 @@ Module modPleskIF
 			Request.Headers.Add("HTTP_AUTH_LOGIN", Login)
 			Request.Headers.Add("HTTP_AUTH_PASSWD", Password)
 
-			' Write the XML input to the request stream as ASCII-encoded octets. 
+			' Write the XML input to the request stream as UTF-8-encoded octets. 
 
 			Request.ContentType = "text/xml"
-			Request.ContentLength = message.Length
-			Dim encoding As Text.ASCIIEncoding = New Text.ASCIIEncoding
+			Dim encoding As Text.UTF8Encoding = New Text.UTF8Encoding(False)
 
-			' ASCIIEncoding writes any non-ASCII character as "?". Each character becomes one
-			' byte, which is what makes the ContentLength above match.
+			' A character may take more than one byte, so ContentLength is the byte count.
 			Dim encodedBytes() As Byte = encoding.GetBytes(message)
+			Request.ContentLength = encodedBytes.Length
 
 			Using RequestStream As IO.Stream = Request.GetRequestStream()
-				RequestStream.Write(encodedBytes, 0, message.Length)
+				RequestStream.Write(encodedBytes, 0, encodedBytes.Length)
 			End Using
 
 			Return Request
