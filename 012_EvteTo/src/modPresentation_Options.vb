@@ -477,13 +477,10 @@ badTag:
             ' item count throws.
             setScreenLiterals()
             .chkBeepOnError.Checked = optBeepOnError
-            ' The screen indexes are taken from the host's compPDIOptions, not from the module
-            ' fields.
-            With .compPDIOptions
-                .cboImageScreen.SelectedIndex = .imageScreen
-                .cboControlScreen.SelectedIndex = .controlScreen
-                .cboResultsScreen.SelectedIndex = .resultsScreen
-            End With
+            ' The screen indexes are taken from the module fields.
+            .cboImageScreen.SelectedIndex = optPDIimageScreen
+            .cboControlScreen.SelectedIndex = optPDIcontrolScreen
+            .cboResultsScreen.SelectedIndex = optPDIresultsScreen
             .txtJudgeCount.Text = optJudgeCount
             .txtJudgeMaxScore.Text = optJudgeMaxScore
             .txtUnselectedScore.Text = optUnselectedScore
@@ -587,17 +584,17 @@ badTag:
 
     Private Sub setGeneralTooltips()
         With _host.ToolTip
-            .SetToolTip(.tabOptions, "Select the type of option you want to change. Click Apply to apply all changes.")
-            .SetToolTip(.chkBeepOnError, "If ticked, your computer will beep if you enter an invalid score")
+            .SetToolTip(_host.tabOptions, "Select the type of option you want to change. Click Apply to apply all changes.")
+            .SetToolTip(_host.chkBeepOnError, "If ticked, your computer will beep if you enter an invalid score")
 
-            .SetToolTip(.lblJudgeCount, "The number of judges")
-            .SetToolTip(.lblJudgeMaxScore, "The maximum score that each judge can award")
-            .SetToolTip(.lblUnselectedScore, "The score assigned to entries that are not accepted for the exhibition")
-            .SetToolTip(.chkKeyPadScoring, "Tick if you want to use keypads to enter scores")
-            .SetToolTip(.lblKeyPadSet, "Click to set up the key assignments for the keypad(s)")
-            .SetToolTip(.lblKeyBoard, "Select your keyboard layout")
-            .SetToolTip(.chkRecovery, "Each time an entry is scored, given a user rank, held back or starred a record is written to a disk file")
-            .SetToolTip(.cmdRecover, "Restores the scores etc that were written to disk")
+            .SetToolTip(_host.lblJudgeCount, "The number of judges")
+            .SetToolTip(_host.lblJudgeMaxScore, "The maximum score that each judge can award")
+            .SetToolTip(_host.lblUnselectedScore, "The score assigned to entries that are not accepted for the exhibition")
+            .SetToolTip(_host.chkKeyPadScoring, "Tick if you want to use keypads to enter scores")
+            .SetToolTip(_host.lblKeyPadSet, "Click to set up the key assignments for the keypad(s)")
+            .SetToolTip(_host.lblKeyBoard, "Select your keyboard layout")
+            .SetToolTip(_host.chkRecovery, "Each time an entry is scored, given a user rank, held back or starred a record is written to a disk file")
+            .SetToolTip(_host.cmdRecover, "Restores the scores etc that were written to disk")
         End With
     End Sub
 
@@ -654,20 +651,20 @@ badTag:
     Private Sub setPDIShowTopTab()
         With _host
             setFadeLiterals(.cboPDITopTitleFade)
-            .chkPDITopRank.Checked = .showRank
-            .chkPDITopScore.Checked = .showScore
-            .chkPDITopTitle.Checked = .showTitle
-            .chkPDITopEntrant.Checked = .showEntrant
-            .chkPDITopFilename.Checked = .showFileName
-            .chkPDITopID.Checked = .showID
-            .btnPDITopSeqID.Checked = .sequence = 0
-            .btnPDITopSeqRank.Checked = .sequence = 1
-            .btnPDITopSeqLowRank.Checked = .sequence = 2
-            .btnPDITopShrink.Checked = Not .superimpose
-            .cboPDITopTitleFade.SelectedIndex = .fadeInOut
-            .txtPDITopFadeTime.Text = .fadeTime
-            .txtPDITopHideTitleAfter.Text = IIf(.hideTime = -1, "", .hideTime)
-            .btnPDITopHideSpacebar.Checked = .hideTime = -1
+            .chkPDITopRank.Checked = optPDITopShowRank
+            .chkPDITopScore.Checked = optPDITopShowScore
+            .chkPDITopTitle.Checked = optPDITopShowTitle
+            .chkPDITopEntrant.Checked = optPDITopShowEntrant
+            .chkPDITopFilename.Checked = optPDITopShowFileName
+            .chkPDITopID.Checked = optPDITopShowID
+            .btnPDITopSeqID.Checked = optPDITopSequence = 0
+            .btnPDITopSeqRank.Checked = optPDITopSequence = 1
+            .btnPDITopSeqLowRank.Checked = optPDITopSequence = 2
+            .btnPDITopShrink.Checked = Not optPDITopSuperimpose
+            .cboPDITopTitleFade.SelectedIndex = optPDITopFadeInOut
+            .txtPDITopFadeTime.Text = optPDITopFadeTime
+            .txtPDITopHideTitleAfter.Text = IIf(optPDITopHideTime = -1, "", optPDITopHideTime)
+            .btnPDITopHideSpacebar.Checked = optPDITopHideTime = -1
         End With
     End Sub
 
@@ -695,7 +692,7 @@ badTag:
             optPDIAllShowID = .chkPDIAllID.Checked
             optPDIAllSequence = setSequence(.btnPDIAllSeqID, .btnPDIAllSeqRank, .btnPDIAllSeqLowRank)
             optPDIAllSuperimpose = .btnPDIAllSuperimpose.Checked
-            optPDIAllFadeInOut = .cboPDIAllTitleFadeoptPDIAllSelectedIndex
+            optPDIAllFadeInOut = .cboPDIAllTitleFade.SelectedIndex
             optPDIAllFadeTime = .txtPDIAllFadeTime.Text
             ' -1 is stored when the spacebar option is chosen. Otherwise the number typed in the
             ' box is parsed and stored.
@@ -708,7 +705,7 @@ badTag:
             optPDITopShowID = .chkPDITopID.Checked
             optPDITopSequence = setSequence(.btnPDITopSeqID, .btnPDITopSeqRank, .btnPDITopSeqLowRank)
             optPDITopSuperimpose = .btnPDITopSuperimpose.Checked
-            optPDITopFadeInOut = .cboPDITopTitleFadeoptPDIAllSelectedIndex
+            optPDITopFadeInOut = .cboPDITopTitleFade.SelectedIndex
             optPDITopFadeTime = .txtPDITopFadeTime.Text
             optPDITopHideTime = IIf(.btnPDITopHideSpacebar.Checked, -1, parseInt(.txtPDITopHideTitleAfter.Text))
         End With
@@ -764,12 +761,12 @@ badTag:
     ''' ways.
     ''' </summary>
     Private Sub setFadeLiterals(ByVal cbo As ComboBox)
-        With _host
-            .cbo.Items.Add("Fade in, fade out")
-            .cbo.Items.Add("Snap in, Snap out")
-            .cbo.Items.Add("Fade in, Snap out")
-            .cbo.Items.Add("Snap in, Fade out")
-            .cbo.Items.Add("Spacebar")
+        With cbo
+            .Items.Add("Fade in, fade out")
+            .Items.Add("Snap in, Snap out")
+            .Items.Add("Fade in, Snap out")
+            .Items.Add("Snap in, Fade out")
+            .Items.Add("Spacebar")
         End With
     End Sub
 
@@ -897,7 +894,7 @@ badTag:
         optUnselectedScore = 0
 
         optKeypadKeyPadScoring = True
-        optKeypadInOut = False
+        optKeypadInOut = True
         optKeypadInOutSpec = 13
         optKeypadPrompt = True
         optKeypadAverageScores = False
