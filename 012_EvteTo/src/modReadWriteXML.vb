@@ -44,11 +44,17 @@ Module modReadWriteXML
         xmlSection = New Stack(Of String)
         xmlParent = New Stack(Of Object)
         xmlParent.Push(Nothing)
+        elemName = ""
+        elemValue = ""
+        elemAttr.Clear()
 
-        ' Drops all text through the first ">", so a leading declaration is removed before a fresh
-        ' one is added below.
-        If XML.IndexOf("<?") > -1 Then
-            XML = XML.Substring(XML.IndexOf(">") + 1)
+        ' Drops the existing declaration, so it is removed before a fresh one is added below.
+        Dim declStart As Integer = XML.IndexOf("<?xml ")
+        If declStart > -1 Then
+            Dim declEnd As Integer = XML.IndexOf("?>", declStart)
+            If declEnd > -1 Then
+                XML = XML.Remove(declStart, declEnd + 2 - declStart)
+            End If
         End If
 
         ' A single root lets files with several top-level elements parse. The root itself also

@@ -102,4 +102,20 @@ Public Class CoreMendsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AFileReadAfterABrokenOneGivesOnlyItsOwnElements()
+        newSandbox()
+        Dim seen As New List(Of String)
+        Dim handler As setXMLTag = Function(tag, value, parms, debug)
+                                       seen.Add(tag & "=" & value & String.Concat(parms.Keys))
+                                       Return True
+                                   End Function
+        Using New DialogAnswers("OK")
+            Assert.False(importPropertiesFromString("<Entrant id=""1"">Ann<", handler, Nothing, "broken.xml"))
+        End Using
+        seen.Clear()
+        Assert.True(importPropertiesFromString("<Entrant id=""2"">Bob</Entrant>", handler, Nothing, "good.xml"))
+        Assert.Equal({"pcs_root=", "Entrant=Bobid"}, seen)
+    End Sub
+
 End Class
