@@ -138,12 +138,12 @@ Module modSendEmail
     End Function
 
     ''' <summary>
-    ''' With no selector every entrant counts, even those without an email. With one, only entrants
+    ''' With no selector every entrant with an email counts. With one, only entrants
     ''' with an email that it accepts count.
     ''' </summary>
     Function emailGetQualifyingCount(ByVal entList As List(Of clsEntrant), selector As selectionDelegate) As Integer
         If selector Is Nothing Then
-            Return entList.Count
+            Return entList.Where(Function(e) e.Email <> "").Count
         Else
             Dim n As Integer = 0
             For Each ent As clsEntrant In entList
