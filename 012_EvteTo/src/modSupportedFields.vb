@@ -78,14 +78,14 @@ Partial Module modSupportedFields
             End If
         End If
         Dim showFlag As String = show.Substring(0, 1)
-        Return True
+        Return type = "A" OrElse showFlag = type
     End Function
 
     Friend Sub SetFieldDictionary(forPrint As Boolean)
         _forPrint = forPrint
 #Disable Warning BC42016 ' Conversion from 'String' to 'Char' is not allowed. Did you intend to use "c"?
         ' Printed addresses put each part on its own line.
-        If _forPrint Then _addressSep = vbCr
+        If _forPrint Then _addressSep = vbCr Else _addressSep = ","
 
 #Enable Warning BC42016 ' Conversion from 'String' to 'Char' is not allowed. Did you intend to use "c"?
 
