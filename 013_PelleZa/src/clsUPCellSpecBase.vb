@@ -201,7 +201,7 @@ Public Class clsUPCellSpecBase
 
             If children = True Then
                 For Each cls As clsUPElementSpecBase In .UPElementSpecList
-                    UPElementSpecList.Add(cls.clone(obj, children))
+                    UPElementSpecList.Add(cls.clone(Me, children))
                 Next
             End If
         End With
