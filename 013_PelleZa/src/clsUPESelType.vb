@@ -105,7 +105,7 @@ Public Class clsUPESelType
                     setKeyName(cbo, "Country")
 
                 Case cskID
-                    setKeyName(cbo, "Entrant ID")
+                    setKeyName(cbo, If(currSpec.DataType = "Y" Or currSpec.DataType = "A", "Entry ID", "Entrant ID"))
 
                 Case cskName
                     setKeyName(cbo, "Entrant name")
