@@ -347,7 +347,9 @@ Public Class clsUPElementSpec
 		End If
 		' Runs even when already loaded, so each resize tick rescales the image to the current
 		' box.
+		Dim oldImage As Image = picImage.Image
 		picImage.Image = resizeBmap(picBmap, picImage.Size)
+		If oldImage IsNot Nothing AndAlso oldImage IsNot picBmap AndAlso oldImage IsNot picImage.Image Then oldImage.Dispose()
 	End Sub
 	Private Sub elemMouseDownHandler(sender As Object, e As MouseEventArgs)		'----------------------------element MouseDown
 		' In alignment mode, the click only picks the reference element; the work happens on mouse
@@ -464,8 +466,8 @@ Public Class clsUPElementSpec
 					' Ctrl resizes symmetrically: the size changes by twice the delta and the
 					' opposite edge moves back, so the centre stays put. For example, dragging the
 					' right edge 5 px with Ctrl gives Width +10 and Left -5.
-					If ral Or rar AndAlso Not Type = "V" Then .Width += pos.X * IIf(ral, -1, 1) * IIf(withCtrl, 2, 1)
-					If rat Or rab AndAlso Not Type = "H" Then .Height += pos.Y * IIf(rat, -1, 1) * IIf(withCtrl, 2, 1)
+					If (ral Or rar) AndAlso Not elem.Type = "V" Then .Width += pos.X * IIf(ral, -1, 1) * IIf(withCtrl, 2, 1)
+					If (rat Or rab) AndAlso Not elem.Type = "H" Then .Height += pos.Y * IIf(rat, -1, 1) * IIf(withCtrl, 2, 1)
 					' Moving Left by the delta keeps the right edge fixed while the left edge is
 					' dragged.
 					If ral Then .Left += pos.X
@@ -487,7 +489,7 @@ Public Class clsUPElementSpec
 					End If
 					.Controls(0).Size = .Size - marqueeBorderIncr
 				End With
-				If elem.Type = "P" Then showPicture()
+				If elem.Type = "P" Then elem.showPicture()
 			Next
 			canvasForm.ResumeLayout()
 			lastCursorPos += pos
@@ -495,7 +497,7 @@ Public Class clsUPElementSpec
 		End If
 	End Sub
 	Friend Sub setTextAlignment(oldTextLength As Integer)
-		Dim widthChg As Integer = Ceiling(_formElem.Text.Length - oldTextLength)
+		Dim widthChg As Integer = Ceiling(innerElem.Text.Length - oldTextLength)
 		' A centred element shifts left by half the growth and a right-aligned one by all of it,
 		' e.g. growth 6 moves a centred element 3.
 		If TextAlign = "Centre" Then _formElem.Left -= widthChg / 2
@@ -531,12 +533,17 @@ Public Class clsUPElementSpec
 		gfx.DrawRectangle(IIf(_isSelected, marqueeLinePen, marqueeNullPen), 0, 0, _formElem.Size.Width, _formElem.Size.Height)
 		' sender is the inner control, and its Tag is this spec for every element type.
 		If sender.tag IsNot Nothing Then
+			gfx.Dispose()
 			gfx = innerElem.CreateGraphics()
 			Select Case CType(sender.tag, clsUPElementSpec).Type
 				Case "B"
-					gfx.FillRectangle(New SolidBrush(Color.FromName(FillColour)), 0, 0, sender.Width, sender.Height)
+					Using fillBrush As New SolidBrush(Color.FromName(FillColour))
+						gfx.FillRectangle(fillBrush, 0, 0, sender.Width, sender.Height)
+					End Using
 				Case "H", "V"
-					gfx.FillRectangle(New SolidBrush(Color.FromName(LineColour)), 0, 0, sender.Width, sender.Height)
+					Using lineBrush As New SolidBrush(Color.FromName(LineColour))
+						gfx.FillRectangle(lineBrush, 0, 0, sender.Width, sender.Height)
+					End Using
 			End Select
 		End If
 		gfx.Dispose()
@@ -765,9 +772,9 @@ Public Class clsUPElementSpec
 		Dim txtSz As SizeF = gfx.MeasureString(getEntryValue(Me, Nothing), textFont)
 		Dim x As Integer = cell.X + PosMM.X * scale
 		Dim y As Integer = cell.Y + PosMM.Y * scale
-		If CentreV Then y = currCellSpec.CanvasHeight * scale / 2 - txtSz.Height / 2
+		If CentreV Then y = cell.Y + currCellSpec.CanvasHeight * scale / 2 - txtSz.Height / 2
 		If CentreH Then
-			x = currCellSpec.CanvasWidth * scale / 2 - txtSz.Width / 2
+			x = cell.X + currCellSpec.CanvasWidth * scale / 2 - txtSz.Width / 2
 		ElseIf TextAlign = "Centre" Then
 			x += (lineSz.Width - txtSz.Width) / 2
 		ElseIf TextAlign = "Right" Then
@@ -794,7 +801,7 @@ Public Class clsUPElementSpec
 		Return New SolidBrush(Color.FromName(fcol))
 	End Function
 	Private Sub drawBox(gfx As Graphics, cell As Rectangle, scale As Single)	'------------------------------------------------draw box/line/picture
-		Dim rect As Rectangle = New Rectangle(PosMM, MyBase.SizeMM)
+		Dim rect As Rectangle = New Rectangle(cell.X + PosMM.X * scale, cell.Y + PosMM.Y * scale, MyBase.SizeMM.Width * scale, MyBase.SizeMM.Height * scale)
 		If Type = "P" Then
 			Dim fn As String = getEntryValue(Me, Nothing)
 			If Path.GetExtension(fn) = "" OrElse Not FileIO.FileSystem.FileExists(fn) Then
@@ -804,8 +811,9 @@ Public Class clsUPElementSpec
 				End If
 				Exit Sub
 			End If
-			Dim bmap As Image = Image.FromFile(Picture, True)
-			gfx.DrawImage(bmap, rect)
+			Using bmap As Image = Image.FromFile(fn, True)
+				gfx.DrawImage(bmap, rect)
+			End Using
 		Else
 			gfx.FillRectangle(New SolidBrush(Color.FromName(FillColour)), rect)
 		End If
