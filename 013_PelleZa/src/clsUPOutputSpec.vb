@@ -7,13 +7,13 @@ Public Class clsUPOutputSpec
         Get
             ' Margins 0 and 1 reduce the height, 2 and 3 the width. 4 and 5 are the gaps between
             ' cells.
-            Return PageHeight - parseSng(PageMargins(0)) - parseSng(PageMargins(1))
+            Return PageHeight - parseSng(PageMargins.Split(";"c)(0)) - parseSng(PageMargins.Split(";"c)(1))
         End Get
     End Property
 
     Public ReadOnly Property innerPageWidth As Single
         Get
-            Return PageWidth - parseSng(PageMargins(2)) - parseSng(PageMargins(3))
+            Return PageWidth - parseSng(PageMargins.Split(";"c)(2)) - parseSng(PageMargins.Split(";"c)(3))
         End Get
     End Property
 
@@ -25,15 +25,15 @@ Public Class clsUPOutputSpec
             Dim maxRowsV = CInt(Math.Floor(innerPageHeight / cellHeight)) 'max. Anzahl Zeilen auf der Seite oben nach unten
             ' Gaps are counted for the first estimate's rows. With inner height 270 and cell 50: a
             ' gap of 5 gives (270 - 20) / 50 = 5 rows, and a gap of 10 gives 230 / 50 = 4.
-            Return If(maxRowsV > 1, CInt(Math.Floor((innerPageHeight - parseSng(PageMargins(4)) * (maxRowsV - 1)) / cellHeight)), maxRowsV)
+            Return If(maxRowsV > 1, CInt(Math.Floor((innerPageHeight - parseSng(PageMargins.Split(";"c)(4)) * (maxRowsV - 1)) / cellHeight)), maxRowsV)
         End Get
     End Property
 
     Public ReadOnly Property maxCellsH(cellWidth As Single) As Integer
         Get
             Dim maxRowsH = CInt(Math.Floor(innerPageWidth / cellWidth)) 'max. Anzahl Spalten auf der Seite links nach rechts
-            ' Same rule as maxCellsV, using the horizontal gap PageMargins(5).
-            Return If(maxRowsH > 1, CInt(Math.Floor((innerPageWidth - parseSng(PageMargins(5)) * (maxRowsH - 1)) / cellWidth)), maxRowsH)
+            ' Same rule as maxCellsV, using the horizontal gap, the sixth value of PageMargins.
+            Return If(maxRowsH > 1, CInt(Math.Floor((innerPageWidth - parseSng(PageMargins.Split(";"c)(5)) * (maxRowsH - 1)) / cellWidth)), maxRowsH)
         End Get
     End Property
 
