@@ -51,7 +51,7 @@ Public Class clsUPspecBase
             ' Cloned selection types are added to the existing list, which is not cleared first.
             If children Then
                 For Each UPESelType As clsUPESelTypeBase In .UPESelTypeList
-                    UPESelTypeList.Add(UPESelType.clone(obj, children))
+                    UPESelTypeList.Add(UPESelType.clone(Me, children))
                 Next
             End If
         End With
