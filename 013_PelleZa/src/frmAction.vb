@@ -152,6 +152,7 @@ Public Class frmAction
 
         spec.Name = specname
         UPSpecList.Add(spec)
+        Dim prevSpec As clsUPspec = currSpec
         currSpec = spec
         Dim frm As New frmDataType
         If showForm(frm, True) <> Windows.Forms.DialogResult.Cancel Then
@@ -163,6 +164,9 @@ Public Class frmAction
             AddHandler cboSpec.SelectedIndexChanged, AddressOf cboCellSpec_SelectedIndexChanged
             enableForm(True)
             Return True
+        Else
+            UPSpecList.Remove(spec)
+            currSpec = prevSpec
         End If
 
     End Function
