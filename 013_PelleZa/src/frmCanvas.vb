@@ -12,9 +12,9 @@ Public Class frmCanvas
         marqueeLinePen = New Pen(Color.FromName(currCellSpec.MarqueeColour), marqueeBorderWidth)
         marqueeLinePen.DashStyle = Drawing2D.DashStyle.Dash
         marqueeNullPen = New Pen(Color.Transparent, marqueeBorderWidth)
-        ' The saved location is kept only if it lies inside the form's current bounds; otherwise
+        ' The saved location is kept only if it lies inside a screen's working area; otherwise
         ' the form is centred and that position stored.
-        If Not Me.DesktopBounds.Contains(currCellSpec.LastCanvasPageLocation) Then
+        If Not Screen.FromPoint(currCellSpec.LastCanvasPageLocation).WorkingArea.Contains(currCellSpec.LastCanvasPageLocation) Then
             Me.CenterToScreen()
             currCellSpec.LastCanvasPageLocation = Me.Location
         End If
