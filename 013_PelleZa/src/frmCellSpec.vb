@@ -55,10 +55,17 @@ Public Class frmCellSpec
           .BackgroundImage = resizeBmap(backgroundImg, New SizeF(.Width, .Height))
         Else
           ' Cancel stops before the canvas opens. OK opens it without a background image.
-          If MsgBox("The background image " & vbCrLf & lblBackgroundImage.Text.Trim & vbCrLf & "does not exist", vbOKCancel, appTitle) = MsgBoxResult.Cancel Then Exit Sub
+          If MsgBox("The background image " & vbCrLf & lblBackgroundImage.Text.Trim & vbCrLf & "does not exist", vbOKCancel, appTitle) = MsgBoxResult.Cancel Then
+            mainForm.Show()
+            Exit Sub
+          End If
         End If
       End If
       .ShowDialog()
+      If .BackgroundImage IsNot Nothing Then .BackgroundImage.Dispose()
+      ' The element panels are taken off first: the next canvas shows the same panels again.
+      .Controls.Clear()
+      .Dispose()
     End With
     ' Cleared after the modal canvas closes, so the next design starts from createCanvas.
     canvasForm = Nothing
@@ -69,23 +76,21 @@ Public Class frmCellSpec
 
   Private Sub setCanvasSize()
     ' Unit changes made from code below must not trigger a unit conversion, so the handler is
-    ' detached first. It is attached again only when the canvas is not "Other".
+    ' detached first. It is attached again once the units are set.
     RemoveHandler cboCanvasUnits.TextChanged, AddressOf cboCanvasUnits_TextChanged
 
-    If currCellSpec.Canvas <> "Other" Then
-      If cboCanvasType.Text = "Bkg" Then
-        getBackgroundImage()
-      Else
-        With currCellSpec
-          txtCanvasWidth.Text = convertUnit(.CanvasWidth, "mm", .CanvasUnits, "X")
-          txtCanvasHeight.Text = convertUnit(.CanvasHeight, "mm", .CanvasUnits, "Y")
-          cboCanvasUnits.Text = .CanvasUnits
-        End With
-      End If
-      ' Record the units now shown so the next user change converts from these units.
-      lastCanvasUnits = cboCanvasUnits.Text
-      AddHandler cboCanvasUnits.TextChanged, AddressOf cboCanvasUnits_TextChanged
+    If cboCanvasType.Text = "Bkg" Then
+      getBackgroundImage()
+    Else
+      With currCellSpec
+        txtCanvasWidth.Text = convertUnit(.CanvasWidth, "mm", .CanvasUnits, "X")
+        txtCanvasHeight.Text = convertUnit(.CanvasHeight, "mm", .CanvasUnits, "Y")
+        cboCanvasUnits.Text = .CanvasUnits
+      End With
     End If
+    ' Record the units now shown so the next user change converts from these units.
+    lastCanvasUnits = cboCanvasUnits.Text
+    AddHandler cboCanvasUnits.TextChanged, AddressOf cboCanvasUnits_TextChanged
   End Sub
 
   Private Sub getBackgroundImage()
@@ -99,10 +104,13 @@ Public Class frmCellSpec
         canvasList(cboCanvasType.SelectedIndex).PageHeight = 0
         Exit Sub
       Else
+        If backgroundImg IsNot Nothing Then backgroundImg.Dispose()
         backgroundImg = Image.FromFile(lblBackgroundImage.Text.Trim, True)
         ' The image's pixel width and height become the page size of the selected entry.
-        canvasList(cboCanvasType.SelectedIndex).PageWidth = backgroundImg.Width
-        canvasList(cboCanvasType.SelectedIndex).PageHeight = backgroundImg.Height
+        If canvasList(cboCanvasType.SelectedIndex).shortName = "Bkg" Then
+          canvasList(cboCanvasType.SelectedIndex).PageWidth = backgroundImg.Width
+          canvasList(cboCanvasType.SelectedIndex).PageHeight = backgroundImg.Height
+        End If
       End If
     End If
   End Sub
