@@ -124,24 +124,24 @@ Public Class frmElementMenu
 	''' </summary>
 	Private Sub chkAlign_CheckedChanged(sender As Object, e As EventArgs)
 		setAlignHandlers(False)
-		If chkAlignLeft.Checked Then
+		If sender Is chkAlignLeft AndAlso chkAlignLeft.Checked Then
 			chkAlignCentre.Checked = False
 			chkAlignRight.Checked = False
-		ElseIf chkAlignCentre.Checked Then
+		ElseIf sender Is chkAlignCentre AndAlso chkAlignCentre.Checked Then
 			chkAlignLeft.Checked = False
 			chkAlignRight.Checked = False
-		ElseIf chkAlignRight.Checked Then
+		ElseIf sender Is chkAlignRight AndAlso chkAlignRight.Checked Then
 			chkAlignCentre.Checked = False
 			chkAlignLeft.Checked = False
 		End If
 
-		If chkAlignTop.Checked Then
+		If sender Is chkAlignTop AndAlso chkAlignTop.Checked Then
 			chkAlignMiddle.Checked = False
 			chkAlignBottom.Checked = False
-		ElseIf chkAlignMiddle.Checked Then
+		ElseIf sender Is chkAlignMiddle AndAlso chkAlignMiddle.Checked Then
 			chkAlignTop.Checked = False
 			chkAlignBottom.Checked = False
-		ElseIf chkAlignBottom.Checked Then
+		ElseIf sender Is chkAlignBottom AndAlso chkAlignBottom.Checked Then
 			chkAlignMiddle.Checked = False
 			chkAlignTop.Checked = False
 		End If
