@@ -97,9 +97,6 @@ Public Class frmElementProperties
 
                 showProperty(pnlTextAlign)
                 cboTextAlign.Text = .TextAlign
-
-                chkCentreH.Checked = .CentreH
-                chkCentreV.Checked = .CentreV
             End If
 
             If .Type = "P" Then
@@ -167,6 +164,8 @@ Public Class frmElementProperties
             End If
 
             showProperty(Me.pnlCentre)
+            chkCentreH.Checked = .CentreH
+            chkCentreV.Checked = .CentreV
         End With
         ' The group box shrinks to the panels that were stacked. The form then grows or shrinks by
         ' the same amount.
