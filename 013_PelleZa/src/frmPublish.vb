@@ -151,7 +151,7 @@ Public Class frmPublish
             ' In page mode the upper limit is a page count, e.g. 25 records at 6 per page gives 5;
             ' in record mode it stays the record count.
             If cboPageRecord.SelectedIndex = 0 Then totalPages = CInt(Math.Ceiling(selectedData.Count / entriesPerPage))
-            If isInvalid(txtStartAt.Text, "Starting " & cboPageRecord.Text, True, False, False, 1, selectedData.Count - 1) Then Return False
+            If isInvalid(txtStartAt.Text, "Starting " & cboPageRecord.Text, True, False, False, 1, totalPages) Then Return False
             If txtStartAt.Text <> "" Then startEntry = parseInt(txtStartAt.Text)
             If isInvalid(txtEndAt.Text, "Ending " & cboPageRecord.Text, True, False, False, startEntry) Then Return False
             If txtEndAt.Text <> "" Then endEntry = parseInt(txtEndAt.Text)
