@@ -177,7 +177,7 @@ Public Class frmSelectEntries
 
             If .SelScore = "Y" Then btnHasScoreTrue.Checked = True
             If .SelScore = "N" Then btnHasScoreFalse.Checked = True
-            If .SelScore = "L" Then
+            If .SelScore = "L" AndAlso cboScoreLimitLow.Items.Count > 0 Then
                 btnHasScoreLimits.Checked = True
                 setCboFromValue(cboScoreLimitLow, CStr(u.SelScoreMin))
                 setCboFromValue(cboScoreLimitHigh, CStr(u.SelScoreMax))
@@ -241,7 +241,7 @@ Public Class frmSelectEntries
             .SelScore = "A"c
             If btnHasScoreTrue.Checked Then .SelScore = "Y"c
             If btnHasScoreFalse.Checked Then .SelScore = "N"c
-            If btnHasScoreLimits.Checked Then
+            If btnHasScoreLimits.Checked AndAlso cboScoreLimitLow.Items.Count > 0 Then
                 .SelScore = "L"c
                 .SelScoreMin = CSng(cboScoreLimitLow.Text)
                 .SelScoreMax = CSng(cboScoreLimitHigh.Text)

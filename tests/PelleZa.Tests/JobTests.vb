@@ -150,6 +150,37 @@ Public Class JobTests
         Assert.Equal(DialogResult.OK, f.DialogResult)
         Assert.Equal({"Adams", "Clark"}, selectedData.Cast(Of clsEntrant).Select(Function(e) e.LastName).OrderBy(Function(n) n))
     End Sub
+
+    <Fact>
+    Public Sub Job6_EntriesSelectedAfterScoreLimitsMeetAClassWithoutScores()
+        currSpec.DataType = "Y"
+        currUPEselType = New clsUPESelType(currSpec) With {.Name = "Nature entries"}
+        loadCompetition()
+        currComp.findMedium("Print").findClass("Nature").MaxScore = 0
+
+        Dim f As New frmSelectEntries
+        f.Show()
+        f.btnHasScoreLimits.Checked = True
+        f.cboClass.SelectedItem = "Nature"
+        f.cmdSelect.PerformClick()
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+        Assert.Equal(3, selectedData.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Job6_SavedScoreLimitsMeetAClassWithoutScores()
+        currSpec.DataType = "Y"
+        currUPEselType = New clsUPESelType(currSpec) With {.Name = "Nature entries", .SelScore = "L"c, .SelScoreMin = 18, .SelScoreMax = 20}
+        loadCompetition()
+        currComp.findMedium("Print").findClass("Nature").MaxScore = 0
+
+        Dim f As New frmSelectEntries
+        f.Show()
+        f.cboClass.SelectedItem = "Nature"
+        f.cmdSelect.PerformClick()
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+        Assert.Equal(3, selectedData.Count)
+    End Sub
 End Class
 
 ''' <summary>Job 3 in the exe: the label sheet picked from the list and turned in frmOutputSpec.</summary>
