@@ -79,6 +79,8 @@ Public Class frmSelection
 
     Private Sub tcSelection_TabIndexChanged(sender As Object, e As EventArgs)
         currUPEselType = CType(tcSelection.SelectedTab.Tag, clsUPESelType)
+        cmdRemove.Visible = False
+        cmdUpdate.Visible = cmdRemove.Visible
         showTab()
 
     End Sub
@@ -120,9 +122,11 @@ Public Class frmSelection
         If frA.ShowDialog <> DialogResult.Cancel Then
             currUPEselType.UPESelectionList.Add(frA.selection)
             showTab()
+            frA.Dispose()
             frA = Nothing
             resizeToList(Me, 0)
         End If
+        frA?.Dispose()
     End Sub
 
     Private Sub cmdUpdate_Click(sender As Object, e As EventArgs) Handles cmdUpdate.Click
@@ -131,8 +135,10 @@ Public Class frmSelection
         ' expected here.
         frA.selection = CType(dgvSpec.SelectedRows(0).Tag, clsUPESelection)
         If frA.ShowDialog = DialogResult.Cancel Then
+            frA.Dispose()
             Exit Sub
         End If
+        frA.Dispose()
         showTab()
         cmdRemove.Visible = False
         cmdUpdate.Visible = cmdRemove.Visible
