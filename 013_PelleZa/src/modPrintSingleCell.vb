@@ -19,8 +19,9 @@ Friend Module modPrintSingleCell
         With currCellSpec
             If .BackgroundImagePath <> "" Then
                 If FileIO.FileSystem.FileExists(.BackgroundImagePath) Then
-                    Dim oImage As Image = Image.FromFile(.BackgroundImagePath)
-                    ppea.Graphics.DrawImage(oImage, cellRect)
+                    Using oImage As Image = Image.FromFile(.BackgroundImagePath)
+                        ppea.Graphics.DrawImage(oImage, cellRect)
+                    End Using
                 End If
             End If
             ' The loop order sets stacking: pictures, then boxes, then lines, with text drawn last
@@ -59,6 +60,7 @@ Friend Module modPrintSingleCell
                 Exit Sub
             Finally
                 If stream IsNot Nothing Then stream.Close()
+                If img IsNot Nothing Then img.Dispose()
             End Try
             resizedBmap = resizeBmap(bmap, destRect.Size)
             ' Centres the resized bitmap in its area. A 200-wide area holding a 150-wide bitmap
@@ -75,6 +77,7 @@ Friend Module modPrintSingleCell
         If spec.LineStyle = "Dashed" Then pn.DashStyle = Drawing2D.DashStyle.Dash
         pn.DashCap = Drawing2D.DashCap.Round
         ppea.Graphics.DrawRectangle(pn, getDestLoc(spec))
+        pn.Dispose()
     End Sub
     Private Function getDestLoc(ByVal spec As clsUPElementSpec) As Rectangle
         ' Positions are converted from mm to page units, scaled by cellScale, then offset by the
@@ -87,7 +90,7 @@ Friend Module modPrintSingleCell
         Dim ypos As Integer = mmToPU(spec.PosMM.Y)
         ' CentreV overrides PosMM.Y.
         If spec.CentreV Then
-            ypos = CType(((cellSizePU.Height - spec.SizeMM.Height) / 2), Integer)
+            ypos = CType(((cellSizePU.Height - mmToPU(spec.SizeMM.Height)) / 2), Integer)
         End If
         Dim destRect As Rectangle = New Rectangle(CType((xpos * cellScale.Width) + cellTopLeft.X, Integer),
                                                   CType((ypos * cellScale.Height) + cellTopLeft.Y, Integer),
@@ -110,6 +113,7 @@ Friend Module modPrintSingleCell
         Dim pn As New Pen(Color.FromName(spec.LineColour), spec.LineWidth)
         If spec.LineStyle = "Dashed" Then pn.DashStyle = Drawing2D.DashStyle.Dash
         ppea.Graphics.DrawLine(pn, pt1, pt2)
+        pn.Dispose()
     End Sub
     Private Sub printText(ByVal tSpec As clsUPElementSpec, ByVal source As Object)
         spec = tSpec
@@ -157,7 +161,9 @@ Friend Module modPrintSingleCell
     ''' </summary>
     Private Function getFontSize(ByVal text As String) As Single
         Dim tFont As Font = getElemFont()
+        Dim oldFont As Font = tFont
         tFont = New Font(tFont.FontFamily, CType((tFont.Size * cellScale.Height), Single), tFont.Style)
+        oldFont.Dispose()
         elemMaxWidth = CType(ppea.Graphics.MeasureString(text, tFont).Width, Integer)
         ' Text may not run past the right edge of the cell. CentreH instead allows the full cell
         ' width.
@@ -167,27 +173,36 @@ Friend Module modPrintSingleCell
         End If
         ' Shrinks the font by 1 point per step and stops once the size drops below 6.
         While (ppea.Graphics.MeasureString(text, tFont).Width > elemMaxWidth) And (tFont.Size >= 6)
+            oldFont = tFont
             tFont = New Font(tFont.FontFamily, tFont.Size - 1, tFont.Style)
+            oldFont.Dispose()
         End While
-        Return tFont.Size
+        Dim fontSize As Single = tFont.Size
+        tFont.Dispose()
+        Return fontSize
     End Function
     Private Sub setText(ByVal text As String, ByVal font As Font)
         text = text.Trim
         Dim strFmt As New StringFormat()
+        Dim leftX As Integer = xpos
         If spec.CentreH Then
             strFmt.Alignment = StringAlignment.Center
             xpos = 0
+            leftX = 0
         ElseIf spec.TextAlign = "Right" Then
             strFmt.Alignment = StringAlignment.Far
         ElseIf spec.TextAlign = "Centre" Then
             strFmt.Alignment = StringAlignment.Center
             ' For Centre alignment, xpos acts as the centre. With xpos 300 and width 200, the
             ' rectangle starts at 200.
-            xpos = CInt(xpos - elemMaxWidth / 2)
+            leftX = CInt(xpos - elemMaxWidth / 2)
         End If
         ' The rectangle height matches the 1.2 line step used in printText.
-        Dim prtRect As New Rectangle(xpos + cellTopLeft.X, CType(yPos + cellTopLeft.Y, Integer), CType(elemMaxWidth, Integer), CType(font.GetHeight(ppea.Graphics) * 1.2, Integer))
-        ppea.Graphics.DrawString(text, font, getElemBrush(), prtRect, strFmt)
+        Dim prtRect As New Rectangle(leftX + cellTopLeft.X, CType(yPos + cellTopLeft.Y, Integer), CType(elemMaxWidth, Integer), CType(font.GetHeight(ppea.Graphics) * 1.2, Integer))
+        Dim elemBrush As Brush = getElemBrush()
+        ppea.Graphics.DrawString(text, font, elemBrush, prtRect, strFmt)
+        elemBrush.Dispose()
+        strFmt.Dispose()
     End Sub
     Private Function getElemFont() As Font
         Dim tFont As Font = Nothing

@@ -137,6 +137,26 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub Job5_CentredElementsArePrintedInPlace()
+        ' A 40 mm box centred down the cell, and two centred lines of text around x = 100 mm.
+        ' Made as a loaded layout makes them: the element's own setters only move its panel.
+        currCellSpec.UPElementSpecList.Add((New clsUPElementSpecBase With {.Type = "B", .ID = "1", .SizeMM = New Size(40, 40), .LineWidth = 3, .CentreV = True}).clone(currCellSpec))
+        currCellSpec.UPElementSpecList.Add((New clsUPElementSpecBase With {.Type = "T", .ID = "2", .Text = "WWWW||WWWW", .PosMM = New Point(100, 0)}).clone(currCellSpec))
+        Using bmp As New Bitmap(827, 584), g As Graphics = Graphics.FromImage(bmp)
+            g.Clear(Color.White)
+            ppea = New PrintPageEventArgs(g, New Rectangle(0, 0, 827, 584), New Rectangle(0, 0, 827, 584), Nothing)
+            cellSizePU = New SizeF(827, 584)
+            printSingleCell(New Rectangle(0, 0, 827, 584), Nothing)
+            ' The box's top edge: (584 - 157) / 2 in hundredths of an inch.
+            Assert.True(Enumerable.Range(210, 7).Any(Function(y) bmp.GetPixel(50, y).R < 128), "the box is centred down the cell")
+            Dim leftmost = Function(rows As IEnumerable(Of Integer)) Enumerable.Range(0, 827).First(Function(x) rows.Any(Function(y) bmp.GetPixel(x, y).R < 128))
+            ' The first and third lines, each a line step (the font's height x 1.2) apart.
+            Dim lineH As Integer = CInt(New Font("Helvetica", 12).GetHeight(g) * 1.2)
+            Assert.Equal(leftmost(Enumerable.Range(0, lineH - 2)), leftmost(Enumerable.Range(2 * lineH, lineH - 2)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Job6_AwardedEntrantsSelectedWithAnOutputSequence()
         currUPEselType = New clsUPESelType(currSpec) With {.Name = "Awarded"}
         loadCompetition()
