@@ -88,7 +88,7 @@ Module modSelection
         If med.Name = _LastMedium Then selIndex = .Items.Count - 1
       Next med
       AddHandler .SelectedIndexChanged, AddressOf mediumChanged
-      .SelectedIndex = selIndex
+      If .Items.Count > 0 Then .SelectedIndex = selIndex
     End With
 
   End Sub
@@ -113,7 +113,7 @@ Module modSelection
         Next cls
       End If
       AddHandler .SelectedIndexChanged, AddressOf classChanged
-      .SelectedIndex = selIndex
+      If .Items.Count > 0 Then .SelectedIndex = selIndex
     End With
 
     ' Runs after the class combo is reloaded, so classChanged has already fired.
