@@ -72,6 +72,7 @@ Module modSizeLists
     list.Clear()
     For Each spec As String In args
       Dim sizeSpec As New clsSizeSpec(cbo, spec)
+      If cbo.Items.Count = list.Count Then Continue For
       list.Add(sizeSpec)
       ' The combo index is taken from the list position, so list and combo items must stay in
       ' step. With Option Compare Text the short-name match ignores case.
