@@ -40,12 +40,15 @@ Module modSupport
     End Sub
     Friend Sub drawBackground(ByVal gfx As Graphics, ByVal cell As Rectangle, ByVal scale As Single)
         If currCellSpec.BackgroundImagePath = "" Then
-            gfx.FillRectangle(New SolidBrush(Color.FromName(currCellSpec.DefaultBackColour)), cell)
+            Using bkBrush As New SolidBrush(Color.FromName(currCellSpec.DefaultBackColour))
+                gfx.FillRectangle(bkBrush, cell)
+            End Using
         Else
             ' A missing image file only shows a warning, and the cell is left unpainted.
             If FileIO.FileSystem.FileExists(currCellSpec.BackgroundImagePath) Then
-                Dim bkImg As Image = Image.FromFile(currCellSpec.BackgroundImagePath, True)
-                gfx.DrawImage(bkImg, cell)
+                Using bkImg As Image = Image.FromFile(currCellSpec.BackgroundImagePath, True)
+                    gfx.DrawImage(bkImg, cell)
+                End Using
             Else
                 MsgBox("The background image " & vbCrLf &
                        currCellSpec.BackgroundImagePath & vbCrLf &
