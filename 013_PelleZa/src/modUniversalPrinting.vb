@@ -159,9 +159,9 @@ Module modUniversalPrinting
                         res = v / IIf(d = "X", pxToInX, pxToInY)
                 End Select
         End Select
-        ' Any non-zero result below 1 becomes 1, and every result is rounded up to a whole number,
+        ' Any positive result below 1 becomes 1, and every result is rounded up to a whole number,
         ' so 25 mm gives 3 cm rather than 2.5 and 0.2 in gives 1 mm.
-        If res < 1 Then res = 1
+        If res > 0 AndAlso res < 1 Then res = 1
         Return CSng(Math.Ceiling(res))
     End Function
 
@@ -348,10 +348,12 @@ Module modUniversalPrinting
         Dim prtDoc As New PrintDocument
         ' Both dialogs are recreated on every call, and the preview shares the print dialog's
         ' document. The saved printer name is applied only when one is set.
+        If dlgPrint IsNot Nothing Then dlgPrint.Dispose()
         dlgPrint = New PrintDialog
         dlgPrint.UseEXDialog = True
         dlgPrint.Document = prtDoc
         If printerName <> "" Then dlgPrint.PrinterSettings.PrinterName = printerName
+        If dlgPreview IsNot Nothing Then dlgPreview.Dispose()
         dlgPreview = New PrintPreviewDialog
         dlgPreview.Document = dlgPrint.Document
         dlgPreview.WindowState = FormWindowState.Maximized
