@@ -193,12 +193,13 @@ Module modPlesk
 
     ''' <summary>
     ''' Looks up the webspace by name once per process. The tag match is case-insensitive, so "ID"
-    ''' also matches &lt;id&gt;. A failed lookup returns "", and converting that to Integer throws.
+    ''' also matches &lt;id&gt;. A failed lookup returns "", which leaves siteID at -1 so a later call looks it up again.
     ''' </summary>
     Private Sub getSiteID()
         If siteID = -1 Then
             Dim plesk As New clspleskIF("<site><get><filter><name>entries.example</name></filter><dataset><gen_info/></dataset></get></site>")
-            siteID = plesk.getTag("ID")
+            Dim foundID As Integer
+            If Integer.TryParse(plesk.getTag("ID"), foundID) Then siteID = foundID
         End If
     End Sub
 
@@ -218,7 +219,7 @@ Module modPlesk
                 ' ptr runs one past the last character so the final word is emitted. OrElse keeps
                 ' temp(ptr) from being read out of range at that point.
                 If ptr = temp.Length OrElse temp(ptr) = " " Then
-                    result = result & "<address>" & xmlEsc(temp.Substring(words, ptr - words).Trim) & "</address>"
+                    If temp.Substring(words, ptr - words).Trim <> "" Then result = result & "<address>" & xmlEsc(temp.Substring(words, ptr - words).Trim) & "</address>"
                     words = ptr + 1
                 End If
                 ptr = ptr + 1
