@@ -104,7 +104,7 @@ Module modPleskIF
                     Dim v As String = _value.Substring(tagpos + tag.Length + 2, endpos - (tagpos + tag.Length + 2))
                     ' if no sep then only one entry so return what we have found
                     If subtag <> "" Then
-                        v = getTag(_value, subtag, , ptr)
+                        v = getTag(subtag, , , tagpos)
                     End If
                     If sep = "" Then
                         res = res & v
@@ -201,12 +201,12 @@ Module modPleskIF
             httpRequest.Headers.Add("HTTP_AUTH_LOGIN", Login)
             httpRequest.Headers.Add("HTTP_AUTH_PASSWD", Password)
             httpRequest.ContentType = "text/xml"
-            httpRequest.ContentLength = message.Length
+            httpRequest.ContentLength = Encoding.UTF8.GetByteCount(message)
 
             ' write post data to request stream
-            Dim bytes = New ASCIIEncoding().GetBytes(message)
+            Dim bytes = Encoding.UTF8.GetBytes(message)
             Using requestStream As Stream = httpRequest.GetRequestStream()
-                requestStream.Write(bytes, 0, message.Length)
+                requestStream.Write(bytes, 0, bytes.Length)
             End Using
 
             Return httpRequest
