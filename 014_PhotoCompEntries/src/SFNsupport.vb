@@ -289,7 +289,8 @@ Module SFNsupport
         If (imgFile.Attributes And IO.FileAttributes.ReadOnly) <> 0 Then ' make sure the file is not read-only
             imgFile.Attributes = imgFile.Attributes And Not IO.FileAttributes.ReadOnly
         End If
-        ' An existing thumbnail is left as it is, even after the image has been replaced.
+        ' An existing thumbnail belongs to the previous image, so it is removed and made again.
+        If FileIO.FileSystem.FileExists(pathToThumbnail(er)) Then FileIO.FileSystem.DeleteFile(pathToThumbnail(er))
         If Not FileIO.FileSystem.FileExists(pathToThumbnail(er)) Then
             makeThumbnail(er.imageFilePath, getThumbPath(), 100)  'make thumbnail in default thumbnail folder
         End If
