@@ -67,7 +67,9 @@ Public Class clsEntryEditorFrameMaker
 		' down. Pages not named "tabMedium" are kept.
 		Do While ndx < ownerTabPage.TabPages.Count
 			If ownerTabPage.TabPages(ndx).Name = "tabMedium" Then
+				Dim oldPage As TabPage = ownerTabPage.TabPages(ndx)
 				ownerTabPage.TabPages.RemoveAt(ndx)
+				oldPage.Dispose()
 			Else
 				ndx += 1
 			End If
@@ -839,7 +841,7 @@ nextMedium:
 			populateFrame(frameList(ndx), er)
 			ndx += 1
 		Next
-		Do While ndx < entrylist.Count
+		Do While ndx < frameList.Count
 			clearFrame(frameList(ndx))
 			ndx += 1
 		Loop
@@ -1054,6 +1056,7 @@ classSelected:
 	Private Sub cmdEntrant_Click(sender As Object, e As EventArgs)
 		If _showEntrant IsNot Nothing Then
 			Dim entry As clsEntry = gatherEntry(thisFrame(sender))
+			If entry Is Nothing Then Exit Sub
 			' After the entrant form closes, every valid frame is refilled so its title line shows
 			' any changes.
 			_showEntrant(entry.entryClass.medium.parent)
@@ -1078,6 +1081,7 @@ classSelected:
 			Next
 			selectForm.ShowDialog()
 			If selectForm.DialogResult = DialogResult.Cancel Then
+				selectForm.Dispose()
 				GoTo quit
 			End If
 			' The entry is created only after the dialog is confirmed, so a Cancel leaves an empty
@@ -1086,12 +1090,14 @@ classSelected:
 			If selectForm.DialogResult = DialogResult.Retry Then
 				If importImage(er, frame) Then
 				Else
+					selectForm.Dispose()
 					GoTo quit
 				End If
 			Else
 				newImage(er, Path.Combine(currComp.ImageFolder, selectForm.selectedFileName), frame)
 			End If
 
+			selectForm.Dispose()
 			selectForm = Nothing
 
 		Else
@@ -1303,6 +1309,7 @@ quit:
 			fStream = New FileStream(fPath, FileMode.Open, FileAccess.Read)
 			Dim fm As System.Drawing.Image = System.Drawing.Image.FromStream(fStream, True, True)
 			fImage = New System.Drawing.Bitmap(fm)
+			fm.Dispose()
 			' The image is too large if either dimension is over the projector resolution.
 			' Example: 4000 x 2000 against 1920 x 1080 fails on both width and height.
 			If fImage.Width > currComp.ProjectorResolutionX Or
@@ -1377,8 +1384,8 @@ quit:
 		sender.parent.parent.Controls("pnlCommands").Controls("cmdChangeClass").enabled = sender.text <> ""
 
 		If frame.Tag IsNot Nothing Then
-			' Here the print label button needs a text and an entrant ID above 0.
-			sender.parent.parent.Controls("pnlCommands").Controls("cmdPrintLabel").Enabled = sender.text <> "" And CType(frame.Tag, clsEntry).entrant.ID > 0
+			' Here the print label button needs a text and an entry ID above 0.
+			sender.parent.parent.Controls("pnlCommands").Controls("cmdPrintLabel").Enabled = sender.text <> "" And CType(frame.Tag, clsEntry).ID > 0
 		End If
 
 		Call userChangedEntry(frame.Tag)
@@ -1740,11 +1747,11 @@ cancel:
 
 		Dim sfncls As clsClass = sfnEntrant.MediumList(0).ClassList(0)
 
-		' er is overwritten with the decoded details before the entrant is compared. Any path that
+		' er is overwritten with the decoded details only once the name is accepted. Any path that
 		' rejects the name replaces er with a blank entry.
-		er.updateFrom(sfncls.EntryList(0), False)
 
 		If sfnEntrant.ShortName = currEntrant.ShortName Then
+			er.updateFrom(sfncls.EntryList(0), False)
 			' We have a match on the entrant, now check the class
 			If sfncls.Name = currClass.Name Then
 				' we have a match on the class too.
@@ -1769,6 +1776,7 @@ cancel:
 				.ShowDialog()
 				If .DialogResult = DialogResult.Yes Then
 
+					er.updateFrom(sfncls.EntryList(0), False)
 					Return True
 				Else
 
