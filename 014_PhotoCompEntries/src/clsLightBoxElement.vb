@@ -349,6 +349,7 @@ Public Class clsLightBoxElement
             ' Runs only after the modal view closes.
             RaiseEvent lightboxDeselectAll()
             _ParentForm.Visible = True
+            f.Dispose()
             f = Nothing
         Else
             ' Grab offset used by timMoveTick so the tile moves with the cursor without
@@ -356,8 +357,8 @@ Public Class clsLightBoxElement
             mouseX = e.X
             mouseY = e.Y
             If TypeOf sender Is System.Windows.Forms.PictureBox Then
-                mouseX += cPicFrame
-                mouseY += cPicFrame
+                mouseX += cmImage.Left
+                mouseY += cmImage.Top
             End If
             ' Keeps the dragged tile drawn above its neighbours.
             _Frame.BringToFront()
@@ -391,13 +392,13 @@ Public Class clsLightBoxElement
 
         _Frame.Left = MousePos.X - mouseX
         _Frame.Top = MousePos.Y - mouseY
-        If MousePos.X > _ParentForm.controls("pnlBase").Left Then
+        If MousePos.X > 0 Then
 
             ' Within 5 px of the top or bottom edge, each tick scrolls 4 px up or down.
-            If MousePos.Y < _ParentForm.controls("pnlBase").Top + 5 Then
+            If MousePos.Y < 5 Then
                 dir = -4
             End If
-            If MousePos.Y > _ParentForm.controls("pnlBase").Bottom - 5 Then
+            If MousePos.Y > _ParentForm.controls("pnlBase").ClientSize.Height - 5 Then
                 dir = 4
             End If
             If dir Then
