@@ -61,7 +61,7 @@ Public Class clsXMLwriter
             ' currTag still matching the top of the stack means nothing was written inside, so the
             ' tag self-closes.
             If currTag = elemStack.Peek Then
-                _xml.Append(elemLine & " />" & vbCrLf)
+                _xml.Append(elemLine & " />" & newline())
                 elemStack.Pop()
                 elemLine = ""
             Else
