@@ -72,7 +72,7 @@ Public Class frmApplyReview
         If currMedium Is Nothing Then
             'all media
             processAllMedia()
-        ElseIf currClass Is Nothing Then
+        ElseIf currClass Is Nothing OrElse cboClass.SelectedItem = "All" Then
             'all classes in current medium
             processAllClasses(currMedium)
         Else
@@ -112,7 +112,7 @@ Public Class frmApplyReview
         If uploadRequired Then
             msg = "WARNING: The entrant data on the web needs to be updated, so click ""Cancel"" if "
             msg = msg & "any judges are still in the process of judging"
-            msg = msg & IIf(currComp.MediumList.Count > 1 OrElse currClass.medium.ClassList.Count > 1, " any class", "")
+            msg = msg & IIf(currComp.MediumList.Count > 1 OrElse currClass Is Nothing OrElse currClass.medium.ClassList.Count > 1, " any class", "")
             If MsgBox(msg, MsgBoxStyle.OkCancel) = vbCancel Then Exit Sub
             uploadPCSStoWeb(currComp, True)
             'reupload the filtered entrant data
@@ -168,9 +168,8 @@ Public Class frmApplyReview
         For Each entrant In webClassEntries
             commentFound = False
             For Each reviewer In currComp.ReviewerList
-                ' Exit Sub ends the whole tally, not just this reviewer, so the label stays blank
-                ' when an entry holds fewer reviews than a reviewer's index.
-                If reviewer.index >= entrant.ReviewList.Count Then Exit Sub
+                ' A reviewer whose index is beyond this entry's reviews is skipped for this entry.
+                If reviewer.index >= entrant.ReviewList.Count Then Continue For
                 With entrant.ReviewList(reviewer.index)
                     Select Case currClass.ReviewIntent
                         Case "H", "R"
@@ -250,6 +249,7 @@ Public Class frmApplyReview
                         Dim avScore As Single = Math.Round(newScore / scoreCount)
                         If currClass.UseHalfMarks Then avScore = Math.Round(newScore / scoreCount, 1)
                         newScore += avScore * (currComp.ReviewerList.Count - scoreCount)
+                        scoreCount = currComp.ReviewerList.Count
                     End If
 
                     If chkTotScore.Checked Then
@@ -288,6 +288,7 @@ Public Class frmApplyReview
                                         If currAward Is Nothing OrElse currAward.Available = 0 Then
                                             .Comment &= IIf(.Comment = "", "", "|") & reviewer.fullName &
                                                             " awarded " & .Award & "  but this award is not avaible for this class"
+                                            uploadRequired = True
                                         Else
                                             compEntry.assignAward(currAward, True)
                                         End If
@@ -295,6 +296,7 @@ Public Class frmApplyReview
                                     Else
                                         'multiple judges, just merge review comments for this image.
                                         .Comment &= IIf(.Comment = "", "", "|") & reviewer.fullName & " awarded " & .Award
+                                        uploadRequired = True
                                     End If
                                 End If
                             End With

@@ -324,6 +324,23 @@ Public Class JudgingScreensOptionsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Gaps filled by the competition's setting count in the average: a lone rating of 3 averages 3.
+    ''' </summary>
+    <Fact>
+    Public Sub GapFilledRatingsAreAveragedOverEveryReviewer()
+        openCompetition(newSandbox())
+        Dim open As clsClass = reviewedOpenClass("S", {"<Rating>4</Rating>", "<Rating>6</Rating>"}, {"<Rating>3</Rating>"}, {})
+        currComp.ReviewOwnImage = True
+        Dim frm As New frmApplyReview
+        Using showInProgram(frm)
+            frm.cboMedium.SelectedIndex = 1
+            frm.cboClass.SelectedIndex = 1
+            frm.cmdApply.PerformClick()
+        End Using
+        Assert.Equal(3.0!, open.compEntries.Find(Function(e) e.ID = 4)(-1))
+    End Sub
+
     <Fact>
     Public Sub AnEntryHeldBackByAnyReviewerIsHeld()
         openCompetition(newSandbox())
