@@ -100,7 +100,7 @@ Public Class frmBackupRestore
             If chkTemplates.Checked AndAlso FileSystem.DirectoryExists(Path.Combine(di.FullName, "Templates")) Then FileSystem.CopyDirectory(Path.Combine(di.FullName, "Templates"), appFamilyFolder("Templates"), True)
             If appFamily = "PhotEx" Then
                 restoreFile(chkLabelLeague, di, appFamilyFolder("Labels_Specification.xml"))
-                If chkResultsText.Checked Then FileSystem.CopyDirectory(Path.Combine(di.FullName, "Results_text"), appFamilyFolder("Results_text"), True)
+                If chkResultsText.Checked AndAlso FileSystem.DirectoryExists(Path.Combine(di.FullName, "Results_text")) Then FileSystem.CopyDirectory(Path.Combine(di.FullName, "Results_text"), appFamilyFolder("Results_text"), True)
             Else
                 restoreFile(chkLabelLeague, di, appFamilyFolder("Leagues.xml"))
             End If
