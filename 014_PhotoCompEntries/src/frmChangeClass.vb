@@ -109,7 +109,7 @@ Public Class frmChangeClass
     ' Slot numbers are shown 1-based, and in the same class the entry's own slot is left out. With
     ' 4 slots and the entry at index 1, the list holds 1, 3 and 4.
     For j As Integer = 0 To _er.entryClass.compClass.MaxEntries - 1
-      If _er.entryClass.medium.Name <> currMedium.Name OrElse _
+      If _er.entryClass.medium.Name <> currMedium.Name OrElse _newClass Is Nothing OrElse _
             _er.entryClass.Name <> _newClass.Name OrElse curRound <> j Then
         cboRoundSeq.Items.Add(j + 1)
       End If
@@ -132,6 +132,10 @@ Public Class frmChangeClass
     If cboRoundSeq.Items.Count > 0 Then
       ' select the first empty entry so the user can move the entry to the first empty
       ' round/sequence without selecting that number.
+      If _newClass IsNot Nothing AndAlso _er.entryClass.medium.Name = currMedium.Name AndAlso _
+            _er.entryClass.Name = _newClass.Name AndAlso entrant_round > curRound Then
+        entrant_round = entrant_round - 1
+      End If
       cboRoundSeq.SelectedIndex = entrant_round
     End If
   End Sub

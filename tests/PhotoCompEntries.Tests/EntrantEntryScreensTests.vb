@@ -126,6 +126,19 @@ Public Class EntrantEntryScreensTests
         Assert.InRange(moved.ID, 1, 99)
     End Sub
 
+    <Fact>
+    Public Sub ChangeClassOffersTheEmptySlotAfterTheEntryInItsOwnClass()
+        openCompetition(newSandbox())
+        currComp.MediumList(0).ClassList(0).MaxEntries = 2
+        currEntrant = currEntrantList.Find(Function(e) e.FirstName = "Ann")
+        Dim own As clsClass = currEntrant.findMedium("PDI").findClass("Open")
+        own.EntryList.Add(New clsEntry(own))
+        Dim frm As New frmChangeClass With {.entry = own.EntryList(0)}
+        Using program = showInProgram(frm)
+            Assert.Equal(2, frm.cboRoundSeq.SelectedItem)
+        End Using
+    End Sub
+
     ' ---------------- 2. structured file names ----------------
 
     ''' <summary>
