@@ -58,6 +58,12 @@ Public Class frmChkDupComp
                     ' Uses the directory found by check, so check must have found a clash first.
                     errMsg = ws.deleteComp(.PCSEntryFTPUserID, oldCompDir, .PCSEntryFTPPassword)
                 End If
+                If errMsg <> "" Then
+                    MsgBox(errMsg, MsgBoxStyle.Exclamation, appTitle)
+                    Exit Sub
+                End If
+            Else
+                Exit Sub
             End If
         End With
 
