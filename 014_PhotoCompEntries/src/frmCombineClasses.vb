@@ -85,7 +85,7 @@ Public Class frmCombineClasses
                 newClass = True
             Else
                 If (MsgBox("This class already exits - do you want to use it?", vbYesNo, My.Application.Info.Title) = vbNo) Then Exit Sub
-                currClass = cls
+                currClass = cls : cboClsTo.SelectedItem = cls
             End If
         End If
         cmdCombine.Enabled = (cboMedTo.SelectedIndex > -1) And (cboClsTo.SelectedIndex > -1)
@@ -150,7 +150,7 @@ Public Class frmCombineClasses
             With award
                 redAwd = toClass.AwardList.Find(Function(a) a.Name = award.Name)
                 If redAwd Is Nothing Then
-                    currClass.AwardList.Add(award.clone(currClass, True))
+                    toClass.AwardList.Add(award.clone(toClass, True))
                 Else
                     ' Awards with the same name are summed, e.g. 2 max and 1 available plus 3 and
                     ' 3 gives 5 and 4.
@@ -190,12 +190,12 @@ Public Class frmCombineClasses
                             ' The parent is repointed only when the old class is removed, so a
                             ' kept class still owns its entries.
                             If btnRemoveYes.Checked Then entry.parent = toDetClass
+                            For Each award As clsAward In entry.AwardList
+                                award.parent = toDetClass
+                            Next
                         Else
                             toDetClass.EntryList.Add(entry.clone(toDetClass, True))
                         End If
-                        For Each award As clsAward In entry.AwardList
-                            award.parent = toDetClass
-                        Next
                     Next
                 End If
                 If btnRemoveYes.Checked Then
