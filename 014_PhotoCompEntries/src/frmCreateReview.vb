@@ -21,27 +21,31 @@ Public Class frmCreateReview
         For Each CompMedium As clsMedium In currComp.MediumList
 
             For Each CompClass As clsClass In CompMedium.ClassList
-                ' Only the last class processed sets the option, since each pass overwrites the
+                ' Only the last class of a PDI medium sets the option, since each pass overwrites the
                 ' previous one. Intent "R" has no case, so the designer default "Review only"
                 ' stays checked. Option Compare Text makes these matches ignore case.
-                Select Case CompClass.ReviewIntent
-                    Case "H", "I"
-                        btnHoldBack.Checked = True
-                    Case "P"
-                        btnScore.Checked = True
-                    Case "S"
-                        btnScoreAll.Checked = True
-                    Case "A"
-                        btnAwards.Checked = True
-                End Select
+                If CompMedium.asPDI Then
+                    Select Case CompClass.ReviewIntent
+                        Case "H", "I"
+                            btnHoldBack.Checked = True
+                        Case "P"
+                            btnScore.Checked = True
+                        Case "S"
+                            btnScoreAll.Checked = True
+                        Case "A"
+                            btnAwards.Checked = True
+                    End Select
+                End If
 
                 If CompClass.AwardList.Count > 0 Then
                     btnAwards.Enabled = True
                 End If
 
                 ' A stored maximum of 0 falls back to optJudgeMaxScore. Like the intent, the value
-                ' shown comes from the last class processed.
-                txtMaxScore.Text = IIf(CompClass.ReviewMaxScore = 0, optJudgeMaxScore, CompClass.ReviewMaxScore)
+                ' shown comes from the last class of a PDI medium.
+                If CompMedium.asPDI Then
+                    txtMaxScore.Text = IIf(CompClass.ReviewMaxScore = 0, optJudgeMaxScore, CompClass.ReviewMaxScore)
+                End If
                 CompClass = Nothing
             Next
         Next
@@ -145,18 +149,20 @@ Public Class frmCreateReview
             Next
 
             Dim ok As Boolean = True
+            Dim uploaded As Boolean = False
 
             ' The settings are saved before the upload prompt, so a failed upload still keeps
             ' them.
             .save()
             If MsgBox("Do you want to upload the changes now", MsgBoxStyle.YesNo, appTitle) = MsgBoxResult.Yes Then
                 Me.Cursor = Cursors.WaitCursor
-                ' If the upload is declined, ok stays True, and the form is marked as uploaded and
-                ' closed. On failure the form stays open.
+                ' If the upload is declined, ok stays True, and the form is saved without being
+                ' marked as uploaded and closed. On failure the form stays open.
                 ok = upload(lblStatus, pgrBar)
+                uploaded = ok
             End If
             If ok Then
-                .ReviewUploaded = True
+                If uploaded Then .ReviewUploaded = True
                 .save()
                 Me.Close()
             Else
@@ -172,7 +178,7 @@ Public Class frmCreateReview
         ' string unchanged.
         link = optPCSServer & "/" & optOrgID & "/Review.aspx?org=" & optOrgID & "&comp=" & currComp.Name.Replace(" ", "%20")
 
-        If Not link.StartsWith("http://", StringComparison.InvariantCultureIgnoreCase) Then
+        If Not link.StartsWith("http://", StringComparison.InvariantCultureIgnoreCase) AndAlso Not link.StartsWith("https://", StringComparison.InvariantCultureIgnoreCase) Then
             link = "http://" & link
         End If
 
