@@ -28,7 +28,8 @@ Public Class frmDefineAward
         If _award IsNot Nothing Then
             With _award
                 txtName.Text = .Name
-                txtReportSequence.Text = .ReportSeq
+                ' 0 means unset, as a blank box is stored, so it shows blank and passes Apply's check.
+                txtReportSequence.Text = IIf(.ReportSeq = 0, "", .ReportSeq)
                 txtScoreValue.Text = .scoreValue
                 txtMaxAvailable.Text = .MaxAwards
                 ' A false flag leaves "all" checked. If both flags in a group are true, the later
@@ -53,7 +54,10 @@ Public Class frmDefineAward
 
     Private Sub cmdApply_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdApply.Click
 
-        If isInvalid(txtName.Text, "The award name", True, False, False, Nothing, Nothing, Nothing, Nothing, False, False, False, False, False, False) Then
+        If isInvalid(txtName.Text, "The award name", True, False, False, Nothing, Nothing, Nothing, Nothing, False, False, False, False, False, False) _
+            OrElse isInvalid(txtReportSequence.Text, "The report sequence", True, False, False, 1, 100, Nothing, Nothing, False, False, False, False, True, True) _
+            OrElse isInvalid(txtScoreValue.Text, "The score value", True, True, False, Nothing, Nothing, Nothing, Nothing, False, False, False, False, True, False) _
+            OrElse isInvalid(txtMaxAvailable.Text, "The maximum available", True, True, False, Nothing, Nothing, Nothing, Nothing, False, False, False, False, True, False) Then
 
             'do nothing
 
@@ -84,10 +88,6 @@ Public Class frmDefineAward
 
                 End If
             End If
-
-            isInvalid(txtReportSequence.Text, "The report sequence", True, False, False, 1, 100, Nothing, Nothing, False, False, False, False, True, True)
-            isInvalid(txtScoreValue.Text, "The score value", True, True, False, Nothing, Nothing, Nothing, Nothing, False, False, False, False, True, False)
-            isInvalid(txtMaxAvailable.Text, "The maximum available", True, True, False, Nothing, Nothing, Nothing, Nothing, False, False, False, False, True, False)
 
             With _award
 
