@@ -91,6 +91,7 @@ Public Class frmEntryStatus
         ' Before showing the newly chosen pass, the edited fields are written back to the pass
         ' shown before it. When the selection is set for the first time, there is nothing to save
         ' yet.
+        If cboScorePass.SelectedIndex = prevScoreNdx Then Return
         If prevScoreNdx = -1 OrElse gatherScoreData(prevScoreNdx) Then
             Dim scorePass As clsScorePass = _entry.ScorePassList(cboScorePass.SelectedIndex)
             txtScore.Text = scorePass.formattedScore
@@ -98,8 +99,10 @@ Public Class frmEntryStatus
             chkHeldBack.Checked = scorePass.Held
             chkHasStar.Checked = scorePass.HasStar
             scorePass = Nothing
+            prevScoreNdx = cboScorePass.SelectedIndex
+        Else
+            cboScorePass.SelectedIndex = prevScoreNdx
         End If
-        prevScoreNdx = cboScorePass.SelectedIndex
     End Sub
     Private Sub setAwardCombo()
         cboAwards.Items.Clear()
@@ -113,8 +116,9 @@ Public Class frmEntryStatus
     Private Function EntryUIget() As Boolean
         Dim entryX As clsEntry = _entry
         Dim scorePassNdx As Integer = cboScorePass.SelectedIndex
+        Dim addedPass As Boolean = (scorePassNdx = -1)
         ' SelectedIndex is -1 only when ScorePassList was empty at load, so the new pass is pass 0;
-        ' an Apply refused for a wrong field has already added it.
+        ' an Apply refused for a wrong field removes it again.
         If scorePassNdx = -1 Then
             'we're adding a new score pass
             scorePassNdx = 0
@@ -139,6 +143,7 @@ Public Class frmEntryStatus
                 entryX.removeAward(entryX.AwardList(0), False)
             Loop
         End If
+        If hasError AndAlso addedPass Then entryX.ScorePassList.RemoveAt(scorePassNdx)
         entryX = Nothing
         Return Not hasError
     End Function
