@@ -235,8 +235,12 @@ Public Class frmLightboxSorter
             frameSize = cSmallFrameSize
             If btnThumbMedium.Checked Then frameSize = cMediumFrameSize
             If btnThumbLarge.Checked Then frameSize = cMediumLargeSize
-            ' A new frame size rebuilds every element from imageSet.
-            loadImages()
+            ' A new frame size resizes and redraws the elements still in the lightbox, in their current order.
+            ' setPanel places each frame at its own size before resizing it, so the size is set first.
+            For Each lbElement As clsLightBoxElement In lbElements
+                lbElement.frameSize = frameSize
+            Next
+            setPanel(True)
         End If
     End Sub
 

@@ -112,6 +112,31 @@ Public Class JudgingScreensOptionsTests
         Assert.Contains(bob, currEntrantList(1).findMedium("PDI").findClass("Open").EntryList)
     End Sub
 
+    ''' <summary>
+    ''' A new thumbnail size redraws the images left in the lightbox at that size, without the deleted one.
+    ''' </summary>
+    <Fact>
+    Public Sub LightboxThumbnailSizeKeepsTheDeletion()
+        openCompetition(newSandbox())
+        Dim open As clsClass = currComp.MediumList(0).ClassList(0)
+        currClass = open
+        currMedium = open.medium
+        Dim ann As clsEntry = open.compEntries(0)
+        Dim onPanel As Integer = 0
+        Dim widths As Integer() = Nothing
+        lightbox(open.compEntries, Sub(f)
+                                       lbElementMouseDown(lbElements.Find(Function(l) l.entry Is ann), False, False)
+                                       f.cmdDelete.PerformClick()
+                                       f.btnThumbLarge.Checked = True
+                                       onPanel = f.pnlBase.Controls.Count
+                                       widths = lbElements.Select(Function(l) l.frame.Width).Distinct().ToArray()
+                                       f.cmdCancel.PerformClick()
+                                   End Sub)
+
+        Assert.Equal(2, onPanel)
+        Assert.Equal({180}, widths)
+    End Sub
+
     ' ---------------- 2. combined classes ----------------
 
     <Fact>
