@@ -10,9 +10,9 @@ Public Class frmPFtitles
 
         Dim entCls As clsClass      ' entrants current class/mixed media class
         entMed = currEntrant.MediumList.Find(Function(m) m.Name = currMedium.Name)
-        ' IIf evaluates both arguments, so ClassList needs two classes even when the first is the
-        ' portfolio class.
-        entCls = IIf(entMed.ClassList(0).isPortfolio, entMed.ClassList(0), entMed.ClassList(1))       ' first class is the PF class (part of mixed media) - if mixed media the 2nd class will be the mixed class
+        ' If evaluates only the chosen argument, so ClassList may hold just the portfolio class
+        ' when the first is the portfolio class.
+        entCls = If(entMed.ClassList(0).isPortfolio, entMed.ClassList(0), entMed.ClassList(1))       ' first class is the PF class (part of mixed media) - if mixed media the 2nd class will be the mixed class
         pos = pnlControls.Top
         For imNum As Integer = 1 To entCls.EntryList.Count
             Dim entText As New TextBox

@@ -450,6 +450,25 @@ Public Class EntrantEntryScreensTests
         Assert.Equal("Coastlines", set1.Text)
     End Sub
 
+    <Fact>
+    Public Sub PortfolioTitlesOpenForAMediumWithOnlyThePortfolioClass()
+        openCompetition(newSandbox())
+        Dim pdi As clsMedium = currComp.MediumList(0)
+        pdi.IsPortfolio = True
+        Dim pf As New clsClass(pdi) With {.Name = "Portfolio", .isPortfolio = True}
+        pdi.ClassList.Insert(0, pf)
+        currEntrant = currEntrantList.Find(Function(e) e.FirstName = "Ann")
+        currEntrant.findMedium("PDI").ClassList.Clear()
+        Dim set1 As New clsEntry(Nothing) With {.Text = "Set"}
+        addEntryToEntrant(currEntrant, pf, set1)
+        set1.entryClass.isPortfolio = True
+        currMedium = pdi
+        Dim frm As New frmPFtitles
+        Using program = showInProgram(frm)
+            Assert.Single(frm.Controls.OfType(Of TextBox))
+        End Using
+    End Sub
+
     ' ---------------- helpers ----------------
 
     Private Sub openCompetition(root As String)
