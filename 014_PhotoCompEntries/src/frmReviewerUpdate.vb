@@ -3,7 +3,7 @@ Public Class frmReviewerUpdate
     Private _row As DataGridViewRow
 
     ''' <summary>
-    ''' Must be set before the form is shown. Load reads the name and email cells from this row, and
+    ''' Must be set before the form is shown. Load reads the name, email and threshold cells from this row, and
     ''' Apply writes back into it.
     ''' </summary>
     Public WriteOnly Property row As DataGridViewRow
@@ -18,6 +18,7 @@ Public Class frmReviewerUpdate
             txtFirstName.Text = .Cells("colFirstName").Value
             txtLastName.Text = .Cells("colLastName").Value
             txtEmail.Text = .Cells("colEmail").Value
+            txtThreshold.Text = Convert.ToString(.Cells("colThreshold").Value)
         End With
 
     End Sub
