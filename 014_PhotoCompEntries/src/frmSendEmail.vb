@@ -19,9 +19,9 @@ Public Class frmSendEmail
         ' checked, falls through to sendMessage.
         If btnAckAll.Checked Or btnAckUnack.Checked Or btnAckSpecific.Checked Then
             sendAck()
+            Me.Close()
         Else : sendMessage()
         End If
-        Me.Close()
     End Sub
 
     Private Sub sendAck()
