@@ -25,13 +25,14 @@ Public Class frmUpdateAwards
     End Sub
 
     Private Sub frmUpdateAwards_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
-        Dim graphicsObj As Graphics = Me.CreateGraphics()
+        Dim graphicsObj As Graphics = e.Graphics
         Dim oPen As Pen = New Pen(Color.LightBlue, 5)
         oPen.EndCap = Drawing2D.LineCap.ArrowAnchor
 
         ' The arrow runs from x 402 to 251 (15 + 236), so its head points left at the class list.
         graphicsObj.DrawLine(oPen, lstAllAwards.Left, lstAllAwards.Top + 10, lstClassAwards.Left + lstClassAwards.Width,
                              lstAllAwards.Top + 10)
+        oPen.Dispose()
 
 
     End Sub
