@@ -35,6 +35,9 @@ Public Class frmUpdateEntrant
     End Sub
 
     Private Sub frmUpdateEntrant_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        ' The entrant another screen left in currEntrant is not the one edited here; with none
+        ' selected, Update adds a new entrant.
+        currEntrant = Nothing
         setEntrants()
     End Sub
 
@@ -144,21 +147,24 @@ Public Class frmUpdateEntrant
 
 
         ' Save entry
-        If currEntrant Is Nothing Then
-            ' With no selection, Update creates a new entrant and appends it.
+        Dim isNewEntrant As Boolean = currEntrant Is Nothing
+        If isNewEntrant Then
+            ' With no selection, Update creates a new entrant and appends it once the names pass.
             currEntrant = New clsEntrant(Nothing)
-            currEntrantList.Add(currEntrant)
         End If
         With currEntrant
+            Dim oldFirstName As String = .FirstName
+            Dim oldLastName As String = .LastName
 
-            'Check for duplicate before making any changes
-            .FirstName = formatName(txtFirstName.Text.Trim)
+            'Check for duplicate; the previous names are restored if one is found
+            .FirstName = formatName(If(txtFirstName.Visible, txtFirstName.Text, cboFirstName.Text).Trim)
             .LastName = formatName(txtLastName.Text.Trim)
             Dim dupEntrant As clsEntrant = checkDuplicateMember(.FirstName, .LastName)
             ' A match on another person is a duplicate; a match with the same ShortName is this
             ' entrant itself.
             If dupEntrant Is Nothing OrElse dupEntrant.ShortName = .ShortName Then
                 ' OK
+                If isNewEntrant Then currEntrantList.Add(currEntrant)
 
                 .Email = txtEmail.Text
                 .Honours = makeHonoursString(txtHonours.Text)
@@ -200,6 +206,9 @@ Public Class frmUpdateEntrant
                     End If
                 End If
             Else
+                .FirstName = oldFirstName
+                .LastName = oldLastName
+                If isNewEntrant Then currEntrant = Nothing
                 MsgBox("This entrant is already on the list as an alias for " & dupEntrant.ShortName, , appTitle)
                 Exit Sub
             End If

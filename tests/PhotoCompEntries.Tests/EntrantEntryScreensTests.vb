@@ -271,6 +271,30 @@ Public Class EntrantEntryScreensTests
         Assert.Contains(membersList, Function(m) m.ShortName = "Bob Baker" AndAlso m.IsPaidUp)
     End Sub
 
+    ''' <summary>
+    ''' A name typed into Edit entrants with no entrant selected is added as a new entrant, even when
+    ''' another screen left an entrant in currEntrant; that entrant keeps its name.
+    ''' </summary>
+    <Fact>
+    Public Sub ANewEntrantTypedInEditEntrantsLeavesTheOthersAsTheyWere()
+        openCompetition(newSandbox())
+        Dim menu As frmAction = startMenu(Of frmAction)()
+        currEntrant = currEntrantList.Find(Function(e) e.FirstName = "Ann")
+        whenShown(Of frmUpdateEntrant)(Sub(f)
+                                           f.txtLastName.Text = "Ford"
+                                           f.txtFirstName.Text = "Fay"
+                                           f.txtEmail.Text = "fay@example.org"
+                                           f.cmdUpdate.PerformClick()
+                                           f.cmdAcceptReturn.PerformClick()
+                                       End Sub)
+        menu.cmdEntrants.PerformClick()
+        CloseMainForm(True)
+
+        EntrantList.Clear()
+        importProperties(currComp.entrantsFilePath)
+        Assert.Equal({"Ann Able", "Bob Baker", "Cy Cole", "Fay Ford"}, EntrantList.Select(Function(e) e.ShortName).OrderBy(Function(n) n))
+    End Sub
+
     ' ---------------- 4. lists ----------------
 
     ''' <summary>
