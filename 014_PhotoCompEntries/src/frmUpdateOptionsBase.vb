@@ -212,7 +212,8 @@ Public Class frmUpdateOptionsBase
         If FileIO.FileSystem.FileExists(styleSheetFile) Then
 
             ' Splitting on "}" drops every closing brace, and RemoveEmptyEntries drops empty
-            ' pieces. The loop below appends "}" after each piece to rebuild the file. Example:
+            ' pieces. The loop below appends "}" after each piece but a trailing blank one to
+            ' rebuild the file. Example:
             ' "body {font: 10pt Arial;} a {color:red}" gives "body {font: 10pt Arial;" and " a
             ' {color:red".
             Dim cssStatement() = {"}"c}
@@ -224,7 +225,7 @@ Public Class frmUpdateOptionsBase
 
             Dim newCSS = ""
             For i = 0 To css.Length - 1
-                newCSS &= css(i) & New String(cssStatement)
+                newCSS &= css(i) & If(i = css.Length - 1 AndAlso css(i).Trim = "", "", New String(cssStatement))
             Next
 
             writeAllText(styleSheetFile, newCSS, False)
@@ -282,7 +283,16 @@ Public Class frmUpdateOptionsBase
 
     Private Sub cmdRemove_Click(sender As Object, e As EventArgs) Handles cmdRemove.Click
 
-        RecentCompList.RemoveAt(lstRcomps.SelectedIndex)
+        Dim k = -1
+        For n = 0 To RecentCompList.Count - 1
+            If Not RecentCompList(n).isTemplate Then
+                k += 1
+                If k = lstRcomps.SelectedIndex Then
+                    RecentCompList.RemoveAt(n)
+                    Exit For
+                End If
+            End If
+        Next
 
         lstRcomps.Items.RemoveAt(lstRcomps.SelectedIndex)
 
@@ -378,12 +388,12 @@ Public Class frmUpdateOptionsBase
         If isInvalid(txtLogRetireAt.Text, "Keep for", True, True, False, Nothing, Nothing, Nothing, Nothing, False, False, False, False, False, False) Then Return
 
         If isInvalid(txtQueryEmail.Text, "The query/reply email address", True, False, False, Nothing, Nothing, Nothing, Nothing, True, False, False, False, False, False) Then Return
-        optClubQueryEmail = txtQueryEmail.Text
         Dim emails = setAdditionalEmail(txtAdditionalEmail.Text.Trim, False)
         ' setAdditionalEmail returns "Err" at the first invalid address.
         If emails = "Err" Then Return
+        If Not checkUpdateEmail(optClubQueryEmail & " " & optAdditonalEmails, txtQueryEmail.Text.Trim & " " & emails, lblStatus) Then Return
+        optClubQueryEmail = txtQueryEmail.Text
         optAdditonalEmails = emails
-        If Not checkUpdateEmail(optClubQueryEmail & " " & optAdditonalEmails, txtQueryEmail.Text.Trim & " " & setAdditionalEmail(txtAdditionalEmail.Text.Trim, False), lblStatus) Then Return
 
         optEmailUseEnglish = chkEmailUseEnglish.Checked
         optAcknowledge = chkAcknowledge.Checked
@@ -772,7 +782,7 @@ Public Class frmUpdateOptionsBase
 
     Private Sub cmdHTML_Click(sender As Object, e As EventArgs) Handles cmdHTML.Click
 
-        Dim folder = getFolder("Select a folder to contain additional HTML" & vbCr & "or locate an existing HTML folder", True, IIf(currComp.Settings <> "", currComp.Settings, currComp.directory))
+        Dim folder = getFolder("Select a folder to contain additional HTML" & vbCr & "or locate an existing HTML folder", True, If(currComp Is Nothing, appCommonFolder(""), IIf(currComp.Settings <> "", currComp.Settings, currComp.directory)))
 
         If folder <> "" Then
             optHTMLFolder = folder
