@@ -119,7 +119,8 @@ Module modClubMembers
         ' A negative result is the complement of the insertion point, so idx Xor -1 restores it.
         ' For example, -3 inserts at index 2, keeping clubList sorted.
         Dim idx = clubList.BinarySearch(newClub)
-        If idx < 0 Then clubList.Insert(idx Xor -1, newClub)
+        If idx >= 0 Then Return clubList(idx)
+        clubList.Insert(idx Xor -1, newClub)
         Return newClub
     End Function
     Friend Function getClub(ent As clsEntrant) As clsClub
@@ -129,8 +130,9 @@ Module modClubMembers
         If cClb Is Nothing Then
             cClb = New clsClub(Nothing)
             cClb.Name = ent.ClubName
-            ' Appended at the end rather than at its sorted position.
-            clubList.Add(cClb)
+            ' Inserted at its sorted position.
+            Dim idx = clubList.BinarySearch(cClb)
+            clubList.Insert(If(idx < 0, idx Xor -1, idx), cClb)
         End If
         Return cClb
     End Function
