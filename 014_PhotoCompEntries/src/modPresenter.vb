@@ -74,7 +74,7 @@ Module modPresenter
 
             If IsNumeric(ID) AndAlso CDbl(ID) > 20 Then
                 If Not FileIO.FileSystem.FileExists(IO.Path.Combine(Application.StartupPath, "PCS_Announcements\ann" & ID & voice & ".wav")) Then
-                    bit100s = CInt(CLng(ID) \ 10)
+                    bit100s = CInt(CLng(ID) \ 10) * 10
                     ID = CStr(CDbl(ID) Mod 10)
                     wavFile = IO.Path.Combine(Application.StartupPath, "PCS_Announcements\ann" & bit100s & voice & ".wav")
                     If FileIO.FileSystem.FileExists(wavFile) Then 'no error if missing
