@@ -117,7 +117,7 @@ Public Class frmUpdateOrgDataPhotoComp
             Dim s As String = txtClubAddress.Text.Replace(vbCrLf, "|")
             'only reformat if not already set
             If optClubAddress = "" Then
-                optClubAddress = formatAddress(s, optClubHomeCountry)
+                optClubAddress = formatAddress(s, cboCountry.Text)
             Else
                 optClubAddress = s
             End If
@@ -127,7 +127,7 @@ Public Class frmUpdateOrgDataPhotoComp
             currClub.Code = txtClubCode.Text
             ' Stores "" when the local zone is chosen, matching the empty-means-local rule on
             ' Load.
-            optClubTimeZone = IIf(cboTimeZone.Text = TimeZoneInfo.Local.Id, "", cboTimeZone.SelectedItem.id)
+            optClubTimeZone = IIf(cboTimeZone.SelectedItem.id = TimeZoneInfo.Local.Id, "", cboTimeZone.SelectedItem.id)
             optClubWebSite = txtWebSite.Text.Trim
             optClubShowLogo = lblLogo.Text
             ' Stores -1 when no day is picked.
