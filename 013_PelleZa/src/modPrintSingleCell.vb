@@ -130,6 +130,7 @@ Friend Module modPrintSingleCell
         xpos = CType(mmToPU(spec.PosMM.X) * cellScale.Width, Integer)
         yPos = mmToPU(spec.PosMM.Y) * cellScale.Height
         Dim tFont As Font = getElemFont()
+        Dim specFont As Font = tFont
         If ar IsNot Nothing Then
             Dim maxFontSize As Single = 0.0F
             Dim maxWidth As Single = 0.0F
@@ -143,7 +144,7 @@ Friend Module modPrintSingleCell
             If spec.CentreV Then
                 ' Line height is font height x 1.2. With a canvas of 500, height 40 and 3 lines,
                 ' the block starts at (500 - 120) / 2 = 190.
-                yPos = CType(((currCellSpec.CanvasHeight - (tFont.GetHeight(ppea.Graphics) * 1.2) * ar.Length) / 2), Single)
+                yPos = CType(((mmToPU(currCellSpec.CanvasHeight) - (tFont.GetHeight(ppea.Graphics) * 1.2) * ar.Length) / 2), Single)
             End If
             For Each st As String In ar
                 setText(st, tFont)
@@ -151,10 +152,11 @@ Friend Module modPrintSingleCell
             Next
         Else
             tFont = New Font(tFont.FontFamily, getFontSize(entryText), tFont.Style)
-            If spec.CentreV Then yPos = CType((currCellSpec.CanvasHeight - (tFont.GetHeight(ppea.Graphics) * 1.2)) / 2, Single)
+            If spec.CentreV Then yPos = CType((mmToPU(currCellSpec.CanvasHeight) - (tFont.GetHeight(ppea.Graphics) * 1.2)) / 2, Single)
             setText(entryText, tFont)
         End If
         tFont.Dispose()
+        specFont.Dispose()
     End Sub
     ''' <summary>
     ''' Also sets elemMaxWidth, which setText uses as its rectangle width.
