@@ -163,7 +163,7 @@ Public Class clsUPElementSpec
 	Public Sub setDisplayFontColour()
 		' IIf evaluates both branches, so currCellSpec must be set even when the element's own
 		' colour is used.
-		If _formElem IsNot Nothing Then innerElem.ForeColor = Color.FromName(IIf(UseDefaultFontColour, currCellSpec.DefaultFontColour, FontColour))
+		If _formElem IsNot Nothing Then innerElem.ForeColor = colourFromName(IIf(UseDefaultFontColour, currCellSpec.DefaultFontColour, FontColour))
 	End Sub
 	''' <summary>
 	''' Set font for display and export
@@ -255,7 +255,7 @@ Public Class clsUPElementSpec
 		With _formElem
 			' Lets handlers get from the panel back to this spec.
 			.tag = Me
-			.ForeColor = Color.FromName(currCellSpec.MarqueeColour)
+			.ForeColor = colourFromName(currCellSpec.MarqueeColour)
 			.BackColor = Color.Transparent
 			.BorderStyle = BorderStyle.None
 			Select Case Type
@@ -326,7 +326,7 @@ Public Class clsUPElementSpec
 				picImage.Size = convertUnit(MyBase.SizeMM, "mm", "px")
 				Dim grBox As Graphics = Graphics.FromImage(picBmap)
 				Dim captionFont As Font
-				Dim brush As New SolidBrush(Color.FromName(FontColour))
+				Dim brush As New SolidBrush(colourFromName(FontColour))
 				Dim format As New StringFormat
 				format.Alignment = StringAlignment.Center
 				format.LineAlignment = StringAlignment.Center
@@ -537,11 +537,11 @@ Public Class clsUPElementSpec
 			gfx = innerElem.CreateGraphics()
 			Select Case CType(sender.tag, clsUPElementSpec).Type
 				Case "B"
-					Using fillBrush As New SolidBrush(Color.FromName(FillColour))
+					Using fillBrush As New SolidBrush(colourFromName(FillColour))
 						gfx.FillRectangle(fillBrush, 0, 0, sender.Width, sender.Height)
 					End Using
 				Case "H", "V"
-					Using lineBrush As New SolidBrush(Color.FromName(LineColour))
+					Using lineBrush As New SolidBrush(colourFromName(LineColour))
 						gfx.FillRectangle(lineBrush, 0, 0, sender.Width, sender.Height)
 					End Using
 			End Select
@@ -669,11 +669,11 @@ Public Class clsUPElementSpec
 				.BorderStyle = BorderStyle.None
 				If usedefaults Then
 					deSerialiseFont(currCellSpec.DefaultFont, .Font)
-					.ForeColor = Color.FromName(currCellSpec.DefaultFontColour)
+					.ForeColor = colourFromName(currCellSpec.DefaultFontColour)
 					.Text = "~New text~"
 				Else
 					deSerialiseFont(FontSpec, .Font)
-					.ForeColor = Color.FromName(FontColour)
+					.ForeColor = colourFromName(FontColour)
 					.Text = getEntryValue(Me, Nothing)		' content or entrySpec?
 				End If
 				.TextAlign = ContentAlignment.MiddleCenter
@@ -720,7 +720,7 @@ Public Class clsUPElementSpec
 					picBmap = New Bitmap(150, 100)
 					MyBase.SizeMM = convertUnit(picBmap.Size, "px", "mm")
 				End If
-				.BackColor = Color.FromName(FillColour)
+				.BackColor = colourFromName(FillColour)
 				.BorderStyle = IIf(Border, BorderStyle.FixedSingle, BorderStyle.None)
 			End With
 			.Controls.Add(elem)
@@ -734,7 +734,7 @@ Public Class clsUPElementSpec
 			elem.tag = Me
 			With elem
 				If usedefaults Then FillColour = IIf(currCellSpec.DefaultBackColour = "Black", "White", "Black")
-				.BackColor = Color.FromName(FillColour)
+				.BackColor = colourFromName(FillColour)
 				.BorderStyle = IIf(Border, BorderStyle.FixedSingle, BorderStyle.None)
 			End With
 			.Controls.Add(elem)
@@ -750,7 +750,7 @@ Public Class clsUPElementSpec
 					' A new line is 40 mm long and LineWidth thick.
 					MyBase.SizeMM = IIf(Type = "H", New Size(40, LineWidth), New Size(LineWidth, 40))
 				End If
-				.BackColor = Color.FromName(LineColour)
+				.BackColor = colourFromName(LineColour)
 			End With
 			.Controls.Add(elem)
 		End With
@@ -798,7 +798,7 @@ Public Class clsUPElementSpec
 	Private Function outTextBrush() As Brush
 		Dim fcol As String = FontColour
 		If fcol = "" Or UseDefaultFontColour Then fcol = currCellSpec.DefaultFontColour
-		Return New SolidBrush(Color.FromName(fcol))
+		Return New SolidBrush(colourFromName(fcol))
 	End Function
 	Private Sub drawBox(gfx As Graphics, cell As Rectangle, scale As Single)	'------------------------------------------------draw box/line/picture
 		Dim rect As Rectangle = New Rectangle(cell.X + PosMM.X * scale, cell.Y + PosMM.Y * scale, MyBase.SizeMM.Width * scale, MyBase.SizeMM.Height * scale)
@@ -815,7 +815,7 @@ Public Class clsUPElementSpec
 				gfx.DrawImage(bmap, rect)
 			End Using
 		Else
-			gfx.FillRectangle(New SolidBrush(Color.FromName(FillColour)), rect)
+			gfx.FillRectangle(New SolidBrush(colourFromName(FillColour)), rect)
 		End If
 		If Border Then
 			gfx.DrawRectangle(New Pen(Color.Black, 0.25), rect)

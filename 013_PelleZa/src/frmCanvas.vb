@@ -9,7 +9,7 @@ Public Class frmCanvas
         marqueeBorderWidth = 3
         ' Twice the border width on each axis; a width of 3 gives Size(6, 6).
         marqueeBorderIncr = New Size(marqueeBorderWidth * 2, marqueeBorderWidth * 2)
-        marqueeLinePen = New Pen(Color.FromName(currCellSpec.MarqueeColour), marqueeBorderWidth)
+        marqueeLinePen = New Pen(colourFromName(currCellSpec.MarqueeColour), marqueeBorderWidth)
         marqueeLinePen.DashStyle = Drawing2D.DashStyle.Dash
         marqueeNullPen = New Pen(Color.Transparent, marqueeBorderWidth)
         ' The saved location is kept only if it lies inside a screen's working area; otherwise

@@ -27,9 +27,9 @@ Public Class frmCellSpec
       setCanvasSize()
       deSerialiseFont(.DefaultFont, baseFont)
       lblSelectedFont.Font = baseFont
-      cpDefaultFontColour.Color = Color.FromName(.DefaultFontColour)
-      cpDefaultBackColour.Color = Color.FromName(.DefaultBackColour)
-      cpMarqueeColour.Color = Color.FromName(.MarqueeColour)
+      cpDefaultFontColour.Color = colourFromName(.DefaultFontColour)
+      cpDefaultBackColour.Color = colourFromName(.DefaultBackColour)
+      cpMarqueeColour.Color = colourFromName(.MarqueeColour)
     End With
   End Sub
 
@@ -162,7 +162,7 @@ Public Class frmCellSpec
       .CanvasUnits = canvasUnits
       .BackgroundImagePath = lblBackgroundImage.Text
       .DefaultFont = serialiseFont(baseFont)
-      ' Colours are stored by name and restored with Color.FromName in setSpec.
+      ' Colours are stored by name and restored with colourFromName in setSpec.
       .DefaultFontColour = cpDefaultFontColour.Color.Name
       .DefaultBackColour = cpDefaultBackColour.Color.Name
       .MarqueeColour = cpMarqueeColour.Color.Name

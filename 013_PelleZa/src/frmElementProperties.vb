@@ -86,7 +86,7 @@ Public Class frmElementProperties
                 ' Detached so that showing the colour does not fire ColorChanged and overwrite
                 ' FontColour. An empty FontColour falls back to the cell default.
                 RemoveHandler cpTextColour.ColorChanged, AddressOf cpTextColour_ColorChanged
-                cpTextColour.Color = System.Drawing.Color.FromName(IIf(.FontColour = "", currCellSpec.DefaultFontColour, .FontColour))
+                cpTextColour.Color = colourFromName(IIf(.FontColour = "", currCellSpec.DefaultFontColour, .FontColour))
                 AddHandler cpTextColour.ColorChanged, AddressOf cpTextColour_ColorChanged
 
                 ' Option Compare Text makes this comparison case-insensitive.
@@ -146,7 +146,7 @@ Public Class frmElementProperties
                 cboLineStyle.Text = .LineStyle
 
                 cboLineWidth.Items.Clear()
-                cpLineColour.Color = System.Drawing.Color.FromName(.LineColour)
+                cpLineColour.Color = colourFromName(.LineColour)
                 ' Widths are 1 to 5 and item w sits at index w - 1. A LineWidth outside that range
                 ' leaves nothing selected.
                 For w As Integer = 1 To 5

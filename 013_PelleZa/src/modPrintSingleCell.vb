@@ -73,7 +73,7 @@ Friend Module modPrintSingleCell
         End If
     End Sub
     Private Sub printBox(ByVal spec As clsUPElementSpec)
-        Dim pn As New Pen(Color.FromName(spec.LineColour), CType(spec.LineWidth, Single))
+        Dim pn As New Pen(colourFromName(spec.LineColour), CType(spec.LineWidth, Single))
         If spec.LineStyle = "Dashed" Then pn.DashStyle = Drawing2D.DashStyle.Dash
         pn.DashCap = Drawing2D.DashCap.Round
         ppea.Graphics.DrawRectangle(pn, getDestLoc(spec))
@@ -110,7 +110,7 @@ Friend Module modPrintSingleCell
             pt2 = New Point(pt1.X, pt1.Y + destRect.Size.Height)
         End If
 
-        Dim pn As New Pen(Color.FromName(spec.LineColour), spec.LineWidth)
+        Dim pn As New Pen(colourFromName(spec.LineColour), spec.LineWidth)
         If spec.LineStyle = "Dashed" Then pn.DashStyle = Drawing2D.DashStyle.Dash
         ppea.Graphics.DrawLine(pn, pt1, pt2)
         pn.Dispose()
@@ -218,9 +218,9 @@ Friend Module modPrintSingleCell
     Private Function getElemBrush() As Brush
         Dim elemBrush As Brush
         If spec.UseDefaultFontColour Then
-            elemBrush = New SolidBrush(Color.FromName(currCellSpec.DefaultFontColour))
+            elemBrush = New SolidBrush(colourFromName(currCellSpec.DefaultFontColour))
         Else
-            elemBrush = New SolidBrush(Color.FromName(spec.FontColour))
+            elemBrush = New SolidBrush(colourFromName(spec.FontColour))
         End If
         Return elemBrush
     End Function
