@@ -64,6 +64,9 @@ Module modReadWriteXML
         xmlSection = New Stack(Of String)
         xmlParent = New Stack(Of Object)
         xmlParent.Push(Nothing)
+        elemName = ""
+        elemValue = ""
+        elemAttr.Clear()
 
         ' Drops everything up to the first ">", e.g. "<?xml ...?><a/>" becomes "<a/>", so a single
         ' declaration can be put back in front of the root.
@@ -191,7 +194,7 @@ Module modReadWriteXML
                 End If
             End If
         Loop
-        FileIO.FileSystem.CopyDirectory(cdPath, fbd.SelectedPath)
+        FileIO.FileSystem.CopyDirectory(FileIO.FileSystem.GetParentPath(cdPath), fbd.SelectedPath)
         Return IO.Path.Combine(fbd.SelectedPath, FileIO.FileSystem.GetName(cdPath))
     End Function
 
