@@ -159,7 +159,11 @@ Module modClubMembers
         Dim ndx = clubList.BinarySearch(thisClub)
         ' When absent, BinarySearch returns the bitwise complement of the insertion point; Xor -1
         ' undoes it, e.g. -3 gives index 2, so the list stays sorted.
-        If ndx < 0 Then clubList.Insert(ndx Xor -1, thisClub)
+        If ndx < 0 Then
+            clubList.Insert(ndx Xor -1, thisClub)
+        Else
+            thisClub = clubList(ndx)
+        End If
         Return thisClub
 
     End Function
@@ -171,7 +175,8 @@ Module modClubMembers
         If thisClub Is Nothing Then
             thisClub = New clsClub
             thisClub.Name = ent.ClubName
-            clubList.Add(thisClub)
+            Dim ndx = clubList.BinarySearch(thisClub)
+            clubList.Insert(If(ndx < 0, ndx Xor -1, ndx), thisClub)
         End If
         Return thisClub
 
