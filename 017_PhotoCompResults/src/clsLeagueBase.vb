@@ -109,15 +109,15 @@ Public Class clsLeagueBase
             If children Then
                 LeagueClassSpecList.Clear()
                 For Each lcs As clsLeagueClassSpecBase In .LeagueClassSpecList
-                    LeagueClassSpecList.Add(lcs.clone(obj, children))
+                    LeagueClassSpecList.Add(lcs.clone(Me, children))
                 Next
                 LeagueEntrantList.Clear()
                 For Each lec As clsLeagueEntrantBase In .LeagueEntrantList
-                    LeagueEntrantList.Add(lec.clone(obj, children))
+                    LeagueEntrantList.Add(lec.clone(Me, children))
                 Next
                 LeagueCompList.Clear()
                 For Each lc As clsLeagueCompBase In .LeagueCompList
-                    LeagueCompList.Add(lc.clone(obj, children))
+                    LeagueCompList.Add(lc.clone(Me, children))
                 Next
             End If
         End With

@@ -47,7 +47,7 @@ Public Class clsLeagueClassBase
                 ' valid.
                 LeagueCompEntrantList.Clear()
                 For Each lcplue As clsLeagueCompEntrantBase In .LeagueCompEntrantList
-                    LeagueCompEntrantList.Add(lcplue.clone(obj, children))
+                    LeagueCompEntrantList.Add(lcplue.clone(Me, children))
                 Next
             End If
         End With

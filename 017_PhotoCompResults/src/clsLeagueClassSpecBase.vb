@@ -82,7 +82,7 @@ Public Class clsLeagueClassSpecBase
                 ' Cleared first so repeated updates don't duplicate awards.
                 Me.LeagueAwardList.Clear()
                 For Each s As clsLeagueAwardBase In .LeagueAwardList
-                    Me.LeagueAwardList.Add(s.clone(obj, children))
+                    Me.LeagueAwardList.Add(s.clone(Me, children))
                 Next
             End If
         End With

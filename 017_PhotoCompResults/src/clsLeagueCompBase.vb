@@ -105,7 +105,7 @@ Friend Sub updateFrom(obj As Object, Optional children As Boolean = True)
             ' With children False the existing class list is left as it was.
             For Each child As clsLeagueClassBase In .LeagueClassList
             
-                LeagueClassList.Add(child.clone(obj, children))
+                LeagueClassList.Add(child.clone(Me, children))
             
             Next
 

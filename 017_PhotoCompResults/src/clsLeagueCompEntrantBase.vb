@@ -65,7 +65,7 @@ Friend Sub updateFrom(obj As Object, Optional children As Boolean = True)
             ' Each entry is cloned, not shared. With children False the current entries stay.
             For Each child As clsLeagueEntryBase In .LeagueEntryList
             
-                LeagueEntryList.Add(child.clone(obj, children))
+                LeagueEntryList.Add(child.clone(Me, children))
             
             Next
 

@@ -126,7 +126,7 @@ Public Class clsLeagueEntrantBase
             If children Then
                 LeagueEntrantMoveClassList.Clear()
                 For Each lemcb As clsLeagueEntrantMoveClassBase In .LeagueEntrantMoveClassList
-                    LeagueEntrantMoveClassList.Add(lemcb.clone(obj, children))
+                    LeagueEntrantMoveClassList.Add(lemcb.clone(Me, children))
                 Next
             End If
         End With

@@ -45,7 +45,7 @@ Public Class clsLeaguesBase
             If children Then
                 LeagueList.Clear()
                 For Each l As clsLeagueBase In .LeagueList
-                    LeagueList.Add(l.clone(obj, children))
+                    LeagueList.Add(l.clone(Me, children))
                 Next
             End If
         End With
