@@ -233,7 +233,7 @@ Public Class frmUpdateEntrant
 
     Private Sub setMemberListEntry()
         With currEntrant.memberListEntry
-            .FirstName = formatName(txtFirstName.Text.Trim)
+            .FirstName = formatName(If(txtFirstName.Visible, txtFirstName.Text, cboFirstName.Text).Trim)
             .LastName = formatName(txtLastName.Text.Trim)
             .Email = txtEmail.Text
             ' Stored as typed, whereas the entrant's honours pass through makeHonoursString.
