@@ -125,6 +125,7 @@ Public Class frmApplyReviewEX
                     ' A judge who has not rated the entry is given the average of the others' ratings.
                     If chkNoScoreAverage.Checked AndAlso scoreCount < classReviewers.Count Then
                         newScore += Math.Round(newScore / scoreCount, If(currClass.UseHalfMarks, 1, 0)) * (classReviewers.Count - scoreCount)
+                        scoreCount = classReviewers.Count
                     End If
                     If chkTotScore.Checked Then compEntry(-1) = newScore
                     If chkAvScore.Checked Then compEntry(-1) = Math.Round(newScore / scoreCount, If(currClass.UseHalfMarks, 1, 0))
@@ -205,9 +206,8 @@ Public Class frmApplyReviewEX
         For Each ce In webClassEntries
             Dim gotComment As Boolean = False
             For Each reviewer In classReviewers
-                ' This leaves the whole method, not just the loop, so the status label stays blank
-                ' and the acceptance panel is not re-evaluated on this pass.
-                If reviewer.index >= ce.ReviewList.Count Then Exit Sub 'there has been a delete between updates
+                ' A reviewer whose index is beyond this entry's reviews is skipped for this entry.
+                If reviewer.index >= ce.ReviewList.Count Then Continue For 'there has been a delete between updates
                 Dim review As clsReview = ce.ReviewList(reviewer.index)
                 Select Case currClass.ReviewIntent
                     Case "H", "I", "R" 'made it this far - in for a time at least

@@ -308,7 +308,7 @@ Public Class frmCreateReviewEX
         With currComp
             ' Only spaces in the name are encoded, as %20.
             Dim link As String = optPCSServer & "/Review.aspx?org=" & optOrgID & "&comp=" & .Name.Replace(" ", "%20")
-            If Not link.StartsWith("http://", StringComparison.InvariantCultureIgnoreCase) Then link = "http://" & link
+            If Not link.StartsWith("http://", StringComparison.InvariantCultureIgnoreCase) AndAlso Not link.StartsWith("https://", StringComparison.InvariantCultureIgnoreCase) Then link = "http://" & link
             Dim visPart As String = InputBox("Enter the text for the visible part of the link", appTitle, "here")
             ' An empty answer, which Cancel also gives, copies the bare URL. Any other text copies
             ' an HTML anchor.
