@@ -395,12 +395,9 @@ Module modExportSelected
     End Function
 
     Private Function selectClasses(med As clsMedium) As List(Of clsUEClass)
-        If med.parent.LastName = "Exampleton" Then
-            Stop
-        End If
         Dim tlist As New List(Of clsUEClass)
         For Each ocls In med.ClassList
-            Dim ucls As clsUEClass = tlist.Find(Function(uc) uc.Name = ocls.Name)
+            Dim ucls As clsUEClass = tlist.Find(Function(uc) uc.Name = med.Name & " : " & ocls.Name)
             If ucls Is Nothing Then
                 ucls = New clsUEClass
                 ucls.Name = med.Name & " : " & ocls.Name
