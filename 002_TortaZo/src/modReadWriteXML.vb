@@ -80,9 +80,14 @@ Module modReadWriteXML
         elemValue = ""
         elemAttr.Clear()
 
-        ' Drops the text through the first ">", which removes the declaration only when it comes
-        ' first.
-        If XML.IndexOf("<?") > -1 Then XML = XML.Substring(XML.IndexOf(">") + 1)
+        ' Drops the existing declaration, so it is removed before a fresh one is added below.
+        Dim declStart As Integer = XML.IndexOf("<?xml ")
+        If declStart > -1 Then
+            Dim declEnd As Integer = XML.IndexOf("?>", declStart)
+            If declEnd > -1 Then
+                XML = XML.Remove(declStart, declEnd + 2 - declStart)
+            End If
+        End If
         ' Wraps bare fragments so the reader sees a single root element.
         If Not XML.Contains("<pcs_root>") Then XML = "<pcs_root>" & XML & "</pcs_root>"
         XML = "<?xml version=""1.0"" encoding=""UTF-8""?>" & XML

@@ -68,10 +68,13 @@ Module modReadWriteXML
         elemValue = ""
         elemAttr.Clear()
 
-        ' Drops everything up to the first ">", e.g. "<?xml ...?><a/>" becomes "<a/>", so a single
-        ' declaration can be put back in front of the root.
-        If XML.IndexOf("<?") > -1 Then
-            XML = XML.Substring(XML.IndexOf(">") + 1)
+        ' Drops the existing declaration, so it is removed before a fresh one is added below.
+        Dim declStart As Integer = XML.IndexOf("<?xml ")
+        If declStart > -1 Then
+            Dim declEnd As Integer = XML.IndexOf("?>", declStart)
+            If declEnd > -1 Then
+                XML = XML.Remove(declStart, declEnd + 2 - declStart)
+            End If
         End If
 
         ' A fragment with several top-level elements becomes one document. The callbacks also
