@@ -74,18 +74,17 @@ Partial Module modSupportedFields
         Return dict.ContainsKey(fld)
     End Function
     Friend Function toShow(ByVal lf As locateField, Optional ByVal flag As String = "A") As Boolean
-        flag.Substring(0, 1)
+        Dim type As String = flag.Substring(0, 1)
         ' The second character of this string marks a field as printable. When printing, "XP" is
         ' shown, while "X" and "XS" are hidden.
         Dim frm As String = lf.Invoke("T"c, Nothing)
-        ' Outside print mode every field is shown.
+        ' In print mode only printable fields are shown.
         If _forPrint Then
             If frm.Length = 1 OrElse frm.Substring(1, 1) <> "P" Then
                 Return False
             End If
         End If
-        frm.Substring(0, 1)
-        Return True
+        Return type = "A" OrElse frm.Substring(0, 1) = type
     End Function
 
     Friend Sub SetFieldDictionary(ByVal forPrint As Boolean)
