@@ -142,6 +142,7 @@ Public Class frmSelection
 
     Private Sub tcSelection_TabIndexChanged(sender As Object, e As EventArgs)
         currUPEselType = CType(tcSelection.SelectedTab.Tag, clsUPESelType)
+        cmdRemove.Visible = False : cmdUpdate.Visible = cmdRemove.Visible
         showTab()
     End Sub
 
@@ -181,24 +182,25 @@ Public Class frmSelection
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
 
-        Dim add As New frmAddUpdateUPESelection
+        Using add As New frmAddUpdateUPESelection
 
-        If add.ShowDialog <> DialogResult.Cancel Then
-            currUPEselType.UPESelectionList.Add(add.selection)
-            showTab()
-            add = Nothing
-            resizeToList(Me, 0)
-        End If
+            If add.ShowDialog <> DialogResult.Cancel Then
+                currUPEselType.UPESelectionList.Add(add.selection)
+                showTab()
+                resizeToList(Me, 0)
+            End If
+        End Using
     End Sub
 
     Private Sub cmdUpdate_Click(sender As Object, e As EventArgs) Handles cmdUpdate.Click
-        Dim update As New frmAddUpdateUPESelection
-        ' The dialog edits the stored selection object itself, so the list needs no replacement.
-        update.selection = CType(dgvSpec.SelectedRows(0).Tag, clsUPESelection)
-        If update.ShowDialog <> DialogResult.Cancel Then
-            showTab()
-            cmdRemove.Visible = False : cmdUpdate.Visible = cmdRemove.Visible
-        End If
+        Using update As New frmAddUpdateUPESelection
+            ' The dialog edits the stored selection object itself, so the list needs no replacement.
+            update.selection = CType(dgvSpec.SelectedRows(0).Tag, clsUPESelection)
+            If update.ShowDialog <> DialogResult.Cancel Then
+                showTab()
+                cmdRemove.Visible = False : cmdUpdate.Visible = cmdRemove.Visible
+            End If
+        End Using
     End Sub
 
     Private Sub cmdRemove_Click(sender As Object, e As EventArgs) Handles cmdRemove.Click
