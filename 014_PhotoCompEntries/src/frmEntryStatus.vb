@@ -95,7 +95,7 @@ Public Class frmEntryStatus
         If prevScoreNdx = -1 OrElse gatherScoreData(prevScoreNdx) Then
             Dim scorePass As clsScorePass = _entry.ScorePassList(cboScorePass.SelectedIndex)
             txtScore.Text = scorePass.formattedScore
-            txtUserRank.Text = scorePass.formattedRank
+            txtUserRank.Text = scorePass.formattedUserRank
             chkHeldBack.Checked = scorePass.Held
             chkHasStar.Checked = scorePass.HasStar
             scorePass = Nothing
