@@ -150,16 +150,6 @@ Module modSoldeZo
         gr.Dispose()
     End Sub
 
-    Friend Function colourFromName(name As String) As Color
-        ' Colours without a known name are stored as their ARGB value in hex.
-        Dim c As Color = Color.FromName(name)
-        Dim argb As Integer
-        If Not c.IsKnownColor AndAlso Integer.TryParse(name, Globalization.NumberStyles.HexNumber, Nothing, argb) Then
-            Return Color.FromArgb(argb)
-        End If
-        Return c
-    End Function
-
     Friend Function serialiseFont(font As System.Drawing.Font) As String
         If font Is Nothing Then
             serialiseFont = ""

@@ -762,6 +762,16 @@ Module modCommon
 
 
 
+    Friend Function colourFromName(name As String) As Color
+        ' Colours without a known name are stored as their ARGB value in hex.
+        Dim c As Color = Color.FromName(name)
+        Dim argb As Integer
+        If Not c.IsKnownColor AndAlso Integer.TryParse(name, Globalization.NumberStyles.HexNumber, Nothing, argb) Then
+            Return Color.FromArgb(argb)
+        End If
+        Return c
+    End Function
+
     Public Function parseDate(ByVal s As String, Optional invariantCulture As Boolean = False) As Date
         ' Missing or unparseable text gives cNoDate. Parsing uses en-GB, so the day comes before
         ' the month.

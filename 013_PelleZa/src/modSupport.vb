@@ -38,15 +38,6 @@ Module modSupport
             certSelectedElements(0).showUnselected()
         Loop
     End Sub
-    Friend Function colourFromName(name As String) As Color
-        ' Colours without a known name are stored as their ARGB value in hex.
-        Dim c As Color = Color.FromName(name)
-        Dim argb As Integer
-        If Not c.IsKnownColor AndAlso Integer.TryParse(name, Globalization.NumberStyles.HexNumber, Nothing, argb) Then
-            Return Color.FromArgb(argb)
-        End If
-        Return c
-    End Function
     Friend Sub drawBackground(ByVal gfx As Graphics, ByVal cell As Rectangle, ByVal scale As Single)
         If currCellSpec.BackgroundImagePath = "" Then
             Using bkBrush As New SolidBrush(colourFromName(currCellSpec.DefaultBackColour))
