@@ -24,18 +24,8 @@ Public Class frmManageRecentComps
 
 		' The backing list is removed from first, while SelectedIndex still points at the chosen
 		' row.
-		Dim target As Integer = -1
-		Dim shown As Integer = -1
-		For i As Integer = 0 To RecentCompList.Count - 1
-			If Not RecentCompList(i).isTemplate Then
-				shown += 1
-				If shown = lstRcomps.SelectedIndex Then
-					target = i
-					Exit For
-				End If
-			End If
-		Next
-		RecentCompList.RemoveAt(target)
+		' The list shows the competitions that are not templates, in RecentCompList order.
+		RecentCompList.Remove(RecentCompList.Where(Function(rc) Not rc.isTemplate).ElementAt(lstRcomps.SelectedIndex))
 		lstRcomps.Items.RemoveAt(lstRcomps.SelectedIndex)
 		Call resizeToList(Me, 0)
 

@@ -283,16 +283,8 @@ Public Class frmUpdateOptionsBase
 
     Private Sub cmdRemove_Click(sender As Object, e As EventArgs) Handles cmdRemove.Click
 
-        Dim k = -1
-        For n = 0 To RecentCompList.Count - 1
-            If Not RecentCompList(n).isTemplate Then
-                k += 1
-                If k = lstRcomps.SelectedIndex Then
-                    RecentCompList.RemoveAt(n)
-                    Exit For
-                End If
-            End If
-        Next
+        ' The list shows the competitions that are not templates, in RecentCompList order.
+        RecentCompList.Remove(RecentCompList.Where(Function(rc) Not rc.isTemplate).ElementAt(lstRcomps.SelectedIndex))
 
         lstRcomps.Items.RemoveAt(lstRcomps.SelectedIndex)
 
