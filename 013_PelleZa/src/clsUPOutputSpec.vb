@@ -3,17 +3,24 @@ Public Class clsUPOutputSpec
     Inherits clsUPOutputSpecBase
     Implements IComparable(Of clsUPOutputSpec)
 
+    ''' <summary>
+    ''' Value i of PageMargins, which is stored as "top;bottom;left;right;row gap;column gap".
+    ''' </summary>
+    Private Function margin(i As Integer) As Single
+        Return parseSng(PageMargins.Split(";"c)(i))
+    End Function
+
     Public ReadOnly Property innerPageHeight As Single
         Get
             ' Margins 0 and 1 reduce the height, 2 and 3 the width. 4 and 5 are the gaps between
             ' cells.
-            Return PageHeight - parseSng(PageMargins.Split(";"c)(0)) - parseSng(PageMargins.Split(";"c)(1))
+            Return PageHeight - margin(0) - margin(1)
         End Get
     End Property
 
     Public ReadOnly Property innerPageWidth As Single
         Get
-            Return PageWidth - parseSng(PageMargins.Split(";"c)(2)) - parseSng(PageMargins.Split(";"c)(3))
+            Return PageWidth - margin(2) - margin(3)
         End Get
     End Property
 
@@ -25,7 +32,7 @@ Public Class clsUPOutputSpec
             Dim maxRowsV = CInt(Math.Floor(innerPageHeight / cellHeight)) 'max. Anzahl Zeilen auf der Seite oben nach unten
             ' Gaps are counted for the first estimate's rows. With inner height 270 and cell 50: a
             ' gap of 5 gives (270 - 20) / 50 = 5 rows, and a gap of 10 gives 230 / 50 = 4.
-            Return If(maxRowsV > 1, CInt(Math.Floor((innerPageHeight - parseSng(PageMargins.Split(";"c)(4)) * (maxRowsV - 1)) / cellHeight)), maxRowsV)
+            Return If(maxRowsV > 1, CInt(Math.Floor((innerPageHeight - margin(4) * (maxRowsV - 1)) / cellHeight)), maxRowsV)
         End Get
     End Property
 
@@ -33,7 +40,7 @@ Public Class clsUPOutputSpec
         Get
             Dim maxRowsH = CInt(Math.Floor(innerPageWidth / cellWidth)) 'max. Anzahl Spalten auf der Seite links nach rechts
             ' Same rule as maxCellsV, using the horizontal gap, the sixth value of PageMargins.
-            Return If(maxRowsH > 1, CInt(Math.Floor((innerPageWidth - parseSng(PageMargins.Split(";"c)(5)) * (maxRowsH - 1)) / cellWidth)), maxRowsH)
+            Return If(maxRowsH > 1, CInt(Math.Floor((innerPageWidth - margin(5) * (maxRowsH - 1)) / cellWidth)), maxRowsH)
         End Get
     End Property
 
