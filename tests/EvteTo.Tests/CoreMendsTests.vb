@@ -49,15 +49,6 @@ Public Class CoreMendsTests
         Assert.Equal("Fee £30.00, paid £20.00. We bathe them in light.", emailCompileText("Fee %Fee, paid %FeePaid. We bathe them in light.", ann))
     End Sub
 
-    Private Function elemType(spec As clsUEspec, name As String, type As String, ParamArray fields() As String) As clsUEElemType
-        Dim uet As New clsUEElemType(spec) With {.Name = name, .dict = getElemDictionary(type)}
-        For i As Integer = 0 To fields.Length - 1
-            uet.UEelementList.Add(New clsUEelement(uet) With {.Name = fields(i), .Column = i + 1})
-        Next
-        spec.UEElemTypeList.Add(uet)
-        Return uet
-    End Function
-
     ''' <summary>No level and no rules set, whatever earlier exports left.</summary>
     Private Sub clearExportLevels()
         uetCompetiton = Nothing : uetClubSchool = Nothing : uetPackage = Nothing : uetGroup = Nothing : uetCompMedium = Nothing
@@ -86,14 +77,14 @@ Public Class CoreMendsTests
         clearExportLevels()
         Try
             currSpec = New clsUEspec(Nothing) With {.Name = "Groups", .DataType = "G", .OutputType = "C"c}
-            uetGroup = elemType(currSpec, "Group", "Group", "EntryCount")
+            uetGroup = EvteToTests.elemType(currSpec, "Group", "Group", "EntryCount")
             Assert.Equal({"sep=,", "Entry Count", "3"}, export(Path.Combine(root, "g.csv")))
 
             uetGroup = Nothing
             currSpec = New clsUEspec(Nothing) With {.Name = "Entrants", .DataType = "E", .OutputType = "C"c}
-            uetEntrant = elemType(currSpec, "Entrant", "Entrant", "LastName")
-            uetMedium = elemType(currSpec, "Medium", "Medium", "ClassCount")
-            uetClass = elemType(currSpec, "Class", "Class", "ClassName")
+            uetEntrant = EvteToTests.elemType(currSpec, "Entrant", "Entrant", "LastName")
+            uetMedium = EvteToTests.elemType(currSpec, "Medium", "Medium", "ClassCount")
+            uetClass = EvteToTests.elemType(currSpec, "Class", "Class", "ClassName")
             Dim lines As String() = export(Path.Combine(root, "e.csv"))
             Assert.Equal({"Last Name", "Class Count", "Class Name", "Able"}, lines.Skip(1).Take(4))
             Assert.Contains("Prints : Mono", lines)

@@ -19,12 +19,18 @@ Public Class EvteToTests
 
     Private Function entrantSpec(ParamArray fields() As String) As clsUEspec
         Dim spec As New clsUEspec(Nothing) With {.Name = "Members", .DataType = "E", .OutputType = "C"c}
-        Dim uet As New clsUEElemType(spec) With {.Name = "Entrant", .dict = getElemDictionary("Entrant")}
+        elemType(spec, "Entrant", "Entrant", fields)
+        Return spec
+    End Function
+
+    ''' <summary>An element type of the named fields, in columns 1, 2, ..., added to spec.</summary>
+    Friend Shared Function elemType(spec As clsUEspec, name As String, type As String, ParamArray fields() As String) As clsUEElemType
+        Dim uet As New clsUEElemType(spec) With {.Name = name, .dict = getElemDictionary(type)}
         For i As Integer = 0 To fields.Length - 1
             uet.UEelementList.Add(New clsUEelement(uet) With {.Name = fields(i), .Column = i + 1})
         Next
         spec.UEElemTypeList.Add(uet)
-        Return spec
+        Return uet
     End Function
 
     ''' <summary>
