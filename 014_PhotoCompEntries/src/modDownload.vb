@@ -227,7 +227,7 @@ Module modDownload
         If FileIO.FileSystem.FileExists(Path.Combine(backupDir.FullName, "Deleted.txt")) AndAlso
             (auto OrElse
             MsgBox("Entrant " & newEntrant.ShortName & "(" & newEntrant.Email & ") was deleted previously - reintate them?",
-            vbQuestion + vbYesNoCancel + vbDefaultButton3, appTitle) = MsgBoxResult.No) Then Exit Sub
+            vbQuestion + vbYesNoCancel + vbDefaultButton3, appTitle) <> MsgBoxResult.Yes) Then Exit Sub
 
         ' The raw download is saved in the entrant's backup folder before merging.
         ' checkUnprocessed later treats such a folder as unprocessed if no current entrant has
@@ -551,7 +551,11 @@ Module modDownload
     Private Sub bgwMissinImages_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwValidateImages.DoWork
         Dim reading As Boolean
         Try
-            For Each ent As clsEntrant In currEntrantList
+            Dim entSnapshot() As clsEntrant
+            SyncLock interlock
+                entSnapshot = currEntrantList.ToArray()
+            End SyncLock
+            For Each ent As clsEntrant In entSnapshot
                 For Each med As clsMedium In ent.MediumList
                     If med.isPDI Then
                         For Each cls As clsClass In med.ClassList
