@@ -60,7 +60,7 @@ Module modLightboxSupport
                 End If
             Next
         ElseIf controlKey Then
-            setElem(elem, deselAll)
+            setElem(elem, lbSelectedElements.Contains(elem))
         ElseIf lbSelectedElements.Count = 1 Then
             'If one is already selected
             setElem(lbSelectedElements(0), True) 'deselect the already selected one
