@@ -64,11 +64,13 @@ Module modResequence
             .Items.Add("User defined")
             .SelectedIndex = parseInt(seq.Substring(2, 1))
         End With
-        With CType(ctls("cboEntrantPattern"), ComboBox)
-            .Items.Add("E1X1,E2X1..E1X2..")
-            .Items.Add("E1X1,E1X2..E2X1..")
-            .SelectedIndex = parseInt(seq.Substring(3, 1))
-        End With
+        If ctls("cboEntrantPattern") IsNot Nothing Then
+            With CType(ctls("cboEntrantPattern"), ComboBox)
+                .Items.Add("E1X1,E2X1..E1X2..")
+                .Items.Add("E1X1,E1X2..E2X1..")
+                .SelectedIndex = parseInt(seq.Substring(3, 1))
+            End With
+        End If
         With CType(ctls("cboEntryOption"), ComboBox)
             .Items.Add("Random")
             .Items.Add("ID")
