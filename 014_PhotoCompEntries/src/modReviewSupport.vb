@@ -242,10 +242,11 @@ Module modReviewSupport
         Dim currCompetition = currComp
         ' svcEntrant must already be set by getSvcRef, for example through Download; this method
         ' does not obtain it.
-        Dim res As String = getSvcResult(svcEntrant.removeImageFiles(currCompetition.PCSEntryFTPUserID, currCompetition.PCSEntryDirectory, currCompetition.PCSEntryFTPPassword))
+        Dim rawRes As String = svcEntrant.removeImageFiles(currCompetition.PCSEntryFTPUserID, currCompetition.PCSEntryDirectory, currCompetition.PCSEntryFTPPassword)
+        getSvcResult(rawRes)
         ' Success only when the service returns nothing; any other reply, XML included, counts as
         ' failure.
-        Return res = ""
+        Return rawRes = ""
     End Function
 
     Friend Function checkValid() As Boolean
@@ -365,7 +366,12 @@ Public Class clsWordExport
             If templatePath = "" Then
                 currDoc = wordApp.Documents.Add()
             Else
-                If Not FileIO.FileSystem.FileExists(templatePath) Then Throw New IO.FileNotFoundException(templatePath & " does not exist")
+                If Not FileIO.FileSystem.FileExists(templatePath) Then
+                    wordApp.Quit()
+                    wordApp.Dispose()
+                    wordApp = Nothing
+                    Throw New IO.FileNotFoundException(templatePath & " does not exist")
+                End If
                 currDoc = wordApp.Documents.Add(templatePath)
                 ' Clears the template's body text but keeps its styles.
                 currDoc.Range.Text = ""
