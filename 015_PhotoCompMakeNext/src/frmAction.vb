@@ -109,6 +109,7 @@ Public Class frmAction
             ToolTip.SetToolTip(txtLastYear, txtLastYear.Text)
             Me.Cursor = Cursors.WaitCursor
             Dim ourCompFolders As New DirectoryInfo(txtLastYear.Text)
+            compFolderList.Clear()
             ' get competitions folders
             For Each nextFolder In ourCompFolders.GetDirectories
                 ' they should have pcss files in them
