@@ -62,6 +62,7 @@ Public Class frmUpdateOptions
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim frmManageRecentComps = New frmManageRecentComps
         frmManageRecentComps.ShowDialog()
+        frmManageRecentComps.Dispose()
 
     End Sub
 End Class
