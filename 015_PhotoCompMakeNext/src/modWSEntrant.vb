@@ -171,7 +171,7 @@ Module modWSEntrant
             End If
 
             ' Named after the competition, not the source file; an existing copy is overwritten.
-            FileIO.FileSystem.CopyFile(.CompFilePath, Path.Combine(compDirectory.FullName, .Name & ".pcss"), True)
+            FileIO.FileSystem.CopyFile(.CompFilePath, Path.Combine(compDirectory.FullName, getLegalFileName(.Name, "") & ".pcss"), True)
         End With
 
     End Sub
