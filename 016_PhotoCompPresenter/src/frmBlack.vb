@@ -13,6 +13,7 @@ Public Class frmBlack
     Dim _screenIndex As Integer = 0
     Dim _identify As Boolean = False
     Dim _clickToClose As Boolean = False
+    Dim _sizeFont As Font = Nothing
 
     Public WriteOnly Property showAlignmentFrame As Boolean
         Set(value As Boolean)
@@ -46,6 +47,7 @@ Public Class frmBlack
         Call setScreenPosition(Me, _screenIndex)
         For Each c As Control In Me.Controls
             If TypeOf c Is cmImage.CMimage Or TypeOf c Is Label Then
+                RemoveHandler c.MouseUp, AddressOf Me.frmBlack_MouseUp
                 AddHandler c.MouseUp, AddressOf Me.frmBlack_MouseUp
             End If
         Next
@@ -98,6 +100,8 @@ Public Class frmBlack
                     i = i + 1
                 End If
             Next
+            font.Dispose()
+            sf.Dispose()
         ElseIf _alignmentFrame Then
             If optSetupImage = "" Then
                 Dim p As New Pen(Color.White, penWidth)
@@ -118,6 +122,7 @@ Public Class frmBlack
                 e.Graphics.DrawRectangle(p, r)
                 e.Graphics.DrawLine(p, x + w \ 2, y, x + w \ 2, y + h)  ' vertical line
                 e.Graphics.DrawLine(p, x, y + h \ 2, x + w, y + h \ 2)  ' horizonal line
+                p.Dispose()
 
                 'draw instructions
                 With lblFontSize
@@ -146,7 +151,10 @@ Public Class frmBlack
     End Sub
 
     Private Sub setFontSize()
-        lblFontSize.Font = New Font(lblFontSize.Font.FontFamily, optDisplayTitleFontSize, FontStyle.Bold)
+        Dim oldFont As Font = _sizeFont
+        _sizeFont = New Font(lblFontSize.Font.FontFamily, optDisplayTitleFontSize, FontStyle.Bold)
+        lblFontSize.Font = _sizeFont
+        If oldFont IsNot Nothing Then oldFont.Dispose()
         Call showBlackForm()
     End Sub
     Private Sub frmBlack_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
