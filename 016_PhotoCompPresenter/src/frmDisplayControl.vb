@@ -120,7 +120,7 @@ Public Class frmDisplayControl
             End If
 
             'work out number of columns
-            Dim cols As Integer = bWide / bTall
+            Dim cols As Integer = (bWide + bTall - 1) \ bTall
 
             Dim b As Integer = 1
             Dim B1 As Windows.Forms.Label = New Windows.Forms.Label
@@ -162,6 +162,7 @@ Public Class frmDisplayControl
                 B1 = makePadButton(Integer.MaxValue)
                 With B1
                     .Text = "*"
+                    .Tag = Integer.MaxValue
                     .TabIndex = ndx
                     .Top = ((bTall + 1) * (.Height + 10)) + 10
                     .Left = ((pnlNumberPad.Width - B1.Width) / 2)
