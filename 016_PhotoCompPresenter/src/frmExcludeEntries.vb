@@ -21,7 +21,7 @@ Public Class frmExcludeEntries
         ' Attached here rather than with Handles, so its first run is the SelectedIndex = 0 below,
         ' which fills the class list.
         AddHandler cboMedium.SelectedIndexChanged, AddressOf cboMedium_SelectedIndexChanged
-        cboMedium.SelectedIndex = 0
+        If cboMedium.Items.Count > 0 Then cboMedium.SelectedIndex = 0
 
 
     End Sub
@@ -53,8 +53,12 @@ Public Class frmExcludeEntries
         If cboClass.SelectedItem = "All" Then
             ' With All, the grid shows as many rounds as the largest MaxEntries; classes allowing
             ' 3 and 5 entries give Rounds 1 to 5.
-            For Each c In currMedium.ClassList
-                If c.MaxEntries > maxRound Then maxRound = c.MaxEntries
+            For Each m In currComp.MediumList
+                If cboMedium.SelectedItem = "All" Or cboMedium.SelectedItem = m.Name Then
+                    For Each c In m.ClassList
+                        If c.MaxEntries > maxRound Then maxRound = c.MaxEntries
+                    Next
+                End If
             Next
         Else
 
