@@ -114,6 +114,7 @@ Public Class frmKeypadScore
     End Sub
 
     Private Sub frmKeypadScore_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        RemoveHandler RawDevice.RawInput, AddressOf kp_rawInput_Handler
         kpScoreForm = Nothing
     End Sub
 
@@ -190,8 +191,8 @@ Public Class frmKeypadScore
     Friend Sub enableKeypads()
         resetKeypadScores()
         txtKPTotalScore.Text = ""
-        ' This is removed only in acceptKeypadScores, so each call here should be matched by one
-        ' accept.
+        ' This is removed in acceptKeypadScores or when the form closes, so each call here should
+        ' be matched by one accept or a close.
         AddHandler RawDevice.RawInput, AddressOf kp_rawInput_Handler
     End Sub
 
@@ -468,7 +469,7 @@ Public Class frmKeypadScore
         If showControl.keypadInOut Then  'pcs 4.0.1 True means InOut specified by judge
             txtKPTotalScore.Text = IIf(getInOutResult() = 0, "In", "Out")
         Else
-            If optKeypadAverageScores Then
+            If optKeypadAverageScores AndAlso numScored > 0 Then
                 displayKPscore(txtKPTotalScore, roundScore(totalScore / numScored))
             Else
                 displayKPscore(txtKPTotalScore, totalScore)
