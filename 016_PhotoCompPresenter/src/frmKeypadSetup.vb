@@ -10,6 +10,7 @@ Public Class frmKeypadSetup
     Private originalKeyPadScoreAssignments() As String
     Private originalKeyPadInOutAssignments() As String
     Private originalKeypadInOut As Boolean = False
+    Private applied As Boolean = False
     Private maxKeyVal As Object = cKeys
     Private Const cKeys As Integer = 18 'can cope with 16 but 17/18 used for fullstops etc
     Private Const cLitNum As String = "Num"
@@ -133,12 +134,19 @@ Public Class frmKeypadSetup
             ' result becomes Cancel if a keypad test failed to initialise, so Apply then reports
             ' Cancel.
             Me.DialogResult = result
+            applied = True
             Me.Close()
         End If
     End Sub
 
     Private Sub frmKeypadSetup_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         e.Cancel = (Me.Handle = IntPtr.Zero)
+        If Not e.Cancel AndAlso Not applied Then
+            If originalKeyPadKeyAssignments IsNot Nothing Then optKeypadKeyAssignments = originalKeyPadKeyAssignments.Clone
+            If originalKeyPadScoreAssignments IsNot Nothing Then optKeypadScoreAssignments = originalKeyPadScoreAssignments.Clone
+            If originalKeyPadInOutAssignments IsNot Nothing Then optKeypadInOutAssignments = originalKeyPadInOutAssignments.Clone
+            showControl.keypadInOut = originalKeypadInOut
+        End If
     End Sub
 
 #Region " initialise combos with values "
