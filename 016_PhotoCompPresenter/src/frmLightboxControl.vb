@@ -114,6 +114,7 @@ Public Class frmLightboxControl
         Dim frmU As New frmUpdateAwards
         frmU.StartPosition = FormStartPosition.CenterParent
         frmU.ShowDialog()
+        frmU.Dispose()
         'so that we don't do it multiple times while it's open ...
         _displayForm.specChange(True)
 
