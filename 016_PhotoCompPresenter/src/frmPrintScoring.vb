@@ -157,13 +157,14 @@ Public Class frmPrintScoring
 
 
             Dim insertPoint As Integer = 0
-            If Me.dgvPrints.Rows.Count > 2 Then insertPoint = Me.dgvPrints.Rows.Count - 2
+            insertPoint = Me.dgvPrints.Rows.Count - 1
             If fp.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 Me.dgvPrints.Rows.Insert(insertPoint)
                 setEntry(fp.entryRecord, dgvPrints.Rows(insertPoint))
             End If
-            fp = Nothing
+            fp.Dispose()
         End If
+        fe.Dispose()
     End Sub
 
     Private Function amendEntry(row As DataGridViewRow) As Boolean
@@ -173,8 +174,9 @@ Public Class frmPrintScoring
 
         Dim f As New frmPrintEntry
         f.entryRecord = er
-        f.ShowDialog()
-        If f.DialogResult = System.Windows.Forms.DialogResult.Cancel Then Return False
+        Dim result As System.Windows.Forms.DialogResult = f.ShowDialog()
+        f.Dispose()
+        If result = System.Windows.Forms.DialogResult.Cancel Then Return False
 
         With row
             If showControl.keypadInOut Then
@@ -182,7 +184,7 @@ Public Class frmPrintScoring
             Else
                 .Cells("colScore").Value = er.formattedScore(True)
             End If
-            .Cells("colEntrant").Value = er.entrant.SortName
+            .Cells("colEntrant").Value = er.entrant.QualSortName
             .Cells("colTitle").Value = er.QualText
         End With
 
@@ -312,7 +314,7 @@ Public Class frmPrintScoring
         showAbout("Printscoring.htm")
     End Sub
     Private Sub dgvPrints_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvPrints.ColumnHeaderMouseClick
-        Me.lblSequence.Text = IIf(e.ColumnIndex = colRank.Index, cLitRank, cLitOriginal)
+        Me.lblSequence.Text = IIf(e.ColumnIndex = colRank.Index, cLitOriginal, cLitRank)
     End Sub
 
     Private Sub chkAutoAdvance_CheckedChanged(sender As Object, e As EventArgs) Handles chkAutoAdvance.CheckedChanged
