@@ -6,6 +6,7 @@ Public Class frmResultImage
         ' there to close it too.
         For Each ctl As Control In Me.Controls
             If TypeOf ctl Is cmImage.CMimage Or TypeOf ctl Is Label Then
+                RemoveHandler ctl.MouseUp, AddressOf frmResultImage_MouseUp
                 AddHandler ctl.MouseUp, AddressOf frmResultImage_MouseUp
             End If
 
