@@ -59,6 +59,7 @@ Public Class frmSequence
   ' returns:  none
 
   Private Sub dgvSeq_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSeq.CellContentClick
+    If e.RowIndex < 0 Then Exit Sub
     Dim thisCell As DataGridViewCell = dgvSeq.Rows(e.RowIndex).Cells(e.ColumnIndex)
     If e.ColumnIndex = dgvSeq.Columns("colEntry").Index Then
       ' Keeps Entry and Random as opposites, so each row always has exactly one order chosen.
