@@ -70,6 +70,7 @@ Public Class frmShowControl
       setPanels(currMedium.asPDI)
 
       cboClass.Items.Clear()
+      splitClasses.Clear()
 
       If currMedium.IsPortfolio Then
         If currMedium.ClassList.Find(Function(c) c.isPortfolio) Is Nothing Then
@@ -86,8 +87,8 @@ Public Class frmShowControl
         If Not currMedium.IsPortfolio Or cls.isPortfolio Then prepClass(cls)
       Next
 
-      ' This needs at least one class in the list, because index 0 throws on an empty list.
-      cboClass.SelectedIndex = 0
+      ' A medium with no class to show leaves the list empty.
+      If cboClass.Items.Count > 0 Then cboClass.SelectedIndex = 0
       'triggers cboClass_SelectedIndexChanged
 
     End If
@@ -107,7 +108,7 @@ Public Class frmShowControl
         ' divided.
         cls.compEntries.Sort()
 
-        splitClasses.Clear()
+        Dim firstPart As Integer = splitClasses.Count
         For i = 1 To 2
           Dim newClass As clsClass = cls.clone(currMedium, True)
           newClass.Name = "#" + i.ToString + " of " + cls.Name
@@ -117,13 +118,13 @@ Public Class frmShowControl
 
         If cls.hasEntry Then
           For i = 0 To cls.SplitShowAfter - 1
-            splitClasses(0).addCompEntry(cls.compEntries(i))
+            splitClasses(firstPart).addCompEntry(cls.compEntries(i))
           Next i
           For i = cls.SplitShowAfter To cls.compEntries.Count - 1
-            splitClasses(1).addCompEntry(cls.compEntries(i))
+            splitClasses(firstPart + 1).addCompEntry(cls.compEntries(i))
           Next i
         End If
-        For i = 0 To splitClasses.Count - 1
+        For i = firstPart To splitClasses.Count - 1
           cboClass.Items.Add(splitClasses(i).Name)
         Next
       End If
@@ -189,6 +190,8 @@ Public Class frmShowControl
     If optKeypadKeyPadScoring Then
       ' For example, 3 judges with a maximum of 5 each give a class maximum of 15.
       currClass.MaxScore = optJudgeCount * optJudgeMaxScore
+      ' The show's maximum is each judge's, as the keypad setup screen keeps it.
+      showControl.maxScore = optJudgeMaxScore
     Else
       showControl.maxScore = currClass.MaxScore
     End If
