@@ -27,6 +27,7 @@ Public Class frmSingleScreenAward
         If cboAwards.Text = "- assign an award to this entry -" Then
             Dim dFrmAssignAward As New frmAssignAward() With {.entryRecord = currEntry}
             dFrmAssignAward.ShowDialog()
+            dFrmAssignAward.Dispose()
         Else
             If MsgBox("Are you sure you want to remove " & cboAwards.Text & "?",
                   vbYesNo, My.Application.Info.Title) = vbYes Then
@@ -54,9 +55,10 @@ Public Class frmSingleScreenAward
             .Items.Add("- assign an award to this entry -")
 
             ' Detach the handler while selecting index 0, or the selection would fire it and
-            ' prompt to remove the first award.
+            ' prompt to remove the first award. With no awards nothing is selected, so picking
+            ' the assign item still fires the handler.
             RemoveHandler .SelectedIndexChanged, AddressOf cboAwards_SelectedIndexChanged
-            .SelectedIndex = 0
+            .SelectedIndex = If(.Items.Count = 1, -1, 0)
             AddHandler .SelectedIndexChanged, AddressOf cboAwards_SelectedIndexChanged
         End With
     End Sub
@@ -64,6 +66,7 @@ Public Class frmSingleScreenAward
     Private Sub cmdAwards_Click(sender As Object, e As EventArgs) Handles cmdAwards.Click
         Dim dFrmAwards As New frmUpdateAwards With {.StartPosition = FormStartPosition.CenterParent}
         dFrmAwards.ShowDialog()
+        dFrmAwards.Dispose()
 
         Call buildAwards()
     End Sub
