@@ -74,6 +74,10 @@ Public Class frmSplitCompetition
             MsgBox("You can't select all the entries in the only class in the only medium", MsgBoxStyle.Exclamation, My.Application.Info.Title)
             Exit Sub
         End If
+        If btnScoreIs.Checked AndAlso cboScoreType.SelectedIndex > 0 AndAlso Not IsNumeric(txtScore.Text) Then
+            MsgBox("Type a number for the score", MsgBoxStyle.Exclamation, My.Application.Info.Title)
+            Exit Sub
+        End If
         If split() Then
             Me.Close()
         End If
