@@ -4,6 +4,7 @@ Public Class frmTitleLine
 #Region " Local variables "
     Private Const fadeIncr As Double = 0.01
     Private fadeIn As Boolean = True
+    Private titleFont As Font = Nothing
     Public ReadOnly Property isVisible As Boolean
         Get
             Return Opacity > 0.0
@@ -94,13 +95,20 @@ Public Class frmTitleLine
 
             ' ID is prefixed last so it precedes all other parts.
             If lblTitleString.Text <> "" Then
-                lblTitleString.Font = New Font(lblTitleString.Font.FontFamily, optDisplayTitleFontSize, FontStyle.Bold)
+                setTitleFont(optDisplayTitleFontSize)
                 ' A Label treats a single "&" as a mnemonic prefix, so it is doubled to show as
                 ' typed.
                 lblTitleString.Text = lblTitleString.Text.Replace("&", "&&").Trim
                 Me.Height = lblTitleString.Height
             End If
         End With
+    End Sub
+
+    Private Sub setTitleFont(ByVal size As Single)
+        Dim oldFont As Font = titleFont
+        titleFont = New Font(lblTitleString.Font.FontFamily, size, FontStyle.Bold)
+        lblTitleString.Font = titleFont
+        If oldFont IsNot Nothing Then oldFont.Dispose()
     End Sub
 
     Friend Sub adjustTitleLine(ByVal lblScore As Label)
@@ -126,7 +134,7 @@ Public Class frmTitleLine
             ' AutoSize updates the label width after each font change. The font shrinks by 2 pt
             ' until the text fits or the size is 6 pt or less.
             While lblTitleString.Width > Me.Width And lblTitleString.Font.SizeInPoints > 6
-                lblTitleString.Font = New Font(lblTitleString.Font.FontFamily, lblTitleString.Font.SizeInPoints - 2, FontStyle.Bold)
+                setTitleFont(lblTitleString.Font.SizeInPoints - 2)
             End While
             If lblTitleString.Width + scoreWidth > Me.Width Then
                 lblTitleString.Left = 0
