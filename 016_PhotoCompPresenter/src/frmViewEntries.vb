@@ -130,7 +130,7 @@ Public Class frmViewEntries
         'builds the list from scratch every time
 
         Try
-            Me.Enabled = False
+            Me.dgvEntries.Enabled = False
             ' The click handler is detached while columns are rebuilt and attached again only when
             ' the load succeeds.
             RemoveHandler dgvEntries.CellContentClick, AddressOf dgvEntries_CellContentClick
@@ -228,9 +228,9 @@ Public Class frmViewEntries
                         If currComp.IsInterclub Then
                             Dim clubCode As String = e.entrant.club.Code
                             If clubCode = "" Then
-                                ' A club with no code shows the first 4 letters of its name. This
-                                ' requires the club name to be at least 4 characters long.
-                                clubCode = setProperCase(e.entrant.ClubName.Substring(0, 4))
+                                ' A club with no code shows the first 4 letters of its name. A
+                                ' shorter name is shown whole.
+                                clubCode = setProperCase(e.entrant.ClubName.Substring(0, Math.Min(4, e.entrant.ClubName.Length)))
                             End If
                             setCell(rr, cc, clubCode)
                         End If
@@ -266,7 +266,7 @@ Public Class frmViewEntries
                 Throw
             End If
         Finally
-            Me.Enabled = True
+            Me.dgvEntries.Enabled = True
         End Try
 
     End Sub
@@ -304,6 +304,7 @@ Public Class frmViewEntries
     End Sub
 
     Private Sub chkShowImages_CheckedChanged(sender As Object, e As EventArgs) Handles chkShowImages.CheckedChanged
+        gatherChanges()
         populateGrid()
         Me.cmdShowReturn.Text = "Return"
     End Sub
@@ -313,7 +314,7 @@ Public Class frmViewEntries
         'toggles the selected title between lower and title case
         Dim lang As String
 
-        If Me.dgvEntries.CurrentRow IsNot Nothing Then
+        If Me.dgvEntries.CurrentRow IsNot Nothing AndAlso Me.dgvEntries.CurrentCell.OwningColumn.Name = "Text" Then
             lang = CType(Me.dgvEntries.CurrentRow.Tag, clsEntry).entrant.Language
             Me.dgvEntries.CurrentCell.Value = _
                 formatTitle(Me.dgvEntries.CurrentCell.Value, lang, currClass.MaxEntries, 999)
@@ -342,6 +343,7 @@ Public Class frmViewEntries
                     screen.ignoreFirstMouseClick = True
                     screen.showTitle = True
                     screen.ShowDialog()
+                    screen.Dispose()
                 End If
             End If
         End If
