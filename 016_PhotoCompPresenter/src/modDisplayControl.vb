@@ -149,7 +149,7 @@ Module modDisplayControl
                                 imageSet.Add(oneEntry)
                             End If
                         Case imageSelection.scored
-                            If Not oneEntry.isScored Then
+                            If oneEntry.isScored Then
                                 imageSet.Add(oneEntry)
                             End If
                         Case imageSelection.unscored
@@ -274,6 +274,7 @@ Module modDisplayControl
         RemoveHandler timAutoAdvance.Tick, AddressOf timAutoAdvance_Tick
         timAutoAdvance.Enabled = False
         timClockSeq.Enabled = False
+        RemoveHandler timClockSeq.Tick, AddressOf timClockSeq_Tick
 
         ' Closing waits for the display form's window handle unless aborting.
         While Not abort And Not displayImageForm.IsHandleCreated
@@ -611,7 +612,7 @@ Module modDisplayControl
                         ' hasAddScore is +1, -1 or 0. A nonzero value gives the sign for this one
                         ' entry and is then reset.
                         If hasAddScore Then
-                            currEntry.score(-1) = getScore(scoreString) + newScore * hasAddScore
+                            currEntry.score(-1) = currEntry.score(-1) + newScore * hasAddScore
                             hasAddScore = 0
                         Else
                             currEntry.score(-1) = newScore
@@ -813,10 +814,10 @@ Module modDisplayControl
                     If .held Then removeEntry()
 
                 Case imageSelection.scored
-                    If .isScored Then removeEntry()
+                    If Not .isScored Then removeEntry()
 
                 Case imageSelection.unscored
-                    If .isUnscored Then removeEntry()
+                    If Not .isUnscored Then removeEntry()
             End Select
         End With
 
