@@ -103,7 +103,7 @@ Module modICM
                 ' Index 0 selects the first monitor attached to the matched adapter. False is
                 ' returned when the adapter has no monitor or no adapter matches.
                 If EnumDisplayDevices(myDisplayDevice.DeviceName, 0, myMonitorDevice, 0) <> (0) Then
-                    Return Not AssociateColorProfileWithDevice(Nothing, profileName, myMonitorDevice.DeviceID)
+                    Return AssociateColorProfileWithDevice(Nothing, profileName, myMonitorDevice.DeviceID) <> 0
                 End If
                 Return False
             End If
