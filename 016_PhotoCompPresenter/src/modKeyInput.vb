@@ -129,6 +129,7 @@ Module modKeyInput
         If kp Is Nothing Then
             kp = recoverLostKeypad(e.Handle)                  'first time received keypad initialises
         End If
+        If kp Is Nothing Then Return Nothing
 
         ' reset runs before any filtering, so even an ignored event clears the pad's previous Key
         ' and SendKeysValue.
@@ -250,7 +251,7 @@ Module modKeyInput
                 aChar = "*"
             Case 57
                 aChar = "("
-                kp.SendKeysValue = "{"
+                kp.SendKeysValue = "("
             Case 48
                 aChar = ")"
                 kp.SendKeysValue = ")"
@@ -267,7 +268,7 @@ Module modKeyInput
                 Case 50
                     aChar = "@"
                 Case 51
-                    aChar = Chr(162)
+                    aChar = "#"
             End Select
         End If
         Return (Asc(aChar))
@@ -525,7 +526,7 @@ Module modKeyInput
             End If
         Next
         If missingPad Is Nothing Then
-            Return lostPad
+            Return Nothing
         Else                                                'auto assignment won't work any more  - disable auto
             If kpScoreForm IsNot Nothing Then
                 kpScoreForm.chkAuto.Checked = False
