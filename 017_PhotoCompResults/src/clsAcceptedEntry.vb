@@ -99,7 +99,7 @@ Class clsAcceptedEntry
             Case 1      '2ndary
                 Return sortName
             Case 2      '3ndary
-                Return awardSeq
+                Return CInt(awardSeq)
             Case Else      'any other
                 Return title
         End Select
@@ -127,10 +127,11 @@ Class clsAcceptedEntry
             entrantName = "&nbsp;"
         Else
             prevName = entrantName
+            entrantName = System.Net.WebUtility.HtmlEncode(entrantName)
         End If
         Return "<tr><td width=400>" & setNull(entrantName) & "</td>" &
-               "<td width=400>" & setNull(_er.Text) & "</td>" &
-               "<td width=300>" & setNull(awardName) & "</td></tr>"
+               "<td width=400>" & setNull(System.Net.WebUtility.HtmlEncode(_er.Text)) & "</td>" &
+               "<td width=300>" & setNull(System.Net.WebUtility.HtmlEncode(awardName)) & "</td></tr>"
     End Function
 
     ''' <summary>
