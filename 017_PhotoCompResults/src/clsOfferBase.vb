@@ -67,10 +67,16 @@ Public Class clsOfferBase
             Me._Text_fr = .Text_fr
             Me._Text_de = .Text_de
             Me._Text_tr = .Text_tr
-            ' The collections are assigned by reference, so a clone shares its Fee and FeeHome
-            ' lists with the source. Adding a fee to one adds it to both.
-            Me._Fee = .Fee
-            Me._FeeHome = .FeeHome
+            ' The collections are copied item by item, so a clone has its own Fee and FeeHome
+            ' lists. Adding a fee to one does not change the other.
+            Me._Fee = New Collection
+            For Each o In .Fee
+                Me._Fee.Add(o)
+            Next
+            Me._FeeHome = New Collection
+            For Each o In .FeeHome
+                Me._FeeHome.Add(o)
+            Next
         End With
     End Sub
 
