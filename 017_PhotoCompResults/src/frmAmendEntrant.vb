@@ -28,6 +28,7 @@ Public Class frmAmendEntrant
 		currLeague.buildLeague()		' Just in case - make sure that the LeagueEntrantList etc. are up to date
 		setChangedName()				' Display the combine with entrant name (if any) & membership status
 		setEntryClasses()				' Display the classes this entrant has entered
+		setToolTips()
 
 	End Sub
 
