@@ -68,6 +68,7 @@ Partial Class frmArchive
       If parseSng(txtMaxFileSize.Text) > 0 Then
         If (parseInt(txtResX.Text) = 0) Or (parseInt(txtResY.Text) = 0) Then
           MsgBox("Specify the desired pixel size", MsgBoxStyle.OkOnly, appTitle)
+          Exit Sub
         End If
       End If
     End If
@@ -92,6 +93,7 @@ Partial Class frmArchive
     optArchiveSFNspec = getSFNStringFromCombos(btnInterpretKeyWord.Checked, btnInterpretDelimited.Checked, btnInterpretPositional.Checked, cboTitleDelimiter.Text)
 
     'get all entries to be convered into a list
+    Me.imageList.Clear()
     For Each en As clsEntrant In currEntrantList
       For Each md As clsMedium In en.MediumList
         ' A Nothing medium or class selects every medium or class.
@@ -134,6 +136,7 @@ Partial Class frmArchive
     imageList.Sort()
 
     Dim writer As TextWriter = Nothing
+    Try
     If chkExport.Checked Then
       ' The list is appended to "<competition>.txt" in the copy folder. The "sep=" line tells a
       ' spreadsheet to split the columns on tabs.
@@ -171,7 +174,9 @@ Partial Class frmArchive
       End If
       progress(pgrBar) 'Advance progress bar
     Next
-    If writer IsNot Nothing Then writer.Close()
+    Finally
+      If writer IsNot Nothing Then writer.Close()
+    End Try
     Me.Close()
 
   End Sub
@@ -197,11 +202,11 @@ Partial Class frmArchive
   Private Function copyOnly(er As clsEntry) As Boolean
     '-------------------------------
     'just copy the image
-    Dim newpath As String = Path.Combine(optArchiveCopyPath, CStr(makeNewFileName(er)))
+    Dim newpath As String = Path.Combine(optArchiveCopyPath, Path.ChangeExtension(er.ImageFileName, cboSaveAs.Text))
     ' Yes overwrites, No adds the file under a modified name, and Cancel returns False, which
     ' makes Apply close the export file and stop.
     If FileExists(newpath) Then
-      Select Case MsgBox("The image " + er.ImageFileName + " already exists in " + optArchiveCopyPath + ControlChars.Cr +
+      Select Case MsgBox("The image " + Path.GetFileName(newpath) + " already exists in " + optArchiveCopyPath + ControlChars.Cr +
                             "Click Yes to replace it, No to add it with a modified name or Cancel to stop copying",
                             MsgBoxStyle.YesNoCancel, appTitle)
         Case MsgBoxResult.Cancel
