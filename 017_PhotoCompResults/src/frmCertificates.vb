@@ -114,7 +114,7 @@ Public Class frmCertificates
                                 Next
                             Else
                                 'Only an award level for the entry, not a medal
-                                If chkAcceptances.Checked AndAlso thisEr.IsAccepted Then
+                                If chkAcceptances.Visible AndAlso chkAcceptances.Checked AndAlso thisEr.IsAccepted Then
                                     'Accepted
                                     qualifies = True
                                 ElseIf pnlScore.Visible AndAlso chkScore.Checked AndAlso thisEr.scoreTotal(-1) >= parseInt(txtScore.Text) Then
@@ -172,7 +172,7 @@ Public Class frmCertificates
                                     End If
                                 End If
                             Next
-                        ElseIf chkAcceptances.Checked AndAlso thisEr.IsAccepted Then
+                        ElseIf chkAcceptances.Visible AndAlso chkAcceptances.Checked AndAlso thisEr.IsAccepted Then
                             totCerts += 1
                         End If
                     Next
@@ -181,7 +181,7 @@ Public Class frmCertificates
         Next
         cmdTest.Visible = False
         abort = False
-        setProgress(pgrBar, entrantList.Count)
+        setProgress(pgrBar, totCerts)
         'Make the certs for each entrant and send as attachments
         For Each thisEntrant As clsEntrant In entrantList
             ' Cancel takes effect only between entrants, never partway through one entrant's
@@ -261,6 +261,7 @@ Public Class frmCertificates
                 For Each thisEr In thisC.EntryList
                     If pnlScore.Visible AndAlso chkScore.Checked AndAlso thisEr.scoreTotal(-1) >= parseInt(txtScore.Text) Then
                         makeEntryCert(thisEr, diAttach, Nothing)
+                        progress(pgrBar)
                     End If
                     If thisEr.AwardList.Count > 0 Then
                         'Attach only for the qualification in the qualifying checkboxes
@@ -268,16 +269,18 @@ Public Class frmCertificates
                             If thisAwd.isCommended Or thisAwd.isRibbon Then
                                 If chkCommendations.Checked Then
                                     makeEntryCert(thisEr, diAttach, thisAwd)
+                                    progress(pgrBar)
                                 End If
                             Else
                                 If chkMedals.Checked Then
                                     makeEntryCert(thisEr, diAttach, thisAwd)
+                                    progress(pgrBar)
                                 End If
                             End If
                         Next
                     Else
                         'Attach only for qualification in the qualifying checkboxes
-                        If chkAcceptances.Checked AndAlso thisEr.IsAccepted Then
+                        If chkAcceptances.Visible AndAlso chkAcceptances.Checked AndAlso thisEr.IsAccepted Then
                             makeEntryCert(thisEr, diAttach, Nothing)
                             progress(pgrBar)
                         End If
