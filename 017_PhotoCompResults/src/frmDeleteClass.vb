@@ -6,6 +6,7 @@ Option Compare Text
 Public Class frmDeleteClass
     Private Sub frmExportResults_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Call setSelectionCombos(cboMedium, cboClass, Nothing, Nothing, False, False, True)
+        Call setToolTips()
     End Sub
     Private Sub frmExportResults_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Checked in Shown rather than Load, so the form is on screen when the message appears and
