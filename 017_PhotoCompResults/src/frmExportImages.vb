@@ -92,7 +92,6 @@ Public Class frmExportImages
 
   Private Sub cmdCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCreate.Click
     Dim parentFolder As String
-    Me.cmdCreate.Enabled = False
     abort = False
     If gatherOptions() Then
       parentFolder = getFolder("Select a folder for the images", True, "")
@@ -102,6 +101,7 @@ Public Class frmExportImages
         'display copyright details
         If New frmCopyright().ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
       End If
+      Me.cmdCreate.Enabled = False
 
       Dim nAl As New List(Of clsEntry)
       Dim wAl As New List(Of clsEntry)
@@ -131,6 +131,7 @@ Public Class frmExportImages
       ' Entries of one class must be adjacent in imgEntries, because a new folder starts each time
       ' compClass changes.
       clsEntry.setSortKey({cskMedClass})
+      imgEntries.Sort()
 
       For Each er As clsEntry In imgEntries
         ' On a class change, the lists collected so far belong to the previous class and are
@@ -150,7 +151,7 @@ Public Class frmExportImages
         End If
       Next
       If optEIbyClass Then
-        processSelection(nAl, wAl, New IO.DirectoryInfo(getLegalFilePath(exportFolder.FullName, ec.Name)))
+        If Not ec Is Nothing Then processSelection(nAl, wAl, New IO.DirectoryInfo(getLegalFilePath(exportFolder.FullName, ec.Name)))
       Else
         processSelection(nAl, wAl, exportFolder)
       End If
@@ -169,11 +170,11 @@ Public Class frmExportImages
     'determine which images will appear in the published output
     Dim combinedList As List(Of clsEntry), selNoAwdList As New List(Of clsEntry)
     ' Award entries are always exported. Only the non-award entries are drawn at random and capped
-    ' at optEImaxImages. When the limit is zero or does not exceed the award count, every entry is
-    ' kept.
+    ' so that the total does not exceed optEImaxImages. When the limit is zero or does not exceed
+    ' the award count, every entry is kept.
     If optEImaxImages > 0 AndAlso optEImaxImages > withAwardList.Count Then
       randomiseEntries(noAwardList)
-      For i As Integer = 1 To Math.Min(optEImaxImages, noAwardList.Count)
+      For i As Integer = 1 To Math.Min(optEImaxImages - withAwardList.Count, noAwardList.Count)
         selNoAwdList.Add(noAwardList(i - 1))
       Next
     Else
