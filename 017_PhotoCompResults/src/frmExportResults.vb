@@ -43,6 +43,7 @@ Public Class frmExportResults
         If TypeOf selectedClass Is clsClass Then selectedClass = selectedClass.name
         '-------------------------------------------------------------------------------------
         Dim x1 As New clsExcelExport("", "", False, ControlChars.Tab, False)
+        Try
         For Each objMedium As clsMedium In currComp.MediumList
             ' Option Compare Text makes these comparisons ignore case.
             If selectedMedium = "All" Or selectedMedium = objMedium.name Then
@@ -90,6 +91,11 @@ Public Class frmExportResults
             End If
         Next
         '-------------------------------------------------------------------------------------
+        Catch
+        x1.close("", False, True, False)
+        x1.terminateExcel()
+        Throw
+        End Try
         x1.close("", False, False, False)
         ' The workbook opens afterwards only when the box is ticked.
         x1.terminateExcel(chkOpenWB.Checked)
