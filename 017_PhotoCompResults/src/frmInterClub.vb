@@ -47,7 +47,7 @@ Public Class frmInterClub
                 ' The export options do not apply to email, so the panel is hidden and the form
                 ' shrinks by its height.
                 Me.Height -= pnlExport.Height
-                resizeToForm(Me.Width, Me.Height - pnlExport.Height, False)
+                resizeToForm(Me.Width, Me.Height, False)
 
             Case actions.export
                 lblAction.Text &= ("Export")
@@ -117,7 +117,7 @@ Public Class frmInterClub
 
         ' When a combo holds a single item, that part is left out of the title.
         Dim medTitle As String = IIf(cboMedium.Items.Count = 1, " ", cboMedium.Text & IIf(cboMedium.Text = "All", " media", " medium"))
-        Dim clsTitle As String = IIf(cboClass.Items.Count = 1, "", cboClass.Text & IIf(cboClass.Text = "All", " class", " classes"))
+        Dim clsTitle As String = IIf(cboClass.Items.Count = 1, "", cboClass.Text & IIf(cboClass.Text = "All", " classes", " class"))
         resTitle = " " & medTitle & clsTitle
 
         aggregateClubScores()
@@ -289,9 +289,9 @@ Public Class frmInterClub
 
 
             End With
-            ' A test send stops after the first club in clubList, so at most one test message goes
+            ' A test send stops after the first club that is mailed, so at most one test message goes
             ' out.
-            If testAddress <> "" Then Exit Sub
+            If testAddress <> "" AndAlso club.RepEmail <> "" AndAlso club.elist.Count > 0 Then Exit Sub
         Next
 
     End Sub
