@@ -67,7 +67,7 @@ Public Class frmLargeImageSpec
             ' first.
             Dim eList As List(Of clsEntry) = selectEntries(optHTMLISelectRank, optHTMLISelectScore, optHTMLISelectTop, parseInt(cboSelectMinimum.Text), optHTMLISeqDescending, optHTMLISeqAscending, entryCollection)
             createLargeHTMLImages(eList, cboFiletype.Text, CInt(cboQuality.Text), txtFileNamePrefix.Text, CInt(cboMaxWidth.Text), CInt(cboMaxHeight.Text), chkTLRank.Checked, chkTLScore.Checked, chkTLImageTitle.Checked, chkTLCopyright.Checked, chkTLEntrant.Checked, chkTLClub.Checked, chkOPRank.Checked, chkOPScore.Checked, chkOPCopyright.Checked, chkOPEntrant.Checked, chkOPSeqNo.Checked)
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
+            Me.DialogResult = If(abortFlag, System.Windows.Forms.DialogResult.Cancel, System.Windows.Forms.DialogResult.OK)
             Me.Close()
         End If
 
@@ -116,9 +116,9 @@ Public Class frmLargeImageSpec
             ' The quality list holds 1 to 10, so this gives the JPEG encoder 10 to 100.
             createLargeHTMLImage(e, imageTitleLine(e, tlRank, tlScore, tlTitle, tlCopyright, tlEntrant, tlClub), imageOverprint(e, opRank, opScore, opCopyright, opEntrant), seqString(opSeqNo, HTMLImageIndex, eList.Count), New SizeF(maxWidth, maxHeight), quality * 10)
             If createHTMLPages Then
-                Dim strm As StreamWriter = Microsoft.VisualBasic.FileIO.FileSystem.OpenTextFileWriter(HTMLImageFolder & "\" & fileNamePrefix & Format(HTMLImageIndex, "000") & ".html", True)
+                Dim strm As StreamWriter = Microsoft.VisualBasic.FileIO.FileSystem.OpenTextFileWriter(HTMLImageFolder & "\" & fileNamePrefix & Format(HTMLImageIndex, "000") & ".html", False)
                 strm.WriteLine("<!DOCTYPE HTML PUBLIC '-//W3C//DTD HTML 4.01 Transitional//EN'>")
-                strm.WriteLine("<HTML><HEAD><TITLE>" & e.identifier & "</TITLE>")
+                strm.WriteLine("<HTML><HEAD><TITLE>" & System.Net.WebUtility.HtmlEncode(e.identifier) & "</TITLE>")
                 strm.WriteLine("</HEAD><BODY bgcolor = 'black'>")
                 strm.WriteLine("<P align=center><IMG src='" & e.largeHTMLImage & "'>")
                 strm.WriteLine("</BODY></HTML>")
@@ -240,6 +240,7 @@ Public Class frmLargeImageSpec
                 ' 6 px as the smallest size.
                 Dim fsize As Integer = 14   '   starting font size
                 Do
+                    If fx IsNot Nothing Then fx.Dispose()
                     fx = New System.Drawing.Font(New FontFamily("Arial"), fsize, FontStyle.Regular, GraphicsUnit.Pixel)
                     If gr.MeasureString(imageOverPrint, fx).Width <= imageSize.Width Then
                         Exit Do
@@ -261,6 +262,7 @@ Public Class frmLargeImageSpec
                     fccolor = Brushes.Black
                 End If
                 gr.DrawString(imageOverPrint, fx, fccolor, left + 50, top + imageSize.Height - 50)
+                fx.Dispose()
             End If
             If seqString <> "" Then
                 Dim fs As Font = New System.Drawing.Font(New FontFamily("Arial"), 10, FontStyle.Regular, GraphicsUnit.Pixel)
@@ -271,6 +273,7 @@ Public Class frmLargeImageSpec
                 Dim sf2 As New System.Drawing.StringFormat
                 sf2.Alignment = StringAlignment.Far
                 gr.DrawString(seqString, fs, Brushes.White, r2, sf2) '   place the seq number
+                fs.Dispose()
             End If
             gr.Dispose()
             ' Path.Combine, as Bitmap.Save under Mono takes a backslash as part of the file name.
@@ -288,7 +291,7 @@ Public Class frmLargeImageSpec
                     '   destination pre-exists, so delete it.
                     FileIO.FileSystem.DeleteFile(destPath)
                 End If
-                canvas.Save(destPath, getCodec(er.imageFilePath.ToLower), encoderParams)
+                canvas.Save(destPath, getCodec(destPath.ToLower), encoderParams)
             Catch ex As Exception
                 MsgBox("Error creating " & destPath & vbCr & ex.Message)
             End Try
