@@ -3,7 +3,9 @@ Public Class frmLeagueEntrants
     Private Sub frmLeagueValidate_shown(sender As Object, e As EventArgs) Handles Me.Shown
         Me.Cursor = Cursors.WaitCursor
         If Not currLeague.buildLeague() Then
+            Me.Cursor = Cursors.Default
             Me.Close()
+            Exit Sub
         End If
         Me.Cursor = Cursors.Default
         ToolTip.SetToolTip(lsvEntrants, "Double-click on a entrant's entry to amend their details")
