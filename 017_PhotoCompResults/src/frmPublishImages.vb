@@ -299,6 +299,11 @@ Public Class frmPublishImages
                     Next
                     ' Add row to write heading to accepted list
                     txf.WriteLine("<tr><td colspan='" & awardSpan & "' align='center'><span style='font-weight:bold;font-size:large'>Accepted entries</span></td></tr>")
+                Else
+                    For Each awardedEntry As clsAwardedEntry In awardedList
+                        acceptedList.Add(New clsAcceptedEntry(awardedEntry.er))
+                    Next
+                    acceptedList.Sort()
                 End If
             End If
             ' continue writing <tr> lines without reprinting header. If acceptedList is empty, header will have already been written.
@@ -318,7 +323,7 @@ Public Class frmPublishImages
         writeFooter(txf)
         txf.Close()
 
-        If galFile <> "" Then
+        If galFile <> "" AndAlso _imgEntries.Count > 0 Then
             fileName = toFolder & "\" & getLegalFileName(currComp.Name) & "_Gallery.htm"
             txf = FileIO.FileSystem.OpenTextFileWriter(fileName, False, System.Text.Encoding.UTF8)
             txf.WriteLine("<!DOCTYPE HTML PUBLIC '-//W3C//DTD HTML 4.01 Transitional//EN'>")
@@ -437,6 +442,7 @@ Public Class frmPublishImages
         overwrite = 0
         For i As Integer = 0 To _imgEntries.Count - 1
             Dim er As clsEntry = _imgEntries.Item(i)
+            If i > 0 Then baseFont.Dispose()
             baseFont = New Font("Arial", 14)
 
             Dim overprint As String = ""
@@ -509,7 +515,7 @@ Public Class frmPublishImages
             If imgIndex < _imgEntries.Count - 1 Then
                 Dim fwdFile As String = getExportFileName(_imgEntries.Item(imgIndex + 1), ".htm", imgFolder.Length, True)
                 indHTML = indHTML.Replace("%fwdImage", "./" & fwdFile)
-                indHTML = indHTML.Replace("%preload", "../Images/" & fwdFile.Replace(".htm", ".jpg"))
+                indHTML = indHTML.Replace("%preload", "../Images/" & fwdFile.Replace(".htm", Path.GetExtension(savePath)))
             Else
                 ' On the last page, forward leads back to the index page.
                 indHTML = indHTML.Replace("%fwdImage", "../" & getLegalFileName(currComp.Name) & ".htm")
@@ -566,28 +572,38 @@ Public Class frmPublishImages
                 Dim overFont As Font = Nothing
                 ' The font shrinks one pixel at a time from optWMfontSize until the text fits the
                 ' image width. If nothing fits, the 6-pixel font is used.
+                Dim wmFamily As New FontFamily("Arial")
                 For fontSize As Integer = optWMfontSize To 6 Step -1
-                    overFont = New Font(New FontFamily("Arial"), fontSize, FontStyle.Regular, GraphicsUnit.Pixel)
+                    If overFont IsNot Nothing Then overFont.Dispose()
+                    overFont = New Font(wmFamily, fontSize, FontStyle.Regular, GraphicsUnit.Pixel)
                     If gfx.MeasureString(overprint, overFont).Width <= newSize.Width Then Exit For
                 Next
                 ' Calculate average brightness of area to be overprinted
                 Dim sum As Long = 0
+                Dim sampled As Long = 0
                 For c As Integer = 1 To CInt(gfx.MeasureString(overprint, overFont).Width)
                     For r As Integer = 1 To CInt(gfx.MeasureString(overprint, overFont).Height)
-                        Dim colour As Color = newImage.GetPixel(49 + c, 49 + r)
-                        sum += (CInt(colour.R) + colour.G + colour.B)
+                        Dim px As Integer = 49 + c
+                        Dim py As Integer = newImage.Height - 51 + r
+                        If px < newImage.Width AndAlso py >= 0 AndAlso py < newImage.Height Then
+                            Dim colour As Color = newImage.GetPixel(px, py)
+                            sum += (CInt(colour.R) + colour.G + colour.B)
+                            sampled += 1
+                        End If
                     Next
                 Next
                 Dim brHole As Brush = Brushes.White
-                ' sum is R+G+B added over the measured area, so 630 per pixel means an average
+                ' sum is R+G+B added over the sampled pixels of the text area, so 630 per pixel means an average
                 ' channel value above 210. A light area like that gets black text; anything darker
                 ' gets white.
-                If sum / (gfx.MeasureString(overprint, overFont).Width * gfx.MeasureString(overprint, overFont).Height) > 630 Then
+                If sampled > 0 AndAlso sum / sampled > 630 Then
                     brHole = Brushes.Black
                 End If
                 ' The text starts 50 pixels from the left edge, with its top 50 pixels above the
                 ' bottom.
                 gfx.DrawString(overprint, overFont, brHole, 50, newSize.Height - 50)
+                overFont.Dispose()
+                wmFamily.Dispose()
             End If
             gfx.Dispose()
 
@@ -691,9 +707,10 @@ Public Class frmPublishImages
         ' Image file is always the same dimensions - size of the longest side
         ' Image orientation will be proportional to the original shape
 
-        Dim currimage As Bitmap = New Bitmap(baseImgPath)
+        Dim currimage As Bitmap = Nothing
         Dim newImage As Bitmap = Nothing
         Try
+            currimage = New Bitmap(baseImgPath)
             ' reduce image size proportionally if maximum dimension is exceeded
             Dim newSize As SizeF = setImageSize(currimage, New SizeF(thumbsize, thumbsize))
             newImage = New Bitmap(CInt(newSize.Width), CInt(newSize.Height))
@@ -712,9 +729,9 @@ Public Class frmPublishImages
                 abort = True
             End If
         Finally
-            currimage.Dispose()
+            If currimage IsNot Nothing Then currimage.Dispose()
             If newImage IsNot Nothing Then newImage.Dispose()
-            gfx.Dispose()
+            If gfx IsNot Nothing Then gfx.Dispose()
         End Try
 
     End Sub
@@ -786,9 +803,9 @@ Public Class frmPublishImages
         If cboElement4.SelectedIndex > 0 Then exportFileName &= getFileNameElement(er, cboElement4, eSeps) & If(txtSep4.Text = "", " ", txtSep4.Text)
         If cboElement5.SelectedIndex > 0 Then exportFileName &= getFileNameElement(er, cboElement5, eSeps) & If(txtSep5.Text = "", " ", txtSep5.Text)
         ' Each element above is followed by its separator, or a space if the separator is empty.
-        ' Only the last character is dropped, so a multi-character final separator leaves its
-        ' leading characters in the name.
-        If exportFileName <> "" Then exportFileName = getLegalFileName(exportFileName.Substring(0, exportFileName.Length - 1))
+        ' The separator (or space) after the last element is dropped.
+        Dim lastSep As String = If(cboElement5.SelectedIndex > 0, txtSep5.Text, If(cboElement4.SelectedIndex > 0, txtSep4.Text, If(cboElement3.SelectedIndex > 0, txtSep3.Text, If(cboElement2.SelectedIndex > 0, txtSep2.Text, txtSep1.Text))))
+        If exportFileName <> "" Then exportFileName = getLegalFileName(exportFileName.Substring(0, exportFileName.Length - Math.Max(lastSep.Length, 1)))
         If exportFileName = "" Then exportFileName = Path.GetFileNameWithoutExtension(er.ImageFileName)
 
         ' Both "jpg" and ".jpg" are accepted; "" gives a name ending in ".".
