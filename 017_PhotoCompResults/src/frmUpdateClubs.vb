@@ -53,7 +53,7 @@ Public Class frmUpdateClubs
     End Sub
 
     Private Sub dgvClubs_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvClubs.CellContentDoubleClick
-        cmdUpdate_Click(sender, Nothing)
+        If e.RowIndex >= 0 AndAlso dgvClubs.SelectedRows.Count > 0 Then cmdUpdate_Click(sender, Nothing)
     End Sub
 
     Private Sub cmdApply_Click(sender As Object, e As EventArgs) Handles cmdApply.Click
