@@ -135,9 +135,9 @@ Partial Class frmUpdateFTPsettings
         '
         'lblStatus
         '
-        Me.lblStatus.Location = New System.Drawing.Point(120, 241)
+        Me.lblStatus.Location = New System.Drawing.Point(193, 113)
         Me.lblStatus.Name = "lblStatus"
-        Me.lblStatus.Size = New System.Drawing.Size(295, 18)
+        Me.lblStatus.Size = New System.Drawing.Size(232, 18)
         Me.lblStatus.TabIndex = 5
         Me.lblStatus.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
