@@ -91,10 +91,12 @@ Module modCert
         If brush Is Nothing Then brush = Brushes.Black
 
         REM change font size until it fits the width or reaches a small font
-        Dim fnt As New Font(New FontFamily("Tahoma"), fsize, fstyle, GraphicsUnit.Point)
+        Dim ff As New FontFamily("Tahoma")
+        Dim fnt As New Font(ff, fsize, fstyle, GraphicsUnit.Point)
         While gfx.MeasureString(text, fnt).Width > bmp.Width - 100 And fsize >= 6
             fsize -= 1
-            fnt = New Font(New FontFamily("Tahoma"), fsize, fstyle, GraphicsUnit.Point)
+            fnt.Dispose()
+            fnt = New Font(ff, fsize, fstyle, GraphicsUnit.Point)
         End While
 
         REM write text
@@ -104,6 +106,9 @@ Module modCert
         gfx.DrawString(text, fnt, brush, bmp.Width / 2, ypos, sf)
         ' Advances by 1.2 line heights, which leaves a gap before the next line.
         ypos += gfx.MeasureString(text, fnt).Height * 1.2
+        sf.Dispose()
+        fnt.Dispose()
+        ff.Dispose()
     End Sub
 
     Private Sub setAwardText(er As clsEntry, awd As clsAward, fsize As Integer, fstyle As FontStyle, Optional brush As Brush = Nothing)
