@@ -74,6 +74,12 @@ Public Module modImageExport_Options
             Case "optEIfont" : optEIfont = value
             Case "optEIfontSize" : optEIfontSize = parseInt(value)
             Case "optEIfontBold" : optEIfontBold = parseTF(value)
+            Case "optEIshowID" : optEIshowID = parseTF(value)
+            Case "optEIshowName" : optEIshowName = parseTF(value)
+            Case "optEIshowHonours" : optEIshowHonours = parseTF(value)
+            Case "optEIshowScore" : optEIshowScore = parseTF(value)
+            Case "optEIshowThumb" : optEIshowThumb = parseTF(value)
+            Case "optEIthumbSize" : optEIthumbSize = parseInt(value)
                 '
                 'optEIshowTitle
                 'optEIshowCountry
@@ -105,6 +111,7 @@ Public Module modImageExport_Options
             ' This spelling must stay identical to the tag written in exportImageExport_Options,
             ' or a saved caption position is reported as a bad tag.
             Case "optEIportaitCaption" : optEIportraitCaption = CChar(value)
+            Case "optEIlandscapeCaption" : optEIlandscapeCaption = CChar(value)
             ' Unknown tags go to badXMLTagMessage, and its result is returned.
             Case Else : GoTo badTag
         End Select
@@ -126,6 +133,12 @@ badTag:
         If optEIfont <> "Verdana" Then xw.WriteElementString("optEIfont", optEIfont)
         If optEIfontSize <> 0 Then xw.WriteElementString("optEIfontSize", CStr(optEIfontSize))
         If optEIfontBold Then xw.WriteElementString("optEIfontBold", "True")
+        If optEIshowID Then xw.WriteElementString("optEIshowID", "True")
+        If Not optEIshowName Then xw.WriteElementString("optEIshowName", "False")
+        If Not optEIshowHonours Then xw.WriteElementString("optEIshowHonours", "False")
+        If optEIshowScore Then xw.WriteElementString("optEIshowScore", "True")
+        If Not optEIshowThumb Then xw.WriteElementString("optEIshowThumb", "False")
+        If optEIthumbSize <> 60 Then xw.WriteElementString("optEIthumbSize", CStr(optEIthumbSize))
         If Not optEIshowTitle Then xw.WriteElementString("optEIshowTitle", "False")
         If optEIshowCountry Then xw.WriteElementString("optEIshowCountry", "True")
         If Not optEIshowAward Then xw.WriteElementString("optEIshowAward", "False")
@@ -140,6 +153,7 @@ badTag:
         If optEIseqCountry Then xw.WriteElementString("optEIseqCountry", CStr(optEIseqCountry))
         If optEImaxImages <> 0 Then xw.WriteElementString("optEImaxImages", CStr(optEImaxImages))
         If optEIportraitCaption <> "B"c Then xw.WriteElementString("optEIportaitCaption", CStr(optEIportraitCaption))
+        If optEIlandscapeCaption <> "B"c Then xw.WriteElementString("optEIlandscapeCaption", CStr(optEIlandscapeCaption))
         xw.WriteEndElement()
         xw.WriteEndDocument()
         xw = Nothing
