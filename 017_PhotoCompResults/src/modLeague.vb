@@ -149,6 +149,7 @@ Module modLeague
             End If
 
             txf = FileIO.FileSystem.OpenTextFileWriter(resFilePath, False)
+            Try
             txf.WriteLine((currLeague.Name & " at " & Format(Now(), "long date")))
             gfx = mainForm.CreateGraphics()
             ' The FontFamily constructor throws if optHTMLFontFamily is not an installed family.
@@ -165,9 +166,15 @@ Module modLeague
             Next
             writeFooter()
 
+            Finally
             ' The file must be closed, and so flushed, before it is uploaded.
             txf.Close()
             txf.Dispose()
+            If cellFont IsNot Nothing Then cellFont.Dispose()
+            If gfx IsNot Nothing Then gfx.Dispose()
+            cellFont = Nothing
+            gfx = Nothing
+            End Try
             If .selectedFTPPath <> "" Then uploadFile(resFilePath, .selectedFTPPath, "")
             ' Only the temporary file goes; a page saved where the user chose stays.
             If .selectedFilePath = "" Then
