@@ -78,6 +78,7 @@ Module modMakeImage
                                     ' photo width; if nothing fits, the 6 px font from the last
                                     ' pass is used.
                                     For sz As Integer = OptWatermarkFontSize To 6 Step -1
+                                        If fnt IsNot Nothing Then fnt.Dispose()
                                         fnt = New Font(New FontFamily("Arial"), sz, FontStyle.Regular, GraphicsUnit.Pixel)
                                         If .MeasureString(txt, fnt).Width <= bmap.Width Then Exit For
                                     Next
@@ -86,7 +87,7 @@ Module modMakeImage
                                     Dim nPixels As Long = 0
                                     For x As Integer = 1 To .MeasureString(txt, fnt).Width
                                         For y As Integer = 1 To .MeasureString(txt, fnt).Height
-                                            Dim xpix As Color = bmap.GetPixel(49 + x, 49 + y)
+                                            Dim xpix As Color = bmap.GetPixel(Math.Min(49 + x, bmap.Width - 1), Math.Min(bmap.Height - 51 + y, bmap.Height - 1))
                                             nPixels += CInt(xpix.R) + xpix.G + xpix.B
                                         Next
                                     Next
@@ -99,6 +100,7 @@ Module modMakeImage
                                         cBrush = Brushes.Black
                                     End If
                                     .DrawString(txt, fnt, cBrush, 50, bmap.Height - 50)
+                                    fnt.Dispose()
                                     .Dispose()
                                 End With
                             End If
@@ -154,7 +156,7 @@ Module modMakeImage
             End Using
 
         Finally
-            s.Dispose()
+            If s IsNot Nothing Then s.Dispose()
             s = Nothing
         End Try
     End Function
@@ -164,6 +166,7 @@ Module modMakeImage
     Private Sub saveAndDispose(ByRef bMap As Bitmap, savePath As FileInfo)
         If savePath.Exists Then
             If fileInUse(savePath, False, False) Then
+                bMap.Dispose()
                 Exit Sub
             End If
             savePath.Delete()
@@ -216,7 +219,7 @@ Module modMakeImage
             tRect = New RectangleF(phMargin + ofs + IIf(optEIportraitCaption = clitCaptionRight, imgRect.Right, 0), canvasBmap.Height / 3, canvasBmap.Width - imgRect.Width - (phMargin + ofs) * 2, captionFont.Height + lineSpace)
 
             If suppCaption = False Then
-                If optEIshowID Then printElement("Entry " & er.ID & """<p/>", tRect)
+                If optEIshowID Then printElement("Entry " & er.ID, tRect)
                 If optEIshowName Then printElement(IIf(optEIshowHonours, er.entrant.FullName, er.entrant.ShortName), tRect)
                 If optEIshowCountry Then printElement(er.entrant.Country, tRect)
                 If optEIshowClub AndAlso er.entrant.ClubName <> "None" Then printElement(er.entrant.ClubName, tRect)
@@ -248,6 +251,7 @@ Module modMakeImage
             If optEIshowCountry Then captionLines += 1
             If optEIshowClub AndAlso er.entrant.ClubName <> "None" Then captionLines += 1
             If optEIshowScore Then captionLines += 1
+            If optEIshowTitle Then captionLines += 1
             If optEIshowAward Then captionLines += er.AwardList.Count
             ' The caption band reserves one line plus one line per shown field and per award; the
             ' image is fitted into what is left.
@@ -271,7 +275,7 @@ Module modMakeImage
 
             If suppCaption = False Then
                 Dim name_rank As String = ""
-                If optEIshowID Then printElement("Entry " & er.ID & """<p/>", tRect)
+                If optEIshowID Then printElement("Entry " & er.ID, tRect)
                 If optEIshowName Then name_rank = IIf(optEIshowHonours, er.entrant.FullName, er.entrant.ShortName)
                 If optEIshowCountry Then name_rank &= "    " & er.entrant.Country
                 If optEIshowClub AndAlso er.entrant.ClubName <> "None" Then name_rank &= "    " & er.entrant.ClubName
@@ -298,8 +302,9 @@ Module modMakeImage
         If ofs > 0 Then
             Dim p As New Pen(ColorTranslator.FromHtml(optEIkeylineColour), ofs)
             gfx.DrawRectangle(p, imgRect.X - ofs, imgRect.Y - ofs, imgRect.Width + ofs * 2, imgRect.Height + ofs * 2)
-            gfx.Dispose()
+            p.Dispose()
         End If
+        gfx.Dispose()
     End Sub
     ''' <summary>
     ''' rect is ByRef so that each call moves the next line down by the text height times lineSpace.
@@ -309,7 +314,9 @@ Module modMakeImage
         ' The font drops 1 unit while it is still too wide and at least 8, so it can end at 7; for
         ' example, 9 goes to 8 and then to 7.
         Do While lineFont.Size >= 8 AndAlso gfx.MeasureString(s, lineFont).Width > rect.Width
-            lineFont = New Font(lineFont.FontFamily, lineFont.SizeInPoints - 1, lineFont.Style, GraphicsUnit.Pixel)
+            Dim smallerFont As New Font(lineFont.FontFamily, lineFont.SizeInPoints - 1, lineFont.Style, GraphicsUnit.Pixel)
+            lineFont.Dispose()
+            lineFont = smallerFont
         Loop
         ' An X of 0 means a full-width band, so the line is centred; otherwise it is left-aligned
         ' at rect.X.
@@ -320,5 +327,6 @@ Module modMakeImage
         End If
 
         rect.Y += gfx.MeasureString(s, lineFont).Height * lineSpace
+        lineFont.Dispose()
     End Sub
 End Module
