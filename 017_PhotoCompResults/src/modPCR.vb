@@ -20,6 +20,7 @@ Module modPCR
     Friend Sub setSelectionCombos(ByVal cboMedium As ComboBox, ByVal cboClass As ComboBox, Optional ByVal mediumChange As newClass = Nothing, Optional ByVal classChange As newClass = Nothing, Optional ByVal PDIOnly As Boolean = False, Optional all As Boolean = True, Optional ByVal isBoth As Boolean = True)
         _cboMedium = cboMedium
         _cboClass = cboClass
+        If mediumChange IsNot Nothing Then _mediumChange = AddressOf mediumChange.Invoke Else _mediumChange = Nothing
         _classChange = classChange
         _all = all
 
@@ -71,7 +72,7 @@ Module modPCR
     End Sub
 
     Friend Sub cboClassChanged(ByVal sender As Object, ByVal e As EventArgs)
-        If _cboClass.SelectedIndex = 0 Then
+        If Not TypeOf _cboClass.SelectedItem Is clsClass Then
             currClass = Nothing
         Else
             currClass = _cboClass.SelectedItem
@@ -122,7 +123,7 @@ Module modPCR
     End Function
 
     Friend Sub setTempImageFolder()
-        HTMLImageFolder = My.Computer.FileSystem.SpecialDirectories.Temp & "PCVR"
+        HTMLImageFolder = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, "PCVR")
         If IO.Directory.Exists(HTMLImageFolder) Then
             ' The folder is left absent; nothing here recreates it.
             FileIO.FileSystem.DeleteDirectory(HTMLImageFolder, FileIO.DeleteDirectoryOption.DeleteAllContents)
