@@ -121,6 +121,7 @@ Module modPrintingSupport
         Else
             If getPrintOptions() Then
                 For i As Integer = 1 To printCopies
+                    pagesPrinted = 0
                     dlgPrint.Document.Print()
                     If changeToLandscape And Not isLandscape() Then
                         setDoc(True)
@@ -201,6 +202,8 @@ Module modPrintingSupport
     Private Sub setDoc(ByVal landscape As Boolean)
         doc = New PrintDocument
 
+        If dlgPrint IsNot Nothing Then dlgPrint.Dispose()
+        If dlgPreview IsNot Nothing Then dlgPreview.Dispose()
         dlgPrint = New PrintDialog
         dlgPrint.UseEXDialog = True
         dlgPrint.Document = doc
@@ -259,6 +262,8 @@ Module modPrintingSupport
             ' Without a page range, all pages 1 to 9999 print.
             printStartPage = 1
             printEndPage = 9999
+            ' The print system makes the copies of a whole document from PrinterSettings.Copies.
+            printCopies = 1
 
             With .PrinterSettings
                 If .PrintRange = PrintRange.SomePages Then
@@ -295,7 +300,18 @@ Module modPrintingSupport
         ' Pages before the start page are drawn onto a throwaway bitmap. The layout still
         ' advances, but nothing reaches the page. With start page 3, the pages drawn while
         ' pagesPrinted is 0 and 1 are skipped.
-        If pagesPrinted < printStartPage - 1 Then gfx = Graphics.FromImage(New Bitmap(printAreaWidth, printAreaHeight))
+        Do While pagesPrinted < printStartPage - 1
+            Using skipBmp As New Bitmap(printAreaWidth, printAreaHeight), skipGfx As Graphics = Graphics.FromImage(skipBmp)
+                gfx = skipGfx
+                yPos = 0
+                xOffset = 0
+                If Not layoutPage(gfx) OrElse ppea.Cancel Then
+                    ppea.HasMorePages = False
+                    Return
+                End If
+            End Using
+        Loop
+        gfx = ppea.Graphics
 
         yPos = 0
         xOffset = 0
@@ -405,8 +421,8 @@ Module modPrintingSupport
         Dim rect = printRect(x, yPos + 3, CInt(length), CInt(lineHeight * 2))
         gfx.DrawString(txt, pFont, Brushes.Black, rect, sfmt)
         Dim charsFitted As Integer = 0
-        ' Wrapped lines are counted against the full print width.
-        measureString(txt, pFont, printAreaWidth, StringFormat.GenericDefault, charsFitted, lines)
+        ' Wrapped lines are counted against the drawn width.
+        measureString(txt, pFont, CInt(length), StringFormat.GenericDefault, charsFitted, lines)
         ' Mono counts no lines filled for a layout of no height; a line was printed all the same.
         lines = Math.Max(lines, 1)
 
