@@ -191,7 +191,7 @@ Module modSFNspec
         '================================================================
         Dim lit As String = value
         Select Case value
-            Case " "c : lit = cLitSFNnone
+            Case " "c : If cbo.Items.Contains(cLitSFNnone) Then lit = cLitSFNnone
             Case "N"c : lit = cLitSFNname
             Case "C"c : lit = cLitSFNclass
             Case "O"c : lit = cLitSFNclub
@@ -237,6 +237,7 @@ Module modSFNspec
         ' Any duplicated entries
         If cboElem(0) = cboElem(1) Or cboElem(0) = cboElem(2) Or cboElem(0) = cboElem(3) _
         Or (cboElemNdx(1) > 0 And cboElem(1) = cboElem(2)) _
+        Or (cboElemNdx(1) > 0 And cboElem(1) = cboElem(3)) _
         Or (cboElemNdx(2) > 0 And cboElem(2) = cboElem(3)) Then
             ' Element 0 can never be None, so it is checked against every slot; pairs starting
             ' with None are skipped since several Nones may repeat.
