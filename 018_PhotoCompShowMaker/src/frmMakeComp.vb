@@ -44,7 +44,7 @@ Public Class frmMakeComp
             ' Sorting by name sets SeqNo to file-name order, so "b.jpg" gets 1 and "c.jpg" gets 2.
             Array.Sort(files, AddressOf fileInfoComparer)
             For Each fi As FileInfo In files
-                If ".jpg.jpeg.tif.tiff.png.gif".Contains(fi.Extension.ToLower) Then
+                If Array.IndexOf(New String() {".jpg", ".jpeg", ".tif", ".tiff", ".png", ".gif"}, fi.Extension.ToLower) >= 0 Then
                     Dim entry As New clsEntry(aClass)
                     aClass.EntryList.Add(entry)
                     With entry
