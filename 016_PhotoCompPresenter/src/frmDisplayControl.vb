@@ -362,6 +362,7 @@ Public Class frmDisplayControl
             Dim f = New frmAssignAward
             f.entryRecord = currEntry
             f.ShowDialog()
+            f.Dispose()
         ElseIf MsgBox("Are you sure you want to remove " & cboAwards.Text & "?", MsgBoxStyle.YesNo, My.Application.Info.Title) = MsgBoxResult.Yes Then
             currEntry.removeAward(cboAwards.Text)
         End If
