@@ -97,6 +97,7 @@ Public Class frmLargeImageSpec
         ' Tries sizes from 22 px down to 6 px. If nothing fits, the font stays at 6 px and the
         ' widest title may overrun the canvas.
         Do
+            If basefont IsNot Nothing Then basefont.Dispose()
             basefont = New Font(New FontFamily("Arial"), baseFontSize, FontStyle.Bold, GraphicsUnit.Pixel)
             testString = testGr.MeasureString(maxLen, basefont)
             If testString.Width <= maxWidth Then
