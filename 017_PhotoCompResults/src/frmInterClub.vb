@@ -328,7 +328,7 @@ Public Class frmInterClub
             sql.AppendLine("<table width='100%'>")
 
             For Each entry As clsEntry In .elist
-                sql.AppendLine("<tr><td>" & entry.entrant.FullName & "</td><td>" & entry.Text & "</td><td>" & entry.score(-1) & "</td></tr>")
+                sql.AppendLine("<tr><td>" & System.Net.WebUtility.HtmlEncode(entry.entrant.FullName) & "</td><td>" & System.Net.WebUtility.HtmlEncode(entry.Text) & "</td><td>" & entry.score(-1) & "</td></tr>")
                 entry = Nothing
             Next
             sql.AppendLine("</table><p />")
