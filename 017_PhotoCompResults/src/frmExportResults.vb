@@ -3,6 +3,7 @@ Public Class frmExportResults
     Private Sub frmExportResults_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '========================================================================================
         setSelectionCombos(cboMedium, cboClass, Nothing, Nothing, False, True, True)
+        setToolTips()
     End Sub
     Private Sub frmExportResults_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         '========================================================================================
