@@ -25,6 +25,7 @@ Public Class frmLargeImageSpec
             Me.Text = Me.Name
         End If
         setDefaults()
+        setToolTips()
     End Sub
 
     Private Sub cboFiletype_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboFiletype.SelectedIndexChanged
