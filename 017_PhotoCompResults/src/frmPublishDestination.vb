@@ -35,6 +35,7 @@ Public Class frmPublishDestination
         AddHandler My.Computer.Network.NetworkAvailabilityChanged, AddressOf netStatus_Changed
         txtCSSfile.Text = optHTMLcssFile
         setNetStatus(My.Computer.Network.IsAvailable)
+        setToolTips()
     End Sub
 
     Private Sub frmPublishDestination_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
