@@ -9,6 +9,7 @@ Public Class frmPublishResults
         ' still saved and still counts as a selected element in buildOutput.
         chkClubs.Visible = currComp.IsInterclub
         Call setSelectionCombos(cboMedium, cboClass, Nothing, AddressOf newClass, False, True, True)
+        Call setToolTips()
 
 
     End Sub
