@@ -498,7 +498,7 @@ Module modCompileEmail
 
         Dim patronageDir As New IO.DirectoryInfo(IO.Path.Combine(compDir.FullName, "Patronage"))
         For Each fi As IO.FileInfo In patronageDir.GetFiles
-            If ".jpg,.jpeg,.png,.gif,.tif,.tiff,".Contains(fi.Extension.ToLower & ",") Then
+            If ",.jpg,.jpeg,.png,.gif,.tif,.tiff,".Contains("," & fi.Extension.ToLower & ",") Then
                 Dim imgPath As String = fi.FullName
                 Dim imgSize As Size = Nothing
                 ' Using releases the file before convertImageFile reads it.
