@@ -246,6 +246,7 @@ Public Class frmPrintEntry
         Dim awardsForm As New frmUpdateAwards()
         awardsForm.StartPosition = FormStartPosition.CenterParent
         awardsForm.ShowDialog()
+        awardsForm.Dispose()
         buildAwards()
     End Sub
 
@@ -285,6 +286,7 @@ Public Class frmPrintEntry
             Dim assignAwdDlg As New frmAssignAward()
             assignAwdDlg.entryRecord = _EntryRecord
             assignAwdDlg.ShowDialog()
+            assignAwdDlg.Dispose()
         Else
             If MsgBox("Are you sure you want to remove " & cboAwards.Text & "?", MsgBoxStyle.YesNo, My.Application.Info.Title) = MsgBoxResult.Yes Then
                 _EntryRecord.removeAward(cboAwards.Text)
