@@ -528,6 +528,7 @@ Module modDisplayControl
                     Case KeyAction.award
                         Dim singleAwardForm As New frmSingleScreenAward()
                         singleAwardForm.ShowDialog()
+                        singleAwardForm.Dispose()
                         awardChanged = True
 
                     Case KeyAction.help
