@@ -349,9 +349,10 @@ Public Class frmDisplayControl
             .Items.Add("- assign an award to this entry -")
             ' Without detaching the handler, resetting the index would open the award dialog or
             ' the removal prompt. Since the handler itself calls buildAwards, it would also
-            ' recurse.
+            ' recurse. With no awards nothing is selected, so picking the assign item still fires
+            ' the handler.
             RemoveHandler .SelectedIndexChanged, AddressOf cboAwards_SelectedIndexChanged
-            .SelectedIndex = 0
+            .SelectedIndex = If(.Items.Count = 1, -1, 0)
             AddHandler .SelectedIndexChanged, AddressOf cboAwards_SelectedIndexChanged
         End With 'cboAwards
     End Sub
