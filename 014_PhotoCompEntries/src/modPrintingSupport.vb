@@ -211,10 +211,11 @@ Module modPrintingSupport
                 End With
                 .ShowNetwork = True
                 If .ShowDialog() = DialogResult.Cancel Then Return False
-                ' The range is reset to all pages before the choice is read, so an earlier range
+                ' The range and copies are reset before the choice is read, so an earlier range
                 ' does not carry over.
                 printStartPage = 1
                 printEndPage = 9999
+                printCopies = 1
                 With .PrinterSettings
                     If .PrintRange = PrintRange.SomePages Then
                         ' Choosing pages 3 to 5 gives a start of 3 and an end of 5.
