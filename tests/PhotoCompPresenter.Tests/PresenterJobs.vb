@@ -118,6 +118,32 @@ Public Class PresenterJobs
     End Sub
 
     <Fact>
+    Public Sub Job2_TheControlScreensPadScoresUpToTheMaximumAndStarsWithHalfMarks()
+        openCompetition()
+        currMedium = currComp.findMedium("PDI")
+        currClass = currMedium.findClass("Open")
+        currEntry = currClass.compEntries(0)
+        currPDIShowOptions = New clsPDIShowOptions
+        showControl = New strucShowData With {.score = True, .maxScore = 12, .useHalfMarks = True, .delay = -1}
+        ' The pad hands focus back to the show's image screen after each click.
+        displayImageForm = New frmDisplayImage
+        Dim pad As New frmDisplayControl
+        Dim scores As New List(Of Single), ranks As New List(Of String)
+        AddHandler pad.setScore, Sub(s) scores.Add(s)
+        AddHandler pad.setRank, Sub(r) ranks.Add(r)
+        pad.Show()
+        pump()
+        For Each caption In {"12", "*"}
+            raise(pad.pnlNumberPad.Controls.OfType(Of Label).First(Function(b) b.Text = caption), "OnClick", EventArgs.Empty)
+        Next
+        pad.Dispose()
+        displayImageForm.Dispose()
+        displayImageForm = Nothing
+        Assert.Equal({12.0!}, scores)
+        Assert.Equal({"*"}, ranks)
+    End Sub
+
+    <Fact>
     Public Sub Job3_PrintJudgingAddsALatePrintAndScoresIt()
         openCompetition()
         currMedium = currComp.findMedium("Prints")
