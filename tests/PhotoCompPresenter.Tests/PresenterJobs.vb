@@ -261,6 +261,28 @@ Public Class PresenterJobs
     End Sub
 
     <Fact>
+    Public Sub Job6_ExcludeOverAllMediaOffersEveryRoundOfTheLargestClass()
+        openCompetition()
+        ' A third medium offers All; Mono allows five entries, more than the PDI classes' three.
+        currComp.getMedium("Slides").ClassList.Add(New clsClass(currComp.findMedium("Slides")) With {.Name = "Colour"})
+        currComp.findMedium("Prints").findClass("Mono").MaxEntries = 5
+        Dim fifth = currComp.findMedium("Prints").findClass("Mono").compEntries(0)
+        fifth.Round = 5
+        ' A medium chosen on an earlier screen stays current.
+        currMedium = currComp.findMedium("PDI")
+        Dim exclude As New frmExcludeEntries
+        Using showInProgram(exclude)
+            Assert.Equal("All", exclude.cboMedium.SelectedItem)
+            exclude.dgvExclude.Rows(4).Cells(1).Value = True
+            exclude.cmdApply.PerformClick()
+        End Using
+        saveEntrantData(Nothing, Nothing)
+        reopen()
+        Assert.False(entry(fifth.ID, "Prints", "Mono").PreSelected)
+        Assert.True(currComp.MediumList.SelectMany(Function(m) m.ClassList).SelectMany(Function(c) c.compEntries).Where(Function(e) e.ID <> fifth.ID).All(Function(e) e.PreSelected))
+    End Sub
+
+    <Fact>
     Public Sub Job7_SplitWithRemoveUntickedCopiesTheQualifiersAndKeepsTheOriginal()
         Dim root = openCompetition()
         Dim folder = Directory.CreateDirectory(Path.Combine(root, "Open only")).FullName
