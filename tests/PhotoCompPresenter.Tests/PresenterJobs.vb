@@ -168,6 +168,8 @@ Public Class PresenterJobs
             raise(scoring.dgvPrints, "OnCellContentClick", New DataGridViewCellEventArgs(0, scoring.dgvPrints.Rows.Count - 1))
             Assert.True(d.Done)
         End Using
+        ' The late print is listed after the other prints, just above the row for a new one.
+        Assert.Equal("Late print", CType(scoring.dgvPrints.Rows(scoring.dgvPrints.Rows.Count - 2).Tag, clsEntry).Text)
         scoring.Dispose()
         saveEntrantData(Nothing, Nothing)
         reopen()
