@@ -214,8 +214,8 @@ Public Class ResultsJobs
     End Sub
 
     ''' <summary>
-    ''' Archive: the images are copied under structured names (title#entrant), and a deleted class
-    ''' goes from the competition and its entrants.
+    ''' Archive: the images are copied under structured names (title#entrant), copied alone they keep
+    ''' their names, and a deleted class goes from the competition and its entrants.
     ''' </summary>
     <Fact>
     Public Sub ArchiveRenamesAndDeleteClassRemoves()
@@ -227,6 +227,14 @@ Public Class ResultsJobs
         frm.txtCopyTo.Text = archive
         frm.cmdApply.PerformClick()
         Assert.True(File.Exists(Path.Combine(archive, "Picture 7#Cy Cole.jpg")))
+
+        Dim copies As String = Directory.CreateDirectory(Path.Combine(root, "copies")).FullName
+        Dim copy As New frmArchive
+        showForm(copy)
+        copy.btnActionCopy.Checked = True
+        copy.txtCopyTo.Text = copies
+        copy.cmdApply.PerformClick()
+        Assert.True(File.Exists(Path.Combine(copies, "img7.jpg")))
 
         Dim del As New frmDeleteClass
         showForm(del)
