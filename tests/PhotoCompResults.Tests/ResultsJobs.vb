@@ -184,7 +184,8 @@ Public Class ResultsJobs
 
     ''' <summary>
     ''' Large web images: the top entry of each class becomes a captioned image and its page in the
-    ''' folder chosen on the menu, also from a JPEG without a resolution (as Mono writes one).
+    ''' folder chosen on the menu, also from a JPEG without a resolution (as Mono writes one); made
+    ''' again in another type, each page is new and each image is of the chosen type.
     ''' </summary>
     <Fact>
     Public Sub LargeImagesMakesImagesAndPages()
@@ -211,6 +212,19 @@ Public Class ResultsJobs
 
         Assert.Equal({"IMG001.html", "IMG001.jpg", "IMG002.html", "IMG002.jpg"}, Directory.GetFiles(folder).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray)
         Assert.Equal(New Size(1024, 1024), Image.FromFile(Path.Combine(folder, "IMG001.jpg")).Size)
+
+        ' Made again as PNG from the same number: the page is written anew and the image is a PNG.
+        HTMLImageIndex = 1
+        Dim again As New frmLargeImageSpec With {.entryCollection = entries}
+        showForm(again)
+        again.btnSelectRank.Checked = True
+        again.cboSelectMinimum.SelectedIndex = 0
+        again.cboFiletype.SelectedItem = "png"
+        again.cmdCreate.PerformClick()
+        Assert.Equal(1, File.ReadAllText(Path.Combine(folder, "IMG001.html")).Split({"<HTML>"}, StringSplitOptions.None).Length - 1)
+        Using png As Image = Image.FromFile(Path.Combine(folder, "IMG001.png"))
+            Assert.Equal(Imaging.ImageFormat.Png.Guid, png.RawFormat.Guid)
+        End Using
     End Sub
 
     ''' <summary>
