@@ -158,6 +158,35 @@ Public Class ResultsJobs
     End Sub
 
     ''' <summary>
+    ''' Interclub test e-mail: the first club that has an address and entries is sent to the test
+    ''' address, though a club before it has no address.
+    ''' </summary>
+    <Fact>
+    Public Sub InterclubTestEmailGoesToTheTestAddress()
+        Dim root As String = judged()
+        Using sink As TestServer = TestServer.smtpSink(Path.Combine(root, "mail"))
+            mailTo(root, sink.Port)
+            clubList.Clear()
+            CommunityList.Clear()
+            Dim comm As New clsCommunity(Nothing) With {.Name = "Intercomp"}
+            comm.ClubList.Add(New clsClub(comm) With {.Name = "Alpha CC"})
+            comm.ClubList.Add(New clsClub(comm) With {.Name = "Beta PS", .RepFirstName = "Bea", .RepLastName = "Rep", .RepEmail = "bea@example.org"})
+            CommunityList.Add(comm)
+            exportProperties(CommunityList, Path.Combine(currComp.directory, "Clubs.xml"))
+            Dim frm As New frmInterClub With {.action = frmInterClub.actions.email}
+            showForm(frm)
+            Using New DialogAnswers("me@example.org|OK", "OK", "OK")
+                frm.cmdTestEmail.PerformClick()
+            End Using
+
+            Dim mails As List(Of String) = sink.mails()
+            Assert.Equal(1, mails.Count)
+            Assert.Contains("To: me@example.org", mails(0))
+            Assert.Contains("Beta PS was placed 2nd", mails(0))
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Certificates: the entrants ticked in frmCertSelect get their JPEG certificates by e-mail;
     ''' the one unticked gets none.
     ''' </summary>
