@@ -257,6 +257,29 @@ Public Class ResultsJobs
     End Sub
 
     ''' <summary>
+    ''' Exported images with a maximum of 5: the 4 award entries of the PDI classes and 1 other.
+    ''' </summary>
+    <Fact>
+    Public Sub ExportImagesKeepsToTheMaximum()
+        Dim root As String = judged()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(root, "export")).FullName
+        Dim entries As New List(Of clsEntry)
+        For Each cls As clsClass In currComp.MediumList(0).ClassList
+            entries.AddRange(cls.compEntries)
+        Next
+        Dim frm As New frmExportImages With {.imgEntries = entries}
+        showForm(frm)
+        frm.chkExportByClass.Checked = False
+        frm.chkCopyright.Checked = False
+        frm.txtMaxImages.Text = "5"
+        Using New DialogAnswers(folder & "|OK")
+            frm.cmdCreate.PerformClick()
+        End Using
+
+        Assert.Equal(5, Directory.GetFiles(folder, "*.jpg").Length)
+    End Sub
+
+    ''' <summary>
     ''' Archive: the images are copied under structured names (title#entrant), copied alone they keep
     ''' their names, and a deleted class goes from the competition and its entrants.
     ''' </summary>
