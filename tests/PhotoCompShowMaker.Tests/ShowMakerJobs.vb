@@ -10,7 +10,7 @@ Public Class ShowMakerJobs
 
     Private root, images As String
 
-    ''' <summary>A sandbox with a folder of three images and no recent competitions.</summary>
+    ''' <summary>A sandbox with a folder of three images, a note and no recent competitions.</summary>
     Private Sub makeImageFolder()
         root = newSandbox()
         inProcess = False
@@ -22,6 +22,8 @@ Public Class ShowMakerJobs
                 bmp.Save(Path.Combine(images, name), Imaging.ImageFormat.Jpeg)
             End Using
         Next
+        ' A file that is not an image, without an extension, makes no entry.
+        File.WriteAllText(Path.Combine(images, "README"), "holiday 2024")
     End Sub
 
     ''' <summary>The menu (with no competition to open), then the show made from the folder.</summary>
