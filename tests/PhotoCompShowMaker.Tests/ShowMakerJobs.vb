@@ -69,6 +69,11 @@ Public Class ShowMakerJobs
         Dim menu As frmAction = makeShow()
         Assert.True(menu.cmdSetSequence.Enabled)
         Assert.Equal("Holiday Pictures", CType(menu.cboComps.SelectedItem, clsRecentComp).Name)
+        ' Choosing the folder again and cancelling at the overwrite prompt keeps the open show.
+        Using New DialogAnswers(images & "|OK", "Cancel")
+            menu.cmdMakeFromDir.PerformClick()
+        End Using
+        Assert.Equal("Holiday Pictures", currComp.Name)
         CloseMainForm(True)
 
         Assert.True(importCompetition(Path.Combine(images, "Images.pcss")))
