@@ -54,6 +54,10 @@ Public Class MakeNextJobs
     Public Sub TheLauncherShowsTheMenuWhereLastAndNextYearsFoldersAreChosen()
         makeLastYear()
         Dim menu As frmAction = startMenu()
+        ' Browsing for last year's folder again lists its competitions once.
+        Using New DialogAnswers(lastYear & "|OK")
+            menu.cmdBrowseLastYear.PerformClick()
+        End Using
         Assert.True(menu.Visible)
         Assert.False(menu.lblDebug.Visible)
         Assert.Equal(lastYear, menu.txtLastYear.Text)
