@@ -78,6 +78,42 @@ Public Class EntriesJobs
     End Sub
 
     ''' <summary>
+    ''' Download of an entrant who was deleted before: the user is asked whether to reinstate them,
+    ''' and Cancel, the prompt's default, leaves them out.
+    ''' </summary>
+    <Fact>
+    Public Sub DownloadAsksBeforeReinstatingADeletedEntrant()
+        Dim root As String = newSandbox()
+        openCompetition(root)
+        Dim web As String = Path.Combine(root, "web")
+        Dim site As String = Directory.CreateDirectory(Path.Combine(web, "club", "TestSalon", "Images")).Parent.FullName
+        Directory.CreateDirectory(Path.Combine(site, "Entries"))
+        Dim dee As New clsEntrant(Nothing) With {.FirstName = "Dee", .LastName = "Dunn", .Email = "dee@example.org"}
+        addEntryToEntrant(dee, currComp.MediumList(0).ClassList(0), New clsEntry(Nothing) With {.Text = "Dee 1", .ImageFileName = "dee1.jpg"})
+        dee.writeData(Path.Combine(site, "Entries", "dee.xml"))
+        File.Copy(Path.Combine(currComp.ImageFolder, "img1.jpg"), Path.Combine(site, "Images", "dee1.jpg"))
+        dee.writeData(Path.Combine(downloadBackupDirectory(dee.emailID, True).FullName, "Entrant.pcse"))
+        dee.deleteDownloadFolder()
+        currComp.PCSEntryFTPUserID = "club"
+        currComp.PCSEntryDirectory = "TestSalon"
+        Dim port As Integer = TestServer.freePort()
+        optPCSServer = "localhost:" & port
+        optUseHTTPS = False
+        Dim server As Process = startWebEntryServer(web, port)
+        Dim answers As New DialogAnswers("Cancel")
+        Try
+            Using answers
+                downloadEntrants(New Label, New Label, New ProgressBar)
+            End Using
+        Finally
+            server.Kill()
+        End Try
+
+        Assert.Single(answers.Seen)
+        Assert.Null(currEntrantList.Find(Function(e) e.FirstName = "Dee"))
+    End Sub
+
+    ''' <summary>
     ''' Check unprocessed downloads: a package with a new entrant, a removal from a package and a
     ''' single-entry update (a new image for an entry) are each processed from their backup folder.
     ''' </summary>
