@@ -113,6 +113,30 @@ Public Class JudgingScreensOptionsTests
     End Sub
 
     ''' <summary>
+    ''' Lightbox: ctrl-clicking an image twice deselects it, so dragging another image past the end
+    ''' moves only that one.
+    ''' </summary>
+    <Fact>
+    Public Sub LightboxCtrlClickTwiceDeselects()
+        openCompetition(newSandbox())
+        Dim open As clsClass = currComp.MediumList(0).ClassList(0)
+        currClass = open
+        currMedium = open.medium
+        Dim ann As clsEntry = open.compEntries(0)
+        Dim bob As clsEntry = open.compEntries(1)
+        lightbox(open.compEntries, Sub(f)
+                                       Dim annElem = lbElements.Find(Function(l) l.entry Is ann)
+                                       lbElementMouseDown(annElem, False, True)
+                                       lbElementMouseDown(annElem, False, True)
+                                       lbElementMouseDown(lbElements.Find(Function(l) l.entry Is bob), False, True)
+                                       lbElementMouseUp(New Point(0, 10000))
+                                       f.cmdApply.PerformClick()
+                                   End Sub)
+
+        Assert.Equal({1, 7, 4}, open.compEntries.Select(Function(e) e.ID))
+    End Sub
+
+    ''' <summary>
     ''' A new thumbnail size redraws the images left in the lightbox at that size, without the deleted one.
     ''' </summary>
     <Fact>
