@@ -202,6 +202,8 @@ Public Class OptionsKeypadsResultsTests
             pick.btnEntrants.Checked = True
             pick.cboMedium.SelectedItem = "All"
             pick.cmdAdd.PerformClick()
+            pick.btnClubs.Checked = True
+            pick.cmdAdd.PerformClick()
             pick.cmdShow.PerformClick()
             Application.DoEvents()
             Dim results = Application.OpenForms.OfType(Of frmResults).Single
@@ -216,6 +218,8 @@ Public Class OptionsKeypadsResultsTests
             Dim preview = Application.OpenForms.OfType(Of frmResultImage).Single(Function(f) f.Visible)
             Assert.Equal(2, preview.Controls.OfType(Of cmImage.CMimage).Count)
             Assert.Equal("First : Bob Baker scored 42", preview.Controls("lblTitle").Text.Trim)
+            control.cmdNext.PerformClick()
+            Assert.Equal({"1 Alpha CC 66", "2 Beta PS 42"}, lines())
             control.cmdFinish.PerformClick()
             Application.DoEvents()
             Assert.Empty(Application.OpenForms.OfType(Of frmResults))
