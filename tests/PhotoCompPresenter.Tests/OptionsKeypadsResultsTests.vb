@@ -296,6 +296,22 @@ Public Class OptionsKeypadsResultsTests
         Assert.Equal(7.0!, cls("PDI", "Open").compEntries.Single(Function(er) er.ID = ids(0)(0))(-1))
     End Sub
 
+    ''' <summary>
+    ''' Two classes of a medium shown in two parts: each part can be picked from the list.
+    ''' </summary>
+    <Fact>
+    Public Sub Job5_EachSplitPartOfTheMediumCanBePicked()
+        openCompetition()
+        cls("PDI", "Open").SplitShowAfter = 1
+        cls("PDI", "Nature").SplitShowAfter = 1
+        Dim show As New frmShowControl
+        show.Show()
+        show.cboClass.SelectedItem = "#2 of Open"
+        Assert.Equal("#2 of Open", currClass.Name)
+        Assert.Equal(2, currClass.compEntries.Count)
+        show.Dispose()
+    End Sub
+
     <Fact>
     Public Sub Job4_OptionsSaveAndFinishSavesEntrantsAndOptions()
         openCompetition()
