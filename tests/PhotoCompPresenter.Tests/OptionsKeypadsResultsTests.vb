@@ -225,10 +225,15 @@ Public Class OptionsKeypadsResultsTests
             Assert.Empty(Application.OpenForms.OfType(Of frmResults))
             Assert.True(pick.IsDisposed)
         End Using
+        ' In an interclub competition a club without a code shows its name's first letters, or
+        ' all of a short name.
+        currComp.IsInterclub = True
+        currEntrantList.Single(Function(en) en.FirstName = "Ann").ClubName = "Ace"
         Dim view As New frmViewEntries
         Using showInProgram(view)
             view.cmdShowReturn.PerformClick()
             Assert.Equal({"16", "13", "10"}, view.dgvEntries.Rows.Cast(Of DataGridViewRow).OrderBy(Function(r) r.Cells("Rank").Value).Select(Function(r) CStr(r.Cells("Score").Value).Trim))
+            Assert.Equal({"Alph", "Beta", "Ace"}, view.dgvEntries.Rows.Cast(Of DataGridViewRow).OrderBy(Function(r) r.Cells("Rank").Value).Select(Function(r) CStr(r.Cells("Club").Value)))
         End Using
         Dim print As New frmPrintEntries With {.resultsOnly = True}
         Using showInProgram(print)
