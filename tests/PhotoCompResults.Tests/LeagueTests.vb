@@ -345,6 +345,30 @@ Public Class LeagueTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Image export options: the caption and thumbnail choices made on the screens are saved and
+    ''' read back with the others.
+    ''' </summary>
+    <Fact>
+    Public Sub ImageExportOptionsAreSavedAndReadBack()
+        Dim file As String = Path.Combine(newSandbox(), "ImageExport_Options.xml")
+        optEIshowID = True : optEIshowName = False : optEIshowHonours = False : optEIshowScore = True
+        optEIshowThumb = False : optEIthumbSize = 120 : optEIlandscapeCaption = "T"c
+        exportImageExport_Options(file)
+        optEIshowID = False : optEIshowName = True : optEIshowHonours = True : optEIshowScore = False
+        optEIshowThumb = True : optEIthumbSize = 60 : optEIlandscapeCaption = "B"c
+        ' The reader asks whether to go on past its wrapping pcs_root tag; the user goes on.
+        Using New DialogAnswers("Yes")
+            importImageExport_Options(file)
+        End Using
+
+        Assert.Equal({True, False, False, True, False}, {optEIshowID, optEIshowName, optEIshowHonours, optEIshowScore, optEIshowThumb})
+        Assert.Equal(120, optEIthumbSize)
+        Assert.Equal("T"c, optEIlandscapeCaption)
+        optEIshowID = False : optEIshowName = True : optEIshowHonours = True : optEIshowScore = False
+        optEIshowThumb = True : optEIthumbSize = 60 : optEIlandscapeCaption = "B"c
+    End Sub
+
     Private Function spec(name As String) As clsLeagueClassSpec
         Return currLeague.LeagueClassSpecList.Find(Function(s) s.Name = name)
     End Function
