@@ -61,8 +61,8 @@ Public Module modImageExport_Options
         '
         If Not debug Then On Error GoTo badTag
         Select Case tag
-            ' This is the wrapping element, so it is accepted with no action.
-            Case "ImageExport_Options"
+            ' These are the wrapping elements, so they are accepted with no action.
+            Case "ImageExport_Options", "pcs_root"
             '
             'optEIbyClass
             Case "optEIbyClass" : optEIbyClass = parseTF(value)

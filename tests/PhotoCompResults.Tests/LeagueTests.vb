@@ -357,10 +357,7 @@ Public Class LeagueTests
         exportImageExport_Options(file)
         optEIshowID = False : optEIshowName = True : optEIshowHonours = True : optEIshowScore = False
         optEIshowThumb = True : optEIthumbSize = 60 : optEIlandscapeCaption = "B"c
-        ' The reader asks whether to go on past its wrapping pcs_root tag; the user goes on.
-        Using New DialogAnswers("Yes")
-            importImageExport_Options(file)
-        End Using
+        importImageExport_Options(file)
 
         Assert.Equal({True, False, False, True, False}, {optEIshowID, optEIshowName, optEIshowHonours, optEIshowScore, optEIshowThumb})
         Assert.Equal(120, optEIthumbSize)
