@@ -137,13 +137,8 @@ Public Class ResultsJobs
         Dim root As String = judged()
         Using sink As TestServer = TestServer.smtpSink(Path.Combine(root, "mail"))
             mailTo(root, sink.Port)
-            clubList.Clear()
-            CommunityList.Clear()
-            Dim comm As New clsCommunity(Nothing) With {.Name = "Intercomp"}
-            comm.ClubList.Add(New clsClub(comm) With {.Name = "Alpha CC", .RepFirstName = "Al", .RepLastName = "Rep", .RepEmail = "al@example.org"})
-            comm.ClubList.Add(New clsClub(comm) With {.Name = "Beta PS", .RepFirstName = "Bea", .RepLastName = "Rep", .RepEmail = "bea@example.org"})
-            CommunityList.Add(comm)
-            exportProperties(CommunityList, Path.Combine(currComp.directory, "Clubs.xml"))
+            writeClubs(New clsClub(Nothing) With {.Name = "Alpha CC", .RepFirstName = "Al", .RepLastName = "Rep", .RepEmail = "al@example.org"},
+                       New clsClub(Nothing) With {.Name = "Beta PS", .RepFirstName = "Bea", .RepLastName = "Rep", .RepEmail = "bea@example.org"})
             Dim frm As New frmInterClub With {.action = frmInterClub.actions.email}
             showForm(frm)
             Using New DialogAnswers("OK", "club@example.org|OK", "OK", "OK")
@@ -166,13 +161,8 @@ Public Class ResultsJobs
         Dim root As String = judged()
         Using sink As TestServer = TestServer.smtpSink(Path.Combine(root, "mail"))
             mailTo(root, sink.Port)
-            clubList.Clear()
-            CommunityList.Clear()
-            Dim comm As New clsCommunity(Nothing) With {.Name = "Intercomp"}
-            comm.ClubList.Add(New clsClub(comm) With {.Name = "Alpha CC"})
-            comm.ClubList.Add(New clsClub(comm) With {.Name = "Beta PS", .RepFirstName = "Bea", .RepLastName = "Rep", .RepEmail = "bea@example.org"})
-            CommunityList.Add(comm)
-            exportProperties(CommunityList, Path.Combine(currComp.directory, "Clubs.xml"))
+            writeClubs(New clsClub(Nothing) With {.Name = "Alpha CC"},
+                       New clsClub(Nothing) With {.Name = "Beta PS", .RepFirstName = "Bea", .RepLastName = "Rep", .RepEmail = "bea@example.org"})
             Dim frm As New frmInterClub With {.action = frmInterClub.actions.email}
             showForm(frm)
             Using New DialogAnswers("me@example.org|OK", "OK", "OK")
@@ -433,6 +423,16 @@ Public Class ResultsJobs
     ''' <summary>
     ''' Mail goes to the sink, logged in the sandbox, from the organisation testclub.
     ''' </summary>
+    ''' <summary>The competition's Clubs.xml holds these clubs, in one community.</summary>
+    Private Sub writeClubs(ParamArray clubs() As clsClub)
+        clubList.Clear()
+        CommunityList.Clear()
+        Dim comm As New clsCommunity(Nothing) With {.Name = "Intercomp"}
+        comm.ClubList.AddRange(clubs)
+        CommunityList.Add(comm)
+        exportProperties(CommunityList, Path.Combine(currComp.directory, "Clubs.xml"))
+    End Sub
+
     Private Sub mailTo(root As String, port As Integer)
         File.WriteAllText(Path.Combine(root, "email.log"), "")
         File.WriteAllText(appCommonFolder("EmailSettings.xml"),
