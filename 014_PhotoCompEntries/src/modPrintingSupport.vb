@@ -249,10 +249,22 @@ Module modPrintingSupport
             gfx.TranslateTransform(ppea.MarginBounds.X, ppea.MarginBounds.Y)
         End If
         setPrintableArea()
-        ' Pages before the start page are laid out on an offscreen bitmap, so the text and
-        ' counters still advance but nothing reaches the paper. With a start page of 3, the pages
-        ' where pagesPrinted is 0 and 1 are discarded. pagesPrinted only advances through endPage.
-        If pagesPrinted < (printStartPage - 1) Then gfx = Graphics.FromImage(New Bitmap(printAreaWidth, printAreaHeight))
+        ' Pages before the start page are laid out on an offscreen bitmap within this one page event,
+        ' so the text and counters still advance but no sheet is printed for them. With a start page
+        ' of 3, the pages where pagesPrinted is 0 and 1 are discarded. pagesPrinted only advances
+        ' through endPage.
+        Do While pagesPrinted < printStartPage - 1
+            Using skipBmp As New Bitmap(printAreaWidth, printAreaHeight), skipGfx As Graphics = Graphics.FromImage(skipBmp)
+                gfx = skipGfx
+                yPos = 0
+                xOffset = 0
+                If Not layoutPage(gfx) Then
+                    ppea.HasMorePages = False
+                    Return
+                End If
+            End Using
+        Loop
+        gfx = ppea.Graphics
         '   Reset the print position for each page
         yPos = 0
         xOffset = 0
