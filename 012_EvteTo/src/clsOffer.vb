@@ -59,8 +59,7 @@ Public Class clsOfferBase
     End Function
 
     ''' <summary>
-    ''' Fee and FeeHome are assigned by reference, so a clone shares its fee collections with the
-    ''' source, and adding a fee to one shows up in both.
+    ''' Fee and FeeHome are copied item by item, so a clone has its own fee collections.
     ''' </summary>
     Friend Sub updateFrom(obj As Object, Optional children As Boolean = True)
         With obj
@@ -68,8 +67,14 @@ Public Class clsOfferBase
             Me.Text_fr = .Text_fr
             Me.Text_de = .Text_de
             Me.Text_tr = .Text_tr
-            Me.Fee = .Fee
-            Me.FeeHome = .FeeHome
+            Me.Fee = New Collection
+            For Each o In .Fee
+                Me.Fee.Add(o)
+            Next
+            Me.FeeHome = New Collection
+            For Each o In .FeeHome
+                Me.FeeHome.Add(o)
+            Next
         End With
     End Sub
     ''' <summary>
