@@ -187,7 +187,7 @@ Module modLeague
         txf.WriteLine("<td align=right>" & res.Rank & "&nbsp;&nbsp;&nbsp;&nbsp;</td>")
         txf.WriteLine("<td align=right>" & formatScore(res.Result, lClcSpec) & "&nbsp;&nbsp;&nbsp;</td>")
         txf.WriteLine("<td align=right>" & res.Entries & "&nbsp;&nbsp;&nbsp;</td>")
-        txf.WriteLine("<td>" & res.fullname & "</td>")
+        txf.WriteLine("<td>" & System.Net.WebUtility.HtmlEncode(res.fullname) & "</td>")
         txf.WriteLine("</tr>")
     End Sub
 
