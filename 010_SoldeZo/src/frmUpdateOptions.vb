@@ -67,6 +67,7 @@ Public Class frmUpdateOptions
 
 		Dim fmc As New frmManageRecentComps
 		fmc.ShowDialog()
+		fmc.Dispose()
 
 	End Sub
 	''' <summary>
