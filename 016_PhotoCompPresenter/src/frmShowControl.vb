@@ -496,7 +496,7 @@ Public Class frmShowControl
     updateAwards.Top = Me.Top + lblAd.Top + lblAd.Height - updateAwards.Height
     updateAwards.Left = Me.Left + lblAd.Left
     updateAwards.ShowDialog()
-    updateAwards = Nothing
+    updateAwards.Dispose()
     Me.Bounds = controlScreen.Bounds
 
   End Sub
