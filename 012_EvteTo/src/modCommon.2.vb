@@ -1509,8 +1509,8 @@ Module modCommon
                 Exit Sub
             End If
         Next
-        ' With no matching text the first item is selected, so the list must not be empty.
-        cbo.SelectedIndex = 0
+        ' With no matching text the first item is selected; an empty list is left as it is.
+        If cbo.Items.Count > 0 Then cbo.SelectedIndex = 0
     End Sub
 
     Friend Sub setOrientation(ByVal oldBmap As Bitmap, ByVal newBmap As Bitmap)

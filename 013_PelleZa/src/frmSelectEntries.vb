@@ -11,8 +11,8 @@ Public Class frmSelectEntries
         setSequenceCombos(Me)
 
         'set current selection in combos
-        If cboMedium.Items.Count > 0 Then modCommon.setCboFromValue(cboMedium, currUPEselType.SelMedium)
-        If cboClass.Items.Count > 0 Then modCommon.setCboFromValue(cboClass, currUPEselType.SelClass)
+        modCommon.setCboFromValue(cboMedium, currUPEselType.SelMedium)
+        modCommon.setCboFromValue(cboClass, currUPEselType.SelClass)
 
 
     End Sub
