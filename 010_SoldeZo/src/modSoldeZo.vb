@@ -87,7 +87,6 @@ Module modSoldeZo
     End Function
 
     Private Sub setLogo(bmp As Bitmap)
-        Dim gr As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bmp)
         If currComp.showLogoPath(True) <> "" Then
             If Not FileIO.FileSystem.FileExists(currComp.showLogoPath(True)) Then
                 ' A missing logo file is reported only once per run. After that, headers are made
@@ -96,7 +95,6 @@ Module modSoldeZo
                     MsgBox("The Show logo specified in the .pcss file does not exist:" & vbCr & currComp.showLogoPath(True), , appTitle)
                     logoMsgShown = True
                 End If
-                gr.Dispose()
                 Exit Sub
             End If
 
@@ -118,10 +116,11 @@ Module modSoldeZo
             End If
             Dim x As Integer = offset + CInt((bmp.Width - (offset * 2) - w) / 2)
             Dim y As Integer = offset + CInt(((bmp.Height / 3) - h) / 2)
-            gr.DrawImage(image, x, y, w, h)
+            Using gr As Graphics = Graphics.FromImage(bmp)
+                gr.DrawImage(image, x, y, w, h)
+            End Using
 
         End If
-        gr.Dispose()
 
     End Sub
 

@@ -33,11 +33,8 @@ Public Class frmEmailAttachment
             _attachments.Add(ofd.FileName)
             lstAtt.Items.Add(ofd.FileName)
             Me.Refresh()
-            ofd.Dispose()
-            ofd = Nothing
-        Else
-            ofd.Dispose()
         End If
+        ofd.Dispose()
     End Sub
 
     Private Sub cmdDelete_Click(sender As Object, e As EventArgs) Handles cmdDelete.Click

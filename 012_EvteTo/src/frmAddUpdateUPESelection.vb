@@ -89,17 +89,14 @@ Public Class frmAddUpdateUPESelection
     End Sub
 
     Private Sub cmdField_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdField.Click
-        Dim sf As New frmAddSelSpec
-        Dim drr As DialogResult = sf.ShowDialog()
-        ' Any result other than Cancel is taken as a field choice.
-        If drr <> Windows.Forms.DialogResult.Cancel Then
-            cmdField.Text = sf.fName
-            setCombos()
-            sf.Dispose()
-            sf = Nothing
-        Else
-            sf.Dispose()
-        End If
+        Using sf As New frmAddSelSpec
+            Dim drr As DialogResult = sf.ShowDialog()
+            ' Any result other than Cancel is taken as a field choice.
+            If drr <> Windows.Forms.DialogResult.Cancel Then
+                cmdField.Text = sf.fName
+                setCombos()
+            End If
+        End Using
     End Sub
 
     Private Sub setCombos()

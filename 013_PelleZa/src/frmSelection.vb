@@ -118,27 +118,22 @@ Public Class frmSelection
     End Sub
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
-        Dim frA As New frmAddUpdateUPESelection
-        If frA.ShowDialog <> DialogResult.Cancel Then
-            currUPEselType.UPESelectionList.Add(frA.selection)
-            showTab()
-            frA.Dispose()
-            frA = Nothing
-            resizeToList(Me, 0)
-        End If
-        frA?.Dispose()
+        Using frA As New frmAddUpdateUPESelection
+            If frA.ShowDialog <> DialogResult.Cancel Then
+                currUPEselType.UPESelectionList.Add(frA.selection)
+                showTab()
+                resizeToList(Me, 0)
+            End If
+        End Using
     End Sub
 
     Private Sub cmdUpdate_Click(sender As Object, e As EventArgs) Handles cmdUpdate.Click
-        Dim frA As frmAddUpdateUPESelection = New frmAddUpdateUPESelection
-        ' The Update and Remove buttons only appear after a row click, so a selected row is
-        ' expected here.
-        frA.selection = CType(dgvSpec.SelectedRows(0).Tag, clsUPESelection)
-        If frA.ShowDialog = DialogResult.Cancel Then
-            frA.Dispose()
-            Exit Sub
-        End If
-        frA.Dispose()
+        Using frA As frmAddUpdateUPESelection = New frmAddUpdateUPESelection
+            ' The Update and Remove buttons only appear after a row click, so a selected row is
+            ' expected here.
+            frA.selection = CType(dgvSpec.SelectedRows(0).Tag, clsUPESelection)
+            If frA.ShowDialog = DialogResult.Cancel Then Exit Sub
+        End Using
         showTab()
         cmdRemove.Visible = False
         cmdUpdate.Visible = cmdRemove.Visible

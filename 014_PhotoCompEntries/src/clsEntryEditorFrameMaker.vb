@@ -1075,30 +1075,24 @@ classSelected:
 
 		If unassociatedImageList.Count > 0 Then
 
-			Dim selectForm As New frmSelectImage
-			For Each selectEntry As String In unassociatedImageList
-				selectForm.lstImages.Items.Add(selectEntry)
-			Next
-			selectForm.ShowDialog()
-			If selectForm.DialogResult = DialogResult.Cancel Then
-				selectForm.Dispose()
-				GoTo quit
-			End If
-			' The entry is created only after the dialog is confirmed, so a Cancel leaves an empty
-			' frame empty. Retry means browse for a file instead.
-			er = getEr(frame)
-			If selectForm.DialogResult = DialogResult.Retry Then
-				If importImage(er, frame) Then
+			Using selectForm As New frmSelectImage
+				For Each selectEntry As String In unassociatedImageList
+					selectForm.lstImages.Items.Add(selectEntry)
+				Next
+				selectForm.ShowDialog()
+				If selectForm.DialogResult = DialogResult.Cancel Then GoTo quit
+				' The entry is created only after the dialog is confirmed, so a Cancel leaves an empty
+				' frame empty. Retry means browse for a file instead.
+				er = getEr(frame)
+				If selectForm.DialogResult = DialogResult.Retry Then
+					If importImage(er, frame) Then
+					Else
+						GoTo quit
+					End If
 				Else
-					selectForm.Dispose()
-					GoTo quit
+					newImage(er, Path.Combine(currComp.ImageFolder, selectForm.selectedFileName), frame)
 				End If
-			Else
-				newImage(er, Path.Combine(currComp.ImageFolder, selectForm.selectedFileName), frame)
-			End If
-
-			selectForm.Dispose()
-			selectForm = Nothing
+			End Using
 
 		Else
 			' When there are no unassociated images, the file browser opens directly.
