@@ -94,8 +94,8 @@ Public Class frmUpdateOrgDataPhotEx
             ' would break that.
             optPCSentryFTPPassword = Encrypt(txtEntryPassword.Text.Trim(), optPCSentryFTPUserID)
             Dim addr = txtClubAddress.Text.Replace(vbCrLf, "|")
-            ' The address is reformatted only when none was stored before. This runs before the
-            ' country is updated, so the newly selected country is the one passed.
+            ' The address is reformatted only when none was stored before, using the newly selected
+            ' country.
             If optClubAddress = "" Then
                 optClubAddress = formatAddress(addr, cboCountry.Text)
             Else

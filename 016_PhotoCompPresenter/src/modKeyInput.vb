@@ -117,8 +117,8 @@ Module modKeyInput
 
     ''' <summary>
     ''' Returns the keypad with Key or KeyValue filled in for a key-up event. Returns Nothing for
-    ''' modifier keys, key-down events and unreadable raw data; modifier keys still update the
-    ''' shared flags.
+    ''' modifier keys, key-down events, unreadable raw data and input from a device that is no
+    ''' keypad; modifier keys still update the shared flags.
     ''' </summary>
     Friend Function getKey(e As RawInputEventArgs) As clsKeypad
         Dim kp As clsKeypad = Nothing
