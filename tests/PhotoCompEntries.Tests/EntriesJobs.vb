@@ -46,20 +46,12 @@ Public Class EntriesJobs
         Dim root As String = newSandbox()
         openCompetition(root)
         Dim web As String = Path.Combine(root, "web")
-        Dim site As String = Directory.CreateDirectory(Path.Combine(web, "club", "TestSalon", "Images")).Parent.FullName
+        Dim site As String = Path.Combine(web, "club", "TestSalon")
+        siteWithDee(site)
         Directory.CreateDirectory(Path.Combine(site, "Entries", "Deleted"))
-        Dim dee As New clsEntrant(Nothing) With {.FirstName = "Dee", .LastName = "Dunn", .Email = "dee@example.org"}
-        addEntryToEntrant(dee, currComp.MediumList(0).ClassList(0), New clsEntry(Nothing) With {.Text = "Dee 1", .ImageFileName = "dee1.jpg"})
-        dee.writeData(Path.Combine(site, "Entries", "dee.xml"))
-        File.Copy(Path.Combine(currComp.ImageFolder, "img1.jpg"), Path.Combine(site, "Images", "dee1.jpg"))
         currEntrantList.Find(Function(e) e.FirstName = "Bob").writeData(Path.Combine(site, "Entries", "Deleted", "bob.xml"))
-        currComp.PCSEntryFTPUserID = "club"
-        currComp.PCSEntryDirectory = "TestSalon"
         quietMailer(root)
-        Dim port As Integer = TestServer.freePort()
-        optPCSServer = "localhost:" & port
-        optUseHTTPS = False
-        Dim server As Process = startWebEntryServer(web, port)
+        Dim server As Process = startWebEntryServer(web)
         Try
             downloadEntrants(New Label, New Label, New ProgressBar, True)
         Finally
@@ -86,20 +78,10 @@ Public Class EntriesJobs
         Dim root As String = newSandbox()
         openCompetition(root)
         Dim web As String = Path.Combine(root, "web")
-        Dim site As String = Directory.CreateDirectory(Path.Combine(web, "club", "TestSalon", "Images")).Parent.FullName
-        Directory.CreateDirectory(Path.Combine(site, "Entries"))
-        Dim dee As New clsEntrant(Nothing) With {.FirstName = "Dee", .LastName = "Dunn", .Email = "dee@example.org"}
-        addEntryToEntrant(dee, currComp.MediumList(0).ClassList(0), New clsEntry(Nothing) With {.Text = "Dee 1", .ImageFileName = "dee1.jpg"})
-        dee.writeData(Path.Combine(site, "Entries", "dee.xml"))
-        File.Copy(Path.Combine(currComp.ImageFolder, "img1.jpg"), Path.Combine(site, "Images", "dee1.jpg"))
+        Dim dee As clsEntrant = siteWithDee(Path.Combine(web, "club", "TestSalon"))
         dee.writeData(Path.Combine(downloadBackupDirectory(dee.emailID, True).FullName, "Entrant.pcse"))
         dee.deleteDownloadFolder()
-        currComp.PCSEntryFTPUserID = "club"
-        currComp.PCSEntryDirectory = "TestSalon"
-        Dim port As Integer = TestServer.freePort()
-        optPCSServer = "localhost:" & port
-        optUseHTTPS = False
-        Dim server As Process = startWebEntryServer(web, port)
+        Dim server As Process = startWebEntryServer(web)
         Dim answers As New DialogAnswers("Cancel")
         Try
             Using answers
@@ -287,7 +269,27 @@ Public Class EntriesJobs
             Invoke(validate, {validate.dgvIssues, New DataGridViewCellEventArgs(0, row.Index)})
     End Sub
 
-    Private Function startWebEntryServer(dataFolder As String, port As Integer) As Process
+    ''' <summary>
+    ''' The open competition's folder on the web-entry stand-in holds Dee Dunn's new entry and its
+    ''' image; returns Dee.
+    ''' </summary>
+    Private Function siteWithDee(site As String) As clsEntrant
+        Directory.CreateDirectory(Path.Combine(site, "Images"))
+        Directory.CreateDirectory(Path.Combine(site, "Entries"))
+        Dim dee As New clsEntrant(Nothing) With {.FirstName = "Dee", .LastName = "Dunn", .Email = "dee@example.org"}
+        addEntryToEntrant(dee, currComp.MediumList(0).ClassList(0), New clsEntry(Nothing) With {.Text = "Dee 1", .ImageFileName = "dee1.jpg"})
+        dee.writeData(Path.Combine(site, "Entries", "dee.xml"))
+        File.Copy(Path.Combine(currComp.ImageFolder, "img1.jpg"), Path.Combine(site, "Images", "dee1.jpg"))
+        currComp.PCSEntryFTPUserID = "club"
+        currComp.PCSEntryDirectory = "TestSalon"
+        Return dee
+    End Function
+
+    ''' <summary>Starts the web-entry stand-in on a free port, serving dataFolder, and points the program at it.</summary>
+    Private Function startWebEntryServer(dataFolder As String) As Process
+        Dim port As Integer = TestServer.freePort()
+        optPCSServer = "localhost:" & port
+        optUseHTTPS = False
         Dim exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "WebEntryServer", "bin", "Debug", "net48", "WebEntryServer.exe"))
         Dim server As Process = Process.Start(New ProcessStartInfo("mono", """" & exe & """ """ & dataFolder & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         ' The server writes its first line once it listens.

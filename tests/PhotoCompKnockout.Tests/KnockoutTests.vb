@@ -45,6 +45,8 @@ Public Class KnockoutTests
             control.cboClass.SelectedIndex = 0
             control.cmdStart.PerformClick()
             Dim display = openForm(Of frmDisplayImage)()
+            ' The two image panels keep the projector's shape (1280x1024).
+            Assert.InRange(display.pnlImg1.Height, display.pnlImg1.Width * 1024 \ 1280 - 1, display.pnlImg1.Width * 1024 \ 1280 + 1)
             Assert.Equal({"Picture 1", "Picture 4"}, {display.lblTitle1.Text, display.lblTitle2.Text})
             control.cmdRight.PerformClick()
             ' Picture 7 had no partner in round 1 and meets the winner in round 2.
@@ -55,18 +57,6 @@ Public Class KnockoutTests
             Assert.Null(openForm(Of frmDisplayImage)())
             Assert.Equal({"Picture 7", "Cy Cole"}, {winner.lblTitle.Text, winner.lblEntrant.Text})
             Assert.False(control.cmdLeft.Enabled)
-        End Using
-    End Sub
-
-    ''' <summary>The two image panels keep the projector's shape (1280x1024).</summary>
-    <Fact>
-    Public Sub TheImagePanelsHaveTheProjectorsShape()
-        Using openControl()
-            control.cboClass.SelectedIndex = 0
-            control.cmdStart.PerformClick()
-            Dim display = openForm(Of frmDisplayImage)()
-            Assert.InRange(display.pnlImg1.Height, display.pnlImg1.Width * 1024 \ 1280 - 1, display.pnlImg1.Width * 1024 \ 1280 + 1)
-            display.Close()
         End Using
     End Sub
 

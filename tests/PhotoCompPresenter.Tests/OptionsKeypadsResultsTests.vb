@@ -247,61 +247,6 @@ Public Class OptionsKeypadsResultsTests
     End Sub
 
     ''' <summary>
-    ''' Runs the show of the show screen's first class, with the held-back entries only if asked,
-    ''' typing keys on its first image; returns the IDs of the images first shown and of those left
-    ''' in the show before its last key.
-    ''' </summary>
-    Private Function showWithKeys(heldBack As Boolean, ParamArray keys() As Keys) As Integer()()
-        currComp.ProjectorResolutionX = 1280
-        currComp.ProjectorResolutionY = 1024
-        optKeypadKeyPadScoring = False
-        Dim shown As Integer() = Nothing, left As Integer() = Nothing
-        Dim show As New frmShowControl
-        show.Show()
-        show.btnHeldBack.Checked = heldBack
-        Using d = New Driver().whenOpen(Of frmDisplayImage)(
-                Sub(f)
-                    shown = imageSet.Select(Function(er) er.ID).ToArray
-                    For Each k In keys
-                        If k = keys.Last Then left = imageSet.Select(Function(er) er.ID).ToArray
-                        f.keyboard_KeyUp(f, New KeyEventArgs(k))
-                    Next
-                End Sub, settleMs:=1500)
-            show.cmdShow.PerformClick()
-            Assert.True(d.Done)
-        End Using
-        show.Dispose()
-        reopen()
-        Return {shown, left}
-    End Function
-
-    ''' <summary>
-    ''' A show of the held-back (unscored) entries keeps an entry passed without a score for the
-    ''' next round and drops the one just scored.
-    ''' </summary>
-    <Fact>
-    Public Sub Job5_HeldBackShowDropsOnlyTheScoredEntries()
-        openCompetition()
-        For Each er In cls("PDI", "Open").compEntries
-            er(-1) = 0
-        Next
-        Dim ids = showWithKeys(True, Keys.Return, Keys.D1, Keys.D5, Keys.Return, Keys.Escape)
-        Assert.Equal({ids(0)(0), ids(0)(2)}, ids(1))
-    End Sub
-
-    ''' <summary>Plus and a digit add the digit to the entry's score: 5 + 2 gives 7.</summary>
-    <Fact>
-    Public Sub Job5_PlusAndADigitAddToTheScore()
-        openCompetition()
-        cls("PDI", "Open").MaxScore = 10
-        For Each er In cls("PDI", "Open").compEntries
-            er(-1) = 5
-        Next
-        Dim ids = showWithKeys(False, Keys.Add, Keys.D2, Keys.Return, Keys.Escape)
-        Assert.Equal(7.0!, cls("PDI", "Open").compEntries.Single(Function(er) er.ID = ids(0)(0))(-1))
-    End Sub
-
-    ''' <summary>
     ''' Two classes of a medium shown in two parts: each part can be picked from the list.
     ''' </summary>
     <Fact>

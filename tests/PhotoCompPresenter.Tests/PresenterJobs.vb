@@ -79,17 +79,20 @@ Public Class PresenterJobs
     End Sub
 
     ''' <summary>
-    ''' Runs the show from the show screen, typing keys on its first image, and reads the
-    ''' competition back; returns the IDs of the first two images.
+    ''' Runs the show of the show screen's first class, with the held-back entries only if asked,
+    ''' typing keys on its first image, and reads the competition back; returns the IDs of the
+    ''' images first shown and of those left in the show before its last key.
     ''' </summary>
-    Private Function showWithKeys(ParamArray keys() As Keys) As Integer()
-        Dim ids As Integer() = Nothing
+    Private Function showWithKeys(heldBack As Boolean, ParamArray keys() As Keys) As Integer()()
+        Dim shown As Integer() = Nothing, left As Integer() = Nothing
         Dim show As New frmShowControl
         show.Show()
+        show.btnHeldBack.Checked = heldBack
         Using d = New Driver().whenOpen(Of frmDisplayImage)(
                 Sub(f)
-                    ids = {imageSet(0).ID, imageSet(1).ID}
+                    shown = imageSet.Select(Function(er) er.ID).ToArray
                     For Each k In keys
+                        If k = keys.Last Then left = imageSet.Select(Function(er) er.ID).ToArray
                         f.keyboard_KeyUp(f, New KeyEventArgs(k))
                     Next
                 End Sub, settleMs:=1500)
@@ -98,13 +101,13 @@ Public Class PresenterJobs
         End Using
         show.Dispose()
         reopen()
-        Return ids
+        Return {shown, left}
     End Function
 
     <Fact>
     Public Sub Job2_ShowScoresAndHoldsFromTheKeyboardAndSaves()
         openCompetition()
-        Dim ids = showWithKeys(Keys.D1, Keys.D5, Keys.Return, Keys.Up, Keys.F1, Keys.Escape)
+        Dim ids = showWithKeys(False, Keys.D1, Keys.D5, Keys.Return, Keys.Up, Keys.F1, Keys.Escape)(0)
         Assert.Equal(15.0!, entry(ids(0), "PDI", "Open")(-1))
         Assert.True(entry(ids(1), "PDI", "Open").held(-1))
     End Sub
@@ -113,8 +116,34 @@ Public Class PresenterJobs
     Public Sub Job2_ARefusedScoreHoldsTheShowUntilAScoreInRange()
         openCompetition()
         ' 25 is over the class's 20: refused, so Return stays on the image, which the maximum (/) then scores.
-        Dim ids = showWithKeys(Keys.D2, Keys.D5, Keys.Return, Keys.Divide, Keys.Escape)
+        Dim ids = showWithKeys(False, Keys.D2, Keys.D5, Keys.Return, Keys.Divide, Keys.Escape)(0)
         Assert.Equal(20.0!, entry(ids(0), "PDI", "Open")(-1))
+    End Sub
+
+    ''' <summary>
+    ''' A show of the held-back (unscored) entries keeps an entry passed without a score for the
+    ''' next round and drops the one just scored.
+    ''' </summary>
+    <Fact>
+    Public Sub Job2_HeldBackShowDropsOnlyTheScoredEntries()
+        openCompetition()
+        For Each er In currComp.findMedium("PDI").findClass("Open").compEntries
+            er(-1) = 0
+        Next
+        Dim ids = showWithKeys(True, Keys.Return, Keys.D1, Keys.D5, Keys.Return, Keys.Escape)
+        Assert.Equal({ids(0)(0), ids(0)(2)}, ids(1))
+    End Sub
+
+    ''' <summary>Plus and a digit add the digit to the entry's score: 5 + 2 gives 7.</summary>
+    <Fact>
+    Public Sub Job2_PlusAndADigitAddToTheScore()
+        openCompetition()
+        currComp.findMedium("PDI").findClass("Open").MaxScore = 10
+        For Each er In currComp.findMedium("PDI").findClass("Open").compEntries
+            er(-1) = 5
+        Next
+        Dim ids = showWithKeys(False, Keys.Add, Keys.D2, Keys.Return, Keys.Escape)
+        Assert.Equal(7.0!, entry(ids(0)(0), "PDI", "Open")(-1))
     End Sub
 
     <Fact>

@@ -420,9 +420,6 @@ Public Class ResultsJobs
         Return root
     End Function
 
-    ''' <summary>
-    ''' Mail goes to the sink, logged in the sandbox, from the organisation testclub.
-    ''' </summary>
     ''' <summary>The competition's Clubs.xml holds these clubs, in one community.</summary>
     Private Sub writeClubs(ParamArray clubs() As clsClub)
         clubList.Clear()
@@ -433,6 +430,9 @@ Public Class ResultsJobs
         exportProperties(CommunityList, Path.Combine(currComp.directory, "Clubs.xml"))
     End Sub
 
+    ''' <summary>
+    ''' Mail goes to the sink, logged in the sandbox, from the organisation testclub.
+    ''' </summary>
     Private Sub mailTo(root As String, port As Integer)
         File.WriteAllText(Path.Combine(root, "email.log"), "")
         File.WriteAllText(appCommonFolder("EmailSettings.xml"),
