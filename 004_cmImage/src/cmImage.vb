@@ -195,8 +195,7 @@ Public Class CMimage
             'if the file is the preloaded image, show that
             While (bgwPreload.IsBusy) : Application.DoEvents() : End While
             If preloadedBmap IsNot Nothing Then
-                bmapLoad = preloadedBmap.Clone
-                preloadedBmap.Dispose()
+                bmapLoad = preloadedBmap
             End If
             ' The preload is used only once. Showing the same file again reloads it from disk.
             preloadImage = ""

@@ -10,11 +10,13 @@ Public Class clsLabelElement : Inherits clsLabelElementBase : Implements ICompar
     ReadOnly Property font As Font
         Get
             Dim baseF As Font = modPrintingSupport.baseFont
-            Using f As New Font(FontFamily, 12)
-                If FontFamily <> "" AndAlso f.Name <> FontFamily Then
-                    FontFamily = "Times New Roman"
-                End If
-            End Using
+            If FontFamily <> "" Then
+                Using f As New Font(FontFamily, 12)
+                    If f.Name <> FontFamily Then
+                        FontFamily = "Times New Roman"
+                    End If
+                End Using
+            End If
             Dim fontfam As FontFamily = If(FontFamily = "", baseF.FontFamily, New FontFamily(FontFamily))
             Dim size As Integer = IIf(FontSize = 0, baseF.Size, FontSize)
             Return New Font(fontfam, size, FontStyle, GraphicsUnit.Point)

@@ -160,8 +160,9 @@ Partial Public Class clsAward : Inherits clsAwardBase : Implements IComparable(O
     Public Overloads Function CompareTo(ByVal other As clsAward) As Integer Implements IComparable(Of clsAward).CompareTo
         For Each skey In sortKeys
             ' Keys are compared in list order, and the first key that differs decides.
-            If SortKey(Math.Abs(skey)) <> other.SortKey(Math.Abs(skey)) Then
-                Return CInt(IIf(other.SortKey(Math.Abs(skey)) > SortKey(Math.Abs(skey)), -1, 1) * Math.Sign(skey))
+            Dim k = Math.Abs(skey)
+            If SortKey(k) <> other.SortKey(k) Then
+                Return CInt(IIf(other.SortKey(k) > SortKey(k), -1, 1) * Math.Sign(skey))
             End If
         Next skey
         Return 0

@@ -212,8 +212,9 @@ Partial Public Class clsPackage : Inherits clsPackageBase : Implements IComparab
     ''' </summary>
     Public Function CompareTo(other As clsPackage) As Integer Implements IComparable(Of clsPackage).CompareTo
         For Each key As Int16 In sortKeys
-            If SortKey(Math.Abs(key)) <> other.SortKey(Math.Abs(key)) Then
-                Return IIf(other.SortKey(Math.Abs(key)) > SortKey(Math.Abs(key)), -1, +1) * Math.Sign(key)
+            Dim k = Math.Abs(key)
+            If SortKey(k) <> other.SortKey(k) Then
+                Return IIf(other.SortKey(k) > SortKey(k), -1, +1) * Math.Sign(key)
             End If
         Next
         Return 0

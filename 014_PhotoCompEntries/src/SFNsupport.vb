@@ -291,9 +291,7 @@ Module SFNsupport
         End If
         ' An existing thumbnail belongs to the previous image, so it is removed and made again.
         If FileIO.FileSystem.FileExists(pathToThumbnail(er)) Then FileIO.FileSystem.DeleteFile(pathToThumbnail(er))
-        If Not FileIO.FileSystem.FileExists(pathToThumbnail(er)) Then
-            makeThumbnail(er.imageFilePath, getThumbPath(), 100)  'make thumbnail in default thumbnail folder
-        End If
+        makeThumbnail(er.imageFilePath, getThumbPath(), 100)  'make thumbnail in default thumbnail folder
         Return True
     End Function
 

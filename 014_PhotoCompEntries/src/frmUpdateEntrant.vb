@@ -233,8 +233,8 @@ Public Class frmUpdateEntrant
 
     Private Sub setMemberListEntry()
         With currEntrant.memberListEntry
-            .FirstName = formatName(If(txtFirstName.Visible, txtFirstName.Text, cboFirstName.Text).Trim)
-            .LastName = formatName(txtLastName.Text.Trim)
+            .FirstName = currEntrant.FirstName
+            .LastName = currEntrant.LastName
             .Email = txtEmail.Text
             ' Stored as typed, whereas the entrant's honours pass through makeHonoursString.
             .Honours = txtHonours.Text

@@ -95,13 +95,8 @@ Public Class frmKeypadSetup
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        ' The test buttons and max-score edits write straight into the global option arrays
-        ' through gatherAssignments, so Cancel has to put the load-time copies back.
-        If originalKeyPadKeyAssignments IsNot Nothing Then optKeypadKeyAssignments = originalKeyPadKeyAssignments.Clone
-        If originalKeyPadScoreAssignments IsNot Nothing Then optKeypadScoreAssignments = originalKeyPadScoreAssignments.Clone
-        If originalKeyPadInOutAssignments IsNot Nothing Then optKeypadInOutAssignments = originalKeyPadInOutAssignments.Clone
+        ' The load-time copies are put back as the form closes.
         DialogResult = DialogResult.Cancel
-        showControl.keypadInOut = originalKeypadInOut
         Close()
     End Sub
 
@@ -141,6 +136,8 @@ Public Class frmKeypadSetup
 
     Private Sub frmKeypadSetup_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         e.Cancel = (Me.Handle = IntPtr.Zero)
+        ' The test buttons and max-score edits write straight into the global option arrays
+        ' through gatherAssignments, so closing without Apply has to put the load-time copies back.
         If Not e.Cancel AndAlso Not applied Then
             If originalKeyPadKeyAssignments IsNot Nothing Then optKeypadKeyAssignments = originalKeyPadKeyAssignments.Clone
             If originalKeyPadScoreAssignments IsNot Nothing Then optKeypadScoreAssignments = originalKeyPadScoreAssignments.Clone

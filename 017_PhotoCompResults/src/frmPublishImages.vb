@@ -281,7 +281,6 @@ Public Class frmPublishImages
                 writeAccEntryLine(er, txf)
             Next
         Else
-            acceptedList.Sort()
             awardedList.Sort()
             ' The list is rebuilt here, so callers see only the entries written below, in the
             ' order written.
@@ -303,9 +302,9 @@ Public Class frmPublishImages
                     For Each awardedEntry As clsAwardedEntry In awardedList
                         acceptedList.Add(New clsAcceptedEntry(awardedEntry.er))
                     Next
-                    acceptedList.Sort()
                 End If
             End If
+            acceptedList.Sort()
             ' continue writing <tr> lines without reprinting header. If acceptedList is empty, header will have already been written.
             writeAccHeader(txf)
             Dim lastCountry As String = ""
@@ -440,10 +439,9 @@ Public Class frmPublishImages
         setProgress(pgrBar, _imgEntries.Count)
         abort = False
         overwrite = 0
+        baseFont = New Font("Arial", 14)
         For i As Integer = 0 To _imgEntries.Count - 1
             Dim er As clsEntry = _imgEntries.Item(i)
-            If i > 0 Then baseFont.Dispose()
-            baseFont = New Font("Arial", 14)
 
             Dim overprint As String = ""
             If chkWatermark.Enabled And chkWatermark.Checked Then

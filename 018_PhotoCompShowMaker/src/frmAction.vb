@@ -46,14 +46,15 @@ Public Class frmAction
 
         dir = getFolder("Select the folder containing the images", False, "")
         If dir <> "" Then
-            If FileIO.FileSystem.FileExists(IO.Path.Combine(dir, "Images.pcss")) Then
+            Dim compFile As String = IO.Path.Combine(dir, "Images.pcss")
+            If FileIO.FileSystem.FileExists(compFile) Then
                 Select Case MsgBox("A file called ""Images.pcss"" alrady exists in this folder - overwrite it?", MsgBoxStyle.OkCancel, appTitle)
                     Case MsgBoxResult.Cancel
                         Exit Sub
                 End Select
             End If
             currComp = New clsCompetition(Nothing)
-            currComp.CompFilePath = IO.Path.Combine(dir, "Images.pcss")
+            currComp.CompFilePath = compFile
             showForm(New frmMakeComp, True)
             ' If currComp is Nothing after the dialog, nothing is added to the recent list and the
             ' buttons are not enabled.

@@ -43,8 +43,9 @@ Public Class frmMakeComp
             Dim files As FileInfo() = di.GetFiles()
             ' Sorting by name sets SeqNo to file-name order, so "b.jpg" gets 1 and "c.jpg" gets 2.
             Array.Sort(files, AddressOf fileInfoComparer)
+            Dim imageTypes() As String = {".jpg", ".jpeg", ".tif", ".tiff", ".png", ".gif"}
             For Each fi As FileInfo In files
-                If Array.IndexOf(New String() {".jpg", ".jpeg", ".tif", ".tiff", ".png", ".gif"}, fi.Extension.ToLower) >= 0 Then
+                If Array.IndexOf(imageTypes, fi.Extension.ToLower) >= 0 Then
                     Dim entry As New clsEntry(aClass)
                     aClass.EntryList.Add(entry)
                     With entry
