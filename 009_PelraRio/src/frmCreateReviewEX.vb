@@ -20,8 +20,6 @@ Public Class frmCreateReviewEX
             Next
 
             If cboMedium.Items.Count > 0 Then cboMedium.SelectedIndex = 0
-            RemoveHandler cboClass.SelectedIndexChanged, AddressOf cboClass_SelectedIndexChanged
-            AddHandler cboClass.SelectedIndexChanged, AddressOf cboClass_SelectedIndexChanged
             ' PSA competitions always open with titles hidden, whatever ReviewTitles holds.
             chkReviewTitles.Checked = IIf(.IsPSA, False, .ReviewTitles)
         End With

@@ -1201,6 +1201,5 @@ SaveNewFile:
 
     Private Sub dgvSlideShowClass_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles dgvSlideShowClass.DataError
         MsgBox("Data error row=" & e.RowIndex & "  col=" & e.ColumnIndex)
-        e.ThrowException = False
     End Sub
 End Class

@@ -74,8 +74,6 @@ Public Class frmEB
                 .EBDate = dtpEB.Value
                 For ccyNdx = 1 To 3
                     If Me.findControl("lblEBCCY" & ccyNdx).Text <> "" Then
-                        Dim value As String = getText(Me, "txtEBCCY" & ccyNdx)
-                        If isInvalid(value, "The fee for " & Me.findControl("lblEBCCY" & ccyNdx).Text.Trim, True, True, False) Then Exit Sub
                         .FeeEB.Add(getText(Me, "txtEBCCY" & ccyNdx))
                     End If
                 Next

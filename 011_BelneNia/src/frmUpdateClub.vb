@@ -35,11 +35,6 @@ Public Class frmUpdateClub
             currClub = findClubByName(txtClubName.Text)
             If currClub Is Nothing Then
                 currClub = getClub(txtClubName.Text, txtClubCode.Text, cboCountry.Text)
-                With currClub
-                    .RepFirstName = txtRepFirstName.Text.Trim
-                    .RepLastName = txtRepLastName.Text.Trim
-                    .RepEmail = txtRepEmail.Text
-                End With
             Else
                 currClub = Nothing
                 MsgBox("This " & lit & " is already in the list", vbInformation + vbOKOnly, appTitle)
@@ -50,11 +45,13 @@ Public Class frmUpdateClub
                 .Name = txtClubName.Text
                 .Country = cboCountry.Text
                 .Code = txtClubCode.Text.Trim
-                .RepFirstName = txtRepFirstName.Text.Trim
-                .RepLastName = txtRepLastName.Text.Trim
-                .RepEmail = txtRepEmail.Text
             End With
         End If
+        With currClub
+            .RepFirstName = txtRepFirstName.Text.Trim
+            .RepLastName = txtRepLastName.Text.Trim
+            .RepEmail = txtRepEmail.Text
+        End With
         ' currClub now holds the added or edited entry.
         Me.Close()
     End Sub

@@ -76,9 +76,7 @@ Public Class frmUpdateClubData
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
         currClub = Nothing
-        showForm(New frmUpdateClub(), True)
-
-        buildClubsList()
+        updateClub()
     End Sub
 
     Private Sub cmdUpdate_Click(sender As Object, e As EventArgs) Handles cmdUpdate.Click

@@ -944,9 +944,7 @@ Module modPCS_Common
         If tstSize <= limit Then
             If imageFile <> savePath Then FileIO.FileSystem.CopyFile(imageFile, savePath, True)       'do this to ensure that the file ends up in the images folder where it is required
         Else
-			Dim tempName As String = Path.GetTempFileName
-			Dim newPath As String = Path.ChangeExtension(tempName, Path.GetExtension(savePath))
-			FileIO.FileSystem.DeleteFile(tempName)
+			Dim newPath As String = Path.Combine(Path.GetTempPath, Path.ChangeExtension(Path.GetRandomFileName, Path.GetExtension(savePath)))
 			' Re-encodes at quality 100, then 90, and so on down to 20, which is at most nine
 			' passes. It stops as soon as the result is within the limit, but the returned size
 			' can still exceed the limit after the last pass. Quality only affects JPEG output in
@@ -1231,13 +1229,11 @@ Module modPCS_Common
 
 	Private Sub setText(ByRef bmp As Bitmap, er As clsEntry, maxW As Integer, ByRef ypos As Integer, draw As Boolean)
 
-		Dim g As Graphics = Graphics.FromImage(bmp)
 		With er
 			If .Text <> "" Then setLine(.Text, 36, bmp, maxW, ypos, draw)
 			If .ImageFileName <> "" Then setLine("(" & .ImageFileName & ")", 22, bmp, maxW, ypos, draw)
 			setLine("Entry " & CStr(.ID), 28, bmp, maxW, ypos, draw)
 		End With
-		g.Dispose()
 
 	End Sub
 

@@ -349,7 +349,7 @@ Public Class clsUPElementSpec
 		' box.
 		Dim oldImage As Image = picImage.Image
 		picImage.Image = resizeBmap(picBmap, picImage.Size)
-		If oldImage IsNot Nothing AndAlso oldImage IsNot picBmap AndAlso oldImage IsNot picImage.Image Then oldImage.Dispose()
+		If oldImage IsNot Nothing Then oldImage.Dispose()
 	End Sub
 	Private Sub elemMouseDownHandler(sender As Object, e As MouseEventArgs)		'----------------------------element MouseDown
 		' In alignment mode, the click only picks the reference element; the work happens on mouse

@@ -189,7 +189,6 @@ Friend Module modPrintSingleCell
         Dim leftX As Integer = xpos
         If spec.CentreH Then
             strFmt.Alignment = StringAlignment.Center
-            xpos = 0
             leftX = 0
         ElseIf spec.TextAlign = "Right" Then
             strFmt.Alignment = StringAlignment.Far

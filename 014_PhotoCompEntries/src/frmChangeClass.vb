@@ -90,17 +90,16 @@ Public Class frmChangeClass
     ' Find where the current entry sits when it is moved within the same class, to avoid
     ' offering it as a place to move to.
     Dim curRound As Integer = 0
-    If _newClass IsNot Nothing Then
-      If _er.entryClass.medium.Name = currMedium.Name AndAlso _
-            _er.entryClass.Name = _newClass.Name Then
-        For i As Integer = 0 To _newClass.EntryList.Count - 1
-          ' Reference comparison, so this finds the entry object itself and not an equal one.
-          If _newClass.EntryList(i) Is _er Then
-            curRound = i
-            Exit For
-          End If
-        Next i
-      End If
+    Dim sameClass As Boolean = _newClass IsNot Nothing AndAlso _er.entryClass.medium.Name = currMedium.Name AndAlso _
+            _er.entryClass.Name = _newClass.Name
+    If sameClass Then
+      For i As Integer = 0 To _newClass.EntryList.Count - 1
+        ' Reference comparison, so this finds the entry object itself and not an equal one.
+        If _newClass.EntryList(i) Is _er Then
+          curRound = i
+          Exit For
+        End If
+      Next i
     End If
 
     ' Reload the available spaces left
@@ -109,8 +108,7 @@ Public Class frmChangeClass
     ' Slot numbers are shown 1-based, and in the same class the entry's own slot is left out. With
     ' 4 slots and the entry at index 1, the list holds 1, 3 and 4.
     For j As Integer = 0 To _er.entryClass.compClass.MaxEntries - 1
-      If _er.entryClass.medium.Name <> currMedium.Name OrElse _newClass Is Nothing OrElse _
-            _er.entryClass.Name <> _newClass.Name OrElse curRound <> j Then
+      If Not sameClass OrElse curRound <> j Then
         cboRoundSeq.Items.Add(j + 1)
       End If
       If entrant_round = -1 Then
@@ -121,21 +119,11 @@ Public Class frmChangeClass
         End If
       End If
     Next
-    If entrant_round = -1 Then
-      If _newClass IsNot Nothing Then
-        If _er.entryClass.medium.Name = currMedium.Name AndAlso _
-              _er.entryClass.Name = _newClass.Name Then
-          entrant_round = 0
-        End If
-      End If
-    End If
+    If entrant_round = -1 AndAlso sameClass Then entrant_round = 0
     If cboRoundSeq.Items.Count > 0 Then
       ' select the first empty entry so the user can move the entry to the first empty
       ' round/sequence without selecting that number.
-      If _newClass IsNot Nothing AndAlso _er.entryClass.medium.Name = currMedium.Name AndAlso _
-            _er.entryClass.Name = _newClass.Name AndAlso entrant_round > curRound Then
-        entrant_round = entrant_round - 1
-      End If
+      If sameClass AndAlso entrant_round > curRound Then entrant_round = entrant_round - 1
       cboRoundSeq.SelectedIndex = entrant_round
     End If
   End Sub

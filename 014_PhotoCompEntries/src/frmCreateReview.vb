@@ -35,16 +35,13 @@ Public Class frmCreateReview
                         Case "A"
                             btnAwards.Checked = True
                     End Select
+                    ' A stored maximum of 0 falls back to optJudgeMaxScore. Like the intent, the value
+                    ' shown comes from the last class of a PDI medium.
+                    txtMaxScore.Text = IIf(CompClass.ReviewMaxScore = 0, optJudgeMaxScore, CompClass.ReviewMaxScore)
                 End If
 
                 If CompClass.AwardList.Count > 0 Then
                     btnAwards.Enabled = True
-                End If
-
-                ' A stored maximum of 0 falls back to optJudgeMaxScore. Like the intent, the value
-                ' shown comes from the last class of a PDI medium.
-                If CompMedium.asPDI Then
-                    txtMaxScore.Text = IIf(CompClass.ReviewMaxScore = 0, optJudgeMaxScore, CompClass.ReviewMaxScore)
                 End If
                 CompClass = Nothing
             Next
@@ -149,7 +146,6 @@ Public Class frmCreateReview
             Next
 
             Dim ok As Boolean = True
-            Dim uploaded As Boolean = False
 
             ' The settings are saved before the upload prompt, so a failed upload still keeps
             ' them.
@@ -159,10 +155,9 @@ Public Class frmCreateReview
                 ' If the upload is declined, ok stays True, and the form is saved without being
                 ' marked as uploaded and closed. On failure the form stays open.
                 ok = upload(lblStatus, pgrBar)
-                uploaded = ok
+                If ok Then .ReviewUploaded = True
             End If
             If ok Then
-                If uploaded Then .ReviewUploaded = True
                 .save()
                 Me.Close()
             Else

@@ -116,13 +116,16 @@ Public Class frmEntryStatus
     Private Function EntryUIget() As Boolean
         Dim entryX As clsEntry = _entry
         Dim scorePassNdx As Integer = cboScorePass.SelectedIndex
-        Dim addedPass As Boolean = (scorePassNdx = -1)
+        Dim addedPass As Boolean = False
         ' SelectedIndex is -1 only when ScorePassList was empty at load, so the new pass is pass 0;
         ' an Apply refused for a wrong field removes it again.
         If scorePassNdx = -1 Then
             'we're adding a new score pass
             scorePassNdx = 0
-            If entryX.ScorePassList.Count = 0 Then entryX.ScorePassList.Add(New clsScorePass(_entry, scorePassNdx))
+            If entryX.ScorePassList.Count = 0 Then
+                entryX.ScorePassList.Add(New clsScorePass(_entry, scorePassNdx))
+                addedPass = True
+            End If
         End If
         hasError = Not gatherScoreData(scorePassNdx)
         entryX.Round = CInt(cboRound.SelectedItem)

@@ -156,8 +156,7 @@ Public Class frmPrintScoring
             fp.entryRecord = fe.entry
 
 
-            Dim insertPoint As Integer = 0
-            insertPoint = Me.dgvPrints.Rows.Count - 1
+            Dim insertPoint As Integer = Me.dgvPrints.Rows.Count - 1
             If fp.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 Me.dgvPrints.Rows.Insert(insertPoint)
                 setEntry(fp.entryRecord, dgvPrints.Rows(insertPoint))

@@ -57,7 +57,7 @@ Class clsAcceptedEntry
         End Get
     End Property
 
-    Public ReadOnly Property awardSeq() As String
+    Public ReadOnly Property awardSeq() As Integer
         Get
             If _er.hasAward Then
                 Return _er.award.ReportSeq
@@ -99,7 +99,7 @@ Class clsAcceptedEntry
             Case 1      '2ndary
                 Return sortName
             Case 2      '3ndary
-                Return CInt(awardSeq)
+                Return awardSeq
             Case Else      'any other
                 Return title
         End Select

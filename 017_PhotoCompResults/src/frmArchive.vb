@@ -151,7 +151,6 @@ Partial Class frmArchive
         If btnActionCopy.Checked Then
           If Not copyOnly(er) Then
             setProgress(pgrBar, 0)
-            If writer IsNot Nothing Then writer.Close()
             Exit Sub
           End If
         ElseIf btnActionRename.Checked Then

@@ -283,15 +283,17 @@ Public Class frmInterClub
 
                 ' Only clubs with both an address and entries are mailed. In test mode the test
                 ' address replaces the representative's.
-                If .RepEmail <> "" And .elist.Count > 0 Then sendEmail(If(testAddress = "", .RepEmail, testAddress),
-                                                                       makeEmail(club), currComp.DisplayName & " " & Format(currComp.CompDate, "long date") & " results",
-                                                                       Nothing, "", True, False, True)
+                If .RepEmail <> "" And .elist.Count > 0 Then
+                    sendEmail(If(testAddress = "", .RepEmail, testAddress),
+                              makeEmail(club), currComp.DisplayName & " " & Format(currComp.CompDate, "long date") & " results",
+                              Nothing, "", True, False, True)
+                    ' A test send stops after the first club that is mailed, so at most one test message
+                    ' goes out.
+                    If testAddress <> "" Then Exit Sub
+                End If
 
 
             End With
-            ' A test send stops after the first club that is mailed, so at most one test message goes
-            ' out.
-            If testAddress <> "" AndAlso club.RepEmail <> "" AndAlso club.elist.Count > 0 Then Exit Sub
         Next
 
     End Sub

@@ -17,10 +17,10 @@ Module modPCR
     ''' listed. "None" is the only item when no medium passes the filter. "All" goes first only when
     ''' more than one passes and all is True.
     ''' </summary>
-    Friend Sub setSelectionCombos(ByVal cboMedium As ComboBox, ByVal cboClass As ComboBox, Optional ByVal mediumChange As newClass = Nothing, Optional ByVal classChange As newClass = Nothing, Optional ByVal PDIOnly As Boolean = False, Optional all As Boolean = True, Optional ByVal isBoth As Boolean = True)
+    Friend Sub setSelectionCombos(ByVal cboMedium As ComboBox, ByVal cboClass As ComboBox, Optional ByVal mediumChange As newMedium = Nothing, Optional ByVal classChange As newClass = Nothing, Optional ByVal PDIOnly As Boolean = False, Optional all As Boolean = True, Optional ByVal isBoth As Boolean = True)
         _cboMedium = cboMedium
         _cboClass = cboClass
-        If mediumChange IsNot Nothing Then _mediumChange = AddressOf mediumChange.Invoke Else _mediumChange = Nothing
+        _mediumChange = mediumChange
         _classChange = classChange
         _all = all
 
