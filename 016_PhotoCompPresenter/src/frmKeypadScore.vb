@@ -216,16 +216,16 @@ Public Class frmKeypadScore
             If kp.IsKeyBoard Then
                 getActionCode(kp)
                 Select Case kp.ActionCode
-                    Case 22
-                        ' 22 accepts, 23 clears the scores, and 25, 15 and 16 accept before
-                        ' raising the action, so the result event always comes first.
+                    Case KeyAction.keypadAccept
+                        ' keypadAccept accepts, keypadReset clears the scores, and endup, forward and
+                        ' backward accept before raising the action, so the result event always comes first.
                         acceptKeypadScores()
                         Exit Sub
-                    Case 23
+                    Case KeyAction.keypadReset
                         resetKeypadScores()
                         RaiseEvent keypadScoreReceived(kp)
                         Exit Sub
-                    Case 25, 15, 16
+                    Case KeyAction.endup, KeyAction.forward, KeyAction.backward
                         acceptKeypadScores()
                         RaiseEvent keypadScoresAction(kp)
                         Exit Sub
@@ -253,7 +253,7 @@ Public Class frmKeypadScore
             Else 'it's a key pad
                 ' Keypad input with any other action code changes no score but still refreshes the
                 ' display.
-                If kp.ActionCode = 5 Then
+                If kp.ActionCode = KeyAction.keypadIndex Then
                     If kp.KeyValue = -1 Then Exit Sub
 
                     Dim tempScore As Integer = -1

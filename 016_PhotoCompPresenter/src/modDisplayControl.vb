@@ -1121,7 +1121,7 @@ Module modDisplayControl
     Friend Sub getActionCode(kp As clsKeypad)
 
         With kp
-            .ActionCode = 0
+            .ActionCode = KeyAction.null
             If shiftKeyDown Then
                 ' 187 is the Oemplus key and 56 is D8, which give '+' and '*' with Shift.
                 Select Case .Key

@@ -183,7 +183,7 @@ Module modKeyInput
             If kp.IsKeyBoard Then                'no award for shift keys    let keyboard control app look after them
                 Call getASCIIcode(data.Key, kp)
             Else
-                kp.ActionCode = 5                             ' for "in/out (assumes this is correct)    
+                kp.ActionCode = KeyAction.keypadIndex                             ' for "in/out (assumes this is correct)    
                 Call getKeyPadIndex(data.Key, kp)             ' just finds the keyPadIndex
             End If
             Return kp
