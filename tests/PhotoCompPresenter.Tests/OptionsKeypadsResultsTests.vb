@@ -41,7 +41,7 @@ Public Class OptionsKeypadsResultsTests
     End Function
 
     <Fact>
-    Public Sub Job1_OptionsApplyEveryTabCopyTheLogoAndAreSaved()
+    Public Sub OptionsApplyEveryTabCopyTheLogoAndAreSaved()
         Dim root = openCompetition()
         Dim logo = Path.Combine(root, "clublogo.png")
         Using bmp As New Bitmap(40, 30)
@@ -94,7 +94,7 @@ Public Class OptionsKeypadsResultsTests
     ''' sequence from the show control's (a dialog over the hidden main window).
     ''' </summary>
     <Fact>
-    Public Sub Job1_OptionsButtonsIdentifyRecoverResetAndSequence()
+    Public Sub OptionsButtonsIdentifyRecoverResetAndSequence()
         openCompetition()
         initialiseRecovery()
         Dim lost = cls("PDI", "Open").compEntries(0)
@@ -154,7 +154,7 @@ Public Class OptionsKeypadsResultsTests
     End Sub
 
     <Fact>
-    Public Sub Job2_KeypadSetupTestsFindsNoPadsAndWritesTheAssignments()
+    Public Sub KeypadSetupTestsFindsNoPadsAndWritesTheAssignments()
         openCompetition()
         optKeyPadAnnounce = ""
         Dim opts As New frmUpdatePresentationOptions
@@ -192,7 +192,7 @@ Public Class OptionsKeypadsResultsTests
     End Sub
 
     <Fact>
-    Public Sub Job3_ResultsOnScreenViewAndPrint()
+    Public Sub ResultsOnScreenViewAndPrint()
         openCompetition()
         Dim pick As New frmShowOnScreenResults
         ' The control panel leaves the projected results open to keys and clicks: it is not modal.
@@ -250,7 +250,7 @@ Public Class OptionsKeypadsResultsTests
     ''' Two classes of a medium shown in two parts: each part can be picked from the list.
     ''' </summary>
     <Fact>
-    Public Sub Job5_EachSplitPartOfTheMediumCanBePicked()
+    Public Sub EachSplitPartOfTheMediumCanBePicked()
         openCompetition()
         cls("PDI", "Open").SplitShowAfter = 1
         cls("PDI", "Nature").SplitShowAfter = 1
@@ -263,7 +263,7 @@ Public Class OptionsKeypadsResultsTests
     End Sub
 
     <Fact>
-    Public Sub Job4_OptionsSaveAndFinishSavesEntrantsAndOptions()
+    Public Sub OptionsSaveAndFinishSavesEntrantsAndOptions()
         openCompetition()
         optOrgID = "TESTCLUB"
         Dim opts As New frmUpdateOptionsBase

@@ -60,7 +60,7 @@ Public Class PresenterJobs
     End Sub
 
     <Fact>
-    Public Sub Job1_StartOpensTheCompetitionAndSetsItsDisplaySequence()
+    Public Sub StartOpensTheCompetitionAndSetsItsDisplaySequence()
         openCompetition()
         currComp = Nothing
         Dim launcher As New frmPhotoCompPresenter
@@ -105,7 +105,7 @@ Public Class PresenterJobs
     End Function
 
     <Fact>
-    Public Sub Job2_ShowScoresAndHoldsFromTheKeyboardAndSaves()
+    Public Sub ShowScoresAndHoldsFromTheKeyboardAndSaves()
         openCompetition()
         Dim ids = showWithKeys(False, Keys.D1, Keys.D5, Keys.Return, Keys.Up, Keys.F1, Keys.Escape)(0)
         Assert.Equal(15.0!, entry(ids(0), "PDI", "Open")(-1))
@@ -113,7 +113,7 @@ Public Class PresenterJobs
     End Sub
 
     <Fact>
-    Public Sub Job2_ARefusedScoreHoldsTheShowUntilAScoreInRange()
+    Public Sub ARefusedScoreHoldsTheShowUntilAScoreInRange()
         openCompetition()
         ' 25 is over the class's 20: refused, so Return stays on the image, which the maximum (/) then scores.
         Dim ids = showWithKeys(False, Keys.D2, Keys.D5, Keys.Return, Keys.Divide, Keys.Escape)(0)
@@ -125,7 +125,7 @@ Public Class PresenterJobs
     ''' next round and drops the one just scored.
     ''' </summary>
     <Fact>
-    Public Sub Job2_HeldBackShowDropsOnlyTheScoredEntries()
+    Public Sub HeldBackShowDropsOnlyTheScoredEntries()
         openCompetition()
         For Each er In currComp.findMedium("PDI").findClass("Open").compEntries
             er(-1) = 0
@@ -136,7 +136,7 @@ Public Class PresenterJobs
 
     ''' <summary>Plus and a digit add the digit to the entry's score: 5 + 2 gives 7.</summary>
     <Fact>
-    Public Sub Job2_PlusAndADigitAddToTheScore()
+    Public Sub PlusAndADigitAddToTheScore()
         openCompetition()
         currComp.findMedium("PDI").findClass("Open").MaxScore = 10
         For Each er In currComp.findMedium("PDI").findClass("Open").compEntries
@@ -147,7 +147,7 @@ Public Class PresenterJobs
     End Sub
 
     <Fact>
-    Public Sub Job2_TheControlScreensPadScoresUpToTheMaximumAndStarsWithHalfMarks()
+    Public Sub TheControlScreensPadScoresUpToTheMaximumAndStarsWithHalfMarks()
         openCompetition()
         currMedium = currComp.findMedium("PDI")
         currClass = currMedium.findClass("Open")
@@ -173,7 +173,7 @@ Public Class PresenterJobs
     End Sub
 
     <Fact>
-    Public Sub Job3_PrintJudgingAddsALatePrintAndScoresIt()
+    Public Sub PrintJudgingAddsALatePrintAndScoresIt()
         openCompetition()
         currMedium = currComp.findMedium("Prints")
         currClass = currMedium.findClass("Mono")
@@ -208,7 +208,7 @@ Public Class PresenterJobs
     End Sub
 
     <Fact>
-    Public Sub Job4_LightboxAssignsTheAwardDroppedOnTheSelectedImage()
+    Public Sub LightboxAssignsTheAwardDroppedOnTheSelectedImage()
         openCompetition()
         currMedium = currComp.findMedium("PDI")
         currClass = currMedium.findClass("Open")
@@ -235,7 +235,7 @@ Public Class PresenterJobs
     End Sub
 
     <Fact>
-    Public Sub Job5_RecoveryReplaysTheChangesMadeAfterTheLastSave()
+    Public Sub RecoveryReplaysTheChangesMadeAfterTheLastSave()
         openCompetition()
         initialiseRecovery()
         Dim saved = currComp.MediumList(0).ClassList(0).compEntries(0)
@@ -273,7 +273,7 @@ Public Class PresenterJobs
     End Sub
 
     <Fact>
-    Public Sub Job6_ExcludeTakesTheTickedRoundOutOfTheShow()
+    Public Sub ExcludeTakesTheTickedRoundOutOfTheShow()
         openCompetition()
         For Each er In currComp.findMedium("PDI").findClass("Open").compEntries
             er.Round = 2
@@ -292,7 +292,7 @@ Public Class PresenterJobs
     End Sub
 
     <Fact>
-    Public Sub Job6_ExcludeOverAllMediaOffersEveryRoundOfTheLargestClass()
+    Public Sub ExcludeOverAllMediaOffersEveryRoundOfTheLargestClass()
         openCompetition()
         ' A third medium offers All; Mono allows five entries, more than the PDI classes' three.
         currComp.getMedium("Slides").ClassList.Add(New clsClass(currComp.findMedium("Slides")) With {.Name = "Colour"})
@@ -314,7 +314,7 @@ Public Class PresenterJobs
     End Sub
 
     <Fact>
-    Public Sub Job7_SplitWithRemoveUntickedCopiesTheQualifiersAndKeepsTheOriginal()
+    Public Sub SplitWithRemoveUntickedCopiesTheQualifiersAndKeepsTheOriginal()
         Dim root = openCompetition()
         Dim folder = Directory.CreateDirectory(Path.Combine(root, "Open only")).FullName
         Dim split As New frmSplitCompetition
