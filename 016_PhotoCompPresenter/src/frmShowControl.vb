@@ -400,9 +400,8 @@ Public Class frmShowControl
               Me.Close() : Exit Sub
             End If
           End If
-          ' Usage page 1, usage 6 is the HID generic desktop keyboard. The same page and usage are
-          ' unregistered after the show.
-          Windows.RawInput.RawDevice.RegisterRawDevices(1, 6, CType(48, Windows.RawInput.InputMode))
+          ' The same page and usage are unregistered after the show.
+          Windows.RawInput.RawDevice.RegisterRawDevices(Windows.RawInput.UsagePage.GenericDesktopControls, Windows.RawInput.GenericDesktopControlUsage.Keyboard, Windows.RawInput.InputMode.NoLegacy)
           .autoAdvance = optKeypadAutoAdvance
         End If
 
@@ -443,7 +442,7 @@ Public Class frmShowControl
           ps.ShowDialog()
         End If
 
-        Windows.RawInput.RawDevice.UnregisterRawDevices(1, 6)
+        Windows.RawInput.RawDevice.UnregisterRawDevices(Windows.RawInput.UsagePage.GenericDesktopControls, Windows.RawInput.GenericDesktopControlUsage.Keyboard)
       End With
 
     End If

@@ -55,7 +55,7 @@ Module modKeyInput
 
         ' Raw input is registered only while the test dialog is open, so the dialog receives key
         ' presses from every device.
-        RawDevice.RegisterRawDevices(1, 6, InputMode.Background)        'register for mouse(1,2) and keyboard(6)
+        RawDevice.RegisterRawDevices(UsagePage.GenericDesktopControls, GenericDesktopControlUsage.Keyboard, InputMode.Background)
 
         ' The dialog is modal, so the counting below runs only after the test form has closed.
         Dim kpForm As New frmKeypadScore
@@ -63,7 +63,7 @@ Module modKeyInput
         kpForm.test = True
         kpForm.ShowDialog()
 
-        RawDevice.UnregisterRawDevices(1, 6)                 'unregister
+        RawDevice.UnregisterRawDevices(UsagePage.GenericDesktopControls, GenericDesktopControlUsage.Keyboard)                 'unregister
 
         'set up keyboard and keypad flags and count actual keypads
         Dim rv As Integer = 0
