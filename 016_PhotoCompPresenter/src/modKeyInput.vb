@@ -424,27 +424,27 @@ Module modKeyInput
     Private Sub getKeyPadIndex(ByVal keyCode As Integer, ByVal kp As clsKeypad)
         Select Case keyCode
             Case Keys.Home      'LOOK UP Correct default num PAD values
-                keyCode = 103
+                keyCode = Keys.NumPad7
             Case Keys.Up
-                keyCode = 104
+                keyCode = Keys.NumPad8
             Case Keys.PageUp
-                keyCode = 105
+                keyCode = Keys.NumPad9
             Case Keys.Left
-                keyCode = 100
+                keyCode = Keys.NumPad4
             Case Keys.Clear
-                keyCode = 101
+                keyCode = Keys.NumPad5
             Case Keys.Right
-                keyCode = 102
+                keyCode = Keys.NumPad6
             Case Keys.End
-                keyCode = 97
+                keyCode = Keys.NumPad1
             Case Keys.Down
-                keyCode = 98
+                keyCode = Keys.NumPad2
             Case Keys.PageDown
-                keyCode = 99
+                keyCode = Keys.NumPad3
             Case Keys.Insert
-                keyCode = 96
+                keyCode = Keys.NumPad0
             Case Keys.Delete
-                keyCode = 110
+                keyCode = Keys.Decimal
 
             Case Keys.Select
             Case Keys.Print
