@@ -74,9 +74,9 @@ Public Class frmAction
     End Sub
 
     Private Sub cmdBlack_Click(sender As Object, e As EventArgs) Handles cmdBlack.Click
-        Dim black As New frmBlack With {.screenIndex = 1, .clickToClose = True}
+        Dim black As New frmBlack With {.screenIndex = imageScreenIndex, .clickToClose = True}
         ' Placed now too: it places itself when activated, which Mono doesn't always report.
-        setScreenPosition(black, 1)
+        setScreenPosition(black, imageScreenIndex)
         black.Show()
     End Sub
 

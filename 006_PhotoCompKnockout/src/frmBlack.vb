@@ -1,6 +1,6 @@
 Public Class frmBlack
     Private _clickToClose As Boolean = False
-    Private _screenIndex As Integer = 0
+    Private _screenIndex As Integer = controlScreenIndex
 
     Public WriteOnly Property clickToClose As Boolean
         Set(ByVal value As Boolean)

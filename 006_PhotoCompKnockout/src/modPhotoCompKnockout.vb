@@ -37,7 +37,7 @@ Module modPhotoCompKnockout
     Friend Sub setScreenPosition(frm As Form, screenIndex As Integer)
         ' Index 0 means the control screen and any other value the image screen. The form fills
         ' the whole screen bounds, taskbar area included.
-        frm.Bounds = CType(IIf(screenIndex = 0, controlScreen, imageScreen), Screen).Bounds
+        frm.Bounds = CType(IIf(screenIndex = controlScreenIndex, controlScreen, imageScreen), Screen).Bounds
     End Sub
 
     ''' <summary>Starts the first round with the class's entries, in their order, and takes the first pair.</summary>

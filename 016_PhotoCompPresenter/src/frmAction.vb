@@ -143,7 +143,7 @@ Public Class frmAction
 
     Private Sub btnProjectorAlign_Click(sender As Object, e As EventArgs) Handles btnShowAlign.Click
         With New frmBlack
-            .screenIndex = 1
+            .screenIndex = imageScreenIndex
             .showAlignmentFrame = True
             .ShowDialog()
         End With

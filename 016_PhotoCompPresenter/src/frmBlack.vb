@@ -10,7 +10,7 @@ Public Class frmBlack
     Const border As Integer = 10
 
     Dim _alignmentFrame As Boolean = False
-    Dim _screenIndex As Integer = 0
+    Dim _screenIndex As Integer = controlScreenIndex
     Dim _identify As Boolean = False
     Dim _clickToClose As Boolean = False
     Dim _sizeFont As Font = Nothing

@@ -1,7 +1,7 @@
 Imports cmImage
 Public Class frmResultImage
     Private Sub frmResultImage_Activate(sender As Object, e As EventArgs) Handles Me.Activated
-        Call setScreenPosition(Me, 1)
+        Call setScreenPosition(Me, imageScreenIndex)
         ' Clicks on a child image or label don't reach the form's own MouseUp, so they are routed
         ' there to close it too.
         For Each ctl As Control In Me.Controls

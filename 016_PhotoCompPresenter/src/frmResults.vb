@@ -15,7 +15,7 @@ Public Class frmResults
     Private specIndex As Integer = 0
 
     Private displayForm As New frmResultImage
-    Private _screenIndex As Integer = 0
+    Private _screenIndex As Integer = controlScreenIndex
 
     ''' <summary>
     ''' Read only in Load, so it must be set before the form is shown.
@@ -66,7 +66,7 @@ Public Class frmResults
         ' With a single monitor, or when this form is itself on screen 1, it is the presentation
         ' view. It uses large fonts and hides the buttons, leaving Left, Right and Escape in KeyUp
         ' as the only controls.
-        If Screen.AllScreens.Length = 1 Or _screenIndex = 1 Then
+        If Screen.AllScreens.Length = 1 Or _screenIndex = imageScreenIndex Then
             With lblClass
                 .Font = New Drawing.Font("Arial", optDisplayTitleFontSize, FontStyle.Bold)
             End With
@@ -80,7 +80,7 @@ Public Class frmResults
         End If
 
         ' The preview form always goes to screen 1, whichever screen this form uses.
-        setScreenPosition(displayForm, 1)
+        setScreenPosition(displayForm, imageScreenIndex)
 
         showElement()
 

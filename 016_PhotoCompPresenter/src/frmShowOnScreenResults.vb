@@ -87,7 +87,7 @@ Public Class frmShowOnScreenResults
 
     ''' <summary>The projected results form, holding the chosen sets in order.</summary>
     Friend Function resultsForm() As frmResults
-        Dim results As New frmResults With {.screenIndex = 1}
+        Dim results As New frmResults With {.screenIndex = imageScreenIndex}
         For Each spec In specs
             results.element = spec
         Next

@@ -1205,7 +1205,7 @@ Module modDisplayControl
         If blackForm Is Nothing AndAlso imageScreen() IsNot controlScreen() Then
             If optShowAtStartup <> "N" Then
                 blackForm = New frmBlack
-                blackForm.screenIndex = 1
+                blackForm.screenIndex = imageScreenIndex
                 blackForm.Show()
             End If
         Else
@@ -1234,7 +1234,7 @@ Module modDisplayControl
             End If
             ' If both screens have become the same one, the black form is closed instead of moved.
             If imageScreen() IsNot controlScreen() Then
-                setScreenPosition(blackForm, 1)
+                setScreenPosition(blackForm, imageScreenIndex)
             Else
                 closeBlackForm()
             End If
