@@ -149,7 +149,7 @@ Public Class frmMain
             Return Nothing
         End Try
 
-        kp.Key = CInt(keyboardData.Key)
+        kp.Key = keyboardData.Key
         getKeyPadIndex(kp.Key, kp)
         Return kp
     End Function

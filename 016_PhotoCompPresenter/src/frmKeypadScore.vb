@@ -494,8 +494,7 @@ Public Class frmKeypadScore
             End If
         Next kp
         If cnt > 0 Then
-            Dim str As String = Format(System.Math.Round(sum / cnt, 2), "0.0;;")
-            Return str
+            Return Format(System.Math.Round(sum / cnt, 2), "0.0;;")
         Else
             Return ""
         End If

@@ -757,7 +757,7 @@ leave:
     '  push everything else down
     For lcount2 As Integer = lcount To lbElements.Count - 1
       With lbElements(lcount2)
-        .lbSeqNo += CInt(lbSelectedElements.Count())
+        .lbSeqNo += lbSelectedElements.Count()
       End With
     Next
 

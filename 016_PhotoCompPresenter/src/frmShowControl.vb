@@ -431,7 +431,7 @@ Public Class frmShowControl
           Else
             .delay = -1
             .showLoop = False
-            currPDIShowOptions = setShowOptions(CBool(.showTopN) Or CBool(.showAwardWinners))
+            currPDIShowOptions = setShowOptions(.showTopN Or .showAwardWinners)
           End If
           displayImageForm.ShowDialog()
           ' Cleared so that FormClosing does not try to close a form that has already been shown

@@ -749,7 +749,7 @@ Module modDisplayControl
             If currPDIShowOptions.showRank And Not .rank = Integer.MaxValue Then
                 scoreString &= CStr(IIf(.hasAward, "*", "#")) & .rank & " "
             End If
-            scoreString &= CStr(formatScore(score, True) & CStr(IIf(.hasStar, "*", "")))
+            scoreString &= formatScore(score, True) & CStr(IIf(.hasStar, "*", ""))
             scoreString &= CStr(IIf(hasAddScore = 0, "", IIf(hasAddScore = +1, "+", "-")))
         End With
 
