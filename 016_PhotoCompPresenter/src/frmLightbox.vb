@@ -476,7 +476,7 @@ leave:
     Dim step4Rows As Integer = (columns + 0.999) / rows
 
     Dim cnt As Integer = 1
-    Dim cnr2 As New Label()
+    Dim padButton As New Label()
     Dim lTab = 0
     For a As Integer = 1 To step4Rows
 
@@ -484,8 +484,8 @@ leave:
         If cnt > cstep Then
           Exit For
         End If
-        cnr2 = makePadButton(pnl, cnt, useHalfMarks)
-        With cnr2
+        padButton = makePadButton(pnl, cnt, useHalfMarks)
+        With padButton
           .TabIndex = lTab
           .Top = (((a - 1) * (.Height + 10))) + cGutter
           .Left = (((b - 1) * (.Width + 10))) + cGutter
@@ -500,8 +500,8 @@ leave:
       End If
     Next
     ' add a ZERO
-    cnr2 = makePadButton(pnl, 0, useHalfMarks)
-    With cnr2
+    padButton = makePadButton(pnl, 0, useHalfMarks)
+    With padButton
       .TabIndex = lTab
       .Top = (step4Rows * (.Height + 10)) + cGutter
       '  position in the middle of the last row

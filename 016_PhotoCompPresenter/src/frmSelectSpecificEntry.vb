@@ -26,11 +26,11 @@ Public Class frmSelectSpecificEntry
         ' gives Left 610.
         Me.Left = CInt(controlScreen.WorkingArea.Left + (controlScreen.WorkingArea.Width - Width) / 2)
 
-        Dim lip As Integer = 1
+        Dim seqNo As Integer = 1
         Try
             Enabled = False
             For Each row In _imageset
-                With lsvEntries.Items.Add(CStr(lip))
+                With lsvEntries.Items.Add(CStr(seqNo))
                     ' Subitems follow column order Seq, ID, Score, Title, Entrant; ID shows last
                     ' only because of its DisplayIndex.
                     .SubItems.Add(CStr(row.ID))
@@ -38,7 +38,7 @@ Public Class frmSelectSpecificEntry
                     .SubItems.Add(row.identifier)
                     .subitems.add(row.entrant.ShortName)
                 End With
-                lip += 1
+                seqNo += 1
             Next
             resizeToList(Me, 0)
         Catch ex As Exception

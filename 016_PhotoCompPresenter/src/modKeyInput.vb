@@ -122,8 +122,8 @@ Module modKeyInput
     ''' </summary>
     Friend Function getKey(e As RawInputEventArgs) As clsKeypad
         Dim kp As clsKeypad = Nothing
-        For Each katchy As clsKeypad In keyPads
-            If e.Handle = katchy.Handle Then kp = katchy           'identify keypad
+        For Each pad As clsKeypad In keyPads
+            If e.Handle = pad.Handle Then kp = pad           'identify keypad
         Next
         ' An unknown handle is taken to be a keypad that was reconnected under a new handle.
         If kp Is Nothing Then
@@ -510,17 +510,17 @@ Module modKeyInput
     Private Function recoverLostKeypad(ByVal missingHandle As Integer) As clsKeypad
 
         Dim missingPad As clsKeypad = Nothing
-        Dim lostPad As clsKeypad = Nothing
+        Dim connectedPad As clsKeypad = Nothing
         For Each onePad As clsKeypad In keyPads                'find handle for pad not connected
-            lostPad = Nothing
+            connectedPad = Nothing
             ' The device list is re-read for each pad, so each comparison uses the current
             ' connections.
             For Each device As RawDevice In RawDevice.GetRawDevices()     ' Look for the handle that matches this one
                 If device.RawType = RawType.Keyboard Then
-                    If New IntPtr(onePad.Handle) = device.Handle Then lostPad = onePad
+                    If New IntPtr(onePad.Handle) = device.Handle Then connectedPad = onePad
                 End If
             Next
-            If lostPad Is Nothing Then                          'no longer connected
+            If connectedPad Is Nothing Then                          'no longer connected
                 missingPad = onePad
                 Exit For
             End If
