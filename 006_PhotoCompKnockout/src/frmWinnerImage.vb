@@ -1,7 +1,7 @@
 Public Class frmWinnerImage
     'this form simply shows a large frame with the specified winning image and the competition title, image title, and the entrant's name. 
 
-    Private Sub frmWinnerControl_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmWinnerImage_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'display the winner image as a sizeable frame.
 
         Me.Bounds = imageScreen.Bounds 'full screen coverage

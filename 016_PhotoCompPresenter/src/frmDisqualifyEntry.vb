@@ -12,7 +12,7 @@ Public Class frmDisqualifyEntry
     ''' <summary>
     ''' _entrant must be set before the form loads, or this handler fails on the first line.
     ''' </summary>
-    Private Sub frmDisqualifyEntrant_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmDisqualifyEntry_Load(sender As Object, e As EventArgs) Handles Me.Load
         lblEntrant.Text = _entrant.ShortName
         Dim strMedium As String = ""
         Dim strClass As String = ""
@@ -42,7 +42,7 @@ Public Class frmDisqualifyEntry
     ''' <summary>
     ''' The buttons stay disabled until the form has been sized to its list.
     ''' </summary>
-    Private Sub frmDisqualifyEntrant_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmDisqualifyEntry_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Call resizeToList(Me, 0)
         cmdApply.Enabled = True
         cmdCancel.Enabled = True

@@ -1,5 +1,5 @@
 Public Class frmPhotoCompPresenter
-    Private Sub frmPhotoCompEntries_load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPhotoCompPresenter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Runs before appTitle is read and before the first form opens.
         setPCSapplication(AddressOf saveEntrantData, True, True, "")
 

@@ -92,7 +92,7 @@ Partial Public Class frmUpdatePresentationOptions
         Close()
     End Sub
 
-    Private Sub frmUpdateOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmUpdatePresentationOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Stops the screen timer so that it does not fire after the dialog has gone.
         timScreens.Enabled = False
     End Sub
