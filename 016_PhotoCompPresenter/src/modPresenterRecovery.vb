@@ -222,41 +222,41 @@ Module modPresenterRecovery
             ' Option Compare Text makes these cases and the Find name matches case-insensitive.
             ' Unknown types do nothing.
             Select Case _logType
-                Case "*"
+                Case cLogTypeStar
                     'star field
                     entry.hasStar(_pass) = parseTF(_value)
 
-                Case "S"
+                Case cLogTypeScore
                     'Score field
                     entry(_pass) = parseSng(_value)
 
-                Case "R"
+                Case cLogTypeUserRank
                     'user rank
                     entry.userRank(_pass) = parseInt(_value)
 
-                Case "H"
+                Case cLogTypeHeldBack
                     'user held
                     entry.held(_pass) = parseTF(_value)
 
-                Case "I"
+                Case cLogTypeAccepted
                     'Accepted
                     entry.IsAccepted = parseTF(_value)
 
-                Case "P"
+                Case cLogTypePreSelected
                     'Preselected
                     entry.PreSelected = parseTF(_value)
 
-                Case "A", "U"
+                Case cLogTypeAward, cLogTypeUnAward
                     'award assign/unassign
                     Dim cAward As clsAward = cCls.AwardList.Find(Function(a) a.Name = _value)
                     If cAward Is Nothing Then Call showRecoverMessage("Award " & _value) : Return
                     Dim eAward As clsAward = entry.awards.Find(Function(a) a.Name = cAward.Name)
                     ' Assign only when the award is absent and remove only when it is present, so
                     ' replaying a line twice changes nothing.
-                    If _logType = "A" And eAward Is Nothing Then
+                    If _logType = cLogTypeAward And eAward Is Nothing Then
                         'Assign the award
                         entry.assignAward(cAward, True)
-                    ElseIf _logType = "U" And eAward IsNot Nothing Then
+                    ElseIf _logType = cLogTypeUnAward And eAward IsNot Nothing Then
                         'remove the award
                         entry.removeAward(cAward, True)
                     End If
