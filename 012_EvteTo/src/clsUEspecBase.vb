@@ -6,25 +6,25 @@ Option Compare Text
 ''' initializers and the checks in writeData matching.
 ''' </summary>
 Public Class clsUEspecBase
-    Private _Name As String = ""                               'DR 31862 added
-    Private _DataType As String = ""                             'DR 31862 added
-    Private _IsCurrent As Boolean = False                        'DR 31862 added
-    Private _Path As String = ""                               'DR 31862 added
-    Private _TrueLit As String = "Y"                            'DR 31862 added
-    Private _FalseLit As String = "N"                           'DR 31862 added
-    Private _ZeroSupp As Boolean = True                          'DR 31862 added
-    Private _OutputType As Char = "E"c                           'DR 31862 added
-    Private _ShowFile As Boolean = True                          'DR 31862 added
-    Private _ShowExtended As Boolean = False                     'dr36066 added
-    Private _UEElemTypeList As New List(Of clsUEElemType)        'DR 31862 added
-    Private _UPESelTypeList As New List(Of clsUPESelType)        'DR 31862 added
-    Private _Parent As Object                                    'DR 31862 added
+    Private _Name As String = ""
+    Private _DataType As String = ""
+    Private _IsCurrent As Boolean = False
+    Private _Path As String = ""
+    Private _TrueLit As String = "Y"
+    Private _FalseLit As String = "N"
+    Private _ZeroSupp As Boolean = True
+    Private _OutputType As Char = "E"c
+    Private _ShowFile As Boolean = True
+    Private _ShowExtended As Boolean = False
+    Private _UEElemTypeList As New List(Of clsUEElemType)
+    Private _UPESelTypeList As New List(Of clsUPESelType)
+    Private _Parent As Object
 
-    Public writeDataCallback As writeDataCallbackDelegate                           'DR 31862 added
+    Public writeDataCallback As writeDataCallbackDelegate
 
 #Region " Public Properties "
 
-    Public Overridable Property Name As String                        'DR 31862 added
+    Public Overridable Property Name As String
         Get
             Return _Name
         End Get
@@ -33,7 +33,7 @@ Public Class clsUEspecBase
         End Set
     End Property
 
-    Public Overridable Property DataType As String                       'DR 31862 added
+    Public Overridable Property DataType As String
         Get
             Return _DataType
         End Get
@@ -42,7 +42,7 @@ Public Class clsUEspecBase
         End Set
     End Property
 
-    Public Overridable Property IsCurrent As Boolean                      'DR 31862 added
+    Public Overridable Property IsCurrent As Boolean
         Get
             Return _IsCurrent
         End Get
@@ -51,7 +51,7 @@ Public Class clsUEspecBase
         End Set
     End Property
 
-    Public Overridable Property Path As String                          'DR 31862 added
+    Public Overridable Property Path As String
         Get
             Return _Path
         End Get
@@ -60,7 +60,7 @@ Public Class clsUEspecBase
         End Set
     End Property
 
-    Public Overridable Property TrueLit As String                       'DR 31862 added
+    Public Overridable Property TrueLit As String
         Get
             Return _TrueLit
         End Get
@@ -69,7 +69,7 @@ Public Class clsUEspecBase
         End Set
     End Property
 
-    Public Overridable Property FalseLit As String                      'DR 31862 added
+    Public Overridable Property FalseLit As String
         Get
             Return _FalseLit
         End Get
@@ -78,7 +78,7 @@ Public Class clsUEspecBase
         End Set
     End Property
 
-    Public Overridable Property ZeroSupp As Boolean                     'DR 31862 added
+    Public Overridable Property ZeroSupp As Boolean
         Get
             Return _ZeroSupp
         End Get
@@ -87,7 +87,7 @@ Public Class clsUEspecBase
         End Set
     End Property
 
-    Public Overridable Property OutputType As Char                      'DR 31862 added
+    Public Overridable Property OutputType As Char
         Get
             Return _OutputType
         End Get
@@ -96,7 +96,7 @@ Public Class clsUEspecBase
         End Set
     End Property
 
-    Public Overridable Property ShowFile As Boolean                     'DR 31862 added
+    Public Overridable Property ShowFile As Boolean
         Get
             Return _ShowFile
         End Get
@@ -105,7 +105,7 @@ Public Class clsUEspecBase
         End Set
     End Property
 
-    Public Overridable Property ShowExtended As Boolean                                 'dr36066 added
+    Public Overridable Property ShowExtended As Boolean
         Get
             Return _ShowExtended
         End Get
@@ -114,19 +114,19 @@ Public Class clsUEspecBase
         End Set
     End Property
 
-    Public ReadOnly Property UEElemTypeList As List(Of clsUEElemType)           'DR 31862 added
+    Public ReadOnly Property UEElemTypeList As List(Of clsUEElemType)
         Get
             Return _UEElemTypeList
         End Get
     End Property
 
-    Public ReadOnly Property UPESelTypeList As List(Of clsUPESelType)           'DR 31862 added
+    Public ReadOnly Property UPESelTypeList As List(Of clsUPESelType)
         Get
             Return _UPESelTypeList
         End Get
     End Property
 
-    Public Property parent() As Object                                          'DR 31862 added
+    Public Property parent() As Object
         Get
             Return _Parent
         End Get
@@ -138,7 +138,7 @@ Public Class clsUEspecBase
 #End Region
 
 #Region " Constructors and support Methods "
-    Public Sub New(Optional ByVal parent As Object = Nothing)                   'DR 31862 added
+    Public Sub New(Optional ByVal parent As Object = Nothing)
         _Parent = parent
     End Sub
 
@@ -146,7 +146,7 @@ Public Class clsUEspecBase
     ''' Always builds a clsUEspec, even when called on a derived type. With children False, the copy
     ''' gets empty element and selection lists.
     ''' </summary>
-    Friend Function clone(ByVal parent As Object, Optional ByVal children As Boolean = True) As clsUEspec     'DR 31862 added
+    Friend Function clone(ByVal parent As Object, Optional ByVal children As Boolean = True) As clsUEspec
         Dim newUEspec As New clsUEspec(parent)
         newUEspec.updateFrom(Me, children)
         Return newUEspec
@@ -157,18 +157,18 @@ Public Class clsUEspecBase
     ''' clones are appended to the existing lists, not swapped in. Calling this twice on the same
     ''' target therefore doubles its children.
     ''' </summary>
-    Friend Sub updateFrom(ByVal obj As Object, Optional ByVal children As Boolean = True)                    'DR 31862 added
+    Friend Sub updateFrom(ByVal obj As Object, Optional ByVal children As Boolean = True)
         With obj
-            _Name = .Name                             'DR 31862 added
-            _DataType = .DataType                           'DR 31862 added
-            _IsCurrent = .IsCurrent                          'DR 31862 added
-            _Path = .Path                             'DR 31862 added
-            _TrueLit = .TrueLit                            'DR 31862 added
-            _FalseLit = .FalseLit                           'DR 31862 added
-            _ZeroSupp = .ZeroSupp                          'DR 31862 added
-            _OutputType = .OutputType                        'DR 31862 added
-            _ShowFile = .ShowFile                          'DR 31862 added
-            _ShowExtended = .ShowExtended                      'dr36066 added
+            _Name = .Name
+            _DataType = .DataType
+            _IsCurrent = .IsCurrent
+            _Path = .Path
+            _TrueLit = .TrueLit
+            _FalseLit = .FalseLit
+            _ZeroSupp = .ZeroSupp
+            _OutputType = .OutputType
+            _ShowFile = .ShowFile
+            _ShowExtended = .ShowExtended
             If children Then
                 For Each elemtype As clsUEElemTypeBase In .UEElemTypeList
                     UEElemTypeList.Add(elemtype.clone(Me, children))
@@ -186,33 +186,33 @@ Public Class clsUEspecBase
     ''' Tag matching is case-insensitive because of Option Compare Text. Unknown tags are ignored.
     ''' Name, DataType and IsCurrent are attributes, so they are not handled here.
     ''' </summary>
-    Friend Sub setXMLTag(ByVal tag As String, ByVal value As String, ByVal parms As Dictionary(Of String, String), ByVal debug As Boolean)  'DR 31862 added
+    Friend Sub setXMLTag(ByVal tag As String, ByVal value As String, ByVal parms As Dictionary(Of String, String), ByVal debug As Boolean)
         Dim v As Object = xmlPropertyValue(tag, value)
         Select Case tag
-            Case "Path"                                                     'DR 31862 added
+            Case "Path"
                 _Path = CStr(v)
-            Case "TrueLit"                                                  'DR 31862 added
+            Case "TrueLit"
                 _TrueLit = CStr(v)
-            Case "FalseLit"                                                 'DR 31862 added
+            Case "FalseLit"
                 _FalseLit = CStr(v)
-            Case "ZeroSupp"                                                 'DR 31862 added
+            Case "ZeroSupp"
                 _ZeroSupp = parseTF(CStr(v))
-            Case "OutputType"                                               'DR 31862 added
+            Case "OutputType"
                 ' CChar keeps only the first character of the text. For example, "Excel" becomes
                 ' "E".
                 _OutputType = CChar(v)
-            Case "ShowFile"                                                 'DR 31862 added
+            Case "ShowFile"
                 _ShowFile = parseTF(CStr(v))
-            Case "ShowExtended"                                             'dr36066 added
+            Case "ShowExtended"
                 _ShowExtended = parseTF(CStr(v))
         End Select
     End Sub
 
-    Public Overridable Sub newXMLsection(ByVal cls As Object, ByVal parent As Object)                      'DR 31862 added
+    Public Overridable Sub newXMLsection(ByVal cls As Object, ByVal parent As Object)
         'Do Nothing
     End Sub
 
-    Public Overridable Sub endXMLsection(ByVal cls As Object, ByVal parent As Object)                      'DR 31862 added
+    Public Overridable Sub endXMLsection(ByVal cls As Object, ByVal parent As Object)
         ' CType throws InvalidCastException if cls is not a clsUEspec.
         UEspecList.Add(CType(cls, clsUEspec))
     End Sub
@@ -221,20 +221,20 @@ Public Class clsUEspecBase
     ''' Overridable hook for converting raw tag text before setXMLTag assigns it. The base returns
     ''' the text unchanged.
     ''' </summary>
-    Public Overridable Function xmlPropertyValue(ByVal tag As String, ByRef value As String) As Object     'DR 31862 added
+    Public Overridable Function xmlPropertyValue(ByVal tag As String, ByRef value As String) As Object
         Return value
     End Function
 #End Region
 
 #Region " Writing XML Data "
-    Public Overridable Sub writeData(ByVal fPath As String, Optional ByVal append As Boolean = False)      'DR 31862 added
+    Public Overridable Sub writeData(ByVal fPath As String, Optional ByVal append As Boolean = False)
         Dim xml As New clsXMLwriter(fPath, append)
         writeData(xml)
         ' Ends the document after the single UEspec element has been written.
         xml.WriteEndDocument()
     End Sub
 
-    Public Overridable Sub writeData(ByVal xmlwriter As clsXMLwriter)                                      'DR 31862 added
+    Public Overridable Sub writeData(ByVal xmlwriter As clsXMLwriter)
         With xmlwriter
             .WriteStartElement("UEspec")
             ' Attributes come straight after the start element and before any child element, so
@@ -253,7 +253,7 @@ Public Class clsUEspecBase
             ' reloads as "E".
             If CStr(_OutputType) <> "E" Then .WriteElementString("OutputType", CStr(xmlExportObject("OutputType", _OutputType)))
             If Not _ShowFile Then .WriteElementString("ShowFile", "False")
-            If _ShowExtended Then .WriteElementString("ShowExtended", "True")      'dr36066 added
+            If _ShowExtended Then .WriteElementString("ShowExtended", "True")
             For Each element In _UEElemTypeList
                 element.writeData(xmlwriter)
             Next
@@ -271,11 +271,11 @@ Public Class clsUEspecBase
     ''' Overridable hook for changing a value just before it is written. The flag elements written
     ''' as the literals "True" and "False" bypass it.
     ''' </summary>
-    Friend Overridable Function xmlExportObject(ByVal tag As String, ByVal obj As Object) As Object       'DR 31862 added
+    Friend Overridable Function xmlExportObject(ByVal tag As String, ByVal obj As Object) As Object
         Return obj
     End Function
 
-    Public Delegate Sub writeDataCallbackDelegate(ByVal xmlwriter As clsXMLwriter)                        'DR 31862 added
+    Public Delegate Sub writeDataCallbackDelegate(ByVal xmlwriter As clsXMLwriter)
 #End Region
 
 End Class
