@@ -80,7 +80,7 @@ Public Class clsCompetitionBase
     Private _AskAge As Integer = 0               '0 = don't ask, >0 gives the age below which parent/guardian confirmation is required.
     Private _AskClub As Boolean = False               'to indicate whether the institution box should be shown on the entry form
     Private _ClubListOnly As Boolean = False          'only allow entrant submission uder listed clubs - don't show alternatives
-    Private _MemberThroughClub As Boolean = False         'S770 - for clubs who pay member fees themselves and don't let individual members enter through web (usually small clubs)
+    Private _MemberThroughClub As Boolean = False         'for clubs who pay member fees themselves and don't let individual members enter through web (usually small clubs)
     Private _AllowOnCD As Boolean = False             'the club wants to use the PCS templates for the presented catalogue, which is never a good idea
     Private _RulesCompliance As Boolean = False       'print review must comply with rules
     Private _HoldPrints As Boolean = True   'whether entrants envelopes of prints will be held once acknowledged
@@ -141,10 +141,10 @@ Public Class clsCompetitionBase
     Private _LastPresenterSave As Date = #1/1/1900#
     Private _TidyTitleText As Boolean = True        '(default) whether to try and adjust entry title text to a standard format (not supported in v4.1)
     Private _UseWebMenu As Boolean = False          'default
-    Private _JudgeViaWeb As Boolean = False         'S555 - whether judging will be done by getting the marks over the web (so judging form is disabled)
-    Private _RequirePwd As String = "N"     'S934 - administrative password required for change of entry or result (N = no; A = all users;
+    Private _JudgeViaWeb As Boolean = False         'whether judging will be done by getting the marks over the web (so judging form is disabled)
+    Private _RequirePwd As String = "N"     'administrative password required for change of entry or result (N = no; A = all users;
                                             'P require password at previous competitions stage)
-    Private _RetainPwd As Boolean = False   'S934 - re-use the competition administrator's password from the previous comp stage (default false)
+    Private _RetainPwd As Boolean = False   're-use the competition administrator's password from the previous comp stage (default false)
     Private _StatusPage As Boolean = False  'create status pages in the web site for this comp. Default false - depends on AllowPwd (may be subset)
     Private _FeePerEntry As Boolean = False                             'get the Entry form to multiply fees per entry when calculating the total
     Private _FeeFirst As New Collection                 'String - fee for the first print
@@ -183,7 +183,7 @@ Public Class clsCompetitionBase
     Private _GroupFeeLimit As Integer = 0                             'Maximum number of individuals covered by the group fee.
     Private _GroupFeeDiscount As Single = 0             'Amount that the group fee lies below the simple sum of the individual fees 
     Private _IsGroup As Boolean = False                                'whether the subscriber is a group
-    Private _ForwardPin As String = ""                              'S934 - administrative password carried forward from previous competition
+    Private _ForwardPin As String = ""                              'administrative password carried forward from previous competition
     Private _FeeEB As New Collection             'String - date for each Early Bird entry
 
 #End Region 'Properties
@@ -2460,7 +2460,7 @@ Public Class clsCompetitionBase
                 med.writeData(xmlwriter)
             Next
 
-            'S9190 - add details of the fee groups (Member / President for group entries)
+            'add details of the fee groups (Member / President for group entries)
             For Each cFG As clsFeeGroup In _FeeGroupList
                 cFG.writeData(xmlwriter)
             Next

@@ -159,7 +159,7 @@ Public Class clsEntrantBase
         End Get
     End Property
 
-    ' 20 Mar 2021 - part of 020797
+    ' 20 Mar 2021
     Public ReadOnly Property OverAgeLimit() As Boolean
         Get
             With currComp
