@@ -8,7 +8,7 @@ Imports Xunit
 ''' EvteToTests, so they run in its collection.
 ''' </summary>
 <Collection("EvteTo")>
-Public Class CoreMendsTests
+Public Class SharedCoreTests
 
     Private Function openCompetition() As clsCompetition
         Return makeCompetition(Path.Combine(newSandbox(), "comp"))
