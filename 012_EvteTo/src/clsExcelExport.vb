@@ -515,12 +515,12 @@ Public Class clsExcelExport
     End Function
     Private Function getCol(ByVal col As String) As Integer
         If IsNumeric(col) Then Return CInt(col)
-        Dim ccc As String = alphabet.IndexOf(col.Substring(0, 1)) + 1
-        If ccc < 1 Then Throw New ArgumentException("Alpha column specification must be A through ZZ")
+        Dim firstLetterCol As String = alphabet.IndexOf(col.Substring(0, 1)) + 1
+        If firstLetterCol < 1 Then Throw New ArgumentException("Alpha column specification must be A through ZZ")
         If col.Length > 1 Then
-            Return ccc * 26 + alphabet.IndexOf(col.Substring(1, 1)) + 1
+            Return firstLetterCol * 26 + alphabet.IndexOf(col.Substring(1, 1)) + 1
         Else
-            Return ccc
+            Return firstLetterCol
         End If
     End Function
     Private Sub processCell(ByVal p As Object)

@@ -53,9 +53,9 @@ Public Class clsScorePassBase
 
 
     Friend Function setScoreFromString(ByVal s As String) As Boolean
-        Dim TmpScore1 As Single = 0
+        Dim newScore As Single = 0
         If s.Contains("½") Then
-            TmpScore1 += 0.5
+            newScore += 0.5
         End If
         ' Half and star marks are counted or dropped before validation, so "7½*" is checked as "7"
         ' and stored as 7.5.
@@ -64,9 +64,9 @@ Public Class clsScorePassBase
         ' Needs parent set with a compclass giving maxscore. On failure Score is left unchanged.
         If modCommon.isInvalid(s, "The score", True, False, , 0, parent.compclass.maxscore) Then Return False
 
-        If s.Trim <> "" Then TmpScore1 += Single.Parse(s)
+        If s.Trim <> "" Then newScore += Single.Parse(s)
 
-        _Score = TmpScore1
+        _Score = newScore
 
         Return True
 

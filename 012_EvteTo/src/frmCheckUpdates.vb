@@ -10,19 +10,19 @@ Public Class frmCheckUpdates
     End Sub
 
     Public Function check() As Boolean
-        Dim vw() As String
-        Dim lw() As String
+        Dim versionLines() As String
+        Dim fields() As String
 
         chkCheckOption.Checked = optCheckForUpdates
 
-        vw = downloadAsHTML(website + "Release_Notes/" + "Versions.htm").Split(vbCrLf)
+        versionLines = downloadAsHTML(website + "Release_Notes/" + "Versions.htm").Split(vbCrLf)
 
-        For Each line In vw
+        For Each line In versionLines
             line = line.Replace(vbLf, "")
             If line <> "" Then
-                lw = line.Split(";")
-                If lw(0) = appFamily And CInt(lw(1)) > My.Application.Info.Version.Major * 10000 + My.Application.Info.Version.Minor * 100 + My.Application.Info.Version.Build Then
-                    notesID = lw(2)
+                fields = line.Split(";")
+                If fields(0) = appFamily And CInt(fields(1)) > My.Application.Info.Version.Major * 10000 + My.Application.Info.Version.Minor * 100 + My.Application.Info.Version.Build Then
+                    notesID = fields(2)
                     Return True
                 End If
             End If

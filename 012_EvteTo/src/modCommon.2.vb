@@ -276,7 +276,7 @@ Module modCommon
         Dim txt As String = nameText & br & add & br & appTitle & " v" & My.Application.Info.Version.ToString & " at " & Format(Now, "U") & "<p />" _
                           & getSystemVersion() & br & e.ToString.Replace(vbCr, "<br>")
 
-        Dim mailMday As Boolean = False
+        Dim reportSent As Boolean = False
 
         ' Nothing is sent in debug mode or when mailto is suppressed. The clipboard fallback below
         ' still runs in that case.
@@ -287,7 +287,7 @@ Module modCommon
                     attach.Add(currComp.CompFilePath)
                     If currComp.entrantsFilePath <> "" AndAlso FileIO.FileSystem.FileExists(currComp.entrantsFilePath) Then attach.Add(currComp.entrantsFilePath)
                 End If
-                mailMday = sendToLastResort(txt.Trim, appTitle & " error", attach)
+                reportSent = sendToLastResort(txt.Trim, appTitle & " error", attach)
             Else
                 ' The body is %-encoded by encodeChars; the subject is added as typed.
                 Dim em As String = "mailto:support@vendor-support.example?subject=" & appTitle & " error " &
@@ -304,7 +304,7 @@ Module modCommon
                 End If
                 Try
                     Process.Start(em)
-                    mailMday = True
+                    reportSent = True
                 Catch ex As Exception
                     MsgBox("An error occurred while sending the email" & vbCr & ex.ToString)
                 End Try
@@ -312,7 +312,7 @@ Module modCommon
         End If
 
         'if unable to email directly, place the report on the clipboard
-        If Not mailMday Then
+        If Not reportSent Then
             Clipboard.Clear()
             Clipboard.SetText(txt)
             MsgBox("An error report has been placed on the clipboard. Please paste it into an email message and send it to " & vbCr &
@@ -1375,16 +1375,16 @@ Module modCommon
 
     Friend Function downloadAsHTML(ByVal path As String) As String
         Dim errtxt As String = ""
-        Dim nLoResWeb As String = loadURL("http://" & path)
+        Dim page As String = loadURL("http://" & path)
         ' loadURL returns Nothing for any failure or non-OK status, so every such case is reported
         ' here as a timeout.
-        If nLoResWeb Is Nothing Then
+        If page Is Nothing Then
             errtxt = "A timeout"
         Else
             ' Only the text between the first "<!--PCM" and the following "-->" is returned. A
             ' page without that marker is reported as an error.
-            If nLoResWeb.Contains("<!--PCM") And nLoResWeb.Contains("-->") Then
-                Return getTagContent(nLoResWeb, "<!--PCM", "-->", True)
+            If page.Contains("<!--PCM") And page.Contains("-->") Then
+                Return getTagContent(page, "<!--PCM", "-->", True)
             End If
             errtxt = "An error"
         End If

@@ -9,7 +9,7 @@ Module modHelp
     Friend Sub showAbout(Optional helpFile As String = "")
         Dim file As String
         Dim content As String
-        Dim shakeStyleSheet As String
+        Dim styleSheet As String
         Dim startLit As String
         Dim endLit As String
         Dim wd As String
@@ -41,21 +41,21 @@ Module modHelp
 
         If FileIO.FileSystem.FileExists(file) Then
             content = FileIO.FileSystem.ReadAllText(file)
-            shakeStyleSheet = commonHelpPath("StyleSheet.css")
-            If FileIO.FileSystem.FileExists(shakeStyleSheet) Then
-                shakeStyleSheet = FileIO.FileSystem.ReadAllText(shakeStyleSheet)
+            styleSheet = commonHelpPath("StyleSheet.css")
+            If FileIO.FileSystem.FileExists(styleSheet) Then
+                styleSheet = FileIO.FileSystem.ReadAllText(styleSheet)
             Else
-                shakeStyleSheet = Nothing
+                styleSheet = Nothing
             End If
 
             ' Remove the reference to the stylesheet and replace with the content of the stylesheet in the content itself
             ' This has to be done for each page in the help...
             Dim lp As Integer = content.IndexOf("<link")
-            If lp > -1 AndAlso shakeStyleSheet IsNot Nothing Then
+            If lp > -1 AndAlso styleSheet IsNot Nothing Then
                 Dim ep As Integer = content.IndexOf(">", lp)
                 If ep > -1 Then
                     Dim linkText As String = content.Substring(lp, ep - lp + 1)
-                    content = content.Replace(linkText, "<style>" + shakeStyleSheet + "</style>")
+                    content = content.Replace(linkText, "<style>" + styleSheet + "</style>")
                 End If
             End If
 

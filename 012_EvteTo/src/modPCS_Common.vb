@@ -231,20 +231,20 @@ Module modPCS_Common
 	''' </summary>
 	Friend Function getLegalFilePath(directory As String, ByRef fileName As String) As String
 		Dim dotPos As Integer = fileName.LastIndexOf(".")
-		Dim Dn As String = ""
+		Dim extension As String = ""
 		If dotPos > -1 Then
-			Dn = fileName.Substring(dotPos)
+			extension = fileName.Substring(dotPos)
 			fileName = fileName.Substring(0, dotPos)
 		End If
 		Dim invalidChars As String = New String(Path.GetInvalidFileNameChars) & New String(Path.GetInvalidPathChars)
 		Dim r As New Regex(String.Format("[{0}]", Regex.Escape(invalidChars)))
 		fileName = r.Replace(fileName, "")
 
-		If ("" & directory & "\" & fileName & Dn).Length > 260 Then
-			Dim nameLength As String = 259 - directory.Length - Dn.Length
+		If ("" & directory & "\" & fileName & extension).Length > 260 Then
+			Dim nameLength As String = 259 - directory.Length - extension.Length
 			fileName = fileName.Substring(0, nameLength)
 		End If
-		fileName = fileName.Replace("İ", "I") & Dn
+		fileName = fileName.Replace("İ", "I") & extension
 
 		Return "" & directory & "\" & fileName
 	End Function
@@ -1175,9 +1175,9 @@ Module modPCS_Common
 
 		setOrientation(TempBitmap, OriginalImage)
 
-		Dim OapmG As Graphics = Graphics.FromImage(TempBitmap)
-		OapmG.DrawImage(OriginalImage, 0, 0, tnWidth, tnHeight)
-		OapmG.Dispose()
+		Dim thumbGraphics As Graphics = Graphics.FromImage(TempBitmap)
+		thumbGraphics.DrawImage(OriginalImage, 0, 0, tnWidth, tnHeight)
+		thumbGraphics.Dispose()
 		' Image.FromFile keeps the source file locked until the image is disposed, so the image is
 		' released as soon as drawing is done.
 		OriginalImage.Dispose()
@@ -1203,10 +1203,10 @@ Module modPCS_Common
 	Friend Sub showMissingImage(cmImage As cmImage.CMimage, er As clsEntry)
 		With cmImage
 
-			Dim tHT As New Bitmap(.Width, .Height)
+			Dim placeholder As New Bitmap(.Width, .Height)
 			Dim bDr As Integer = 20	'border
 			Dim tBr As New SolidBrush(IIf(optBlackIfMissing, Color.Black, Color.DarkGray))
-			Dim tG As Graphics = Graphics.FromImage(tHT)
+			Dim tG As Graphics = Graphics.FromImage(placeholder)
 			tG.FillRectangle(tBr, bDr, bDr, .Width - bDr * 2 - 1, .Height - bDr * 2 - 1)
 			If Not optBlackIfMissing Then
 				bDr += 10
@@ -1216,13 +1216,13 @@ Module modPCS_Common
 				' The first setText pass only measures, moving yPos down by the total text height.
 				' The second pass draws from the start point that centres that height. Example:
 				' Height 600 with 200 pixels of text gives a start of 200.
-				setText(tHT, er, .Width - bDr * 2 - 3, yPos, False)
+				setText(placeholder, er, .Width - bDr * 2 - 3, yPos, False)
 				yPos = (.Height - (yPos - bDr)) / 2
-				setText(tHT, er, .Width - bDr * 2 - 3, yPos, True)
+				setText(placeholder, er, .Width - bDr * 2 - 3, yPos, True)
 			End If
 			tG.Dispose()
 			tBr.Dispose()
-			.showBmp(tHT)
+			.showBmp(placeholder)
 		End With
 
 	End Sub
