@@ -2278,7 +2278,7 @@ Public Class clsCompetitionBase
             If _Contact <> "||||" Then .WriteElementString("Contact", xmlExportObject("Contact", _Contact))
             If _QueryEmail <> "" Then .WriteElementString("QueryEmail", xmlExportObject("QueryEmail", _QueryEmail))
             If _AdditionalEmails <> "" Then .WriteElementString("AdditionalEmails", xmlExportObject("AdditionalEmails", _AdditionalEmails))
-            If _JudgeName <> "" Then .WriteElementString("JudgeName", xmlExportObject("JudgeName", CStr(_JudgeName)))
+            If _JudgeName <> "" Then .WriteElementString("JudgeName", xmlExportObject("JudgeName", _JudgeName))
             ' Dates are written as d-MM-yyyy HH:mm:ss with InvariantCulture, so the text does not
             ' depend on the machine's locale. Example: #1/1/1900# would appear as 1-01-1900
             ' 00:00:00, but that unset value is skipped here.

@@ -193,7 +193,7 @@ Public Class frmSpec
         dgvSpec.Sort(dgvSpec.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
 
         'Resequence
-        Dim nextColumn As Integer = CType(currUEelemType.FirstColumn, Integer)
+        Dim nextColumn As Integer = currUEelemType.FirstColumn
         For Each row As DataGridViewRow In dgvSpec.Rows
             ' Writing the cell raises CellValueChanged, which stores the cell value. The next
             ' line sets the same value directly.
