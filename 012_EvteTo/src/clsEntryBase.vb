@@ -319,8 +319,7 @@ Public Class clsEntryBase
 
     Public ReadOnly Property judgeScores(Optional pass As Integer = -1) As Collection
         Get
-            Dim scores As Collection = scorePass(pass).JudgeScores
-            Return scores
+            Return scorePass(pass).JudgeScores
         End Get
     End Property
 

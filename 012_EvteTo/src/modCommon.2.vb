@@ -777,8 +777,7 @@ Module modCommon
         ' the month.
         If s Is Nothing OrElse s = "" Then s = cNoDate
         Try
-            Dim result As Date = Date.Parse(s, Globalization.CultureInfo.GetCultureInfo("en-GB"))
-            Return result
+            Return Date.Parse(s, Globalization.CultureInfo.GetCultureInfo("en-GB"))
         Catch ex As Exception
             Return Date.Parse(cNoDate)
         End Try
@@ -787,8 +786,7 @@ Module modCommon
     Public Function parseDateEx(ByVal s As String, Optional invariantCulture As Boolean = False) As Date
         If s Is Nothing OrElse s = "" Then s = cNoDate
         Try
-            Dim result As Date = Date.Parse(s, Globalization.CultureInfo.GetCultureInfo("en-GB"))
-            Return result
+            Return Date.Parse(s, Globalization.CultureInfo.GetCultureInfo("en-GB"))
         Catch ex As Exception
             Return Date.Parse(cNoDate)
         End Try
