@@ -33,11 +33,11 @@ Public Class clsGroupFeeBase
     ''' Level is not handled here because writeData stores it as an attribute, not an element.
     ''' </summary>
     Friend Sub setXMLTag(tag As String, value As String, parms As Dictionary(Of String, String), debug As Boolean)
-        Dim aPCS As Object = xmlPropertyValue(tag, value)
+        Dim val As Object = xmlPropertyValue(tag, value)
         Select Case tag
-            Case "Threshold" : _Threshold = parseInt(aPCS)
-            Case "Limit" : _Limit = parseInt(aPCS)
-            Case "Discount" : _Discount = parseSng(aPCS)
+            Case "Threshold" : _Threshold = parseInt(val)
+            Case "Limit" : _Limit = parseInt(val)
+            Case "Discount" : _Discount = parseSng(val)
 
         End Select
     End Sub
