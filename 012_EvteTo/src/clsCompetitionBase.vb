@@ -2572,10 +2572,10 @@ Public Class clsCompetitionBase
         For Each pkg As clsPackage In currPackageList
             If pkg.ID > _lastPackageID Then _lastPackageID = pkg.ID
         Next
-        For Each Jnx As clsJudge In JudgeList
+        For Each jdg As clsJudge In JudgeList
             ' Judge IDs are held as strings and compared after parseInt, so only their numeric
             ' value affects the counter.
-            If parseInt(Jnx.ID) > _lastJudgeID Then _lastJudgeID = parseInt(Jnx.ID)
+            If parseInt(jdg.ID) > _lastJudgeID Then _lastJudgeID = parseInt(jdg.ID)
         Next
         For Each ent As clsEntrant In currEntrantList
             If ent.ID > _lastEntrantID Then _lastEntrantID = ent.ID
