@@ -61,7 +61,7 @@ Public Class clsCompetitionBase
     Private _ProjectorResolutionX As Integer = 0
     Private _ProjectorResolutionY As Integer = 0
     Private _DefaultOversizeAction As String = "R"
-    Private _IDSequence As Integer = 2                              'number of random entry IDs to generate for assignment to images at final presentation
+    Private _IDSequence As Integer = clsCompetition.idSequenceEnum.BasedOnClass      'how entry IDs are numbered: across the competition, per medium or per class
     Private _MaxClasses As Integer = 0                'default to no limit on number of classes
     Private _MaxEntries As Integer = 0                'default to no limit on number of entries
     Private _PCSEntryFTPUserID As String = ""  'FTP user ID for PCS members to upload to the web site
@@ -2304,7 +2304,7 @@ Public Class clsCompetitionBase
             .WriteElementString("ProjectorResolutionX", xmlExportObject("ProjectorResolutionX", _ProjectorResolutionX))
             .WriteElementString("ProjectorResolutionY", xmlExportObject("ProjectorResolutionY", _ProjectorResolutionY))
             If _DefaultOversizeAction <> "R" Then .WriteElementString("DefaultOversizeAction", xmlExportObject("DefaultOversizeAction", _DefaultOversizeAction))
-            If _IDSequence <> 2 Then .WriteElementString("IDSequence", xmlExportObject("IDSequence", _IDSequence))
+            If _IDSequence <> clsCompetition.idSequenceEnum.BasedOnClass Then .WriteElementString("IDSequence", xmlExportObject("IDSequence", _IDSequence))
             If _MaxClasses <> 0 Then .WriteElementString("MaxClasses", xmlExportObject("MaxClasses", _MaxClasses))
             If _MaxEntries <> 0 Then .WriteElementString("MaxEntries", xmlExportObject("MaxEntries", _MaxEntries))
             If _PCSEntryFTPUserID <> "" Then .WriteElementString("PCSEntryFTPUserID", xmlExportObject("PCSEntryFTPUserID", _PCSEntryFTPUserID))
