@@ -215,8 +215,8 @@ Module modCommon
     End Function
 
     Friend Function onOneDrive(ByVal fn As String, Optional msg As Boolean = False) As Boolean
-        Dim tfn As String = fn
-        Dim oneD As String = ""
+        Dim originalPath As String = fn
+        Dim cloudName As String = ""
         ' A path with an extension is treated as a file and its folder is checked instead. A
         ' folder name containing a dot is handled the same way.
         If Path.GetExtension(fn) <> "" Then fn = Path.GetDirectoryName(fn)
@@ -227,15 +227,15 @@ Module modCommon
             If pos = -1 Then Exit While
             Select Case fn.Substring(pos + 1).ToLower
                 Case "skydrive", "onedrive"
-                    oneD = "OneDrive"
+                    cloudName = "OneDrive"
                 Case "dropbox"
-                    oneD = "DropBox"
+                    cloudName = "DropBox"
             End Select
-            If oneD <> "" Then
+            If cloudName <> "" Then
                 ' The cut starts at the separator after the matched folder. This relies on
                 ' "OneDrive" being as long as "onedrive" and "skydrive", and "DropBox" as long as
                 ' "dropbox". For C:\Users\x\OneDrive\Comps\a.xml the message names \Comps\a.xml.
-                If msg Then MsgBox(tfn.Substring(pos + oneD.Length + 1) & " must not be on " & oneD, vbExclamation, appTitle)
+                If msg Then MsgBox(originalPath.Substring(pos + cloudName.Length + 1) & " must not be on " & cloudName, vbExclamation, appTitle)
                 Return True
             End If
             fn = fn.Substring(0, pos)
