@@ -912,23 +912,23 @@ Module modCommon
     End Function
 
     Public Function ordinal(ByVal v As Integer) As String
-        Dim vv As Integer = v Mod 10
-        Dim ss As String = ""
-        Select Case vv
+        Dim lastDigit As Integer = v Mod 10
+        Dim lastDigitOrdinal As String = ""
+        Select Case lastDigit
             Case 1
-                ss = "1st"
+                lastDigitOrdinal = "1st"
             Case 2
-                ss = "2nd"
+                lastDigitOrdinal = "2nd"
             Case 3
-                ss = "3rd"
+                lastDigitOrdinal = "3rd"
             Case 0, 4, 5, 6, 7, 8, 9
-                ss = vv & "th"
+                lastDigitOrdinal = lastDigit & "th"
         End Select
-        If v Mod 100 >= 11 AndAlso v Mod 100 <= 13 Then ss = vv & "th"
-        If v < 10 Then Return ss
+        If v Mod 100 >= 11 AndAlso v Mod 100 <= 13 Then lastDigitOrdinal = lastDigit & "th"
+        If v < 10 Then Return lastDigitOrdinal
         ' The tens are placed before the ordinal of the last digit, so 23 gives "2" & "3rd" =
         ' "23rd".
-        Return (v \ 10) & ss
+        Return (v \ 10) & lastDigitOrdinal
     End Function
 
     Friend Function setTitleCase(ByVal s As String, Optional ByVal lang As String = "EN") As String
