@@ -43,24 +43,24 @@ Public Class frmExportResults
         If TypeOf selectedMedium Is clsMedium Then selectedMedium = selectedMedium.name
         If TypeOf selectedClass Is clsClass Then selectedClass = selectedClass.name
         '-------------------------------------------------------------------------------------
-        Dim x1 As New clsExcelExport("", "", False, ControlChars.Tab, False)
+        Dim exporter As New clsExcelExport("", "", False, ControlChars.Tab, False)
         Try
         For Each objMedium As clsMedium In currComp.MediumList
             ' Option Compare Text makes these comparisons ignore case.
             If selectedMedium = "All" Or selectedMedium = objMedium.name Then
                 For Each objClass As clsClass In objMedium.classList
                     If selectedClass = "All" Or selectedClass = objClass.name Then
-                        x1.selectWorksheet(objMedium.name & " " & objClass.name, True)
-                        x1.setCellRC(1, "A", currComp.DisplayName & " : " & Format(currComp.compDate, "long date") _
+                        exporter.selectWorksheet(objMedium.name & " " & objClass.name, True)
+                        exporter.setCellRC(1, "A", currComp.DisplayName & " : " & Format(currComp.compDate, "long date") _
                             & IIf(currComp.JudgeName <> "", "  Judge:" & currComp.JudgeName, ""))
                         ' Each optional column is added here under the same condition as in the
                         ' entry rows below, so that headings and values line up.
-                        x1.setCellRC(3, "A", "Rank", "Entrant")
-                        If currComp.isInterclub Then x1.setCell("Club", -1, "-1")
-                        If objClass.hasAwards Then x1.setCell("Award", "Points")
-                        If objClass.MaxScore > 0 Then x1.setCell("Score", -1, "-1")
-                        x1.setCell("Title/Description", -1, "-1")
-                        If objMedium.isPDI Then x1.setCell("Image file", -1, "-1")
+                        exporter.setCellRC(3, "A", "Rank", "Entrant")
+                        If currComp.isInterclub Then exporter.setCell("Club", -1, "-1")
+                        If objClass.hasAwards Then exporter.setCell("Award", "Points")
+                        If objClass.MaxScore > 0 Then exporter.setCell("Score", -1, "-1")
+                        exporter.setCell("Title/Description", -1, "-1")
+                        If objMedium.isPDI Then exporter.setCell("Image file", -1, "-1")
 
                         ' Entries are ranked first, so a rank sort and the rank column both use
                         ' current results.
@@ -80,12 +80,12 @@ Public Class frmExportResults
                                 ' and no awards gives an empty cell.
                                 strAwards = strAwards & IIf(strAwards = "", "", "+") & objAward.name
                             Next
-                            x1.setCellRC(0, "A", objEntry.formattedRank, objEntry.entrant.FullName)
-                            If currComp.isInterclub Then x1.setCell(objEntry.entrant.ClubName, -1, "-1")
-                            If objClass.hasAwards Then x1.setCellRC(-1, "-1", strAwards, zeroSupp(objEntry.points))
-                            If objClass.MaxScore > 0 Then x1.setCell(objEntry.formattedScore(True), -1, "-1")
-                            x1.setCell(objEntry.identifier, -1, "-1")
-                            If objMedium.isPDI Then x1.setCell(objEntry.ImageFileName, -1, "-1")
+                            exporter.setCellRC(0, "A", objEntry.formattedRank, objEntry.entrant.FullName)
+                            If currComp.isInterclub Then exporter.setCell(objEntry.entrant.ClubName, -1, "-1")
+                            If objClass.hasAwards Then exporter.setCellRC(-1, "-1", strAwards, zeroSupp(objEntry.points))
+                            If objClass.MaxScore > 0 Then exporter.setCell(objEntry.formattedScore(True), -1, "-1")
+                            exporter.setCell(objEntry.identifier, -1, "-1")
+                            If objMedium.isPDI Then exporter.setCell(objEntry.ImageFileName, -1, "-1")
                         Next
                     End If
                 Next
@@ -93,13 +93,13 @@ Public Class frmExportResults
         Next
         '-------------------------------------------------------------------------------------
         Catch
-        x1.close("", False, True, False)
-        x1.terminateExcel()
+        exporter.close("", False, True, False)
+        exporter.terminateExcel()
         Throw
         End Try
-        x1.close("", False, False, False)
+        exporter.close("", False, False, False)
         ' The workbook opens afterwards only when the box is ticked.
-        x1.terminateExcel(chkOpenWB.Checked)
+        exporter.terminateExcel(chkOpenWB.Checked)
 
     End Sub
 End Class
