@@ -48,11 +48,11 @@ Public Class frmUpdateLeague
             ' Only the immediate subfolders are scanned, and a subfolder is taken only if it holds
             ' exactly one .pcss file. Subfolders with none or several, and files in the chosen
             ' folder itself, are skipped.
-            For Each d1 As IO.DirectoryInfo In di.GetDirectories
-                Dim a() As IO.FileInfo = d1.GetFiles("*.pcss")
-                If a.Count = 1 Then
+            For Each subFolder As IO.DirectoryInfo In di.GetDirectories
+                Dim compFiles() As IO.FileInfo = subFolder.GetFiles("*.pcss")
+                If compFiles.Count = 1 Then
                     foundOne = True
-                    addComp(a(0).FullName, False)
+                    addComp(compFiles(0).FullName, False)
                 End If
             Next
             If Not foundOne Then
@@ -75,13 +75,13 @@ Public Class frmUpdateLeague
     End Sub
     Private Sub addComp(fn As String, showDup As Boolean)
         If Not importProperties(fn, False) Then Exit Sub
-        For Each e1 As clsLeagueComp In currLeague.LeagueCompList
-            If e1.Path = currComp.CompFilePath Then
+        For Each leagueComp As clsLeagueComp In currLeague.LeagueCompList
+            If leagueComp.Path = currComp.CompFilePath Then
                 If MsgBox("The league already includes this competition, replace it", MsgBoxStyle.YesNo, appTitle) = MsgBoxResult.No Then Exit Sub
                 ' The loop exits straight after Remove, because the list being enumerated has just
                 ' been changed.
-                currLeague.LeagueCompList.Remove(e1)
-                lstComps.Items.Remove(e1.Name)
+                currLeague.LeagueCompList.Remove(leagueComp)
+                lstComps.Items.Remove(leagueComp.Name)
                 Exit For
             End If
         Next
@@ -112,8 +112,8 @@ Public Class frmUpdateLeague
             ' now check we don't have any classes with no competitions
             For Each lcs As clsLeagueClass In lc.LeagueClassList
                 Dim found As Boolean = False
-                For Each lc1 As clsLeagueComp In currLeague.LeagueCompList
-                    If lc1.LeagueClassList.Find(Function(l As clsLeagueClass) l.Name = lcs.Name) IsNot Nothing Then
+                For Each otherComp As clsLeagueComp In currLeague.LeagueCompList
+                    If otherComp.LeagueClassList.Find(Function(l As clsLeagueClass) l.Name = lcs.Name) IsNot Nothing Then
                         found = True
                         Exit For
                     End If
