@@ -46,8 +46,8 @@ Public Class clsLeagueClassBase
                 ' The list is cleared and refilled in place, so references already held to it stay
                 ' valid.
                 LeagueCompEntrantList.Clear()
-                For Each lcplue As clsLeagueCompEntrantBase In .LeagueCompEntrantList
-                    LeagueCompEntrantList.Add(lcplue.clone(Me, children))
+                For Each lce As clsLeagueCompEntrantBase In .LeagueCompEntrantList
+                    LeagueCompEntrantList.Add(lce.clone(Me, children))
                 Next
             End If
         End With
