@@ -169,14 +169,14 @@ Public Class clsLeagueBase
                 .WriteElementString("IsFrozen", "False")
             End If
             ' Children go out in a fixed order: class specs, then entrants, then competitions.
-            For Each item1 In _LeagueClassSpecList
-                item1.writeData(xmlwriter)
+            For Each child In _LeagueClassSpecList
+                child.writeData(xmlwriter)
             Next
-            For Each item1 In _LeagueEntrantList
-                item1.writeData(xmlwriter)
+            For Each child In _LeagueEntrantList
+                child.writeData(xmlwriter)
             Next
-            For Each item1 In _LeagueCompList
-                item1.writeData(xmlwriter)
+            For Each child In _LeagueCompList
+                child.writeData(xmlwriter)
             Next
             ' Content added by the callback ends up as the last children of League.
             If Not writeDataCallback Is Nothing Then

@@ -77,8 +77,8 @@ Public Class clsLeagueClassBase
         With xmlwriter
             .WriteStartElement("LeagueClass")
             .WriteAttributeString("Name", xmlExportObject("Name", _Name))
-            For Each item1 In _LeagueCompEntrantList
-                item1.writeData(xmlwriter)
+            For Each child In _LeagueCompEntrantList
+                child.writeData(xmlwriter)
             Next
             ' Callback output lands after the entrants, still inside LeagueClass.
             If Not writeDataCallback Is Nothing Then

@@ -185,8 +185,8 @@ Public Class clsLeagueEntrantBase
                 .WriteElementString("Aname", xmlExportObject("Aname", _Aname))
             End If
             ' Move-class records are nested inside LeagueEntrant, ahead of any callback content.
-            For Each item1 In _LeagueEntrantMoveClassList
-                item1.writeData(xmlwriter)
+            For Each child In _LeagueEntrantMoveClassList
+                child.writeData(xmlwriter)
             Next
             If Not writeDataCallback Is Nothing Then
                 writeDataCallback(xmlwriter)

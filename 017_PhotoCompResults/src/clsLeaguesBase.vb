@@ -82,8 +82,8 @@ Public Class clsLeaguesBase
             If Not _LastUsed = "" Then
                 .WriteElementString("LastUsed", xmlExportObject("LastUsed", _LastUsed))
             End If
-            For Each item1 In _LeagueList
-                item1.writeData(xmlwriter)
+            For Each child In _LeagueList
+                child.writeData(xmlwriter)
             Next
             If Not writeDataCallback Is Nothing Then
                 writeDataCallback(xmlwriter)
