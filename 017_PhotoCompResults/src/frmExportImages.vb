@@ -103,8 +103,8 @@ Public Class frmExportImages
       End If
       Me.cmdCreate.Enabled = False
 
-      Dim nAl As New List(Of clsEntry)
-      Dim wAl As New List(Of clsEntry)
+      Dim noAwardList As New List(Of clsEntry)
+      Dim withAwardList As New List(Of clsEntry)
 
       If exportFolder.Exists Then
         ' Delete removes the folder itself and it is recreated below. Answering No keeps existing
@@ -138,22 +138,22 @@ Public Class frmExportImages
         ' flushed to its folder.
         If optEIbyClass AndAlso Not ec Is Nothing Then
           If Not er.compClass Is ec Then
-            processSelection(nAl, wAl, New IO.DirectoryInfo(getLegalFilePath(exportFolder.FullName, ec.Name)))
-            nAl.Clear()
-            wAl.Clear()
+            processSelection(noAwardList, withAwardList, New IO.DirectoryInfo(getLegalFilePath(exportFolder.FullName, ec.Name)))
+            noAwardList.Clear()
+            withAwardList.Clear()
           End If
         End If
         ec = er.compClass
         If er.hasAward Then
-          wAl.Add(er)
+          withAwardList.Add(er)
         Else
-          nAl.Add(er)
+          noAwardList.Add(er)
         End If
       Next
       If optEIbyClass Then
-        If Not ec Is Nothing Then processSelection(nAl, wAl, New IO.DirectoryInfo(getLegalFilePath(exportFolder.FullName, ec.Name)))
+        If Not ec Is Nothing Then processSelection(noAwardList, withAwardList, New IO.DirectoryInfo(getLegalFilePath(exportFolder.FullName, ec.Name)))
       Else
-        processSelection(nAl, wAl, exportFolder)
+        processSelection(noAwardList, withAwardList, exportFolder)
       End If
       ' Options are saved only after a completed export, not after Test or Cancel.
       exportImageExport_Options(appFamilyFolder("ImageExport_Options.xml"))
