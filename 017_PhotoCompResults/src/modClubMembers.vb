@@ -194,9 +194,9 @@ Module modClubMembers
             If candidates(0).FirstName = firstName.Trim Then
                 Return candidates(0)
             Else
-                Dim alias_Renamed = findAlias(firstName.Trim, lastName.Trim)
-                If Not alias_Renamed Is Nothing Then
-                    Return alias_Renamed
+                Dim aliasMember = findAlias(firstName.Trim, lastName.Trim)
+                If Not aliasMember Is Nothing Then
+                    Return aliasMember
                 End If
             End If
         End If
