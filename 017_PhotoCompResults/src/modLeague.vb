@@ -251,8 +251,8 @@ Module modLeague
             currLeague.ResultsPath = ""
             Exit Sub
         End If
-        Dim ss As String = IO.Path.GetExtension(currLeague.ResultsPath)
-        If ss.Length < 4 OrElse ss.Substring(0, 4) <> ext Then currLeague.ResultsPath = ""
+        Dim resultsExt As String = IO.Path.GetExtension(currLeague.ResultsPath)
+        If resultsExt.Length < 4 OrElse resultsExt.Substring(0, 4) <> ext Then currLeague.ResultsPath = ""
     End Sub
 
     ''' <summary>
