@@ -233,8 +233,6 @@ Module modMakeImage
                 End If
             End If
             If awdOnly Then
-                Dim w As Single = canvasBmap.Width
-                Dim w2 = imgRect.Width
                 printElement(er.compClass.nameLit(False).ToUpper, tRect)
                 For Each aw As clsAward In er.AwardList
                     printElement(aw.Name.ToUpper, tRect)
