@@ -454,7 +454,7 @@ done:
             sfmt = New StringFormat(StringFormatFlags.NoClip)
             sfmt.Alignment = alignment
         End If
-        Dim rect = printRect(pos + 3, yPos + 3, CInt(length - 6), CInt(lineHeight - 6))
+        Dim rect = printRect(pos + cellIndent, yPos + cellIndent, CInt(length - cellIndent * 2), CInt(lineHeight - cellIndent * 2))
         gfx.DrawString(txt, pFont, Brushes.Black, rect, sfmt)
         If box Then gfx.DrawRectangle(cellPen, printRect(pos, yPos, length, lineHeight))
     End Sub
