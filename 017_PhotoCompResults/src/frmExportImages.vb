@@ -23,25 +23,25 @@ Public Class frmExportImages
     cpText.Color = System.Drawing.ColorTranslator.FromHtml(optEItextColour)
     cpKeyLine.Color = System.Drawing.ColorTranslator.FromHtml(optEIkeylineColour)
     Select Case optEIseq
-      Case Is = "F"c
+      Case Is = clitAwardsFirst
         btnAwardsFirst.Checked = True
-      Case Is = "L"c
+      Case Is = clitAwardsLast
         btnAwardsLast.Checked = True
     End Select
     Select Case optEIportraitCaption
-      Case Is = "R"c
+      Case Is = clitCaptionRight
         btnPortraitR.Checked = True
-      Case Is = "L"c
+      Case Is = clitCaptionLeft
         btnPortraitL.Checked = True
-      Case Is = "T"c
+      Case Is = clitCaptionTop
         btnPortraitT.Checked = True
-      Case Is = "B"c
+      Case Is = clitCaptionBottom
         btnPortraitB.Checked = True
     End Select
     Select Case optEIlandscapeCaption
-      Case Is = "B"c
+      Case Is = clitCaptionBottom
         btnLandscapeB.Checked = True
-      Case Is = "T"c
+      Case Is = clitCaptionTop
         btnLandscapeT.Checked = True
     End Select
     chkSortCountry.Checked = optEIseqCountry
@@ -189,7 +189,7 @@ Public Class frmExportImages
 
     ' Combined mixes award and non-award entries in one name or country order. Otherwise the two
     ' groups are sorted separately and joined.
-    If optEIseq = "C"c Then
+    If optEIseq = clitAwardsCombined Then
       combinedList = New List(Of clsEntry)(selNoAwdList)
       combinedList.AddRange(withAwardList)
       combinedList.Sort()
@@ -202,7 +202,7 @@ Public Class frmExportImages
 
       ' Reverse flips the whole award list, so entrant names within one award sequence also end up
       ' in reverse order.
-      If optEIseq = "F"c Then
+      If optEIseq = clitAwardsFirst Then
         withAwardList.Reverse()
         combinedList = New List(Of clsEntry)(withAwardList)
         combinedList.AddRange(selNoAwdList)
@@ -283,17 +283,17 @@ Public Class frmExportImages
     optEIbackColour = System.Drawing.ColorTranslator.ToHtml(cpBackground.Color)
     optEItextColour = System.Drawing.ColorTranslator.ToHtml(cpText.Color)
     optEIkeylineColour = System.Drawing.ColorTranslator.ToHtml(cpKeyLine.Color)
-    If btnAwardsCombined.Checked Then optEIseq = "C"c
-    If btnAwardsFirst.Checked Then optEIseq = "F"c
-    If btnAwardsLast.Checked Then optEIseq = "L"c
+    If btnAwardsCombined.Checked Then optEIseq = clitAwardsCombined
+    If btnAwardsFirst.Checked Then optEIseq = clitAwardsFirst
+    If btnAwardsLast.Checked Then optEIseq = clitAwardsLast
     optEIseqCountry = chkSortCountry.Checked
     optEImaxImages = parseInt(txtMaxImages.Text)
-    If btnPortraitL.Checked Then optEIportraitCaption = "L"c
-    If btnPortraitR.Checked Then optEIportraitCaption = "R"c
-    If btnPortraitT.Checked Then optEIportraitCaption = "T"c
-    If btnPortraitB.Checked Then optEIportraitCaption = "B"c
-    If btnLandscapeT.Checked Then optEIlandscapeCaption = "T"c
-    If btnLandscapeB.Checked Then optEIlandscapeCaption = "B"c
+    If btnPortraitL.Checked Then optEIportraitCaption = clitCaptionLeft
+    If btnPortraitR.Checked Then optEIportraitCaption = clitCaptionRight
+    If btnPortraitT.Checked Then optEIportraitCaption = clitCaptionTop
+    If btnPortraitB.Checked Then optEIportraitCaption = clitCaptionBottom
+    If btnLandscapeT.Checked Then optEIlandscapeCaption = clitCaptionTop
+    If btnLandscapeB.Checked Then optEIlandscapeCaption = clitCaptionBottom
     ' makeImage draws captions with captionFont, so the font is rebuilt from the current choices.
     Dim captionStyle As System.Drawing.FontStyle = CType(IIf(optEIfontBold, System.Drawing.FontStyle.Bold, System.Drawing.FontStyle.Regular), System.Drawing.FontStyle)
     captionFont = New System.Drawing.Font(optEIfont, optEIfontSize, captionStyle)
