@@ -144,12 +144,12 @@ Public Class frmUpdateLeague
     End Sub
 
     Private Sub cmdAddClass_Click(sender As Object, e As EventArgs) Handles cmdAddClass.Click
-        Dim a As New frmLeagueCloneClassSpec
-        If a.ShowDialog = DialogResult.OK Then
-            Dim b As New frmLeagueClassSpec With {.leagueClassSpec = a.leagueClassSpec.clone(currLeague, True)}
+        Dim cloneForm As New frmLeagueCloneClassSpec
+        If cloneForm.ShowDialog = DialogResult.OK Then
+            Dim specForm As New frmLeagueClassSpec With {.leagueClassSpec = cloneForm.leagueClassSpec.clone(currLeague, True)}
             ' The clone's name is cleared so the new class gets its own name in the spec form.
-            b.leagueClassSpec.Name = ""
-            showForm(b, True)
+            specForm.leagueClassSpec.Name = ""
+            showForm(specForm, True)
             setLeagueClassList()
         End If
     End Sub
