@@ -333,8 +333,7 @@ Partial Public Class clsLeagueComp
         Return True
     End Function
     Friend Function hasClass(ByVal name As String) As Boolean
-        Dim hl As clsLeagueClass = LeagueClassList.Find(Function(lc) lc.Name = name)
-        Return hl IsNot Nothing
+        Return LeagueClassList.Find(Function(lc) lc.Name = name) IsNot Nothing
     End Function
     Public Sub New(Optional ByVal parent As Object = Nothing)
         MyBase.New(parent)
