@@ -204,15 +204,15 @@ Module modClubMembers
         ' Several candidates, or one that did not match, are resolved by the user; Cancel, or no
         ' candidates at all, gives Nothing.
         If candidates.Count > 0 Then
-            Dim DB = New frmGetUniqueMember()
-            DB.firstName = firstName.Trim
-            DB.lastName = lastName.Trim
-            DB.candidates = candidates
-            DB.ShowDialog()
-            If DB.DialogResult = DialogResult.Cancel Then
+            Dim getUnique = New frmGetUniqueMember()
+            getUnique.firstName = firstName.Trim
+            getUnique.lastName = lastName.Trim
+            getUnique.candidates = candidates
+            getUnique.ShowDialog()
+            If getUnique.DialogResult = DialogResult.Cancel Then
                 thisMember = Nothing
             Else
-                thisMember = DB.member
+                thisMember = getUnique.member
             End If
         Else    ' Didn't find a match
             thisMember = Nothing
