@@ -264,20 +264,20 @@ Module modSFNspec
 
     Private Function checkMissing(ByVal lit As String, ByVal name As String) As Boolean
         '==============================================================================
-        Dim res = False
+        Dim found = False
         For element = 0 To 3
             ' And binds tighter than Or: a slot matches when it equals lit, or when lit is Name
             ' and the slot is Name+Honours.
             If cboElem(element) = lit Or lit = cLitSFNname And cboElem(element) = cLitSFNFullName Then
-                res = True
+                found = True
                 Exit For
             End If
         Next
-        If Not res Then
+        If Not found Then
             MsgBox("One element must be the " & name, MsgBoxStyle.Exclamation, appTitle)
         End If
         ' True means the element is missing.
-        Return Not res
+        Return Not found
 
     End Function
 
