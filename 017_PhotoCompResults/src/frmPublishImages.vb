@@ -59,7 +59,7 @@ Public Class frmPublishImages
         ' A saved maximum of 0 falls back to the projector resolution.
         txtMaxWidth.Text = CStr(IIf(optPublishMaxWidth = 0, currComp.ProjectorResolutionX, optPublishMaxWidth))
         txtMaxHeight.Text = CStr(IIf(optPublishMaxHeight = 0, currComp.ProjectorResolutionY, optPublishMaxHeight))
-        ' Award lists sorted later, including er.AwardList at 1115, use the award sequence key.
+        ' Award lists sorted later, including er.AwardList in createImage, use the award sequence key.
         clsAward.setSortKey({cskAwardSeq})
         If _makeGallery Then
             pnlGallery.Visible = True
@@ -143,7 +143,7 @@ Public Class frmPublishImages
 
             If btnSeqFileName.Checked Then ' assign file names in order so they are in numerical order
                 For Each er As clsEntry In _imgEntries
-                    ' The stored name is the value that the cskExportFileName sort at 828 uses.
+                    ' The stored name is the value that the cskExportFileName sort below uses.
                     er.exportFileName = getExportFileName(er, "")
                 Next
             End If
@@ -176,7 +176,7 @@ Public Class frmPublishImages
                 HTMLtemplate = FileIO.FileSystem.ReadAllText(Path.Combine(Application.StartupPath, "GalleryTemplates/galleryTemplate.htm"))
                 ' publishHTML clears _imgEntries and refills it in index-page order (awards first,
                 ' then accepted entries), keeping only entries with an image file name.
-                ' publishImages at 834 then walks that list, so image numbering and the
+                ' publishImages then walks that list, so image numbering and the
                 ' back/forward links follow the index page.
                 publishHTML(folder)
                 If currComp.IsInterclub Then
@@ -686,7 +686,7 @@ Public Class frmPublishImages
             ' Existence is checked again because the first check happened before the user was
             ' asked.
             If overwrite = 1 AndAlso FileIO.FileSystem.FileExists(savepath) Then ' exists now?
-                ' Replaced images go to the recycle bin; thumbnails at 1273 are deleted
+                ' Replaced images go to the recycle bin; thumbnails (makeThumbnail) are deleted
                 ' permanently.
                 FileIO.FileSystem.DeleteFile(savepath, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
             Else
