@@ -54,7 +54,7 @@ Partial Class frmArchive
 
   Private Sub cmdApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdApply.Click
     '-------------------------------------------------------------------------------------
-    Dim SeparateFileValue As Short
+    Dim archiveSortKey As Short
     Dim elementvalue As String
 
     If btnActionBoth.Checked Or btnActionCopy.Checked Then
@@ -108,7 +108,7 @@ Partial Class frmArchive
     Next
 
     'sort according to specified criterion
-    SeparateFileValue = cskSeqNo 'Initialise to a value that will always exist
+    archiveSortKey = cskSeqNo 'Initialise to a value that will always exist
 
     ' The sort key comes only from the first element, and only when renaming. Score and Award both
     ' sort by score, and the copy modes keep sequence number order.
@@ -116,23 +116,23 @@ Partial Class frmArchive
       elementvalue = cboElement1.Text
       Select Case elementvalue
         Case "Name", "Name+Honours"
-          SeparateFileValue = cskEntrantName
+          archiveSortKey = cskEntrantName
         Case "Class"
-          SeparateFileValue = cskMedClass
+          archiveSortKey = cskMedClass
         Case "Club"
-          SeparateFileValue = cskEntrantClub
+          archiveSortKey = cskEntrantClub
         Case "Title/Description"
-          SeparateFileValue = cskTitle
+          archiveSortKey = cskTitle
         Case "ID"
-          SeparateFileValue = cskID
+          archiveSortKey = cskID
         Case "SeqNo"
-          SeparateFileValue = cskSeqNo
+          archiveSortKey = cskSeqNo
         Case "Score", "Award"
-          SeparateFileValue = cskScore
+          archiveSortKey = cskScore
       End Select
     End If
 
-    clsEntry.setSortKey(SeparateFileValue)
+    clsEntry.setSortKey(archiveSortKey)
     imageList.Sort()
 
     Dim writer As TextWriter = Nothing
