@@ -46,7 +46,7 @@ Module modPhotoCompCommon
     End Function
     Friend Function setAggregatedEntrantRank(ByVal entList As List(Of clsEntrant)) As List(Of clsEntrant)
         '
-        '   Sort clubList result into required order.
+        '   Sort entList result into required order.
         '
         Dim entrantSorted As List(Of clsEntrant) = New List(Of clsEntrant)(entList)  'clone
         clsEntrant.setSortKey(cskScore)
