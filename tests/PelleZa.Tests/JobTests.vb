@@ -30,7 +30,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job1_NewLayoutDataLevelIsSavedAndListedAgain()
+    Public Sub NewLayoutDataLevelIsSavedAndListedAgain()
         Dim dt As New frmDataType
         dt.Show()
         dt.btnAwards.Checked = True
@@ -57,7 +57,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job2_BoxesFromTheMenuAreDistributedOnTheCanvas()
+    Public Sub BoxesFromTheMenuAreDistributedOnTheCanvas()
         createCanvas()
         canvasForm.Size = New Size(800, 600)
         canvasForm.Show()
@@ -75,7 +75,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job3_LabelSheetTurnedToLandscape()
+    Public Sub LabelSheetTurnedToLandscape()
         ' frmOutputSpec reads CanvasSizes.txt beside the running exe, so it runs in this assembly's own exe.
         Directory.CreateDirectory(dir)
         Dim exe As String = New Uri(GetType(JobTests).Assembly.CodeBase).LocalPath
@@ -96,7 +96,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job4_ClubSelectionKeepsOnlyTheChosenClub()
+    Public Sub ClubSelectionKeepsOnlyTheChosenClub()
         currSpec.DataType = "S"
         Dim f As New frmSelection
         f.Show()
@@ -112,7 +112,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job5_AwardedEntrantsArePublishedTwoToASheet()
+    Public Sub AwardedEntrantsArePublishedTwoToASheet()
         Dim name As New clsUPElementSpec(currCellSpec) With {.Type = "T", .ID = "1", .Content = "FullName", .CentreH = True}
         currCellSpec.UPElementSpecList.Add(name)
         currUPEselType = New clsUPESelType(currSpec) With {.Name = "Awarded", .SelAward = "Y"}
@@ -137,7 +137,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job5_CentredElementsArePrintedInPlace()
+    Public Sub CentredElementsArePrintedInPlace()
         ' A 40 mm box centred down the cell, and two centred lines of text around x = 100 mm.
         ' Made as a loaded layout makes them: the element's own setters only move its panel.
         currCellSpec.UPElementSpecList.Add((New clsUPElementSpecBase With {.Type = "B", .ID = "1", .SizeMM = New Size(40, 40), .LineWidth = 3, .CentreV = True}).clone(currCellSpec))
@@ -157,7 +157,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job6_AwardedEntrantsSelectedWithAnOutputSequence()
+    Public Sub AwardedEntrantsSelectedWithAnOutputSequence()
         currUPEselType = New clsUPESelType(currSpec) With {.Name = "Awarded"}
         loadCompetition()
 
@@ -172,7 +172,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job6_EntriesSelectedAfterScoreLimitsMeetAClassWithoutScores()
+    Public Sub EntriesSelectedAfterScoreLimitsMeetAClassWithoutScores()
         currSpec.DataType = "Y"
         currUPEselType = New clsUPESelType(currSpec) With {.Name = "Nature entries"}
         loadCompetition()
@@ -188,7 +188,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job6_SavedScoreLimitsMeetAClassWithoutScores()
+    Public Sub SavedScoreLimitsMeetAClassWithoutScores()
         currSpec.DataType = "Y"
         currUPEselType = New clsUPESelType(currSpec) With {.Name = "Nature entries", .SelScore = "L"c, .SelScoreMin = 18, .SelScoreMax = 20}
         loadCompetition()
@@ -203,7 +203,7 @@ Public Class JobTests
     End Sub
 End Class
 
-''' <summary>Job 3 in the exe: the label sheet picked from the list and turned in frmOutputSpec.</summary>
+''' <summary>LabelSheetTurnedToLandscape's run in this exe: the label sheet picked from the list and turned in frmOutputSpec.</summary>
 Friend Module StationeryRun
     Sub Main(args() As String)
         currSpec = New clsUPspec(Nothing)
