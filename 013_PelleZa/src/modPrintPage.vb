@@ -74,8 +74,8 @@ Friend Module modPrintPage
         ' Each cell size is (extent - gutter * (n - 1)) / n. For example, 800 units with 3 cells
         ' and a 10-unit gutter give (800 - 20) / 3 = 260. width and height already follow the
         ' orientation, so cells down divide the height and cells across the width.
-        cellSizePU.Height = CType((height - (gutterPU.Height * (tCurrOutputSpec.CellsDown - 1))) / tCurrOutputSpec.CellsDown, Single)
-        cellSizePU.Width = CType((width - (gutterPU.Width * (tCurrOutputSpec.CellsAcross - 1))) / tCurrOutputSpec.CellsAcross, Single)
+        cellSizePU.Height = (height - (gutterPU.Height * (tCurrOutputSpec.CellsDown - 1))) / tCurrOutputSpec.CellsDown
+        cellSizePU.Width = (width - (gutterPU.Width * (tCurrOutputSpec.CellsAcross - 1))) / tCurrOutputSpec.CellsAcross
         ' Fills cells until the page grid is full or elemNdx becomes -1, meaning no records
         ' remain.
         While (cellNdx < tCurrOutputSpec.CellsAcross * tCurrOutputSpec.CellsDown) AndAlso (elemNdx > -1)
@@ -95,7 +95,7 @@ Friend Module modPrintPage
         ' Pages after the first always start at cell 0.
         cellNdx = 0
         pagesPrinted += 1
-        ppea.HasMorePages = (If(elemNdx <= -1, False, CBool(If(pagesPrinted >= printEndPage, False, True))))
+        ppea.HasMorePages = (If(elemNdx <= -1, False, If(pagesPrinted >= printEndPage, False, True)))
     End Sub
 
 End Module

@@ -121,7 +121,7 @@ Friend Module modPrintSingleCell
         Dim ar() As String = Nothing
         ' CRLF takes precedence over "|". Splitting on CR leaves LF at the start of later lines,
         ' which setText removes with Trim.
-        If entryText.Contains(CType(vbCrLf, String)) Then
+        If entryText.Contains(vbCrLf) Then
             ar = entryText.Split(CType(vbCr, Char))
         ElseIf entryText.Contains("|") Then
             ar = entryText.Split("|"c)
@@ -164,7 +164,7 @@ Friend Module modPrintSingleCell
     Private Function getFontSize(ByVal text As String) As Single
         Dim tFont As Font = getElemFont()
         Dim oldFont As Font = tFont
-        tFont = New Font(tFont.FontFamily, CType((tFont.Size * cellScale.Height), Single), tFont.Style)
+        tFont = New Font(tFont.FontFamily, tFont.Size * cellScale.Height, tFont.Style)
         oldFont.Dispose()
         elemMaxWidth = CType(ppea.Graphics.MeasureString(text, tFont).Width, Integer)
         ' Text may not run past the right edge of the cell. CentreH instead allows the full cell
@@ -199,7 +199,7 @@ Friend Module modPrintSingleCell
             leftX = CInt(xpos - elemMaxWidth / 2)
         End If
         ' The rectangle height matches the 1.2 line step used in printText.
-        Dim prtRect As New Rectangle(leftX + cellTopLeft.X, CType(yPos + cellTopLeft.Y, Integer), CType(elemMaxWidth, Integer), CType(font.GetHeight(ppea.Graphics) * 1.2, Integer))
+        Dim prtRect As New Rectangle(leftX + cellTopLeft.X, CType(yPos + cellTopLeft.Y, Integer), elemMaxWidth, CType(font.GetHeight(ppea.Graphics) * 1.2, Integer))
         Dim elemBrush As Brush = getElemBrush()
         ppea.Graphics.DrawString(text, font, elemBrush, prtRect, strFmt)
         elemBrush.Dispose()
