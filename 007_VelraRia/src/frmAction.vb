@@ -31,15 +31,15 @@ Public Class frmAction
                     End If
                 Next
 
-                Dim htr() As String = lines(0).Split("|")
+                Dim hdr() As String = lines(0).Split("|")
                 ' A batch whose competition file (header field 1) is missing, or that has no IDs,
                 ' is deleted for good.
-                If FileIO.FileSystem.FileExists(htr(1)) AndAlso batchIDs.Count > 0 Then
+                If FileIO.FileSystem.FileExists(hdr(1)) AndAlso batchIDs.Count > 0 Then
                     Dim rw = .Rows.Add()
                     With .Rows(rw)
                         .Cells("colCreated").Value = Format(bt.CreationTime, "d MMM HH:mm")
-                        .Cells("colComp").Value = getCname(htr(1))
-                        .Cells("colType").Value = htr(2)
+                        .Cells("colComp").Value = getCname(hdr(1))
+                        .Cells("colType").Value = hdr(2)
                         .Cells("colCount").Value = batchIDs.Count
                         .Tag = bt.FullName
                     End With
@@ -62,12 +62,12 @@ Public Class frmAction
     Private Function getCname(cPath As String) As String
         'Returns the competition name
         Const cName As String = "Name=" & Chr(34)
-        Dim uh As String = FileIO.FileSystem.ReadAllText(cPath)
+        Dim compText As String = FileIO.FileSystem.ReadAllText(cPath)
         ' For Name="Spring Cup", startP points just past the opening quote and endP at the closing
         ' quote.
-        Dim startP As Integer = uh.IndexOf(cName) + cName.Length
-        Dim endP As Integer = uh.IndexOf(Chr(34), startP)
-        Return uh.Substring(startP, endP - startP)
+        Dim startP As Integer = compText.IndexOf(cName) + cName.Length
+        Dim endP As Integer = compText.IndexOf(Chr(34), startP)
+        Return compText.Substring(startP, endP - startP)
 
     End Function
     Private Sub dgvBatches_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvBatches.CellContentClick
@@ -82,12 +82,12 @@ Public Class frmAction
                 End With
             ElseIf e.ColumnIndex = dgv.Columns("colDelete").Index Then
                 'Delete batch file if not being processed
-                Dim cAns As Boolean = False
-                ' cAns is True only when this call created the mutex, so it owns it. If a mutex
+                Dim owned As Boolean = False
+                ' owned is True only when this call created the mutex, so it owns it. If a mutex
                 ' named after the batch file already exists, the batch is reported as being sent
                 ' and is not deleted.
-                Dim batchMutex As New Mutex(True, System.IO.Path.GetFileName(dgv.Rows(e.RowIndex).Tag), cAns)
-                If cAns Then
+                Dim batchMutex As New Mutex(True, System.IO.Path.GetFileName(dgv.Rows(e.RowIndex).Tag), owned)
+                If owned Then
                     Try
                         If MsgBox("Are you sure you want to delete this batch?", MsgBoxStyle.YesNo, appTitle) <> MsgBoxResult.Yes Then Exit Sub
                         If FileIO.FileSystem.FileExists(dgv.Rows(e.RowIndex).Tag) Then

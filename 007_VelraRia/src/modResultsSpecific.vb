@@ -12,15 +12,15 @@ Module modResultsSpecific
             Case 0
                 ' A template counts as present if it is in the competition's Email_Text folder or
                 ' under appFamilyFolder.
-                Dim f1 As Boolean = FileIO.FileSystem.FileExists(Path.Combine(currComp.directory, "Email_Text\Results_Awards.txt")) OrElse FileIO.FileSystem.FileExists(appFamilyFolder("Email_Text\Results_Awards.txt"))
-                Dim f2 As Boolean = FileIO.FileSystem.FileExists(Path.Combine(currComp.directory, "Email_Text\Results_NonAwards.txt")) OrElse FileIO.FileSystem.FileExists(appFamilyFolder("Email_Text\Results_NonAwards.txt"))
-                Dim f3 As Boolean = FileIO.FileSystem.FileExists(Path.Combine(currComp.directory, "Email_Text\Results_NoAcceptance.txt")) OrElse FileIO.FileSystem.FileExists(appFamilyFolder("Email_Text\Results_NoAcceptance.txt"))
+                Dim hasAwardsTemplate As Boolean = FileIO.FileSystem.FileExists(Path.Combine(currComp.directory, "Email_Text\Results_Awards.txt")) OrElse FileIO.FileSystem.FileExists(appFamilyFolder("Email_Text\Results_Awards.txt"))
+                Dim hasNonAwardsTemplate As Boolean = FileIO.FileSystem.FileExists(Path.Combine(currComp.directory, "Email_Text\Results_NonAwards.txt")) OrElse FileIO.FileSystem.FileExists(appFamilyFolder("Email_Text\Results_NonAwards.txt"))
+                Dim hasNoAcceptanceTemplate As Boolean = FileIO.FileSystem.FileExists(Path.Combine(currComp.directory, "Email_Text\Results_NoAcceptance.txt")) OrElse FileIO.FileSystem.FileExists(appFamilyFolder("Email_Text\Results_NoAcceptance.txt"))
                 Dim s As String
 
                 ' Tiers are checked as awards, then acceptance, then none. If the entrant's tier
                 ' has no template, Exit Select leads to Results_All rather than a lower tier.
                 If ent.hasAward(True, "All") Then
-                    If f1 Then
+                    If hasAwardsTemplate Then
                         s = "Results_Awards"
                         Return s
                     Else
@@ -29,7 +29,7 @@ Module modResultsSpecific
                 End If
 
                 If ent.hasAcceptance("All") Then
-                    If f2 Then
+                    If hasNonAwardsTemplate Then
                         s = "Results_NonAwards"
                         Return s
                     Else
@@ -38,7 +38,7 @@ Module modResultsSpecific
 
                 End If
 
-                If f3 Then
+                If hasNoAcceptanceTemplate Then
                     s = "Results_NoAcceptance"
                     Return s
 
