@@ -15,14 +15,12 @@ Module modResultsSpecific
                 Dim hasAwardsTemplate As Boolean = FileIO.FileSystem.FileExists(Path.Combine(currComp.directory, "Email_Text\Results_Awards.txt")) OrElse FileIO.FileSystem.FileExists(appFamilyFolder("Email_Text\Results_Awards.txt"))
                 Dim hasNonAwardsTemplate As Boolean = FileIO.FileSystem.FileExists(Path.Combine(currComp.directory, "Email_Text\Results_NonAwards.txt")) OrElse FileIO.FileSystem.FileExists(appFamilyFolder("Email_Text\Results_NonAwards.txt"))
                 Dim hasNoAcceptanceTemplate As Boolean = FileIO.FileSystem.FileExists(Path.Combine(currComp.directory, "Email_Text\Results_NoAcceptance.txt")) OrElse FileIO.FileSystem.FileExists(appFamilyFolder("Email_Text\Results_NoAcceptance.txt"))
-                Dim s As String
 
                 ' Tiers are checked as awards, then acceptance, then none. If the entrant's tier
                 ' has no template, Exit Select leads to Results_All rather than a lower tier.
                 If ent.hasAward(True, "All") Then
                     If hasAwardsTemplate Then
-                        s = "Results_Awards"
-                        Return s
+                        Return "Results_Awards"
                     Else
                         Exit Select
                     End If
@@ -30,8 +28,7 @@ Module modResultsSpecific
 
                 If ent.hasAcceptance("All") Then
                     If hasNonAwardsTemplate Then
-                        s = "Results_NonAwards"
-                        Return s
+                        Return "Results_NonAwards"
                     Else
                         Exit Select
                     End If
@@ -39,8 +36,7 @@ Module modResultsSpecific
                 End If
 
                 If hasNoAcceptanceTemplate Then
-                    s = "Results_NoAcceptance"
-                    Return s
+                    Return "Results_NoAcceptance"
 
                 End If
 
