@@ -51,11 +51,11 @@ Partial Public Class frmAction
         ' clears the option, and the form opens normally.
         If Not optSlideShowAutoRun = "" Then
             ' Do an auto-run
-            Dim ac = SlideShowsList(0).SlideShowList.Find(Function(ss) ss.Name = optSlideShowAutoRun)
-            If ac Is Nothing Then
+            Dim autoRunShow = SlideShowsList(0).SlideShowList.Find(Function(ss) ss.Name = optSlideShowAutoRun)
+            If autoRunShow Is Nothing Then
                 optSlideShowAutoRun = ""
             Else
-                currSlideShow = ac
+                currSlideShow = autoRunShow
                 With currSlideShow
                     continuous = .ShowContinuous
                     chkShowContinuous.Checked = .ShowContinuous
@@ -246,14 +246,14 @@ Partial Public Class frmAction
 
         ' A label starting "Set" means this click ticks every level. Otherwise it clears them, and
         ' the label then flips. The label starts as "Clear all".
-        Dim idx As Boolean = cmdSetClear.Text.StartsWith("Set")
+        Dim setAll As Boolean = cmdSetClear.Text.StartsWith("Set")
         For Each row In dgvSlideShowClass.Rows
-            row.Cells("colShowAwardWinners").Value = idx
-            row.Cells("colShowHC").Value = idx
-            row.Cells("colShowC").Value = idx
-            row.Cells("colShowOthers").Value = idx
+            row.Cells("colShowAwardWinners").Value = setAll
+            row.Cells("colShowHC").Value = setAll
+            row.Cells("colShowC").Value = setAll
+            row.Cells("colShowOthers").Value = setAll
         Next
-        cmdSetClear.Text = IIf(idx, "Clear", "Set") & " all"
+        cmdSetClear.Text = IIf(setAll, "Clear", "Set") & " all"
     End Sub
 
     Private Sub cmdShow_Click(sender As Object, e As EventArgs) Handles cmdShow.Click
@@ -414,20 +414,20 @@ Partial Public Class frmAction
                 ' Entrants are matched by ID, so an entrant with entries in several classes
                 ' appears once. All of that entrant's entries are gathered under the single "All
                 ' entries" class.
-                Dim entx = newEntrantList.Find(Function(tEnt) tEnt.ID = .EntrantID)
-                If entx Is Nothing Then
-                    entx = .entrant.clone(Nothing, False)
-                    newEntrantList.Add(entx)
+                Dim newEntrant = newEntrantList.Find(Function(tEnt) tEnt.ID = .EntrantID)
+                If newEntrant Is Nothing Then
+                    newEntrant = .entrant.clone(Nothing, False)
+                    newEntrantList.Add(newEntrant)
                 End If
-                Dim medx = entx.MediumList.Find(Function(m) m.Name = "PDI")
-                If medx Is Nothing Then
-                    medx = New clsMedium(entx)
-                    medx.Name = "PDI"
-                    entx.MediumList.Add(medx)
+                Dim pdiMedium = newEntrant.MediumList.Find(Function(m) m.Name = "PDI")
+                If pdiMedium Is Nothing Then
+                    pdiMedium = New clsMedium(newEntrant)
+                    pdiMedium.Name = "PDI"
+                    newEntrant.MediumList.Add(pdiMedium)
                 End If
-                Dim ex = medx.getClass("All entries")
-                Dim ex2 = .clone(ex, False)
-                ex.EntryList.Add(ex2)
+                Dim allEntriesClass = pdiMedium.getClass("All entries")
+                Dim newEntry = .clone(allEntriesClass, False)
+                allEntriesClass.EntryList.Add(newEntry)
             End With
         Next
         Me.Cursor = Cursors.Default
@@ -443,11 +443,11 @@ Partial Public Class frmAction
         ' SeqNo runs on across all entrants in entrant-name order, while Round restarts at 1 for
         ' each entrant. For example, entrant A with 2 entries and B with 3 get SeqNo 1-5, rounds
         ' 1,2 and 1,2,3, and MaxEntries ends at 3.
-        Dim asx = 1
-        For Each entxx As clsEntrant In newEntrantList
+        Dim seqNo = 1
+        For Each newEntrant As clsEntrant In newEntrantList
             Dim round = 1
-            For Each Entry In entxx.MediumList(0).ClassList(0).EntryList
-                Entry.SeqNo = asx : asx += 1
+            For Each Entry In newEntrant.MediumList(0).ClassList(0).EntryList
+                Entry.SeqNo = seqNo : seqNo += 1
                 Entry.Round = round
                 If round > newComp.MediumList(0).ClassList(0).MaxEntries Then newComp.MediumList(0).ClassList(0).MaxEntries = round
                 round += 1
@@ -1022,14 +1022,14 @@ SaveNewFile:
                 lst.Add("")
                 lst.Add("none")
                 Dim grx = CreateGraphics()
-                Dim sizex = grx.MeasureString("none", Font)
+                Dim nameSize = grx.MeasureString("none", Font)
                 ' The drop-down width is the widest measured name, so long file names are not cut
                 ' off.
-                Dim wid = CInt(sizex.Width)
+                Dim wid = CInt(nameSize.Width)
                 For Each fil In .GetFiles
                     lst.Add(fil.Name)
-                    sizex = grx.MeasureString(fil.Name, Font)
-                    wid = CInt(Math.Max(sizex.Width, wid))
+                    nameSize = grx.MeasureString(fil.Name, Font)
+                    wid = CInt(Math.Max(nameSize.Width, wid))
                 Next
                 grx.Dispose()
                 setHeaderCombo(cboHeader, lst)

@@ -90,10 +90,10 @@ Module modPresenter
         ' plays below. ID 70 plays ann70 only, because the units are zero.
         If IsNumeric(ID) AndAlso ID > 20 AndAlso Not FileIO.FileSystem.FileExists(IO.Path.Combine(Application.StartupPath, "IXRORIO_Announcements" & "\" & "ann" & ID & CStr(voice) & ".wav")) Then
 
-            Dim IDq As Integer = (ID \ 10) * 10
+            Dim tens As Integer = (ID \ 10) * 10
             ID = ID Mod 10
 
-            announceFile = IO.Path.Combine(Application.StartupPath, "IXRORIO_Announcements" & "\" & "ann" & IDq & CStr(voice) & ".wav")
+            announceFile = IO.Path.Combine(Application.StartupPath, "IXRORIO_Announcements" & "\" & "ann" & tens & CStr(voice) & ".wav")
 
             If FileIO.FileSystem.FileExists(announceFile) Then
 
