@@ -302,11 +302,11 @@ Partial Public Class frmAction
 
         'Determine whether to fade for each slide show
         If delay > 10 Then
-            fadeInOut = 0
+            fadeInOut = FadeTypes.Babble
             fadeTime = delay - 3
             hideTime = delay - 3
         Else
-            fadeInOut = 1
+            fadeInOut = FadeTypes.Snap
         End If
 
         hasTitleLine = showEntrant Or showAward Or showScore Or showTitle
