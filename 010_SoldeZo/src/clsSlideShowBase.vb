@@ -198,8 +198,8 @@ Public Class clsSlideShowBase
 
         ' The class entries are written inside the SlideShow element, in list order, after the
         ' show's own settings and before the callback output.
-        For Each sg1 In _SlideShowClassList
-            sg1.writeData(xmlwriter)
+        For Each ssClass In _SlideShowClassList
+            ssClass.writeData(xmlwriter)
         Next
 
         ' The callback runs before the end element, so its output belongs to this SlideShow.
