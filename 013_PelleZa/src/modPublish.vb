@@ -84,8 +84,8 @@ Module modPublish
         For Each e In eList
             ' Groups are keyed by each entrant's Email.
             If e.IsGroupOwner Or e.IsGroupMember Then
-                Dim STR = e.Email
-                Dim group = groupList.Find(Function(g) g.OwnerID = STR)
+                Dim ownerEmail = e.Email
+                Dim group = groupList.Find(Function(g) g.OwnerID = ownerEmail)
                 If group Is Nothing Then
                     'create new group object.
                     group = New clsUEGroup
