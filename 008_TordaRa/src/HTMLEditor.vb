@@ -465,20 +465,20 @@ Public Class HTMLEditor
 
     Private Sub cmdPicture_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdPicture.Click
 
-        Dim frm As New System.Windows.Forms.OpenFileDialog
-        frm.Title = "Select an image file"
-        frm.Filter = "images|*.jpg;*.jpeg;*.gif;*.png"
-        If frm.ShowDialog = DialogResult.Cancel Then Exit Sub
+        Dim fileDialog As New System.Windows.Forms.OpenFileDialog
+        fileDialog.Title = "Select an image file"
+        fileDialog.Filter = "images|*.jpg;*.jpeg;*.gif;*.png"
+        If fileDialog.ShowDialog = DialogResult.Cancel Then Exit Sub
 
-        Dim frm2 As New frmResizeImage
-        frm2.filePath = frm.FileName
+        Dim resizeForm As New frmResizeImage
+        resizeForm.filePath = fileDialog.FileName
         ' This is 0 when maxImageWidth was never set.
-        frm2.pageWidth = _maxImageWidth
-        If frm2.ShowDialog = DialogResult.OK Then
+        resizeForm.pageWidth = _maxImageWidth
+        If resizeForm.ShowDialog = DialogResult.OK Then
             ' The path is read back from the resize dialog, not taken from the file dialog.
-            insertImage(frm2.filePath)
+            insertImage(resizeForm.filePath)
         End If
-        frm = Nothing
+        fileDialog = Nothing
     End Sub
 
     Private Sub insertImage(ByVal imgSrc As String)
