@@ -26,7 +26,7 @@ Public Class frmUpdateSpec
     ''' </summary>
     Private wasUpdated As Boolean = False
 
-    Private Sub frmAction_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmUpdateSpec_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         With cboCellSpec
             'populate cells combobox
             .Items.Add("[New]")
