@@ -138,7 +138,7 @@ Public Class frmCellSpec
 
   Private Function gatherData() As Boolean
     With currCellSpec
-      Dim k As clsSizeSpec
+      Dim canvasSize As clsSizeSpec
       hasError = False
       isInvalid(lblBackgroundImage.Text, "Background image path", True, False, False, , , , , , , , True, True)
       isInvalid(txtCanvasWidth.Text, "PageWidth", True, True)
@@ -146,8 +146,8 @@ Public Class frmCellSpec
       isInvalid(cboCanvasType.Text, "Canvas type", True)
       ' All four checks run before hasError is tested.
       If hasError Then Return False
-      k = canvasList(cboCanvasType.SelectedIndex)
-      .Canvas = k.shortName
+      canvasSize = canvasList(cboCanvasType.SelectedIndex)
+      .Canvas = canvasSize.shortName
       ' "Other" takes the typed size in the chosen units, and presets take their list size and
       ' units. Either way the size is stored in mm.
       If .Canvas = "Other" Then
@@ -155,9 +155,9 @@ Public Class frmCellSpec
         .CanvasWidth = convertUnit(CSng(txtCanvasWidth.Text), canvasUnits, "mm", "X")
         .CanvasHeight = convertUnit(CSng(txtCanvasHeight.Text), canvasUnits, "mm", "Y")
       Else
-        canvasUnits = k.PageUnits
-        .CanvasWidth = convertUnit(k.PageWidth, canvasUnits, "mm", "X")
-        .CanvasHeight = convertUnit(k.PageHeight, canvasUnits, "mm", "Y")
+        canvasUnits = canvasSize.PageUnits
+        .CanvasWidth = convertUnit(canvasSize.PageWidth, canvasUnits, "mm", "X")
+        .CanvasHeight = convertUnit(canvasSize.PageHeight, canvasUnits, "mm", "Y")
       End If
       .CanvasUnits = canvasUnits
       .BackgroundImagePath = lblBackgroundImage.Text
