@@ -360,7 +360,7 @@ Public Class HTMLEditor
 
     Private Sub KeyPressed(ByVal sender As Object, ByVal e As HtmlElementEventArgs)
         If e.CtrlKeyPressed Then
-            If e.KeyPressedCode = 86 Then
+            If e.KeyPressedCode = Keys.V Then
                 pasteIt()
                 ' Cancels the browser's own handling of the key so the paste happens once, through
                 ' pasteIt.
