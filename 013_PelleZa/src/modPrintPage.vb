@@ -61,7 +61,6 @@ Friend Module modPrintPage
     End Sub
     Friend Sub docUP_PrintPage(sender As System.Drawing.Printing.PrintDocument, e As System.Drawing.Printing.PrintPageEventArgs)
         ppea = e
-        Dim printGrph As Graphics = ppea.Graphics
         Dim pageBoundsMM As RectangleF = e.MarginBounds
         Dim pagePrintableMM As RectangleF = e.PageSettings.PrintableArea
         ' Mono reports no printable area; the whole sheet (in portrait, like PrintableArea) is used.
