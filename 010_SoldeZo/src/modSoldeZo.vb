@@ -46,9 +46,9 @@ Module modSoldeZo
         If currSlideShow.NoHeaders Then Return "none"
 
         Dim sr As New Size
-        Dim panel = imageScreen()
-        Dim screen = panel.Bounds
-        sr = screen.Size
+        Dim slideScreen = imageScreen()
+        Dim screenBounds = slideScreen.Bounds
+        sr = screenBounds.Size
         Dim bmp As Bitmap = New Bitmap(sr.Width, sr.Height)
         ' offset is module-level and gets 10 added below, so it must be reset here or each header
         ' would shrink. setLogo reads the later value of 30.
