@@ -426,11 +426,11 @@ Partial Public Class frmUpdateCompetition
             chkIsPSA.Checked = currComp.IsPSA
             chkJudgeViaWeb.Checked = currComp.JudgeViaWeb
             Select Case currComp.IDSequence
-                Case 0
+                Case clsCompetition.idSequenceEnum.BasedOnCompetition
                     btnSeqComp.Checked = True
-                Case 1
+                Case clsCompetition.idSequenceEnum.BasedOnMedium
                     btnSeqMedium.Checked = True
-                Case 2
+                Case clsCompetition.idSequenceEnum.BasedOnClass
                     btnSeqClass.Checked = True
             End Select
 
@@ -652,10 +652,10 @@ Partial Public Class frmUpdateCompetition
 
             If appIsExhibition Then
                 currComp.JudgeViaWeb = chkJudgeViaWeb.Checked
-                ' These codes match those read back on load: 0 competition, 1 medium, 2 class.
-                If btnSeqComp.Checked = True Then currComp.idSequence = 0
-                If btnSeqMedium.Checked = True Then currComp.idSequence = 1
-                If btnSeqClass.Checked = True Then currComp.idSequence = 2
+                ' These codes match those read back on load.
+                If btnSeqComp.Checked = True Then currComp.idSequence = clsCompetition.idSequenceEnum.BasedOnCompetition
+                If btnSeqMedium.Checked = True Then currComp.idSequence = clsCompetition.idSequenceEnum.BasedOnMedium
+                If btnSeqClass.Checked = True Then currComp.idSequence = clsCompetition.idSequenceEnum.BasedOnClass
 
             Else
                 currComp.JudgeName = txtJudge.Text
