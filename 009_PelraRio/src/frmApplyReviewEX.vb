@@ -163,12 +163,12 @@ Public Class frmApplyReviewEX
                 Exit Sub
             Else
                 uploadPCSStoWeb(currComp, True)
-                Dim temp As String = IO.Path.GetTempFileName()
+                Dim entrantsFile As String = IO.Path.GetTempFileName()
                 ' The entrant list goes through a temporary file that reUploadEntrants reads, and
                 ' the file is deleted afterwards.
-                exportProperties(webEntrantList, temp, False, False, False)
-                reUploadEntrants(temp)
-                IO.File.Delete(temp)
+                exportProperties(webEntrantList, entrantsFile, False, False, False)
+                reUploadEntrants(entrantsFile)
+                IO.File.Delete(entrantsFile)
             End If
         End If
         If ScoreStatisticsForm IsNot Nothing AndAlso Not ScoreStatisticsForm.IsDisposed Then ScoreStatisticsForm.Close()
@@ -231,16 +231,16 @@ Public Class frmApplyReviewEX
         Next
         Dim statustext As String = setPlural(currClass.compEntries.Count, "entry", "entries", True, False) & vbCrLf
         Dim allEntriesRated As Integer = 0
-        For Each giveRating In classReviewers
-            statustext &= "   " & giveRating.fullName & " has " & rating & " "
+        For Each reviewer In classReviewers
+            statustext &= "   " & reviewer.fullName & " has " & rating & " "
             ' The count is compared against compEntries, though the counting above runs over
             ' webClassEntries.
-            If giveRating.scored = currClass.compEntries.Count Then
+            If reviewer.scored = currClass.compEntries.Count Then
                 statustext &= "all the entries" & vbCrLf
                 allEntriesRated += 1
             Else
-                statustext &= setPlural(giveRating.scored, "entry", "entries", True, False)
-                If giveRating.own > 0 Then statustext &= " with " & setPlural(giveRating.own, "own entry", "own entries", True, False)
+                statustext &= setPlural(reviewer.scored, "entry", "entries", True, False)
+                If reviewer.own > 0 Then statustext &= " with " & setPlural(reviewer.own, "own entry", "own entries", True, False)
                 statustext &= vbCrLf
             End If
         Next
@@ -275,12 +275,12 @@ Public Class frmApplyReviewEX
     Private Sub cmdAccept_Click(sender As Object, e As System.EventArgs) Handles cmdAccept.Click
         currRound = -1
         lblReminder.Text = ""
-        Dim AcceptState As frmSetAcceptance = New frmSetAcceptance
-        If AcceptState.ShowDialog() <> DialogResult.Cancel Then
+        Dim acceptanceForm As frmSetAcceptance = New frmSetAcceptance
+        If acceptanceForm.ShowDialog() <> DialogResult.Cancel Then
             ' A negative delta means too many are accepted, so the band to re-judge is the
             ' threshold itself; a positive delta uses threshold - 1 to find more to accept. With
             ' target 40 and accepted 45, the delta is -5, giving "Reject 5 entries".
-            lastAcceptedDelta = AcceptState.target - AcceptState.accepted
+            lastAcceptedDelta = acceptanceForm.target - acceptanceForm.accepted
             If lastAcceptedDelta < 0 Then
                 txtBand.Text = currClass.AcceptanceThreshold
                 lblReminder.Text = "Reject " & setPlural(Math.Abs(lastAcceptedDelta), "entry", "entries", True, False)

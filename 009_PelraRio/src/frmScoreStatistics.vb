@@ -102,15 +102,15 @@ Public Class frmScoreStatistics
     Friend Sub sizeFormToDGV(frm As Form, dgv As DataGridView)
         ' Static keeps the first width seen, so the 20-pixel widening never builds up over
         ' repeated calls.
-        Static ch As Integer = -1
+        Static firstWidth As Integer = -1
         With dgv
             ' Unanchored while resizing so the form's height change does not stretch the grid.
             .Anchor = AnchorStyles.None
             Dim otherHeight As Integer = frm.Height - .Height
-            If ch = -1 Then
-                ch = .Width
+            If firstWidth = -1 Then
+                firstWidth = .Width
             End If
-            .Width = ch
+            .Width = firstWidth
             Dim gridHeight As Integer = .ColumnHeadersHeight + 3
             Dim formHeight, maxHeight As Integer
             For r As Integer = 0 To .RowCount - 1
