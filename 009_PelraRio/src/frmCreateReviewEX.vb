@@ -159,11 +159,11 @@ Public Class frmCreateReviewEX
             ' Every grid row becomes a reviewer, ticked or not.
             For Each row As DataGridViewRow In dgvJudges.Rows
                 Dim judge As clsJudge = CType(row.Tag, clsJudge)
-                Dim review As New clsReviewer(Nothing)
-                review.FirstName = judge.FirstName
-                review.LastName = judge.LastName
-                review.Email = judge.Email
-                currComp.ReviewerList.Add(review)
+                Dim reviewer As New clsReviewer(Nothing)
+                reviewer.FirstName = judge.FirstName
+                reviewer.LastName = judge.LastName
+                reviewer.Email = judge.Email
+                currComp.ReviewerList.Add(reviewer)
 
             Next
             ' ReviewUploaded is set and saved only when upload returns True.
