@@ -10,8 +10,7 @@ Public Class frmCreateReviewEX
     Private selectedRow As Integer = -1
     Private Sub frmCreateReviewEX_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         With currComp
-            Dim mediumList As List(Of clsMedium) = .MediumList
-            For Each medium As clsMedium In mediumList
+            For Each medium As clsMedium In .MediumList
                 ' Only media that have entries and are shown as PDI are offered. Setting index 0
                 ' below fires cboMedium_SelectedIndexChanged, which fills the class list.
                 If medium.hasEntry AndAlso medium.asPDI Then
