@@ -32,9 +32,9 @@ Public Class frmCheckGroupFees
     End Sub
 
     Private Sub txtEntrants_TextChanged(sender As Object, e As EventArgs) Handles txtEcount.TextChanged
-        Dim reply = isInvalid(txtEcount.Text, "The number of " & basis, True, False, False, 1, Nothing, Nothing, Nothing, False, False, False, False, True, False)
+        Dim invalid = isInvalid(txtEcount.Text, "The number of " & basis, True, False, False, 1, Nothing, Nothing, Nothing, False, False, False, False, True, False)
         ' Recalculate only when the count passes validation.
-        If Not reply Then
+        If Not invalid Then
             calculate()
         End If
     End Sub
@@ -82,22 +82,22 @@ Public Class frmCheckGroupFees
 
     Private Function tempOwner() As clsEntrant
         'Return a version of the test entrant that is intended as the group owner  for current grouping options
-        Dim t As New clsEntrant(Nothing)
-        t.Email = "test@a.com"
-        t.Country = IIf(btnHomeCountry.Checked, currComp.HomeCountry, "Other")
-        t.FeeCcy = cboCCY.Text
-        t.PaymentMethod = "CA"
-        t.PrintDisposal = IIf(chkMailPrints.Checked, "M"c, "D"c)
-        t.IsGroupOwner = True
-        Return t
+        Dim owner As New clsEntrant(Nothing)
+        owner.Email = "test@a.com"
+        owner.Country = IIf(btnHomeCountry.Checked, currComp.HomeCountry, "Other")
+        owner.FeeCcy = cboCCY.Text
+        owner.PaymentMethod = "CA"
+        owner.PrintDisposal = IIf(chkMailPrints.Checked, "M"c, "D"c)
+        owner.IsGroupOwner = True
+        Return owner
     End Function
     Private Function tempEnt(suffix As String) As clsEntrant
         'Return an entrant that is, in effect, a copy of the test entrant, for fee comparison purposes
         'the owner will be a clone for fee purposes
-        Dim s As clsEntrant = testEntrant.clone(True, True)
-        s.Suffix = suffix
-        s.Country = IIf(btnHomeCountry.Checked, currComp.HomeCountry, "Other")
-        Return s
+        Dim member As clsEntrant = testEntrant.clone(True, True)
+        member.Suffix = suffix
+        member.Country = IIf(btnHomeCountry.Checked, currComp.HomeCountry, "Other")
+        Return member
     End Function
     Private Sub addentries(cls As clsClass, eCount As Integer)
         For n = 1 To eCount

@@ -128,13 +128,13 @@ Public Class frmEmailEditor
         End If
     End Sub
     Private Sub cmdTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTest.Click
-        Dim tmp As String
+        Dim address As String
         btnText.Checked = True
         getTestEntrant()
-        tmp = InputBox("Send the test message to...", appTitle, currComp.QueryEmail)
+        address = InputBox("Send the test message to...", appTitle, currComp.QueryEmail)
         ' InputBox returns an empty string on Cancel, so Cancel and a blank address both skip the
         ' send. Test sends pass log as False.
-        If tmp.Trim <> "" Then sendMessage(tmp, False)
+        If address.Trim <> "" Then sendMessage(address, False)
     End Sub
     Private Sub getTestEntrant()
         Select Case _messageType
@@ -179,8 +179,8 @@ Public Class frmEmailEditor
                 If pnlSubject.Visible Then
                     tw.WriteLine("sub:" & txtSubject.Text)
                 End If
-                For Each tmp As String In attachments
-                    tw.WriteLine("att:" & tmp)
+                For Each attachment As String In attachments
+                    tw.WriteLine("att:" & attachment)
                 Next
                 tw.WriteLine(bodyHtml())
                 tw.Close() : tw.Dispose()

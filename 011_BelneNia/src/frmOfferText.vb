@@ -61,10 +61,10 @@ Public Class frmOfferText
         End If
     End Sub
     Private Sub saveText()
-        Dim l As Integer = currComp.OfferList.Count
+        Dim offerCount As Integer = currComp.OfferList.Count
         ' Pads the list with empty offers up to _ndx; count 2 and _ndx 4 adds indices 2, 3 and 4,
         ' and nothing when _ndx is below the count.
-        For i As Integer = l To _ndx
+        For i As Integer = offerCount To _ndx
             currComp.OfferList.Add(New clsOffer(Nothing))
         Next
         Dim [of] As clsOffer = currComp.OfferList.Item(_ndx)

@@ -177,11 +177,11 @@ Public Class frmUpdateCompAwards
         setList()
     End Sub
 
-    Private Sub setAwd(seq As Integer, n As String, v As Integer, a As Integer)
+    Private Sub setAwd(seq As Integer, awardName As String, points As Integer, maxAwards As Integer)
         Dim awd As New clsAward(Nothing)
-        awd.Name = n
-        awd.MaxAwards = a
-        awd.scoreValue = v
+        awd.Name = awardName
+        awd.MaxAwards = maxAwards
+        awd.scoreValue = points
         awd.ReportSeq = seq
         tempAwardList.Add(awd)
     End Sub

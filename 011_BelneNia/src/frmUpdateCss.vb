@@ -127,8 +127,8 @@ Public Class frmUpdateCss
     Handles cmdApply.Click
         exportSettings()
         ' Settings are already saved, so answering No still keeps the changes locally.
-        Dim xx As MsgBoxResult = MsgBox("Do you want to upload your theme to the web now?", vbYesNo, appTitle)
-        If xx = MsgBoxResult.Yes Then
+        Dim answer As MsgBoxResult = MsgBox("Do you want to upload your theme to the web now?", vbYesNo, appTitle)
+        If answer = MsgBoxResult.Yes Then
             Dim cMsg As String = ""
             If waitUntilOnline() Then
                 Me.Cursor = Cursors.WaitCursor
@@ -239,13 +239,13 @@ Public Class frmUpdateCss
                 Else
                     ' The first field must match a name added in Load, because getSpec returns
                     ' Nothing for any other name.
-                    Dim w As clsSpec = getSpec(ln(0))
-                    w.colour = ColorTranslator.FromHtml(ln(1))
+                    Dim spec As clsSpec = getSpec(ln(0))
+                    spec.colour = ColorTranslator.FromHtml(ln(1))
                     ' A name|colour line leaves the spec's font size and name as they were.
                     If ln.Count > 2 Then
                         ' not be present if upgrading from prior versions; in that case font is defaulted to that
-                        w.fontSize = CInt(ln(2))
-                        w.fontName = CStr(ln(3))
+                        spec.fontSize = CInt(ln(2))
+                        spec.fontName = CStr(ln(3))
                     End If
                 End If
             End While
@@ -262,8 +262,8 @@ Public Class frmUpdateCss
         ' Always create a new file and write to it
         Dim tw As TextWriter = FileIO.FileSystem.OpenTextFileWriter(appFamilyFolder("WebPageDesignSettings.txt"), False)
         ' store each specification as name|htmlcolor|fontSize|fontName
-        For Each w In specs
-            w.export(tw)
+        For Each spec In specs
+            spec.export(tw)
         Next
         For Each fnt In addedFontsList
             tw.WriteLine(fnt)
@@ -315,8 +315,8 @@ Public Class frmUpdateCss
     Private Sub setTemplate()
         Dim template As String = cssTemplate
         ' set %...C (Colour) %...F (font)
-        For Each w In specs
-            w.setTemplate(template)
+        For Each spec In specs
+            spec.setTemplate(template)
         Next
         ' The whole stylesheet is regenerated from the template on every change.
         modCommon.writeAllText(tempCSSpath, template, False) ' always overwrites

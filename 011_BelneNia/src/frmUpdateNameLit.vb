@@ -27,13 +27,13 @@ Public Class frmUpdateNameLit
         ' the getText call below.
         Me.cboLanguage.SelectedIndex = 0
 
-        Dim tmpName As String
+        Dim itemName As String
         If isMed Then
-            tmpName = currMedium.Name
+            itemName = currMedium.Name
         Else
-            tmpName = currClass.Name
+            itemName = currClass.Name
         End If
-        Me.lblPrompt.Text = "Enter the optional title for " & tmpName
+        Me.lblPrompt.Text = "Enter the optional title for " & itemName
 
         getText()
 
@@ -57,16 +57,16 @@ Public Class frmUpdateNameLit
         End If
 
         'enforces unique names
-        Dim tmpName As String
-        tmpName = txtNameLit.Text.Trim
+        Dim newTitle As String
+        newTitle = txtNameLit.Text.Trim
 
         ' An empty title skips the check, so clearing a title is always allowed.
-        If tmpName <> "" Then
-            For Each tmpObj As Object In CurrCollection
+        If newTitle <> "" Then
+            For Each item As Object In CurrCollection
                 ' Option Compare Text makes this match case-insensitive. It checks names and
                 ' English titles, whatever language is selected.
-                If tmpObj Is IIf(isMed, currMedium, currClass) Then Continue For
-                If tmpObj.Name = tmpName OrElse tmpObj.nameLit = tmpName Then
+                If item Is IIf(isMed, currMedium, currClass) Then Continue For
+                If item.Name = newTitle OrElse item.nameLit = newTitle Then
                     MsgBox("You already have a " & IIf(isMed, "medium", "class") & " with this name", MsgBoxStyle.Information, appTitle)
                     Exit Sub
                 End If
