@@ -93,19 +93,18 @@ Public Class frmUpdateCss
 
     Private Sub frmUpdateCSS_shown(sender As Object, e As EventArgs) _
     Handles Me.Shown
-        Dim w As clsCompetition = currComp
-        If w.Theme = "" Or w.Theme = "Base" Then
+        If currComp.Theme = "" Or currComp.Theme = "Base" Then
             If optOrgID = "" Then ' need to do it here, not in Load - test in next line will precede code in Load otherwise
                 MsgBox("You need to enter the club's orgasnisation code in ""Update your orgnaisation's data"" before you can edit the page design", vbOKOnly, appTitle)
                 Me.Close()
                 Return
             Else
-                w.Theme = optOrgID
+                currComp.Theme = optOrgID
             End If
         End If
         ' The preview pages link to this file through %CSS, so it must exist before a page is
         ' shown.
-        tempCSSpath = Path.Combine(Path.GetTempPath, w.Theme & ".css")
+        tempCSSpath = Path.Combine(Path.GetTempPath, currComp.Theme & ".css")
         templateDir = New DirectoryInfo(Path.Combine(Application.StartupPath, "WebPageDesignTemplates"))
         cssTemplate = FileIO.FileSystem.ReadAllText(Path.Combine(templateDir.FullName, "cssTemplate.css"))
         For Each fil In templateDir.GetFiles
@@ -245,7 +244,7 @@ Public Class frmUpdateCss
                     If ln.Count > 2 Then
                         ' not be present if upgrading from prior versions; in that case font is defaulted to that
                         spec.fontSize = CInt(ln(2))
-                        spec.fontName = CStr(ln(3))
+                        spec.fontName = ln(3)
                     End If
                 End If
             End While
@@ -389,7 +388,7 @@ Public Class frmUpdateCss
     End Sub
     Private Sub setFontCombos()
         For Each panel As TabPage In tcPanels.TabPages
-            setPnlFontCbo(CType(panel, Control))
+            setPnlFontCbo(panel)
         Next
     End Sub
     Private Sub setPnlFontCbo(ictl As Control)
