@@ -37,8 +37,8 @@ Public Class frmDefineAwards
     End Sub
 
     Private Sub addUpdateAwards(Optional awd As clsAward = Nothing)
-        Dim fclass As New frmDefineAward
-        With fclass
+        Dim awardForm As New frmDefineAward
+        With awardForm
             .addNewAwardToMaster = _updateMaster
             .award = awd
             .ShowDialog()

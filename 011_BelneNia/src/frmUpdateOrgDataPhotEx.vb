@@ -144,13 +144,13 @@ Public Class frmUpdateOrgDataPhotEx
     End Sub
 
     Private Sub setCboPref(prefType As String)
-        Dim prefts = ""
-        If chkJpg.Checked Then prefts &= ".jpg"
-        If chkTif.Checked Then prefts &= ".tif"
-        If chkPng.Checked Then prefts &= ".png"
-        If chkGif.Checked Then prefts &= ".gif"
-        If chkBmp.Checked Then prefts &= ".bmp"
-        setPreferredTypeCombo(cboPreferredFileType, prefts, prefType)
+        Dim types = ""
+        If chkJpg.Checked Then types &= ".jpg"
+        If chkTif.Checked Then types &= ".tif"
+        If chkPng.Checked Then types &= ".png"
+        If chkGif.Checked Then types &= ".gif"
+        If chkBmp.Checked Then types &= ".bmp"
+        setPreferredTypeCombo(cboPreferredFileType, types, prefType)
 
     End Sub
 

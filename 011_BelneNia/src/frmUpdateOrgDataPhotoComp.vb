@@ -114,12 +114,12 @@ Public Class frmUpdateOrgDataPhotoComp
             ' on the next Load.
             optPCSentryFTPUserID = optOrgID
             optPCSentryFTPPassword = Encrypt(txtEntryPassword.Text.Trim, optPCSentryFTPUserID)
-            Dim s As String = txtClubAddress.Text.Replace(vbCrLf, "|")
+            Dim addr As String = txtClubAddress.Text.Replace(vbCrLf, "|")
             'only reformat if not already set
             If optClubAddress = "" Then
-                optClubAddress = formatAddress(s, cboCountry.Text)
+                optClubAddress = formatAddress(addr, cboCountry.Text)
             Else
-                optClubAddress = s
+                optClubAddress = addr
             End If
             optClubHomeCountry = cboCountry.Text
             ' The club becomes currClub, so the code check on leaving the form accepts its own code.
@@ -216,11 +216,11 @@ Public Class frmUpdateOrgDataPhotoComp
         ' A code already held by a different club is refused and cleared, and focus stays in the
         ' box. A club may keep its own code.
         If txtClubCode.Text <> "" Then
-            Dim c As clsClub = findClubByCode(txtClubCode.Text)
+            Dim club As clsClub = findClubByCode(txtClubCode.Text)
             txtClubCode.Text = txtClubCode.Text.ToUpper
-            If c IsNot Nothing Then
-                If c IsNot currClub Then
-                    MsgBox("This code has already been allocated to " & c.Name, vbInformation, appTitle)
+            If club IsNot Nothing Then
+                If club IsNot currClub Then
+                    MsgBox("This code has already been allocated to " & club.Name, vbInformation, appTitle)
                     txtClubCode.Text = ""
                     e.Cancel = True
                 End If

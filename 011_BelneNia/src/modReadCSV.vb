@@ -49,7 +49,7 @@ Module modReadCSV
             Else
                 parts = regex.Split(strlines(i))
             End If
-            Dim tr As New List(Of String)
+            Dim row As New List(Of String)
             For Each s As String In parts
                 If sp(0) <> vbTab AndAlso sp(0) <> vbCr Then
                     ' Outer quotes are removed and doubled quotes become single ones in files
@@ -58,12 +58,12 @@ Module modReadCSV
                     s = s.Replace(Chr(34) & Chr(34), Chr(34))
                 End If
                 If trim Then
-                    tr.Add(s.Trim)
+                    row.Add(s.Trim)
                 Else
-                    tr.Add(s)
+                    row.Add(s)
                 End If
             Next
-            table.Add(tr)
+            table.Add(row)
             ' Rows can differ in length, so elemCount ends as the widest row's field count.
             If parts.Length > elemCount Then elemCount = parts.Length
         Next
