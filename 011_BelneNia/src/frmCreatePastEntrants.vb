@@ -51,13 +51,13 @@ Public Class frmCreatePastEntrants
     End Sub
 
     Friend Sub processFile()
-        Dim lineCount As Integer = 0
+        Dim elemCount As Integer = 0
 
         'Read the first line of the input file and count the number of elements
-        readCSV(txtFilePath.Text, lineCount, True)
+        readCSV(txtFilePath.Text, elemCount, True)
 
         'Display that on the group box
-        grpElements.Text = lineCount & " elements found"
+        grpElements.Text = elemCount & " elements found"
 
         For Each ctl As Control In grpElements.Controls
             If TypeOf (ctl) Is ComboBox Then
@@ -68,7 +68,7 @@ Public Class frmCreatePastEntrants
                 ' Item 0 is the blank "not mapped" choice and item i is column letter i, so three
                 ' elements give "", A, B and C.
                 cbo.Items.Add("")
-                For i As Integer = 1 To lineCount
+                For i As Integer = 1 To elemCount
                     cbo.Items.Add(columnName(i))
                 Next
             End If

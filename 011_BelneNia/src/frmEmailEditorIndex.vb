@@ -10,15 +10,15 @@ Public Class frmEmailEditorIndex
 
     Private Sub frmIndex_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        Dim lclHlpFle = commonHelpPath("frmEmailEditorIndex.htm")
-        If Not FileIO.FileSystem.FileExists(lclHlpFle) Then
+        Dim helpFile = commonHelpPath("frmEmailEditorIndex.htm")
+        If Not FileIO.FileSystem.FileExists(helpFile) Then
             With wbInfo
                 .Navigate("about:blank")
                 .Document?.Write("")
                 .DocumentText = "Missing help file"
             End With
         Else
-            helpText = FileIO.FileSystem.ReadAllText(lclHlpFle)
+            helpText = FileIO.FileSystem.ReadAllText(helpFile)
             ' If the help file was missing, helpText stays empty and every link shows its "Missing
             ' ... section" text.
             setMessage("Intro")
@@ -33,7 +33,7 @@ Public Class frmEmailEditorIndex
         Dim msg As String = ""
 
         Dim begin = "<!-- " + type + " -->"
-        Dim iEnd = "<!-- end -->"
+        Dim endMarker = "<!-- end -->"
 
         ' The match ignores case and is explicit here, because Option Compare Text does not apply
         ' to String.IndexOf.
@@ -44,7 +44,7 @@ Public Class frmEmailEditorIndex
             lstart += begin.Length
             ' The search starts after the opening marker, so the first end marker after this
             ' section closes it.
-            Dim lEnd = helpText.IndexOf(iEnd, lstart, StringComparison.OrdinalIgnoreCase)
+            Dim lEnd = helpText.IndexOf(endMarker, lstart, StringComparison.OrdinalIgnoreCase)
             If lEnd = -1 Then
                 msg = "Missing end for " + type + " section"
             Else
