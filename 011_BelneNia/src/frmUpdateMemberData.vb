@@ -128,11 +128,11 @@ Public Class frmUpdateMemberData
     
     Private Sub updateMember()
         
-        Dim f As New frmUpdateMember
+        Dim memberForm As New frmUpdateMember
         optAssignMemberNos = chkAssign.Checked
         ' This needs a selected row. The first selected row's index is used as the list index.
-        f.Member = membersList(dgvMembers.SelectedRows(0).Index)
-        Call showForm(f, True)
+        memberForm.Member = membersList(dgvMembers.SelectedRows(0).Index)
+        Call showForm(memberForm, True)
         Call setMembers
         
     End Sub

@@ -33,8 +33,8 @@ Public Class frmUpdateMemberList
             Dim elems As List(Of String) = csvI.elems
             ' More than three elements make a members file; a member number makes twelve columns.
             If elems.Count <= 3 Then Return False
-            Dim c As Integer = If(elems.Count >= 12, 1, 0)
-            Dim field = Function(i As Integer) If(i + c < elems.Count, elems(i + c).Trim, "")
+            Dim offset As Integer = If(elems.Count >= 12, 1, 0)
+            Dim field = Function(i As Integer) If(i + offset < elems.Count, elems(i + offset).Trim, "")
             If field(0) = "" AndAlso field(1) = "" Then Continue While
 
             Dim mbr As clsEntrant = Nothing
@@ -44,7 +44,7 @@ Public Class frmUpdateMemberList
                 membersList.Add(mbr)
             End If
             With mbr
-                If c = 1 Then .MembershipNumber = elems(0).Trim
+                If offset = 1 Then .MembershipNumber = elems(0).Trim
                 .Honours = field(2)
                 .Email = field(3)
                 .Phone = field(4)
