@@ -14,9 +14,9 @@ Public Class frmAddFont
     End Property
 
     Private Sub frmAddFont_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        For Each r As String In _addedFonts
+        For Each addedFont As String In _addedFonts
             ' Combo items keep list order, so SelectedIndex indexes _addedFonts directly.
-            cboFontName.Items.Add(r.Substring(1))
+            cboFontName.Items.Add(addedFont.Substring(1))
         Next
     End Sub
 

@@ -39,13 +39,13 @@ Public Class frmClubAward
         ' Nothing is written to the award unless hasError is clear after the checks above.
         If Not hasError Then
             _awd.Name = Me.txtName.Text
-            Dim i As Integer = parseInt(Me.txtAvail.Text)
+            Dim available As Integer = parseInt(Me.txtAvail.Text)
             ' A blank or zero count is stored as 99, the same no-limit value that Load shows as
             ' blank.
-            If i = 0 Then
+            If available = 0 Then
                 _awd.MaxAwards = 99
             Else
-                _awd.MaxAwards = i
+                _awd.MaxAwards = available
             End If
             ' set the available number to match the maximum
             _awd.Available = _awd.MaxAwards

@@ -59,12 +59,12 @@ Public Class frmUpdateClubData
             While csvI.canRead
                 csvI.read()
                 Application.DoEvents()
-                Dim c As New clsClub(Nothing)
+                Dim club As New clsClub(Nothing)
                 ' Only the first field of each row is used, and every imported entry gets the home
                 ' country.
-                c.Name = csvI.elems(0)
-                c.Country = optClubHomeCountry
-                CommunityList(0).ClubList.Add(c)
+                club.Name = csvI.elems(0)
+                club.Country = optClubHomeCountry
+                CommunityList(0).ClubList.Add(club)
             End While
 
             csvI = Nothing
