@@ -151,7 +151,7 @@ Public Class frmEmailEditor
         linesList.Add("<i>file names etc</i>")
     End Sub
     Private Sub cmdSendSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSendSave.Click
-        Dim d As DirectoryInfo, p As String, tw As TextWriter
+        Dim folder As DirectoryInfo, textFile As String, tw As TextWriter
         btnText.Checked = True
         If cmdSendSave.Text = "Save" Then
             ' When the preview is showing, the raw subject and body are restored first, so the
@@ -160,21 +160,21 @@ Public Class frmEmailEditor
                 txtSubject.Text = tempSubj
                 wbHTMLEditor.Document.Body.InnerHtml = txtHTML.Text
             End If
-            d = New DirectoryInfo(Path.Combine(currComp.directory, "Email_Text"))
-            If Not d.Exists Then d.Create()
+            folder = New DirectoryInfo(Path.Combine(currComp.directory, "Email_Text"))
+            If Not folder.Exists Then folder.Create()
             ' The file name is the message type plus the language suffix, for example
             ' "Reminder_fr.txt". English has no suffix, giving "Reminder.txt".
-            p = Path.Combine(d.FullName, _messageType + languageCode + ".txt")
+            textFile = Path.Combine(folder.FullName, _messageType + languageCode + ".txt")
             ' The old file is deleted before the empty check. Saving an empty body therefore
             ' removes the saved template and keeps the form open.
-            If FileIO.FileSystem.FileExists(p) Then FileIO.FileSystem.DeleteFile(p, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+            If FileIO.FileSystem.FileExists(textFile) Then FileIO.FileSystem.DeleteFile(textFile, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
             If bodyHtml() = "" Then
                 MsgBox("You have not entered any text - the standard PhotEx message text will be used", vbOKOnly, appTitle)
                 Exit Sub
             Else
                 ' File layout is an optional "sub:" line, then one "att:" line per attachment,
                 ' then the body HTML. The file is overwritten, not appended.
-                tw = FileIO.FileSystem.OpenTextFileWriter(p, False, System.Text.Encoding.UTF8)
+                tw = FileIO.FileSystem.OpenTextFileWriter(textFile, False, System.Text.Encoding.UTF8)
                 ' The subject line is written only while the subject panel is shown.
                 If pnlSubject.Visible Then
                     tw.WriteLine("sub:" & txtSubject.Text)

@@ -282,7 +282,7 @@ Partial Public Class frmUpdateCompetition
     Private Sub frmUpdateCompetition_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Set up the form appearance from the current comp
         Dim currComp As clsCompetition = modPCS_Common.currComp
-        Dim stringArray As System.Collections.ObjectModel.ReadOnlyCollection(Of TimeZoneInfo)
+        Dim zones As System.Collections.ObjectModel.ReadOnlyCollection(Of TimeZoneInfo)
         Dim timeZoneString As String
 
         lblStatus.Text = ""
@@ -316,14 +316,14 @@ Partial Public Class frmUpdateCompetition
         txtAddress.Text = currComp.Address.Replace("|", vbCrLf)
         modCommon.setCboFromValue(cboCountry, currComp.homeCountry)
 
-        stringArray = TimeZoneInfo.GetSystemTimeZones
-        cboTimeZone.DataSource = stringArray
+        zones = TimeZoneInfo.GetSystemTimeZones
+        cboTimeZone.DataSource = zones
         timeZoneString = currComp.TimeZone
         ' Fallback order is the competition's zone, then the club zone, then the machine's zone.
         ' If no Id matches, the combo keeps its default selection.
         If timeZoneString = "" Then timeZoneString = modApplicationSpecific_Options.optClubTimeZone
         If timeZoneString = "" Then timeZoneString = TimeZoneInfo.Local.Id
-        For i = 0 To stringArray.Count - 1
+        For i = 0 To zones.Count - 1
             If cboTimeZone.Items(i).ID = timeZoneString Then
                 cboTimeZone.SelectedIndex = i
                 Exit For
