@@ -22,7 +22,7 @@ Class clsBarCodeData
         ' numbers are padded with leading zeros to 11 digits.
         Dim bcStr = decNum.ToString.PadLeft(11, "0"c)
         isID = bcStr.Substring(0, 1) = 1
-        ' Day count must match the company date's offset from the base date; 31 days gives "0031".
+        ' Day count must match the competition date's offset from the base date; 31 days gives "0031".
         If bcStr.Substring(1, 4) = CInt((currComp.CompDate - #1/1/2021#).TotalDays) Then
             isOK = True
 
