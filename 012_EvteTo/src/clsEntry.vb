@@ -14,7 +14,7 @@ Partial Public Class clsEntry : Inherits clsEntryBase : Implements IComparable(O
         Set(value As Boolean)
             MyBase.IsAccepted = value
             ' Every assignment is logged with code "I", even when the value does not change.
-            writeRecoveryLog(Me, "I", value, 0)
+            writeRecoveryLog(Me, cLogTypeAccepted, value, 0)
         End Set
     End Property
     ''' <summary>
@@ -32,7 +32,7 @@ Partial Public Class clsEntry : Inherits clsEntryBase : Implements IComparable(O
         Set(value As Boolean)
             MyBase.PreSelected = value
             ' Logged with code "P" on every assignment, matching the IsAccepted setter.
-            writeRecoveryLog(Me, "P", value, 0)
+            writeRecoveryLog(Me, cLogTypePreSelected, value, 0)
         End Set
     End Property
 

@@ -569,7 +569,7 @@ Public Class clsEntryBase
         AwardList.Add(awd)
         ' An Available count of 99 is never changed here.
         If awd.Available <> 99 Then awd.Available -= 1
-        If log Then writeRecoveryLog(Me, "A"c, awd.Name, 0)
+        If log Then writeRecoveryLog(Me, cLogTypeAward, awd.Name, 0)
     End Sub
 
     ''' <summary>
@@ -581,7 +581,7 @@ Public Class clsEntryBase
         ' was removed.
         Dim a = compClass.AwardList.Find(Function(c) c.Name = awd.Name)
         If a IsNot Nothing AndAlso a.Available <> 99 Then a.Available += 1
-        If log Then writeRecoveryLog(Me, "U"c, awd.Name, 0)
+        If log Then writeRecoveryLog(Me, cLogTypeUnAward, awd.Name, 0)
     End Sub
 
     Friend Sub removeAward(awdName As String)

@@ -39,7 +39,7 @@ Public Class clsScorePass
             ' with the value and pass number so changes can be recovered.
             MyBase.Score = value
 
-            writeRecoveryLog(parent, "S"c, value, _PassNo)
+            writeRecoveryLog(parent, cLogTypeScore, value, _PassNo)
         End Set
     End Property
 
@@ -57,7 +57,7 @@ Public Class clsScorePass
         Set(value As Boolean)
             MyBase.HasStar = value
 
-            writeRecoveryLog(parent, "*"c, value, _PassNo)
+            writeRecoveryLog(parent, cLogTypeStar, value, _PassNo)
         End Set
     End Property
 
@@ -68,7 +68,7 @@ Public Class clsScorePass
         Set(value As Boolean)
             MyBase.Held = value
 
-            writeRecoveryLog(parent, "H"c, value, _PassNo)
+            writeRecoveryLog(parent, cLogTypeHeldBack, value, _PassNo)
         End Set
     End Property
 
@@ -79,7 +79,7 @@ Public Class clsScorePass
         Set(value As Integer)
             MyBase.UserRank = value
 
-            writeRecoveryLog(parent, "R"c, value, _PassNo)
+            writeRecoveryLog(parent, cLogTypeUserRank, value, _PassNo)
         End Set
     End Property
 
