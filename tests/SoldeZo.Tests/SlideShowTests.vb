@@ -38,6 +38,9 @@ Public Class SlideShowTests
         exportProperties(RecentCompList, recentCompsFile, False, False, False)
         RecentCompList.Clear()
         modMachineSpecific_Options.setDefaults()
+        ' As in a new run of the program, no menu screen of an earlier test (closed by its Finish)
+        ' still listens for the competition being read.
+        GetType(modOpenCloseCompetition).GetField("competitionReadEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
         inProcess = False
         failOnMessageBox()
         Dim main As New Form
@@ -91,7 +94,7 @@ Public Class SlideShowTests
     End Function
 
     <Fact>
-    Public Sub Job1_StartOpensRecentCompetitionAndItsShowSpecifications()
+    Public Sub StartOpensRecentCompetitionAndItsShowSpecifications()
         Dim frm = openShow(New clsSlideShow With {.Name = "Club Night", .Sequence = 1, .PDIonly = False},
                            New clsSlideShow With {.Name = "Pdi Night"})
 
@@ -114,7 +117,7 @@ Public Class SlideShowTests
     End Sub
 
     <Fact>
-    Public Sub Job2_ShowMakesHeadersAndStepsHoldsLoopsAndEnds()
+    Public Sub ShowMakesHeadersAndStepsHoldsLoopsAndEnds()
         Dim frm = openShow()
         ' Only the award winners of the Open class, looping every minute and stepped by hand
         frm.cmdSetClear.PerformClick()
@@ -159,7 +162,7 @@ Public Class SlideShowTests
     End Sub
 
     <Fact>
-    Public Sub Job2_ManualLoopingShowWaitsForTheUser()
+    Public Sub ManualLoopingShowWaitsForTheUser()
         Dim frm = openShow()
         frm.chkShowContinuous.Checked = False
         frm.chkShowLoop.Checked = True
@@ -182,7 +185,7 @@ Public Class SlideShowTests
     End Sub
 
     <Fact>
-    Public Sub Job2_HeadersUseACustomFillColour()
+    Public Sub HeadersUseACustomFillColour()
         Dim fill = Color.FromArgb(10, 120, 200)
         Dim frm = openShow(New clsSlideShow With {.Name = "Club Night", .FillColour = fill.Name})
         whileModal(Function()
@@ -201,7 +204,7 @@ Public Class SlideShowTests
     End Sub
 
     <Fact>
-    Public Sub Job3_ListsSlidesAndMakesCombinedCompetition()
+    Public Sub ListsSlidesAndMakesCombinedCompetition()
         Dim frm = openShow()
         frm.chkPDIonly.Checked = True
         Dim list = Path.Combine(root, "slides.txt")
@@ -224,7 +227,7 @@ Public Class SlideShowTests
     End Sub
 
     <Fact>
-    Public Sub Job4_OptionsAndFinishSaveShowAndSettings()
+    Public Sub OptionsAndFinishSaveShowAndSettings()
         Dim frm = openShow()
         frm.cmdOptions.PerformClick()
         Dim opts = Application.OpenForms.OfType(Of frmUpdateOptions).Single
