@@ -66,15 +66,15 @@ Public Class frmDefineAward
             If _award Is Nothing Then
 
                 ' Option Compare Text makes this name match case-insensitive.
-                Dim cdx1 = allAwardsList.Find(Function(a) a.Name = txtName.Text)
+                Dim existingAward = allAwardsList.Find(Function(a) a.Name = txtName.Text)
 
-                If cdx1 IsNot Nothing Then
+                If existingAward IsNot Nothing Then
 
                     ' Cancel keeps the dialog open with nothing changed.
                     If MsgBox("The award """ & txtName.Text & """ already exists - update it?", MsgBoxStyle.OkCancel, appTitle) = MsgBoxResult.Cancel Then
                         Exit Sub
                     Else
-                        _award = cdx1
+                        _award = existingAward
                     End If
 
                 Else

@@ -153,14 +153,14 @@ Public Class frmPrintClubEntries
             For Each med As clsMedium In currComp.MediumList
                 If cboMedium.Text = "All" OrElse med.Name = cboMedium.Text Then
 
-                    Dim me1 As New cMed
-                    me1.name = med.Name
-                    cl.medList.Add(me1)
+                    Dim clubMed As New cMed
+                    clubMed.name = med.Name
+                    cl.medList.Add(clubMed)
                     For Each cls As clsClass In med.ClassList
                         If cboClass.Text = "All" OrElse cls.Name = cboClass.Text Then
-                            Dim c1 As New cCls
-                            c1.name = cls.Name
-                            me1.clsList.Add(c1)
+                            Dim clubCls As New cCls
+                            clubCls.name = cls.Name
+                            clubMed.clsList.Add(clubCls)
                         End If
                     Next
                 End If

@@ -247,21 +247,21 @@ Public Class frmUpdateOptionsBase
         Next
         If i = -1 Then Return
 
-        Dim j2, j3 As Integer
+        Dim fontStart, fontEnd As Integer
 
-        ' j2 is still 0 here, so the search starts at the rule's beginning and finds the first
+        ' fontStart is still 0 here, so the search starts at the rule's beginning and finds the first
         ' "font". That can be a longer property name such as font-size.
-        j2 = css(i).IndexOf("font", j2, StringComparison.OrdinalIgnoreCase)
-        If j2 = -1 Then Return
-        j3 = css(i).IndexOf(";", j2)
-        If j3 = -1 Then
-            j3 = css(i).Length - 1
+        fontStart = css(i).IndexOf("font", fontStart, StringComparison.OrdinalIgnoreCase)
+        If fontStart = -1 Then Return
+        fontEnd = css(i).IndexOf(";", fontStart)
+        If fontEnd = -1 Then
+            fontEnd = css(i).Length - 1
         End If
-        If j3 = -1 Then Return
+        If fontEnd = -1 Then Return
         ' This replaces from "font" through the next ";", or through the last character when there
         ' is no ";". Example: "body {font: 10pt Arial; color:black" with 12 and Verdana becomes
         ' "body {font : 12pt Verdana; color:black".
-        css(i) = css(i).Replace(css(i).Substring(j2, j3 - j2 + 1), "font : " & optHelpFontSize & "pt " & optHelpFontFamily & IIf(j3 = css(i).Length - 1, "", ";"))
+        css(i) = css(i).Replace(css(i).Substring(fontStart, fontEnd - fontStart + 1), "font : " & optHelpFontSize & "pt " & optHelpFontFamily & IIf(fontEnd = css(i).Length - 1, "", ";"))
 
     End Sub
 

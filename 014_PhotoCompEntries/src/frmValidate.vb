@@ -39,12 +39,12 @@ Public Class frmValidate
     Private Sub dgvIssues_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvIssues.CellContentClick
         ' Header clicks give a RowIndex of -1 and have no Tag.
         If e.RowIndex < 0 Then Exit Sub
-        Dim e1 As errorElement = dgvIssues.Rows(e.RowIndex).Tag
+        Dim issue As errorElement = dgvIssues.Rows(e.RowIndex).Tag
         ' The handler is stored As Object and converted back here. Rows added with a Nothing
         ' handler do nothing when clicked and do not revalidate.
-        Dim eh As errorHandler = e1.handler
+        Dim eh As errorHandler = issue.handler
         If eh IsNot Nothing Then
-            eh.Invoke(e1.target)
+            eh.Invoke(issue.target)
             ' The list is rebuilt after every action so it reflects what the handler changed. Row
             ' indexes from before the click are no longer valid afterwards.
             validateComp()

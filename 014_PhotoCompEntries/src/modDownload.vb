@@ -440,10 +440,10 @@ Module modDownload
         Next
         For Each newEnt As clsEntrant In entlist
             If Not newEnt.Unsubscribe Then
-                Dim deletedENT As clsEntrant = newEnt
+                Dim thisEnt As clsEntrant = newEnt
                 Dim matchEnt As New List(Of clsEntrant)
-                If deletedENT.Email <> "" Then
-                    matchEnt = entlist.FindAll(Function(e) e.emailID = deletedENT.emailID)
+                If thisEnt.Email <> "" Then
+                    matchEnt = entlist.FindAll(Function(e) e.emailID = thisEnt.emailID)
                 End If
                 Dim foundPP As Boolean = False
                 ' Exactly two entrants sharing an emailID are first tested as a PayPal-only pair.
@@ -452,10 +452,10 @@ Module modDownload
                     foundPP = checkPayPalDup(matchEnt, cppDups)
                 End If
                 If Not foundPP Then
-                    If matchEnt.Count < 2 Then matchEnt = entlist.FindAll(Function(e) e.ShortName = deletedENT.ShortName)
+                    If matchEnt.Count < 2 Then matchEnt = entlist.FindAll(Function(e) e.ShortName = thisEnt.ShortName)
                     If matchEnt.Count > 1 Then
                         For Each dupEnt In matchEnt
-                            If dups.Find(Function(it) it.ID = deletedENT.ID) Is Nothing Then
+                            If dups.Find(Function(it) it.ID = thisEnt.ID) Is Nothing Then
                                 dups.Add(newEnt)
                             End If
                         Next dupEnt
@@ -492,30 +492,30 @@ Module modDownload
         If ents(0).LastName = "" And ents(1).LastName = "" Then
             Return False
         End If
-        Dim wo As clsEntrant
-        Dim po As clsEntrant
+        Dim payPalOnly As clsEntrant
+        Dim namedEnt As clsEntrant
         If ents(0).LastName = "" Then
-            wo = ents(0)
-            po = ents(1)
+            payPalOnly = ents(0)
+            namedEnt = ents(1)
         ElseIf ents(1).LastName = "" Then
-            wo = ents(1)
-            po = ents(0)
+            payPalOnly = ents(1)
+            namedEnt = ents(0)
         Else
             Return False
         End If
         ' The outer loop meets both members of a pair, so the PayPal-only record is handled once.
-        If Not ppDups.Contains(wo) Then
-            If wo.PayPalRequestList.Count > 0 Then
+        If Not ppDups.Contains(payPalOnly) Then
+            If payPalOnly.PayPalRequestList.Count > 0 Then
                 ' The fee is replaced, not added. The first request is either added or has its
                 ' TXID and Accepted copied.
-                po.FeePaid = wo.FeePaid
-                If po.PayPalRequestList.Count = 0 Then
-                    po.PayPalRequestList.Add(wo.PayPalRequestList(0))
+                namedEnt.FeePaid = payPalOnly.FeePaid
+                If namedEnt.PayPalRequestList.Count = 0 Then
+                    namedEnt.PayPalRequestList.Add(payPalOnly.PayPalRequestList(0))
                 Else
-                    po.PayPalRequestList(0).TXID = wo.PayPalRequestList(0).TXID
-                    po.PayPalRequestList(0).Accepted = wo.PayPalRequestList(0).Accepted
+                    namedEnt.PayPalRequestList(0).TXID = payPalOnly.PayPalRequestList(0).TXID
+                    namedEnt.PayPalRequestList(0).Accepted = payPalOnly.PayPalRequestList(0).Accepted
                 End If
-                ppDups.Add(wo)
+                ppDups.Add(payPalOnly)
             End If
         End If
         Return True
