@@ -297,8 +297,7 @@ Public Class frmUpdateEntrant
     Private Function nameEntryIsExistingName() As clsEntrant
 
         ' Exact match on trimmed names, case-insensitive under Option Compare Text.
-        Dim possibleEntry As clsEntrant = allPeople.Find(Function(e) e.LastName = txtLastName.Text.Trim AndAlso e.FirstName = txtFirstName.Text.Trim)
-        Return possibleEntry  'given last name and first names, are we in the list already
+        Return allPeople.Find(Function(e) e.LastName = txtLastName.Text.Trim AndAlso e.FirstName = txtFirstName.Text.Trim)  'given last name and first names, are we in the list already
     End Function
     Private Sub nameEntryAddEntrant()
         allPeople.Add(currEntrant)
