@@ -41,7 +41,7 @@ Module modPresenter
     Friend Sub setScreenPosition(frm As Form, screenIndex As Integer)
         ' Index 0 means the control screen and any other value the image screen. The form fills
         ' the whole screen bounds, taskbar area included.
-        Dim scr As Screen = CType(IIf(screenIndex = 0, controlScreen, imageScreen), Screen)
+        Dim scr As Screen = CType(IIf(screenIndex = controlScreenIndex, controlScreen, imageScreen), Screen)
         With scr
             frm.Bounds = scr.Bounds
         End With
