@@ -13,9 +13,9 @@ Public Class frmAction
     End Sub
 
     Private Sub cmdNext_Click(sender As Object, e As EventArgs) Handles cmdNext.Click
-        Dim ourProg As String
-        Dim ourIndoor As String
-        Dim clubMembers As String
+        Dim htmlFolder As String
+        Dim membersFile As String
+        Dim clubsFile As String
 
         ' the last year's folder must exist
         isInvalid(txtLastYear.Text, "The last year folder", True, False, False, Nothing, Nothing, Nothing, Nothing, False, False, False, False, False, True)
@@ -68,26 +68,26 @@ Public Class frmAction
                 End If
             Next
 
-            ourProg = Path.Combine(txtLastYear.Text, "HTML")
-            If FileIO.FileSystem.DirectoryExists(ourProg) Then
+            htmlFolder = Path.Combine(txtLastYear.Text, "HTML")
+            If FileIO.FileSystem.DirectoryExists(htmlFolder) Then
                 ' Passing True overwrites any files already in next year's HTML folder.
-                FileIO.FileSystem.CopyDirectory(ourProg, Path.Combine(
+                FileIO.FileSystem.CopyDirectory(htmlFolder, Path.Combine(
                                                 txtNextYear.Text, "HTML"), True)
             End If
 
             ' Export new options file with new competition
             Call exportPCSoptions(Nothing)
 
-            ourIndoor = Path.Combine(txtLastYear.Text, "Members.xml")
-            If FileIO.FileSystem.FileExists(ourIndoor) Then
+            membersFile = Path.Combine(txtLastYear.Text, "Members.xml")
+            If FileIO.FileSystem.FileExists(membersFile) Then
                 ' Overwrites an existing Members.xml in next year's folder.
-                FileIO.FileSystem.CopyFile(ourIndoor, Path.Combine(
+                FileIO.FileSystem.CopyFile(membersFile, Path.Combine(
                                                 txtNextYear.Text, "Members.xml"), True)
             End If
 
-            clubMembers = Path.Combine(txtLastYear.Text, "Clubs.xml")
-            If FileIO.FileSystem.FileExists(clubMembers) Then
-                FileIO.FileSystem.CopyFile(clubMembers, Path.Combine(
+            clubsFile = Path.Combine(txtLastYear.Text, "Clubs.xml")
+            If FileIO.FileSystem.FileExists(clubsFile) Then
+                FileIO.FileSystem.CopyFile(clubsFile, Path.Combine(
                                                txtNextYear.Text, "Clubs.xml"), True)
             End If
 

@@ -6,7 +6,7 @@ Public Class frmMakeComp
         txtJudge.Text = currComp.JudgeName
     End Sub
 
-    Private Sub cmdRemove_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
+    Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
         Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
