@@ -65,7 +65,7 @@ Public Class frmAction
 
     Private Sub cmdSetSequence_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSetSequence.Click
 
-        Dim s As Object, frmSeq As frmSeqMethod
+        Dim seqMethod As Object, frmSeq As frmSeqMethod
 
         ' Assumes at least one entrant with at least one medium and one class; index 0 throws
         ' otherwise. The button stays disabled until enableForm(True) runs.
@@ -73,15 +73,15 @@ Public Class frmAction
         currClass = currMedium.ClassList(0)
         frmSeq = New frmSeqMethod
         showForm(frmSeq, True)
-        s = frmSeq.method
+        seqMethod = frmSeq.method
         ' Only "K", "D" and "L" do anything; any other value leaves the order unchanged. Option
         ' Compare Text makes these matches case-insensitive.
-        Select Case s
+        Select Case seqMethod
             Case "K"
-                Dim a As New frmSetEntrySequence
-                a.entries = currClass.EntryList
-                a.lblTitle.Text = currClass.Name & " " & currMedium.Name
-                showForm(a, True)
+                Dim frm As New frmSetEntrySequence
+                frm.entries = currClass.EntryList
+                frm.lblTitle.Text = currClass.Name & " " & currMedium.Name
+                showForm(frm, True)
             Case "D"
                 Dim frm As New frmResequence
                 frm.lblCaption.Text = "Set the Entry order"
