@@ -5,13 +5,13 @@ Public Class frmReview
     Private Sub setDGV()
         dgvReview.Rows.Clear()
         Dim di = New IO.DirectoryInfo(nextYearFolderPath)
-        Dim fia() As IO.FileInfo
+        Dim pcssFiles() As IO.FileInfo
 
         ' Only the first .pcss file in each subfolder is read; folders without one get no row.
-        For Each diTemp In di.GetDirectories
-            fia = diTemp.GetFiles("*.pcss")
-            If fia.Length > 0 Then
-                importCompetition(fia(0).FullName, Nothing, False)
+        For Each subFolder In di.GetDirectories
+            pcssFiles = subFolder.GetFiles("*.pcss")
+            If pcssFiles.Length > 0 Then
+                importCompetition(pcssFiles(0).FullName, Nothing, False)
                 Dim i As Integer = dgvReview.Rows.Add
                 With dgvReview.Rows(i)
                     .Cells("colName").Value = currComp.Name

@@ -34,17 +34,17 @@ Module modWSEntrant
 
         End If
 
-        Dim s As String = server & "/WSEntrant.asmx"
+        Dim wsdl As String = server & "/WSEntrant.asmx"
         ' A scheme is added only when missing: plain http for the local host, https for the remote
         ' one.
-        If Not s.StartsWith("http://") AndAlso Not s.StartsWith("https://") Then
+        If Not wsdl.StartsWith("http://") AndAlso Not wsdl.StartsWith("https://") Then
             If useLocal Then
-                s = "http://" & s
+                wsdl = "http://" & wsdl
             Else
-                s = "https://" & s
+                wsdl = "https://" & wsdl
             End If
         End If
-        entrantService.Url = s
+        entrantService.Url = wsdl
         ' -1 lets the SOAP call wait indefinitely.
         entrantService.Timeout = -1
 
