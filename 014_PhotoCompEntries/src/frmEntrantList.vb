@@ -40,16 +40,16 @@ Public Class frmEntrantList
     End Sub
 
     Private Function className(ByVal cls As clsClass) As String
-        Dim tmp As String = ""
+        Dim label As String = ""
         If currComp.MediumList.Count > 1 Then
-            tmp = cls.medium.Name & ":"
+            label = cls.medium.Name & ":"
         End If
         ' This checks the competition's class count, not the entrant's. With two media and one
         ' class each, an entry reads "Print:(3)".
         If cls.compClass.medium.ClassList.Count > 1 Then
-            tmp &= cls.Name & " "
+            label &= cls.Name & " "
         End If
-        Return tmp
+        Return label
     End Function
     Private Sub cmdPrint_Click(sender As Object, e As EventArgs) Handles cmdPrint.Click
         Call initialiseDGVPrinting(dgvEntrants, 10, False)

@@ -290,11 +290,11 @@ Public Class frmValidate
                              " contains the entrant's last name", "Edit title")
             End If
         Catch ex As Exception
-            Dim x As String = "Null entry"
+            Dim msg As String = "Null entry"
             If er IsNot Nothing Then
-                x = "Error validating " & er.ID & " for " & er.EntrantID
+                msg = "Error validating " & er.ID & " for " & er.EntrantID
             End If
-            MsgBox(x & ": " & ex.Message)
+            MsgBox(msg & ": " & ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -495,9 +495,9 @@ Public Class frmValidate
         showForm(ent, True)
     End Sub
     Private Sub showEntrantEntry(target As Object)
-        Dim r As New frmEntry
-        r.entrant = CType(target, entError).entOrClub
-        showForm(r, True)
+        Dim frm As New frmEntry
+        frm.entrant = CType(target, entError).entOrClub
+        showForm(frm, True)
     End Sub
     Private Sub showEntrantData(target As Object)
         Dim ent As New frmUpdateEntrant

@@ -115,8 +115,8 @@ Friend Module modExportComments
         Else
             ' With half marks, 7.5 gives "7½" and 7 gives "7 " with a trailing space.
             If (currClass IsNot Nothing AndAlso currClass.UseHalfMarks) Or reportHalfMarks Then
-                Dim nf As Integer = Int(score)
-                formatScore = nf & IIf((score - nf) > 0, "½", " ")
+                Dim intScore As Integer = Int(score)
+                formatScore = intScore & IIf((score - intScore) > 0, "½", " ")
             Else
                 ' CInt rounds .5 to the nearest even number, so 6.5 gives 6.
                 formatScore = CInt(score)

@@ -44,9 +44,9 @@ Module modPleskIF
             ' Callers pass only the operation element; the packet root is added here.
             packet = "<?xml version='1.0' encoding='UTF-8' ?><packet>" & requestXml & "</packet>"
             Try
-                Dim y As XmlDocument = requestor.Sendit(packet)
-                System.Console.WriteLine(y.OuterXml)
-                _value = y.OuterXml
+                Dim reply As XmlDocument = requestor.Sendit(packet)
+                System.Console.WriteLine(reply.OuterXml)
+                _value = reply.OuterXml
 
                 ' Only the first status element is read, so each request should carry a single
                 ' operation.
@@ -239,11 +239,11 @@ Module modPleskIF
             settings.ValidationFlags = settings.ValidationFlags Or XmlSchemaValidationFlags.ProcessSchemaLocation
             settings.Schemas = schema
 
-            Dim cel As New XmlDocument()
+            Dim doc As New XmlDocument()
             Using reader As XmlReader = XmlReader.Create(xml, settings)
-                cel.Load(reader)
+                doc.Load(reader)
             End Using
-            Return cel
+            Return doc
         End Function
 
 
