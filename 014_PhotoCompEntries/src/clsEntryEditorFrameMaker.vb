@@ -1456,7 +1456,7 @@ quit:
 		newEntry.updateFrom(er, True)
 		' Numbered by medium or class, the entry is due a new number there, which the save gives
 		' an entry with ID 0.
-		If currComp.IDSequence > 0 Then
+		If currComp.IDSequence > clsCompetition.idSequenceEnum.BasedOnCompetition Then
 			newEntry.ID = 0
 		End If
 		er.entryClass.EntryList.Remove(er)
