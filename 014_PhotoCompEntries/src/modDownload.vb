@@ -548,7 +548,7 @@ Module modDownload
         End If
     End Sub
 
-    Private Sub bgwMissinImages_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwValidateImages.DoWork
+    Private Sub bgwValidateImages_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwValidateImages.DoWork
         Dim reading As Boolean
         Try
             Dim entSnapshot() As clsEntrant
