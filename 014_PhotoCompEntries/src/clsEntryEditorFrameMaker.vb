@@ -928,22 +928,22 @@ nextMedium:
 		If _ownerTabPage IsNot Nothing Then
 			For Each ctl As Control In _ownerTabPage.controls
 				If ctl.Name = "tabMedium" Then
-					Dim msg As Boolean = False
+					Dim mediumHasEntry As Boolean = False
 					For Each pnl As Panel In ctl.Controls("tabClasses").Controls
-						Dim cls As Boolean = False
+						Dim classHasEntry As Boolean = False
 						For Each f As Panel In pnl.Controls
 							If isValidEntry(f) Then
-								cls = True
-								msg = True
+								classHasEntry = True
+								mediumHasEntry = True
 								Exit For
 							End If
 						Next
 						' A name in brackets marks a class with no valid entry. selectFirstTabs
 						' relies on this.
-						pnl.Text = IIf(cls, "", "[") & pnl.Tag.name & IIf(cls, "", "]")
+						pnl.Text = IIf(classHasEntry, "", "[") & pnl.Tag.name & IIf(classHasEntry, "", "]")
 					Next
 
-					ctl.Text = IIf(msg, "", "[") & ctl.Tag.name & IIf(msg, "", "]")
+					ctl.Text = IIf(mediumHasEntry, "", "[") & ctl.Tag.name & IIf(mediumHasEntry, "", "]")
 				End If
 			Next
 		End If
