@@ -248,7 +248,7 @@ Public Class frmValidate
             ' both kinds and a file name is set; otherwise it is treated as a print.
             If e.compClass.medium.isPDI OrElse (e.compClass.medium.IsBoth AndAlso e.ImageFileName <> "") Then
                 If e.ImageFileName = "" Then setError(AddressOf showEntryData, er, "Missing image file for entry " & e.ID & " for " & e.entrant.ShortName, "Add image")
-                If e.ImageFileName <> "" AndAlso Not FileIO.FileSystem.FileExists(e.imageFilePath) Then 'Bug 3.1.10
+                If e.ImageFileName <> "" AndAlso Not FileIO.FileSystem.FileExists(e.imageFilePath) Then
                     setError(AddressOf showEntryData, er, e.entrant.ShortName & "'s image file " & e.ImageFileName & " does not exist", "Find image")
                 End If
                 ' The allowed types come from the shared currClass, the class being walked in
