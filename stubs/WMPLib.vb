@@ -1,5 +1,5 @@
 ' Stand-in for WMPLib (the Windows Media Player control, a Windows service that can't be had
-' here). Only the members that 010's music player calls: it plays no sound and raises no events.
+' here). Only the members that SoldeZo's music player calls: it plays no sound and raises no events.
 Namespace WMPLib
 
     Public Enum WMPPlayState
