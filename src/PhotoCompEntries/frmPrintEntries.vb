@@ -4,7 +4,7 @@ Imports System.Drawing.Printing
 
 ''' <summary>
 ''' Prints the competition's entries class by class: score sheets (sequence order, an empty score
-''' box on each row; 014's Print score sheets) or, with resultsOnly, the results (rank order, award
+''' box on each row; PhotoCompEntries' Print score sheets) or, with resultsOnly, the results (rank order, award
 ''' or rank, and score; the Presenter's Print results). One document per chosen medium and class.
 ''' </summary>
 Public Class frmPrintEntries
