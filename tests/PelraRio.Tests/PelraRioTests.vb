@@ -309,7 +309,7 @@ Public Class PelraRioTests
         ' A fresh start of the program: an earlier test's menu no longer listens for a competition
         ' being read, and its closed main window (Prepare ends the program) is forgotten.
         Dim program As Assembly = GetType(frmAction).Assembly
-        program.GetType("PelraRio.modOpenCloseCompetition").GetField("competitionReadEvent", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+        forgetCompetitionReadListeners()
         program.GetType("PelraRio.modFormControl").GetField("mainFormClosing", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, False)
         inProcess = False
         currComp = Nothing

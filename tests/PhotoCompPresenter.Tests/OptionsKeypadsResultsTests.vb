@@ -281,7 +281,7 @@ Public Class OptionsKeypadsResultsTests
             cls("PDI", "Open").compEntries(0)(-1) = 19
             action.cmdFinish.PerformClick()
         End Using
-        GetType(modOpenCloseCompetition).GetField("competitionReadEvent", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+        forgetCompetitionReadListeners()
         Assert.True(File.Exists(appFamilyFolder("Presentation_options.xml")))
         reopen()
         Assert.Equal(19.0!, cls("PDI", "Open").compEntries.Max(Function(er) er(-1)))

@@ -74,7 +74,7 @@ Public Class PresenterJobs
         Assert.True(currComp.MediumList.All(Function(m) m.ClassList.All(Function(c) c.DisplaySequenceSet)))
         ' The menu stays subscribed to every later open in this process; the other tests open
         ' competitions without it.
-        GetType(modOpenCloseCompetition).GetField("competitionReadEvent", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+        forgetCompetitionReadListeners()
         launcher.Dispose()
     End Sub
 

@@ -127,6 +127,14 @@ Friend Module TestData
     End Class
 
     ''' <summary>
+    ''' As at a new start of the program: no menu screen of an earlier test in this process still
+    ''' listens for a competition being read.
+    ''' </summary>
+    Friend Sub forgetCompetitionReadListeners()
+        GetType(modOpenCloseCompetition).GetField("competitionReadEvent", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+    End Sub
+
+    ''' <summary>
     ''' The program's start behind the licence screen: its menu (T) as the first form in the main
     ''' window, with the open competition, if any, as the only recent one.
     ''' </summary>

@@ -40,7 +40,7 @@ Public Class SlideShowTests
         modMachineSpecific_Options.setDefaults()
         ' As in a new run of the program, no menu screen of an earlier test (closed by its Finish)
         ' still listens for the competition being read.
-        GetType(modOpenCloseCompetition).GetField("competitionReadEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
+        forgetCompetitionReadListeners()
         inProcess = False
         failOnMessageBox()
         Dim main As New Form
