@@ -38,7 +38,7 @@ Public Class frmTortaZo
     Private Sub frmPhotoComp_shown(sender As Object, e As EventArgs) Handles MyBase.Shown
 
         makeTabPages()
-        Me.Height = baseHeight + currSection.height
+        If currSection IsNot Nothing Then Me.Height = baseHeight + currSection.height
     End Sub
     Private Sub makeTabPages()
         ' This also removes the designer's tab pages, so the tabs come only from SectionList.
@@ -51,7 +51,7 @@ Public Class frmTortaZo
             If (itm.Directory = "PhotoComp" And hasPhotoComp()) OrElse (itm.Directory = "PhotEx" And hasPhotEx()) OrElse (itm.Directory = "") Then makeTabPage(itm)
         Next
         If tcPages.TabPages.Count > 0 Then tcPages.TabPages(0).Select()
-        currSection = tcPages.TabPages(0).Tag
+        currSection = If(tcPages.TabPages.Count > 0, tcPages.TabPages(0).Tag, Nothing)
     End Sub
     Private Sub makeTabPage(sect As clsSection)
         Dim atp As New TabPage
@@ -111,8 +111,9 @@ Public Class frmTortaZo
     End Sub
     Private Sub launch(sender As Object, e As EventArgs)
         ' MouseDown runs before Click, so a right-click on an icon opens the editor instead of
-        ' starting the program.
+        ' starting the program. The flag is cleared once used: labels have no MouseDown to clear it.
         If lastClickRight Then
+            lastClickRight = False
             modifySection()
         Else
             Dim cmp As clsComponent = CType(sender.tag, clsComponent)

@@ -249,7 +249,7 @@ Module modReadWriteXML
                                 'can be safely less restrictive than the inbound root directory (folder/folder rather than folder/softwarefile)
                             Else
                                 FileIO.FileSystem.DeleteDirectory(.SelectedPath,
-                                                      CType(-1, FileIO.DeleteDirectoryOption))
+                                                      FileIO.DeleteDirectoryOption.DeleteAllContents)
                             End If
                         End If
                     End If

@@ -36,9 +36,9 @@ Public Class LauncherTests
         Return root
     End Function
 
-    ''' <summary>Saves a Launcher.xml with one PhotoComp section holding one program, as the editor does.</summary>
-    Private Sub saveLauncher(name As String, directory As String)
-        Dim sect As New clsSection(Nothing) With {.Name = "PhotoComp", .Seq = 1, .Directory = "PhotoComp"}
+    ''' <summary>Saves a Launcher.xml with one section (PhotoComp unless named) holding one program, as the editor does.</summary>
+    Private Sub saveLauncher(name As String, directory As String, Optional section As String = "PhotoComp")
+        Dim sect As New clsSection(Nothing) With {.Name = section, .Seq = 1, .Directory = section}
         sect.ComponentList.Add(New clsComponent(sect) With {.Name = name, .Seq = 1, .IconColour = "Grey", .Directory = directory, .ProgramName = name & ".exe"})
         exportProperties(New List(Of clsSection)({sect}), appDataFolder("PCS_Utility\Launcher.xml"), False, False, False)
         SectionList.Clear()
@@ -55,11 +55,11 @@ Public Class LauncherTests
         GetType(Control).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, {e})
     End Sub
 
-    ''' <summary>Runs act on the first visible form of type T and title once it is open (a modal box blocks the test).</summary>
+    ''' <summary>Runs act on the first visible modal form of type T and title once it is open (a modal box blocks the test).</summary>
     Private Sub whenOpen(Of T As Form)(act As Action(Of T), Optional title As String = Nothing)
         Dim tmr As New Timer With {.Interval = 200}
         AddHandler tmr.Tick, Sub()
-                                 Dim frm = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible AndAlso (title Is Nothing OrElse f.Text = title))
+                                 Dim frm = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso (title Is Nothing OrElse f.Text = title))
                                  If frm Is Nothing Then Return
                                  tmr.Stop()
                                  act(frm)
@@ -72,6 +72,15 @@ Public Class LauncherTests
         newHome()
         Dim frm = showLauncher()
         Assert.Equal({"PhotoComp", "PhotEx", "Utilites"}, frm.tcPages.TabPages.Cast(Of TabPage).Select(Function(p) p.Text).ToArray())
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StartWithOnlySectionsOfProductsNotInstalledShowsNoTabs()
+        newHome()
+        saveLauncher("PhotExCreator", "", "PhotEx")
+        Dim frm = showLauncher()
+        Assert.Empty(frm.tcPages.TabPages)
         frm.Close()
     End Sub
 
@@ -139,6 +148,25 @@ Public Class LauncherTests
     End Sub
 
     <Fact>
+    Public Sub LeftClickOnALabelAfterTheEditorWasClosedLooksForTheProgram()
+        newHome()
+        saveLauncher("Missing", "")
+        Dim frm = showLauncher()
+        Dim ico As Control = frm.tcPages.TabPages(0).Controls("icoMissing")
+        whenOpen(Of frmModify)(Sub(editor) editor.Close())
+        raise(ico, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0))
+        raise(ico, "OnClick", EventArgs.Empty)
+        Dim shown As String = ""
+        whenOpen(Of Form)(Sub(box)
+                              shown = box.Text
+                              box.Close()
+                          End Sub)
+        raise(frm.tcPages.TabPages(0).Controls("lblMissing"), "OnClick", EventArgs.Empty)
+        Assert.Equal("PhotoCompLauncher", shown)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub LeftClickStartsTheProgramFromTheMachinesProgramFolder()
         Dim programs As String = Path.Combine(newHome(), "programs")
         Dim prog As String = Path.Combine(programs, "PCS_Utility", "Hello.exe")
@@ -157,6 +185,29 @@ Public Class LauncherTests
         End While
         Assert.True(File.Exists(prog & ".ran"))
         Assert.True(frm.IsDisposed)
+    End Sub
+
+    ''' <summary>
+    ''' A launcher file on a CD is first copied to a chosen folder; confirming the overwrite of that
+    ''' folder empties it before the copy.
+    ''' </summary>
+    <Fact>
+    Public Sub CopyFromACdOverwritesTheChosenFolder()
+        Dim root As String = newHome()
+        Dim cd As String = Path.Combine(root, "cd", "data")
+        Dim folder As String = Path.Combine(root, "Documents")
+        Directory.CreateDirectory(cd)
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(cd, "Launcher.xml"), "new")
+        File.WriteAllText(Path.Combine(folder, "Launcher.xml"), "old")
+        File.WriteAllText(Path.Combine(folder, "letter.txt"), "mine")
+        Dim copy As String
+        Using New DialogAnswers("OK", folder & "|OK", "Yes")
+            copy = GetType(frmTortaZo).Assembly.GetType("TortaZo.modReadWriteXML").GetMethod("copyToHardDrive", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {Path.Combine(cd, "Launcher.xml")})
+        End Using
+        Assert.Equal(Path.Combine(folder, "Launcher.xml"), copy)
+        Assert.Equal("new", File.ReadAllText(copy))
+        Assert.False(File.Exists(Path.Combine(folder, "letter.txt")))
     End Sub
 
 End Class
