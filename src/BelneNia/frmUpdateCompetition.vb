@@ -346,13 +346,13 @@ Partial Public Class frmUpdateCompetition
         With cboTheme.Items
             .Add(modApplicationSpecific_Options.optOrgID)
             .Add("Base")
-            ' The saved theme is selected only if it is the organisation ID or "Base". Any other
-            ' theme is added to the list, but the selection falls back to the organisation ID.
+            ' The saved theme is selected; any theme other than the organisation ID or "Base" is
+            ' added to the list first.
             If .Contains(currComp.Theme) Then
                 cboTheme.Text = currComp.Theme
             Else
                 .Add(currComp.Theme)
-                cboTheme.Text = modApplicationSpecific_Options.optOrgID
+                cboTheme.Text = currComp.Theme
             End If
         End With
 
@@ -527,6 +527,7 @@ Partial Public Class frmUpdateCompetition
             ' This centres the arrows against the grid. A 200 high grid and a 40 high panel give
             ' grid top + 80.
             pnlArrows.Top = dgvMedia.Top + ((dgvMedia.Height - pnlArrows.Height) / 2)
+            pnlArrows.Show()
         End If
 
     End Sub

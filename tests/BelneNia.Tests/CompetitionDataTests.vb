@@ -170,6 +170,38 @@ Public Class CompetitionDataTests
     End Sub
 
     <Fact>
+    Public Sub AMediumAddedToACompetitionOfOneMediumCanBeMovedWithTheArrows()
+        Dim menu As frmAction = openExhibition()
+        currComp.MediumList.Remove(currComp.findMedium("Prints"))
+        Dim arrows As New List(Of Boolean)
+        whenShown(Of frmNewMedium)(Sub(frm)
+                                       frm.txtName.Text = "Slides"
+                                       frm.cmdApply.PerformClick()
+                                   End Sub)
+        whenShown(Of frmUpdateMedium)(Sub(frm) frm.cmdApply.PerformClick())
+        updateCompetition(menu, Sub(frm)
+                                    arrows.Add(frm.pnlArrows.Visible)
+                                    frm.cmdMediumAdd.PerformClick()
+                                    arrows.Add(frm.pnlArrows.Visible)
+                                    frm.cmdCancel.PerformClick()
+                                End Sub)
+        Assert.Equal({False, True}, arrows)
+    End Sub
+
+    <Fact>
+    Public Sub AWebThemeOtherThanTheOrganisationsOrBaseIsShownAndKeptOnApply()
+        Dim menu As frmAction = openExhibition()
+        currComp.Theme = "Autumn"
+        Dim shown As String = ""
+        updateCompetition(menu, Sub(frm)
+                                    shown = frm.cboTheme.Text
+                                    frm.cmdApply.PerformClick()
+                                End Sub)
+        Assert.Equal("Autumn", shown)
+        Assert.Equal("Autumn", reload().Theme)
+    End Sub
+
+    <Fact>
     Public Sub TheWebSiteIsTestedAndTheStatusPageIsUploadedResetAndItsAddressCopied()
         Dim menu As frmAction = openExhibition()
         Dim site As String = Path.Combine(root, "site")
