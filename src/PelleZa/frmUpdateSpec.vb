@@ -219,6 +219,7 @@ Public Class frmUpdateSpec
         cboOutputSpec.Items.Remove(currOutputSpec.Name)
         cboOutputSpec.SelectedIndex = -1
         AddHandler cboOutputSpec.SelectedIndexChanged, AddressOf cboOutputSpec_SelectedIndexChanged
+        UPOutputSpecList.Remove(currOutputSpec)
         currOutputSpec = Nothing
         enableform()
     End Sub
@@ -259,8 +260,8 @@ Public Class frmUpdateSpec
             currUPEselType = currSpec.UPESelTypeList(cboSelectionSpec.SelectedIndex - 1)
         End If
         ' The selection spec's dictionary follows currSpec.DataType and has to be reset whenever
-        ' the spec changes.
-        setDictionary()
+        ' the spec changes; a cancelled "[New]" leaves no spec to set.
+        If Not currUPEselType Is Nothing Then setDictionary()
         enableform()
     End Sub
 
@@ -296,6 +297,7 @@ Public Class frmUpdateSpec
         cboSelectionSpec.Items.Remove(currUPEselType.Name)
         cboSelectionSpec.SelectedIndex = -1
         AddHandler cboSelectionSpec.SelectedIndexChanged, AddressOf cboSelection_SelectedIndexChanged
+        currSpec.UPESelTypeList.Remove(currUPEselType)
         currUPEselType = Nothing
         enableform()
     End Sub

@@ -25,8 +25,8 @@ Friend Module modPrintPage
     ''' </summary>
     Friend Sub docUP_BeginPrint(sender As System.Drawing.Printing.PrintDocument, e As System.Drawing.Printing.PrintEventArgs)
         ' Counts pages already passed by skipped records, so printEndPage limits the pages
-        ' actually printed. With a 2x3 grid (6 cells) and startAtRecord 13, this gives 12 / 6 = 2.
-        pagesPrinted = CInt((startAtRecord - 1) / (currOutputSpec.CellsDown * currOutputSpec.CellsAcross))
+        ' actually printed. With a 2x3 grid (6 cells) and startAtRecord 13, this gives 12 \ 6 = 2.
+        pagesPrinted = CInt((startAtRecord - 1) \ (currOutputSpec.CellsDown * currOutputSpec.CellsAcross))
         ' Zero-based index into selectedData.
         elemNdx = startAtRecord - 1
         ' Applies to the first page only; PrintPage resets cellNdx to 0 after each page.

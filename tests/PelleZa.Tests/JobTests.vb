@@ -201,6 +201,45 @@ Public Class JobTests
         Assert.Equal(DialogResult.OK, f.DialogResult)
         Assert.Equal(3, selectedData.Count)
     End Sub
+
+    <Fact>
+    Public Sub LayoutScreenDropsDeletedSheetsAndSelectionsAndCancelsANewSelection()
+        UPCellSpecList.Clear() : UPCellSpecList.Add(currCellSpec)
+        UPOutputSpecList.Clear()
+        For Each n In {"Sheet A", "Sheet B", "Sheet C"}
+            UPOutputSpecList.Add(New clsUPOutputSpec(Nothing) With {.Name = n})
+            currSpec.UPESelTypeList.Add(New clsUPESelType(currSpec) With {.Name = n.Replace("Sheet", "Selection")})
+        Next
+        currSpec.CellSpecName = "A5" : currSpec.OutputSpecName = "Sheet A" : currSpec.SelectionTypeName = "Selection A"
+        Dim f As New frmUpdateSpec
+        f.Show()
+        f.cmdDeleteOutput.PerformClick()
+        f.cboOutputSpec.SelectedItem = "Sheet C"
+        Assert.Equal("Sheet C", currOutputSpec.Name)
+        Assert.Equal({"Sheet B", "Sheet C"}, UPOutputSpecList.Select(Function(o) o.Name))
+        f.cmdDeleteSelection.PerformClick()
+        f.cboSelectionSpec.SelectedItem = "Selection C"
+        Assert.Equal("Selection C", currUPEselType.Name)
+        Assert.Equal({"Selection B", "Selection C"}, currSpec.UPESelTypeList.Select(Function(u) u.Name))
+        ' "[New]" chosen and its name box cancelled: no selection is made.
+        Using New DialogAnswers("Cancel")
+            f.cboSelectionSpec.SelectedIndex = 0
+        End Using
+        Assert.Null(currUPEselType)
+        Assert.False(f.cmdUpdateSelection.Enabled)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PublishingFromARecordWithinTheFirstSheetCountsNoSheetPassed()
+        currOutputSpec.CellsAcross = 3
+        startAtRecord = 5
+        Using doc As New PrintDocument
+            docUP_BeginPrint(doc, New PrintEventArgs)
+        End Using
+        startAtRecord = 1
+        Assert.Equal(0, pagesPrinted)
+    End Sub
 End Class
 
 ''' <summary>LabelSheetTurnedToLandscape's run in this exe: the label sheet picked from the list and turned in frmOutputSpec.</summary>
