@@ -976,10 +976,10 @@ Public Class clsEntrant : Inherits clsEntrantBase : Implements IComparable(Of cl
                     End If
                     ' Payment methods the competition does not accept fall back to CA. This is
                     ' checked only when the currency was blank.
-                    If Not currComp.PayByPayPal And .PaymentMethod = "PP" _
+                    If currComp IsNot Nothing AndAlso Not currComp.PayByPayPal And .PaymentMethod = "PP" _
                 Then .PaymentMethod = "CA"
 
-                    If Not currComp.PayByCC And .PaymentMethod = "CC" _
+                    If currComp IsNot Nothing AndAlso Not currComp.PayByCC And .PaymentMethod = "CC" _
                 Then .PaymentMethod = "CA"
                 End If
             Else

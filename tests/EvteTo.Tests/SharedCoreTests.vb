@@ -109,4 +109,23 @@ Public Class SharedCoreTests
         Assert.Equal({"pcs_root=", "Entrant=Bobid"}, seen)
     End Sub
 
+    ''' <summary>An organisation that left its currency symbol blank, and no exhibition open.</summary>
+    <Fact>
+    Public Sub AnExhibitionEntrantReadsWithNoExhibitionOpen()
+        newSandbox()
+        currComp = Nothing
+        EntrantList.Clear()
+        appIsExhibition = True
+        optClubDefaultCCYsymbol = ""
+        Try
+            Using New DialogAnswers("OK")
+                Assert.True(importFromXMLstring("<Entrant ID=""1"" LastName=""Able"" FirstName=""Ann""><PaymentMethod>PP</PaymentMethod></Entrant>"))
+            End Using
+        Finally
+            appIsExhibition = False
+            optClubDefaultCCYsymbol = "£"
+        End Try
+        Assert.Equal("PP", EntrantList.Single.PaymentMethod)
+    End Sub
+
 End Class
