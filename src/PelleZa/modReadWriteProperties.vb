@@ -396,6 +396,7 @@ badTag:
 ''' </summary>
 Friend Sub exportProperties(ByVal root As Object, Optional ByRef dest As String = "", Optional toString As Boolean = False, Optional append As Boolean = False, Optional addPcsRoot As Boolean = False)
         Dim wr As New clsXMLwriter(dest, append)
+        If addPcsRoot Then wr.WriteStartElement("pcs_root")
         ' Type.ToString returns the full type name with its namespace. A name starting with the
         ' application title marks one of this program's own objects, which writes itself. Anything
         ' else, such as a List, is treated as enumerable. Both calls are late-bound on Object.
@@ -408,6 +409,7 @@ Friend Sub exportProperties(ByVal root As Object, Optional ByRef dest As String 
                 itm.writeData(wr)
             Next
         End If
+        If addPcsRoot Then wr.WriteEndElement()
         If toString = True Then
             ' Sets dest to <?xml version="1.0" encoding="UTF-8"?>, replacing what the caller
             ' passed. With append True, no declaration is added and the new XML is joined to the

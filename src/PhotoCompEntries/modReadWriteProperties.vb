@@ -420,6 +420,7 @@ badtag: Return badXMLTagMessage(tag)
                         Optional ByVal addPcsRoot As Boolean = False)
         'NOTE: root may be the app object (maybe we are returning all of the many collections) OR a singular object
         Dim xmlDoc As New clsXMLwriter(dest, append)
+        If addPcsRoot Then xmlDoc.WriteStartElement("pcs_root")
 
         'does this item have a writeData method?
         If root.GetType.ToString.StartsWith(My.Application.Info.Title) Then
@@ -434,6 +435,7 @@ badtag: Return badXMLTagMessage(tag)
                 rec.writeData(xmlDoc)
             Next
         End If
+        If addPcsRoot Then xmlDoc.WriteEndElement()
         If toString Then
             ' Without append, dest is replaced by the XML declaration and then the records. With
             ' append, the existing text is kept and the records are added with no second

@@ -562,6 +562,7 @@ End Sub
 
 Friend Sub exportProperties(root As Object, Optional ByRef dest As String = "", Optional toString As Boolean = False, Optional append As Boolean = False, Optional addPcsRoot As Boolean = False)
     Dim writer As New clsXMLwriter(dest, append)
+    If addPcsRoot Then writer.WriteStartElement("pcs_root")
     
     ' A root whose full type name begins with the application title is written as one record.
     ' Anything else is enumerated, so it must be a collection whose items all have writeData. Both
@@ -573,6 +574,7 @@ Friend Sub exportProperties(root As Object, Optional ByRef dest As String = "", 
             struc.writeData(writer)
         Next
     End If
+    If addPcsRoot Then writer.WriteEndElement()
     ' In string mode dest is replaced by the XML declaration followed by the writer's text. When
     ' appending, the declaration is left out and the text is added to dest's existing contents,
     ' which the caller gets back through ByRef. WriteEndDocument is called only when not in string

@@ -409,6 +409,7 @@ badTag:
     ''' </summary>
     Friend Sub exportProperties(ByVal root As Object, Optional ByRef dest As String = "", Optional ByVal toString As Boolean = False, Optional ByVal append As Boolean = False, Optional ByVal addPcsRoot As Boolean = False)
         Dim xml As New clsXMLwriter(dest, append)
+        If addPcsRoot Then xml.WriteStartElement("pcs_root")
 
         ' A type whose full name starts with the application title is treated as one of this
         ' program's objects and writes itself. Anything else is assumed to be a collection whose
@@ -421,6 +422,7 @@ badTag:
                 obj.writeData(xml)
             Next
         End If
+        If addPcsRoot Then xml.WriteEndElement()
         If toString Then
             ' A fresh string starts with the XML declaration. When appending, the existing text in
             ' dest is kept and no second declaration is added.

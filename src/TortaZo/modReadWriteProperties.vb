@@ -108,6 +108,7 @@ err_Handler:
                                 Optional addPcsRoot As Boolean = False)
 
         Dim xml As New clsXMLwriter(dest, append)
+        If addPcsRoot Then xml.WriteStartElement("pcs_root")
 
         ' The type name starts with the application title only for this program's own classes, so
         ' a single object is written alone and anything else is enumerated.
@@ -119,6 +120,7 @@ err_Handler:
             Next
         End If
 
+        If addPcsRoot Then xml.WriteEndElement()
         If toString Then
             If Not append Then
                 dest = "<?xml version=""1.0"" encoding=""UTF-8""?>"

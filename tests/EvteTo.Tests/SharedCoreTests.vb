@@ -109,6 +109,19 @@ Public Class SharedCoreTests
         Assert.Equal({"pcs_root=", "Entrant=Bobid"}, seen)
     End Sub
 
+    <Fact>
+    Public Sub AListSavedUnderOneRootIsOneDocumentThatReadsBack()
+        Dim file As String = Path.Combine(newSandbox(), "recent.xml")
+        exportProperties(New List(Of clsRecentComp) From {New clsRecentComp(Nothing) With {.Name = "Spring"}, New clsRecentComp(Nothing) With {.Name = "Autumn"}}, file, False, False, True)
+        Dim doc As New Xml.XmlDocument
+        doc.Load(file)
+        Assert.Equal(2, doc.DocumentElement.ChildNodes.Count)
+        RecentCompList.Clear()
+        importProperties(file)
+        Assert.Equal({"Spring", "Autumn"}, RecentCompList.Select(Function(r) r.Name))
+        RecentCompList.Clear()
+    End Sub
+
     ''' <summary>An organisation that left its currency symbol blank, and no exhibition open.</summary>
     <Fact>
     Public Sub AnExhibitionEntrantReadsWithNoExhibitionOpen()
