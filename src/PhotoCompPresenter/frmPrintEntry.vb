@@ -4,7 +4,7 @@ Public Class frmPrintEntry
 
     Private WithEvents keypadScoreForm As frmKeypadScore
 
-    Private iScore As Integer = 0
+    Private iScore As Single = 0
     Private iUserRank As Integer = 0
     Private iPreSelected As Boolean = False
     Private iAccepted As Boolean = False
@@ -24,7 +24,7 @@ Public Class frmPrintEntry
             ' assigning this property twice adds the awards to the snapshot twice.
             _EntryRecord = value
             With _EntryRecord
-                iScore = .score
+                iScore = .baseScore
                 iAccepted = .IsAccepted
                 iPreSelected = .PreSelected
                 iIsAwdCandidate = .isAwdCandidate
@@ -333,11 +333,14 @@ Public Class frmPrintEntry
                 Dim n As String = m.Replace(",", "").Replace("=", "")
                 If isInvalid(n, "The score", True, False, False, 0, showControl.maxScore, Nothing, Nothing, False, False, False, False, True, False) Then Exit Sub
                 ' Smart scoring: with a maximum of 20, "7" becomes 17, "7," stays 7 and "=" gives
-                ' 20. Only the first part is processed.
+                ' 20. With a maximum of 10 or less a digit is the score, as in the show, and a
+                ' digit that comes to more than the maximum leaves Apply disabled. Only the first
+                ' part is processed.
                 If optPrintUseSmartScoring AndAlso showControl.maxScore <= 20 Then
                     inProcess = True
-                    txtScore.Text = IIf(fullMark, showControl.maxScore, IIf(half, parseInt(n), parseInt(n) + 10))
+                    txtScore.Text = IIf(fullMark, showControl.maxScore, IIf(half Or showControl.maxScore <= 10, parseInt(n), parseInt(n) + 10))
                     inProcess = False
+                    If parseInt(txtScore.Text) > showControl.maxScore Then Exit Sub
                     Exit For
                 End If
             Next

@@ -207,6 +207,42 @@ Public Class PresenterJobs
         Assert.Equal(14.0!, late(-1))
     End Sub
 
+    ''' <summary>
+    ''' A print's score screen: Cancel puts back a score with a half mark; smart scoring holds
+    ''' Apply on a digit that comes to more than a maximum of 15, and takes a digit as it is under a
+    ''' maximum of 10.
+    ''' </summary>
+    <Fact>
+    Public Sub APrintsScoreScreenCancelsAndSmartScoresWithinTheMaximum()
+        openCompetition()
+        currMedium = currComp.findMedium("Prints")
+        currClass = currMedium.findClass("Mono")
+        currClass.UseHalfMarks = True
+        Dim er = currClass.compEntries(0)
+        er(-1) = 7.5
+        optPrintUseSmartScoring = True
+        For Each c In {New Object() {20, "", 7.5!}, New Object() {15, "7", 7.5!}, New Object() {10, "7", 7.0!}}
+            currClass.MaxScore = c(0)
+            showControl = New strucShowData With {.score = True, .maxScore = c(0)}
+            Dim f As New frmPrintEntry With {.entryRecord = er}
+            Using answers As New DialogAnswers("OK")
+                f.Show()
+                pump()
+                If c(1) = "" Then
+                    f.cmdCancel.PerformClick()
+                Else
+                    f.txtScore.Text = c(1)
+                    f.cmdApply.PerformClick()
+                End If
+                pump()
+                Assert.Empty(answers.Seen)
+            End Using
+            f.Dispose()
+            Assert.Equal(c(2), er(-1))
+        Next
+        optPrintUseSmartScoring = False
+    End Sub
+
     <Fact>
     Public Sub LightboxAssignsTheAwardDroppedOnTheSelectedImage()
         openCompetition()
