@@ -112,7 +112,7 @@ Public Class clsKeypad
         End Get
     End Property
 
-    ReadOnly Property keyCaption() As Single
+    ReadOnly Property keyCaption() As String
         Get
             If optKeypadInOut Then
                 keyCaption = IIf(Score = 0, "In", "Out")

@@ -396,9 +396,12 @@ Public Class frmResults
             For Each lvi As ListViewItem In lsvResults.Items
                 Dim tline As String = ""
                 For Each lvsi In lvi.SubItems
-                    ' The rank, item and score text is written exactly as displayed, so award
-                    ' names appear in the rank column.
-                    tline &= IIf(tline = "", "", ",") & lvsi.text
+                    ' The rank, item and score text is written as displayed, so award names
+                    ' appear in the rank column. A text with a comma, a quote or a line break is
+                    ' quoted, with inner quotes doubled.
+                    Dim v As String = lvsi.text
+                    If v.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then v = """" & v.Replace("""", """""") & """"
+                    tline &= IIf(tline = "", "", ",") & v
                 Next
                 tw.WriteLine(tline)
             Next

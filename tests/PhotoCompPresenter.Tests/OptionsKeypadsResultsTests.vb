@@ -193,7 +193,8 @@ Public Class OptionsKeypadsResultsTests
 
     <Fact>
     Public Sub ResultsOnScreenViewAndPrint()
-        openCompetition()
+        Dim root = openCompetition()
+        cls("PDI", "Open").compEntries.Single(Function(er) er.ID = 7).Text = "Dawn, Sea"
         Dim pick As New frmShowOnScreenResults
         ' The control panel leaves the projected results open to keys and clicks: it is not modal.
         Using program = showInProgram(pick), guard = New Driver().whenOpen(Of frmResultsControl)(Sub(c) If c.Modal Then c.cmdFinish.PerformClick())
@@ -209,7 +210,13 @@ Public Class OptionsKeypadsResultsTests
             Dim results = Application.OpenForms.OfType(Of frmResults).Single
             Dim control = Application.OpenForms.OfType(Of frmResultsControl).Single
             Dim lines = Function() results.lsvResults.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & " " & i.SubItems(1).Text & " " & i.SubItems(2).Text.Trim).ToList
-            Assert.Equal({"1 Picture 7 by Cy Cole 16", "2 Picture 4 by Bob Baker 13", "3 Picture 1 by Ann Able 10"}, lines())
+            Assert.Equal({"1 Dawn, Sea by Cy Cole 16", "2 Picture 4 by Bob Baker 13", "3 Picture 1 by Ann Able 10"}, lines())
+            ' Export writes the lines shown to a .csv file; a title with a comma stays one field.
+            Dim csv = Path.Combine(root, "results.csv")
+            Using New DialogAnswers(csv & "|Save")
+                results.cmdExport.GetType.GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(results.cmdExport, {EventArgs.Empty})
+            End Using
+            Assert.StartsWith("1,""Dawn, Sea by Cy Cole"",16", File.ReadAllLines(csv)(2))
             control.cmdNext.PerformClick()
             Assert.Equal({"1 Bob Baker 42", "2 Cy Cole 33", "2 Ann Able 33"}, lines())
             ' A line shows the photographer's PDIs on the image screen.
@@ -244,6 +251,23 @@ Public Class OptionsKeypadsResultsTests
             ' Rank and score columns of the first line
             Assert.Equal({"1", "16"}, {0, 6}.Select(Function(t) print.cellText(t, print.entriesToPrint(open)(0)).Trim))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' A keypad's caption is In or Out under in/out scoring, else its score as shown.
+    ''' </summary>
+    <Fact>
+    Public Sub AKeypadsCaptionIsInOrOutOrItsScore()
+        openCompetition()
+        currClass = cls("Prints", "Mono")
+        currClass.UseHalfMarks = True
+        optKeypadInOut = False
+        Dim kp As New clsKeypad With {.Score = 7.5}
+        Assert.Equal("7½", kp.keyCaption)
+        optKeypadInOut = True
+        Assert.Equal("Out", kp.keyCaption)
+        kp.Score = 0
+        Assert.Equal("In", kp.keyCaption)
     End Sub
 
     ''' <summary>
