@@ -175,6 +175,7 @@ Module modSFNspec
                     Case cLitSFNseqNo : getSFNStringFromCombos += "S"
                     Case cLitSFNscore : getSFNStringFromCombos += "E"
                     Case cLitSFNaward : getSFNStringFromCombos += "A"
+                    Case cLitSFNFullName : getSFNStringFromCombos += "F"
                 End Select
                 ' No delimiter follows the last element.
                 If element < 3 And DirectCast(sfnElementControls(0, element), ComboBox).Text <> cLitSFNnone Then getSFNStringFromCombos += DirectCast(sfnElementControls(1, element), ComboBox).Text
@@ -200,6 +201,7 @@ Module modSFNspec
             Case "S"c : lit = cLitSFNseqNo
             Case "E"c : lit = cLitSFNscore
             Case "A"c : lit = cLitSFNaward
+            Case "F"c : lit = cLitSFNFullName
         End Select
         cbo.SelectedIndex = 0
         For ndx = 0 To cbo.Items.Count - 1

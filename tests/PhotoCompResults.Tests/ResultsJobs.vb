@@ -270,8 +270,9 @@ Public Class ResultsJobs
     End Sub
 
     ''' <summary>
-    ''' Archive: the images are copied under structured names (title#entrant), copied alone they keep
-    ''' their names, and a deleted class goes from the competition and its entrants.
+    ''' Archive: the images are copied under structured names (title#entrant with honours#class),
+    ''' the next archive screen shows that layout again, copied alone they keep their names, and a
+    ''' deleted class goes from the competition and its entrants.
     ''' </summary>
     <Fact>
     Public Sub ArchiveRenamesAndDeleteClassRemoves()
@@ -280,13 +281,16 @@ Public Class ResultsJobs
         Dim frm As New frmArchive
         showForm(frm)
         frm.btnActionBoth.Checked = True
+        frm.cboElement3.SelectedItem = "Class"
+        frm.cboElement2.SelectedItem = "Name+Honours"
         frm.txtCopyTo.Text = archive
         frm.cmdApply.PerformClick()
-        Assert.True(File.Exists(Path.Combine(archive, "Picture 7#Cy Cole.jpg")))
+        Assert.True(File.Exists(Path.Combine(archive, "Picture 7#Cy Cole#Open.jpg")))
 
         Dim copies As String = Directory.CreateDirectory(Path.Combine(root, "copies")).FullName
         Dim copy As New frmArchive
         showForm(copy)
+        Assert.Equal("Name+Honours", copy.cboElement2.Text)
         copy.btnActionCopy.Checked = True
         copy.txtCopyTo.Text = copies
         copy.cmdApply.PerformClick()
