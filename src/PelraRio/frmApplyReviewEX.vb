@@ -18,7 +18,6 @@ Public Class frmApplyReviewEX
     Private Sub frmApplyReview_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         setFormHeight()
         If cboMedium.Items.Count > 0 Then cboMedium.SelectedIndex = 0
-        AddHandler cboClass.SelectedIndexChanged, AddressOf cboClass_SelectedIndexChanged
     End Sub
     Private Sub cboMedium_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cboMedium.SelectedIndexChanged
         currMedium = cboMedium.SelectedItem

@@ -25,7 +25,6 @@ Public Class frmApplyReview
     Private Sub frmApplyReview_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         setFormHeight()
         If cboMedium.Items.Count > 0 Then cboMedium.SelectedIndex = 0
-        AddHandler cboClass.SelectedIndexChanged, AddressOf cboClass_SelectedIndexChanged
     End Sub
 
     Private Sub cboMedium_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboMedium.SelectedIndexChanged

@@ -177,6 +177,23 @@ Public Class PelraRioTests
     End Sub
 
     ''' <summary>
+    ''' Choosing a class again takes the judges' progress once: a scored exhibition class that not
+    ''' every judge has rated asks once whether to go on.
+    ''' </summary>
+    <Fact>
+    Public Sub ChoosingAClassAsksOnceAboutUnratedImages()
+        openExhibition()
+        Dim open As clsClass = reviewedOpen("S", "|1|2|", {"<Rating>8</Rating>", ""}, {"", ""}, {"", ""})
+        Dim frm As New frmApplyReviewEX
+        Using w = showInProgram(frm), answers As New DialogAnswers("Yes", "Yes")
+            open.compEntries(0)(-1) = 8
+            frm.cboClass.SelectedIndex = 1
+            frm.cboClass.SelectedIndex = 0
+            Assert.Single(answers.Seen)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Holds: an entry held by any judge is held (H); under I an entry is accepted when at least the
     ''' chosen number of judges include it.
     ''' </summary>
