@@ -313,7 +313,7 @@ Friend Class clsProcessEntry
 
             'copy thumbnail file
             type = " thumbnail"
-            Dim entryThumb = getThumbPath(entryFolder.FullName, IO.Path.GetFileName(er.ImageFileName) & ".jpg")
+            Dim entryThumb = getThumbPath(entryFolder.FullName, IO.Path.GetFileNameWithoutExtension(oldImageFile) & ".jpg")
             Dim newThumb = IO.Path.GetFileNameWithoutExtension(newEntryFile) & ".jpg"
             newThumb = getThumbPath(currComp.ImageFolder, newThumb)
             If FileIO.FileSystem.FileExists(entryThumb) Then FileIO.FileSystem.CopyFile(entryThumb, newThumb, True)

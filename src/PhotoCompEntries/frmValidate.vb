@@ -338,6 +338,8 @@ Public Class frmValidate
     Private Sub checkInterclub()
         For Each med In currComp.MediumList
             For Each cls In med.ClassList
+                currMedium = med
+                currClass = cls
 
                 Dim valClubs As New List(Of clsValClub)
                 For Each anEntrant In currEntrantList
@@ -360,12 +362,12 @@ Public Class frmValidate
                 Next
 
                 For Each club In valClubs
-                    ' Clubs with no entries in this class are not checked.
+                    ' Clubs with no entries in this class are not checked. A maximum of 0 means no limit.
                     If club.entries(cls) > 0 Then
                         Dim CE As New entError
                         CE.entOrClub = club
                         CE.entClass = cls
-                        If club.entries(cls) > cls.MaxClubEntries Then
+                        If cls.MaxClubEntries > 0 AndAlso club.entries(cls) > cls.MaxClubEntries Then
                             setError(AddressOf showClubEntrants, CE,
                                      club.name & " has " & setPlural(club.entries(cls), "entry", "entries", True, False) & " in " & clsID() &
                          " but the class maximum is " & cls.MaxClubEntries, "Choose entries to delete")
@@ -375,7 +377,7 @@ Public Class frmValidate
                                  club.name & " has " & setPlural(club.entries(cls), "entry", "entries", True, False) & " in " & clsID() &
                      " but the class minimum is " & cls.MinClubEntries, "Choose entries to delete")
                         End If
-                        If club.entrants(cls) > cls.MaxClubEntrants Then
+                        If cls.MaxClubEntrants > 0 AndAlso club.entrants(cls) > cls.MaxClubEntrants Then
                             setError(AddressOf showClubEntrants, CE,
                                      club.name & " has entries from " & setPlural(club.entrants(cls), "entrant", "", True, False) & " in " & clsID() &
                          " but the class maximum is " & cls.MaxClubEntrants, "Choose entries to delete")

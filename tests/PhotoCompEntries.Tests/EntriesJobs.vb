@@ -118,6 +118,7 @@ Public Class EntriesJobs
         Dim fayDir As String = Directory.CreateDirectory(Path.Combine(backup, "fay@example[org")).FullName
         exportProperties(New List(Of Object) From {New clsPackage(Nothing) With {.LastName = "Ford"}, fay}, Path.Combine(fayDir, "Entrant.pcse"))
         File.Copy(Path.Combine(currComp.ImageFolder, "img1.jpg"), Path.Combine(fayDir, "fay1.jpg"))
+        File.Copy(Path.Combine(currComp.ImageFolder, "img1.jpg"), Path.Combine(Directory.CreateDirectory(Path.Combine(fayDir, "Thumbnails")).FullName, "fay1.jpg"))
 
         Dim ann As clsEntrant = currEntrantList.Find(Function(e) e.FirstName = "Ann")
         Dim annEntry As clsEntry = ann.MediumList(0).ClassList(0).EntryList(0)
@@ -132,6 +133,7 @@ Public Class EntriesJobs
         Assert.InRange(newFay.ID, 4, 99)
         Assert.Contains(newFay.ID, currPackageList.Find(Function(p) p.LastName = "Ford").EntrantIDs)
         Assert.True(File.Exists(Path.Combine(currComp.ImageFolder, "fay1.jpg")))
+        Assert.True(File.Exists(Path.Combine(currComp.ImageFolder, "Thumbnails", "fay1.jpg")))
         Assert.DoesNotContain(cy.ID, pkg.EntrantIDs)
         Assert.Equal(3L, New FileInfo(annEntry.imageFilePath).Length)
     End Sub
@@ -188,6 +190,26 @@ Public Class EntriesJobs
         clickIssue(validate, row)
 
         Assert.Same(missing, opened.entryRecord)
+    End Sub
+
+    ''' <summary>
+    ''' Validate in an interclub competition: a club over its class's limit is reported in that
+    ''' class, and a class that sets no club limit reports none.
+    ''' </summary>
+    <Fact>
+    Public Sub ValidateChecksEachClassOwnClubLimits()
+        Dim root As String = newSandbox()
+        openCompetition(root)
+        currComp.IsInterclub = True
+        currComp.MediumList(0).ClassList(0).MaxClubEntries = 1
+        currComp.save()
+        startMenu(Of frmAction)()
+        Dim validate As New frmValidate
+        showForm(validate)
+        Application.DoEvents()
+        Dim limits = validate.dgvIssues.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("colIssue").Value)).Where(Function(i) i.Contains("class maximum"))
+
+        Assert.Matches("^Alpha CC has 2 entries .*the PDI Open class but the class maximum is 1$", limits.Single)
     End Sub
 
     ''' <summary>
