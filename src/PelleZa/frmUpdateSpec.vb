@@ -353,11 +353,12 @@ Public Class frmUpdateSpec
     End Sub
 
     Private Sub cboDataSource_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cboDataSource.SelectedIndexChanged
-        ' Index 0 is "[Browse]". The item added shows only the file name, so the full path is kept
-        ' in the tooltip.
+        ' Index 0 is "[Browse]". The competition picked is added by its full path, as the others
+        ' are, so that choosing it later loads it; the tooltip shows the path too. A cancelled
+        ' browse adds nothing.
         If cboDataSource.SelectedIndex = 0 Then
             currSpec.CompetitionPath = getCompetitionfile()
-            cboDataSource.Items.Add(Path.GetFileName(currSpec.CompetitionPath))
+            If currSpec.CompetitionPath <> "" Then cboDataSource.Items.Add(currSpec.CompetitionPath)
             ToolTip.SetToolTip(cboDataSource, currSpec.CompetitionPath)
         Else
             currSpec.CompetitionPath = cboDataSource.Text

@@ -203,7 +203,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub LayoutScreenDropsDeletedSheetsAndSelectionsAndCancelsANewSelection()
+    Public Sub LayoutScreenDropsDeletedSpecsCancelsANewSelectionAndReloadsABrowsedCompetition()
         UPCellSpecList.Clear() : UPCellSpecList.Add(currCellSpec)
         UPOutputSpecList.Clear()
         For Each n In {"Sheet A", "Sheet B", "Sheet C"}
@@ -227,6 +227,19 @@ Public Class JobTests
         End Using
         Assert.Null(currUPEselType)
         Assert.False(f.cmdUpdateSelection.Enabled)
+        ' A competition browsed for is listed by its path, so choosing it again loads it; a
+        ' cancelled browse lists nothing.
+        Dim pcss = makeCompetition(dir)
+        Using New DialogAnswers(pcss & "|Open")
+            f.cboDataSource.SelectedIndex = 0
+        End Using
+        f.cboDataSource.SelectedIndex = f.cboDataSource.Items.Count - 1
+        Assert.Equal(pcss, currSpec.CompetitionPath)
+        Assert.Equal("Spring Salon", currComp.Name)
+        Using New DialogAnswers("Cancel")
+            f.cboDataSource.SelectedIndex = 0
+        End Using
+        Assert.DoesNotContain("", f.cboDataSource.Items.Cast(Of String))
         f.Close()
     End Sub
 
