@@ -336,6 +336,8 @@ Public Class frmInterClub
             sql.AppendLine("</table><p />")
 
             sql.AppendLine("With best regards<p />" & currComp.Organiser)
+            ' The address given for replies when sending closes the message.
+            If queryEmail <> "" Then sql.AppendLine("<br /><a href='mailto:" & queryEmail & "'>" & queryEmail & "</a>")
         End With
         Return sql.ToString
     End Function

@@ -180,7 +180,8 @@ Public Class frmUpdateLeague
             ElseIf l.useStoredComp() Then
                 lstComps.Items.Add(l.Name & " *")
             Else
-                Exit Sub
+                ' Cancel at the missing competition leaves it out; the others are still listed.
+                Continue For
             End If
         Next
     End Sub

@@ -325,7 +325,7 @@ Public Class LeagueTests
 
     ''' <summary>
     ''' A round whose file has gone: OK in frmMissingComp uses its results stored in the leagues
-    ''' file; Cancel stops.
+    ''' file; Cancel stops, and on the league screen leaves that round out of the list.
     ''' </summary>
     <Fact>
     Public Sub MissingRoundUsesStoredResults()
@@ -343,6 +343,21 @@ Public Class LeagueTests
         Using New DialogAnswers("Cancel")
             Assert.False(currLeague.buildResults())
         End Using
+
+        ' The league screen leaves out a first round that Cancel refuses, and lists the next.
+        root = newSandbox()
+        makeLeague(root)
+        File.Delete(Path.Combine(root, "round1", "Test Salon.pcss"))
+        startMenu()
+        Dim upd As New frmUpdateLeague
+        Using answers As New DialogAnswers("Cancel")
+            showForm(upd)
+            Application.DoEvents()
+            Assert.Contains(Path.Combine(root, "round1"), answers.Seen.Single)
+        End Using
+        Assert.Equal({"Round 2"}, upd.lstComps.Items.Cast(Of String).ToArray)
+        Assert.True(upd.cmdApply.Enabled)
+        upd.btnCancel.PerformClick()
     End Sub
 
     ''' <summary>
