@@ -501,7 +501,7 @@ Public Class frmPublishImages
             ' imgIndex is zero-based, so the first page shows "1 of N".
             indHTML = indHTML.Replace("%class", er.compClass.nameLit & " (" & (imgIndex + 1) & " of " & _imgEntries.Count & ")")
             indHTML = indHTML.Replace("%imageTitle", currComp.DisplayName)
-            indHTML = indHTML.Replace("%imagePath", "../Images/" & getExportFileName(er, cboFiletype.Text, imgFolder.Length, True))
+            indHTML = indHTML.Replace("%imagePath", "../Images/" & HTMLReplaceSpecial(Path.GetFileName(savePath)))
             indHTML = indHTML.Replace("%backClass", IIf(imgIndex = 0, "hidden", "visible"))
             indHTML = indHTML.Replace("%fwdClass", IIf(imgIndex = _imgEntries.Count - 1, "hidden", "visible"))
             ' On the first page %backImage is not replaced, and its button is hidden by
@@ -537,11 +537,11 @@ Public Class frmPublishImages
             indHTML = indHTML.Replace("%info", info)
 
             ' Page names use the same base name as the index links and neighbouring pages.
-            writeAllText(Path.Combine(galleryFolder, Path.GetFileNameWithoutExtension(savePath) & ".htm"), indHTML)
+            writeAllText(Path.Combine(galleryFolder, getExportFileName(er, ".htm", imgFolder.Length)), indHTML)
         End If
     End Sub
 
-    Private Sub createImage(er As clsEntry, savepath As String, overprint As String)
+    Private Sub createImage(er As clsEntry, ByRef savepath As String, overprint As String)
         Dim currimage As Bitmap = Nothing
         Dim newImage As Bitmap = Nothing
         Try
@@ -634,7 +634,7 @@ Public Class frmPublishImages
 
             newImage.SetResolution(CSng(txtDPI.Text), CSng(txtDPI.Text))
             ' checkOverwrite may change savepath to a suffixed name, and the image is saved under
-            ' that name. Cancel there leaves abort set and saves nothing.
+            ' that name, which the caller receives. Cancel there leaves abort set and saves nothing.
             If Not checkOverwrite(savepath) Then Exit Sub
             Dim encParams As New Imaging.EncoderParameters(1)
             If isJpeg(savepath) Then
@@ -717,7 +717,7 @@ Public Class frmPublishImages
             gfx.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
             gfx.DrawImage(currimage, 0, 0, CInt(newSize.Width), CInt(newSize.Height))
 
-            Dim savepath As String = Path.Combine(thumbfolder, Path.GetFileNameWithoutExtension(baseImgPath) & "_thumb.png")
+            Dim savepath As String = Path.Combine(thumbfolder, Path.GetFileNameWithoutExtension(getExportFileName(er, cboFiletype.Text)) & "_thumb.png")
             If FileIO.FileSystem.FileExists(savepath) Then FileIO.FileSystem.DeleteFile(savepath, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
             ' rotate thumbnail in the correct orientation based on original image Exif
             setOrientation(currimage, newImage)

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Text.RegularExpressions
 Imports Xunit
 
 ''' <summary>
@@ -243,6 +244,70 @@ Public Class ResultsJobs
         Assert.Equal(1, File.ReadAllText(Path.Combine(folder, "IMG001.html")).Split({"<HTML>"}, StringSplitOptions.None).Length - 1)
         Using png As Image = Image.FromFile(Path.Combine(folder, "IMG001.png"))
             Assert.Equal(Imaging.ImageFormat.Png.Guid, png.RawFormat.Guid)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Gallery made again into the same folder, keeping the old images: the new images are saved
+    ''' under new names, and each entry's page and thumbnail on the index show the new image,
+    ''' whether it is resized or copied as it is.
+    ''' </summary>
+    <Fact>
+    Public Sub GalleryAgainShowsTheNewImages()
+        Dim root As String = judged()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(root, "gallery")).FullName
+        ' The gallery reads its templates from the program's start folder, under a test host the
+        ' host's: they are put there from the test's output for this case.
+        Dim templates As String = Path.Combine(Application.StartupPath, "GalleryTemplates")
+        Dim putThere As Boolean = Not Directory.Exists(templates)
+        If putThere Then FileIO.FileSystem.CopyDirectory(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GalleryTemplates"), templates)
+        Try
+            gallery(folder, "1024", False)
+            ' The images change colour; the second gallery is resized, the third copied.
+            For Each jpg As String In Directory.GetFiles(currComp.ImageFolder, "*.jpg")
+                Using bmp As New Bitmap(320, 240)
+                    Using g = Graphics.FromImage(bmp)
+                        g.Clear(Color.Red)
+                    End Using
+                    bmp.Save(jpg, Imaging.ImageFormat.Jpeg)
+                End Using
+            Next
+            For Each maxWidth As String In {"200", "1024"}
+                gallery(folder, maxWidth, True)
+
+                Dim index As String = File.ReadAllText(Path.Combine(folder, "Test Salon.htm"))
+                Dim thumbs = Regex.Matches(index, "href='\./Gallery/([^']+)'><img src='\./Thumbnails/([^']+)'")
+                Assert.Equal(6, thumbs.Count)
+                For Each m As Match In thumbs
+                    Dim page As String = File.ReadAllText(Path.Combine(folder, "Gallery", m.Groups(1).Value))
+                    Dim img As String = Regex.Match(page, "<p class=""image""><img src=""\.\./Images/([^""]+)""").Groups(1).Value
+                    For Each shown As String In {Path.Combine(folder, "Images", img), Path.Combine(folder, "Thumbnails", m.Groups(2).Value)}
+                        Using bmp As New Bitmap(shown)
+                            Assert.True(bmp.GetPixel(bmp.Width \ 2, bmp.Height \ 2).R > 200, shown)
+                        End Using
+                    Next
+                Next
+            Next
+            Assert.Equal(18, Directory.GetFiles(Path.Combine(folder, "Images")).Length)
+        Finally
+            If putThere Then Directory.Delete(templates, True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A gallery opened from the menu, made into folder at maxWidth (from 600 a watermark is
+    ''' offered and declined), keeping or replacing the images there.
+    ''' </summary>
+    Private Sub gallery(folder As String, maxWidth As String, keepOld As Boolean)
+        startMenu(currComp.CompFilePath).cmdGallery.PerformClick()
+        Dim frm As frmPublishImages = CType(currentForm, frmPublishImages)
+        frm.txtMaxWidth.Text = maxWidth
+        Dim answers As New List(Of String) From {"Apply"}
+        If CInt(maxWidth) >= 600 Then answers.Add("No")
+        answers.Add(folder & "|OK")
+        If keepOld Then answers.Add("No")
+        Using New DialogAnswers(answers.ToArray)
+            frm.cmdPublish.PerformClick()
         End Using
     End Sub
 
