@@ -111,8 +111,8 @@ Public Class frmLargeImageSpec
 
         setProgress(pgrBar, eList.Count)
         For Each e As clsEntry In eList
-            ' The number comes from the running HTMLImageIndex, which is not reset here, so
-            ' numbering continues from earlier runs. For example, prefix IMG, index 7 and jpg give
+            ' The number comes from the running HTMLImageIndex, which the menu sets to 1 before
+            ' this screen opens. For example, prefix IMG, index 7 and jpg give
             ' IMG007.jpg. From 1000 upward the number has four digits.
             e.largeHTMLImage = fileNamePrefix & Format(HTMLImageIndex, "000") & "." & fileType
             ' The quality list holds 1 to 10, so this gives the JPEG encoder 10 to 100.
