@@ -1243,6 +1243,7 @@ quit:
 
 		' This is responding to a selection - either import by outlook or Windows or from the list of available images in the competition folder
 
+		Dim homePath As String = fPath
 		If er.compClass.OversizeAction <> "I" Then
 
 			If Not checkSize(fPath) Then
@@ -1263,6 +1264,8 @@ quit:
 			Return False
 
 		End If
+		' The home path is the file that the user chose, also where its resized copy was copied in.
+		er.ImageHomePath = homePath
 
 		' Show on the frame
 		With frame
@@ -1292,9 +1295,10 @@ quit:
 	''' <summary>
 	''' Returns False only when the user rejects an oversized image. File and decoding exceptions
 	''' propagate to the caller after the Finally has released the stream and bitmap. Accepting the
-	''' resize overwrites the source file in place.
+	''' resize overwrites a file of the competition's image folder in place; a file from elsewhere is
+	''' left as it is, and fPath is set to its resized copy, of the same name in a temporary folder.
 	''' </summary>
-	Private Function checkSize(ByVal fPath As String) As Boolean
+	Private Function checkSize(ByRef fPath As String) As Boolean
 		' This is called every time the image association is changed - it checks whether the image is a valid size
 		Dim fStream As FileStream = Nothing
 		Dim fImage As System.Drawing.Bitmap = Nothing
@@ -1323,7 +1327,9 @@ quit:
 				fStream.Close()
 				fStream.Dispose()
 				fStream = Nothing
-				' copy the temp file over 
+				' copy the temp file over, or, for a file that is not in the image folder, to a
+				' file of the same name in a folder named after the temp file
+				If Path.GetDirectoryName(fPath) <> currComp.ImageFolder Then fPath = Path.Combine(Path.ChangeExtension(outnam, Nothing), Path.GetFileName(fPath))
 				FileIO.FileSystem.CopyFile(outnam, fPath, True)
 				' delete temp file
 				FileIO.FileSystem.DeleteFile(outnam, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)

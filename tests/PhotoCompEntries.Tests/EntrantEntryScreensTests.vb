@@ -14,9 +14,9 @@ Public Class EntrantEntryScreensTests
     ' ---------------- 1. entries by hand ----------------
 
     ''' <summary>
-    ''' A new entrant gets an image dropped into the first Open frame (copied into the image folder,
-    ''' titled from its name) and is saved; the entry is then deleted with the e-mail that tells the
-    ''' entrant, which reaches the SMTP sink.
+    ''' A new entrant gets an oversized image dropped into the first Open frame (copied into the image
+    ''' folder and resized there, titled from its name) and is saved; the entry is then deleted with
+    ''' the e-mail that tells the entrant, which reaches the SMTP sink.
     ''' </summary>
     <Fact>
     Public Sub EntryEditorAddsAnEntrantAndDeletesAnEntryWithItsMail()
@@ -25,10 +25,13 @@ Public Class EntrantEntryScreensTests
             openCompetition(root)
             optOrgID = "testclub"
             File.WriteAllText(EmailLogFile, "")
+            ' The user's photo is over the projector's 1920 x 1080.
             Dim photo As String = Path.Combine(root, "misty morning.jpg")
-            File.Copy(Path.Combine(currComp.ImageFolder, "img1.jpg"), photo)
+            Using big As New Bitmap(2400, 1200)
+                big.Save(photo, Imaging.ImageFormat.Jpeg)
+            End Using
             Dim frm As New frmEntry
-            Using program = showInProgram(frm), answers As New DialogAnswers("OK")
+            Using program = showInProgram(frm), answers As New DialogAnswers("OK", "OK")
                 frm.txtFirstName.Text = "Dee"
                 frm.txtLastName.Text = "Dunn"
                 frm.txtEmail.Text = "dee@example.org"
@@ -36,8 +39,12 @@ Public Class EntrantEntryScreensTests
                 frm.cmdSave.PerformClick()
                 Dim er As clsEntry = currEntrantList.Single(Function(e) e.LastName = "Dunn").entries.Single
                 Assert.Equal("Misty Morning", er.Text)
-                Assert.True(File.Exists(Path.Combine(currComp.ImageFolder, "misty morning.jpg")))
                 Assert.Equal(1, er.Round)
+                ' The resize that the user accepted is made on the competition's copy alone.
+                Using copy As Image = Image.FromFile(Path.Combine(currComp.ImageFolder, "misty morning.jpg")), own As Image = Image.FromFile(photo)
+                    Assert.Equal({1920, 2400}, {copy.Width, own.Width})
+                End Using
+                Assert.Equal(photo, er.ImageHomePath)
 
                 imageBox(frm, 0, 0).Focus()
                 Application.DoEvents()
