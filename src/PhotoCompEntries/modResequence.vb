@@ -275,9 +275,10 @@ Module modResequence
         If currComp.IsInterclub And sequenceHasBreak(seqSpec) Then
             'set first round of entries for each club
             Dim maxEvents As Integer = 0
-            ' The largest entry count of any club sizes the first half.
+            ' The largest entry count of any club in this class sizes the first half.
             For Each cRec In clubRecs
-                If cRec.Entries > maxEvents Then maxEvents = cRec.Entries
+                Dim clubEntries As Integer = currClass.compEntries.FindAll(Function(e) e.entrant.club Is cRec).Count
+                If clubEntries > maxEvents Then maxEvents = clubEntries
             Next
             ' This reorders compEntries in place, so the half split below follows the club
             ' sequence.
@@ -465,16 +466,20 @@ Module modResequence
         'but we need to re-sequence the club entries to be in the right ent 
         'sort sequence...
         totEntries = 0
-        ' Entries come from each entrant's own list for the current medium and class, not from
-        ' recs, and are ordered there.
+        ' Each entrant's entries are those of its own list for the current medium and class that
+        ' recs holds (one half of an interclub break may hold only some), ordered in a list of
+        ' their own.
+        Dim entLists As New List(Of List(Of clsEntry))
         For Each eRec In entRecs
             'find out if the entrant has entries in this medium and class
             Dim entryList As List(Of clsEntry) = getEntryList(eRec)
             If entryList IsNot Nothing Then
                 'there are entries
+                entryList = entryList.Intersect(recs).ToList()
                 setEntrySequence(entryList, CStr(eRec.ShortName))
                 totEntries += entryList.Count
             End If
+            entLists.Add(entryList)
         Next
         'now fetch all the entries in entrant sequence to create the club sequence
         entCtr = 0
@@ -483,7 +488,7 @@ Module modResequence
         Dim entries As List(Of clsEntry)
         While totEntries > 0
             '... we need to get all this entrant's entries (if any) in the order appropriate for this club
-            entries = getEntryList(entRecs(entCtr))
+            entries = entLists(entCtr)
             If entries IsNot Nothing AndAlso entSqCtr < entries.Count Then
                 recs.Add(entries(entSqCtr))
                 totEntries -= 1

@@ -61,6 +61,11 @@ Public Class JudgingScreensOptionsTests
         sequenceOf("000001")
         Assert.Equal({1, 2, 3, 4, 5}, open.compEntries.Select(Function(e) e.SeqNo).OrderBy(Function(n) n))
         Assert.Equal(2, open.SplitShowAfter)
+        ' An interclub's break comes after the first half of each club's entries in the class (two
+        ' of Alpha's three), and each half is ordered on its own: Ann's second entry alone follows.
+        currComp.IsInterclub = True
+        Assert.Equal("Ann Bob Cy Bob Ann", sequenceOf("102011"))
+        Assert.Equal(4, open.SplitShowAfter)
     End Sub
 
     <Fact>
