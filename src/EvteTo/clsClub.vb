@@ -197,6 +197,8 @@ Public Class clsClub
             Case cskAcceptance : Return Acceptances
             Case cskRank : Return rank
             Case cskCountry : Return Country
+            ' A negated key (descending) reads the field of its positive key.
+            Case Is < 0 : Return SortKey(-sortType)
             ' Any unlisted code sorts by name.
             Case Else : Return name
         End Select

@@ -243,7 +243,12 @@ Public Class clsEmailMessage
                             srcendpos += 1
                         end while 
                         dim imagefile As string = _Text.Substring(tagClosorAt, srcendpos - tagClosorAt)
-                        If imagefile.toLower.startsWith("http://") orelse recordItem then exit while
+                        If recordItem then exit while
+                        ' A web image stays a link; the scan goes on to the images after it.
+                        If imagefile.toLower.startsWith("http://") orelse imagefile.toLower.startsWith("https://") then
+                            startat = srcendpos
+                            Continue While
+                        End If
               
                         dim image As New clsMailImage()
                         image.path = imagefile

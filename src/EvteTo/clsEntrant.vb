@@ -404,6 +404,9 @@ Public Class clsEntrant : Inherits clsEntrantBase : Implements IComparable(Of cl
             Case cskCountry : Return Country
             Case cskLastUpdate : Return EntrantLastUpdated
             Case cskEntrantClub : Return ClubName
+            ' A negated key (descending) reads the field of its positive key; CompareTo's sign
+            ' then reverses the order.
+            Case Is < 0 : Return SortKey(-sortType)
         End Select
         ' An unknown sort type falls back to ID.
         Return ID

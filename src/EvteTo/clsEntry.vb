@@ -373,6 +373,8 @@ Partial Public Class clsEntry : Inherits clsEntryBase : Implements IComparable(O
             Case cskExportFileName : Return _exportFileName
             Case cskGenre : Return Genre
             Case cskSeqNoBase : Return SeqNo
+            ' A negated key (descending) reads the field of its positive key.
+            Case Is < 0 : Return SortKey(-sortType)
             ' Falls back to ID when SeqNo is 0.
             Case Else : Return IIf(SeqNo = 0, ID, SeqNo)
         End Select

@@ -796,6 +796,8 @@ badTag:
         If cmd.Text = "Identify" Then
             idForms = New Collection
             For screenCount As Integer = 0 To Screen.AllScreens.Length - 1
+                ' The window given is the first screen's; each further screen gets one of its kind.
+                If screenCount > 0 Then blackForm = Activator.CreateInstance(blackForm.GetType())
                 idForms.Add(blackForm)
                 With blackForm
                     .screenIndex = screenCount

@@ -141,4 +141,48 @@ Public Class SharedCoreTests
         Assert.Equal("PP", EntrantList.Single.PaymentMethod)
     End Sub
 
+    ''' <summary>
+    ''' A negated key sorts on its field from the highest down, with the next key breaking ties:
+    ''' entrants and entries by club (Beta PS before Alpha CC), clubs by rank.
+    ''' </summary>
+    <Fact>
+    Public Sub ANegatedSortKeySortsItsFieldDescending()
+        openCompetition()
+        Dim entrants As New List(Of clsEntrant)(currEntrantList)
+        clsEntrant.setSortKey(-cskEntrantClub, cskID)
+        entrants.Sort()
+        Assert.Equal({"Baker", "Able", "Cole"}, entrants.Select(Function(e) e.LastName))
+        Dim entries As New List(Of clsEntry)(currEntrantList.SelectMany(Function(e) e.entries))
+        clsEntry.setSortKey(-cskEntrantClub, cskID)
+        entries.Sort()
+        Assert.Equal({4, 5, 6, 1, 2, 3, 7, 8}, entries.Select(Function(er) er.ID))
+        Dim clubs As New List(Of clsClub) From {New clsClub With {.Name = "Alpha CC", .rank = 2}, New clsClub With {.Name = "Beta PS", .rank = 1}, New clsClub With {.Name = "Gamma CC", .rank = 3}}
+        clsClub.setSortKey(-cskRank)
+        clubs.Sort()
+        Assert.Equal({"Gamma CC", "Alpha CC", "Beta PS"}, clubs.Select(Function(c) c.Name))
+        clsClub.sortKeys = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' An HTML mail with web images (http and https) before a picture on this machine: the web
+    ''' images stay links and the picture goes with the mail as embedded content.
+    ''' </summary>
+    <Fact>
+    Public Sub AnHtmlMailLinksItsWebImagesAndEmbedsItsPictures()
+        Dim root As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N"))
+        Using sink = TestServer.smtpSink(Path.Combine(root, "mail"))
+            ' A log that exists, so that no box asks where to keep one.
+            File.WriteAllText(Path.Combine(newSandbox(sink.Port), "email.log"), "")
+            Dim picture As String = Path.Combine(makeCompetition(Path.Combine(root, "comp")).ImageFolder, "img1.jpg")
+            Dim body As String = "<p>Our logos</p><p><img src='http://www.example.org/logo.png'><img src=""https://www.example.org/badge.png""></p><p><img src='" & picture & "' alt=mine></p>"
+            ' As the batch mailer sends each message: from the club's ID, with no message box.
+            Assert.False(New clsEmailMessage("club", "ann@example.org", "Pictures", body, True, False).send())
+            Dim mail As String = sink.mails().Single().Replace("=" & vbCrLf, "").Replace("=" & vbLf, "").Replace("=3D", "=")
+            Assert.Contains("<img src='http://www.example.org/logo.png'><img src=""https://www.example.org/badge.png"">", mail)
+            Dim cid As String = Text.RegularExpressions.Regex.Match(mail, "<img src='cid:([^']+)' alt=mine>").Groups(1).Value
+            Assert.NotEqual("", cid)
+            Assert.Contains("content-id: <" & cid & ">", mail.ToLower)
+        End Using
+    End Sub
+
 End Class
