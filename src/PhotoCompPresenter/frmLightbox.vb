@@ -749,9 +749,10 @@ leave:
     Dim lcount As Integer = 0
 
     Dim selseq As Integer = 0
-    ' Needs at least one element. Every element is pushed down by the selection size, and the
-    ' selection takes over the first element's number. With 3 selected and the first at 1, all
-    ' numbers rise by 3 and the selection takes 1, 2 and 3.
+    ' With every image removed there is nothing to move. Every element is pushed down by the
+    ' selection size, and the selection takes over the first element's number. With 3 selected
+    ' and the first at 1, all numbers rise by 3 and the selection takes 1, 2 and 3.
+    If lbElements.Count = 0 Then Exit Sub
     selseq = lbElements(lcount).lbSeqNo
 
     '  push everything else down
@@ -775,8 +776,9 @@ leave:
 
   Private Sub moveToBottom()
 
-    ' Needs at least one element. It relies on setPanel leaving lbElements sorted, so the last
-    ' element has the highest number.
+    ' With every image removed there is nothing to move. It relies on setPanel leaving lbElements
+    ' sorted, so the last element has the highest number.
+    If lbElements.Count = 0 Then Exit Sub
     Dim selseq As Integer = lbElements(lbElements.Count - 1).lbSeqNo
     For Each lbitm As clsLightBoxElement In lbSelectedElements
 

@@ -93,8 +93,10 @@ Partial Public Class frmUpdatePresentationOptions
     End Sub
 
     Private Sub frmUpdatePresentationOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Stops the screen timer so that it does not fire after the dialog has gone.
+        ' Stops the screen timer so that it does not fire after the dialog has gone, and ends a
+        ' running Identify, which then closes its screens.
         timScreens.Enabled = False
+        identifyComplete = True
     End Sub
 
     Private Sub btnResetAll_Click(sender As Object, e As EventArgs) Handles btnResetAll.Click
@@ -319,8 +321,8 @@ Partial Public Class frmUpdatePresentationOptions
 
     Private Sub cmdIdentify_Click(sender As Object, e As EventArgs) Handles cmdIdentify.Click
         ' The button toggles. The first click shows one identifying black form per screen and
-        ' pumps messages until a second click, re-entering this handler as "Hide", sets
-        ' identifyComplete. The first call then closes the forms.
+        ' pumps messages until a second click, re-entering this handler as "Hide", or the closing
+        ' of this dialog sets identifyComplete. The first call then closes the forms.
         If cmdIdentify.Text = "Identify" Then
             idForms = New Collection
             For index As Integer = 0 To Screen.AllScreens.Length - 1
@@ -541,7 +543,7 @@ Partial Public Class frmUpdatePresentationOptions
         optPDIAllSequence = setSequence(btnPDIAllSeqSeq, btnPDIAllSeqID, btnPDIAllSeqRank, btnPDIAllSeqLowRank) 'set sequence
         optPDIAllSuperimpose = btnPDIAllSuperimpose.Checked
         optPDIAllFadeInOut = cboPDIAllTitleFade.SelectedIndex 'Method of displaying title
-        optPDIAllFadeTime = CInt(txtPDIAllFadeTime.Text) 'Time to fade title
+        optPDIAllFadeTime = parseInt(txtPDIAllFadeTime.Text) 'Time to fade title
         ' Ticking the spacebar option saves -1 in place of a number of seconds.
         optPDIAllHideTime = CInt(IIf(btnPDIAllHideSpacebar.Checked, -1, parseInt(txtPDIAllHideTitleAfter.Text))) 'Time before hiding details
         'App Options - Show top N
@@ -555,7 +557,7 @@ Partial Public Class frmUpdatePresentationOptions
         optPDITopSequence = setSequence(btnPDITopSeqSeq, btnPDITopSeqID, btnPDITopSeqRank, btnPDITopSeqLowRank) 'set sequence
         optPDITopSuperimpose = btnPDITopSuperimpose.Checked
         optPDITopFadeInOut = cboPDITopTitleFade.SelectedIndex 'Method of displaying title
-        optPDITopFadeTime = CInt(txtPDITopFadeTime.Text) 'Time to fade title
+        optPDITopFadeTime = parseInt(txtPDITopFadeTime.Text) 'Time to fade title
         optPDITopHideTime = CInt(IIf(btnPDITopHideSpacebar.Checked, -1, parseInt(txtPDITopHideTitleAfter.Text))) 'Time before hiding details
         optPDITopPFcompositeOnly = chkPDIpfTop.Checked
         optPDITopNafterScore = chkPDITopNafterScore.Checked 'Slideshow to display scores after score entry complete

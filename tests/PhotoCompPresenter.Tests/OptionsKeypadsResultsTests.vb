@@ -75,6 +75,9 @@ Public Class OptionsKeypadsResultsTests
                 Assert.True(d.Done)
             End Using
             opts.cmdTestVoice.PerformClick()
+            ' Empty fade times are taken as none.
+            opts.txtPDIAllFadeTime.Text = ""
+            opts.txtPDITopFadeTime.Text = ""
             opts.cmdApply.PerformClick()
         End Using
         Assert.Equal(chosen.ToArgb, cropMarqueeColour.ToArgb)
@@ -84,6 +87,7 @@ Public Class OptionsKeypadsResultsTests
         importPresentation_Options(appFamilyFolder("Presentation_options.xml"))
         Assert.Equal({4, 10, 5}, {optJudgeCount, optJudgeMaxScore, optUnselectedScore})
         Assert.True(optPDIAllowCrop AndAlso optPrintClock AndAlso Not optPDIAllShowRank)
+        Assert.Equal({0, 0}, {optPDIAllFadeTime, optPDITopFadeTime})
         reopen()
         Assert.Equal("clublogo.png", currComp.ShowLogo)
         Assert.True(File.Exists(Path.Combine(currComp.ImageFolder, "clublogo.png")))
@@ -124,6 +128,20 @@ Public Class OptionsKeypadsResultsTests
                 opts.cmdReset.PerformClick()
                 Assert.True(d.Done)
             End Using
+            ' Cancel while the screens are identified ends the identifying too (else its wait is
+            ' ended here, so that the test goes on).
+            Dim identifyEnded As Boolean
+            opts.TabControl2.SelectedTab = opts.tabGenGeneral
+            Using d = New Driver().whenOpen(Of frmBlack)(
+                    Sub(b)
+                        opts.cmdCancel.PerformClick()
+                        identifyEnded = identifyComplete
+                        identifyComplete = True
+                    End Sub)
+                opts.cmdIdentify.PerformClick()
+                Assert.True(d.Done)
+            End Using
+            Assert.True(identifyEnded)
         End Using
         Assert.Equal(Screen.AllScreens.Length, blackForms)
         Assert.Empty(Application.OpenForms.OfType(Of frmBlack).Where(Function(x) x.Visible))

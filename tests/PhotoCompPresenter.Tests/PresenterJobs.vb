@@ -268,6 +268,21 @@ Public Class PresenterJobs
         Dim awarded = currComp.findMedium("PDI").findClass("Open").compEntries.Where(Function(e) e.hasAward).ToList
         Assert.Equal({target.entry.ID}, awarded.Select(Function(e) e.ID))
         Assert.Equal("First", awarded(0).award.Name)
+        ' Every image of a class removed (R), then Move to top (T) and to bottom (B) move nothing;
+        ' the last one removed comes back (L).
+        currMedium = currComp.findMedium("PDI")
+        currClass = currMedium.findClass("Nature")
+        imageSet = New List(Of clsEntry)(currClass.compEntries)
+        lightbox = New frmLightbox
+        lightbox.Show()
+        pump()
+        lbElementMouseDown(lbElements(0), False, False)
+        lbElementMouseDown(lbElements(2), True, False)
+        For Each k In {Keys.R, Keys.T, Keys.B, Keys.L}
+            raise(lightbox, "OnKeyUp", New KeyEventArgs(k))
+        Next
+        Assert.Single(lbElements)
+        lightbox.endup()
     End Sub
 
     <Fact>
